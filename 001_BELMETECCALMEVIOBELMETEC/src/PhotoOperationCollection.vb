@@ -1,0 +1,23 @@
+Public Class PhotoOperationCollection
+    Inherits CollectionBase
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    ''' <summary>
+    ''' Zero-based. An index outside 0 to Count - 1 throws ArgumentOutOfRangeException.
+    ''' </summary>
+    Default Public ReadOnly Property item(ByVal index As Integer) As PhotoOperation
+        Get
+            Return CType(InnerList.Item(index), PhotoOperation)
+        End Get
+    End Property
+
+    Public Function add(ByVal item As PhotoOperation) As Integer
+        InnerList.Add(item)
+
+    End Function
+
+
+End Class

@@ -1,0 +1,16 @@
+Public Class SuperStructureCollection
+    Inherits CollectionBase
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Function item(ByVal index As Integer) As SuperStructure
+        ' The cast throws for an entry of another type or for an index out of range.
+        Return CType(MyBase.InnerList.Item(index), SuperStructure)
+    End Function
+
+    Public Function add(ByVal item As SuperStructure) As Integer
+        MyBase.InnerList.Add(item)
+    End Function
+End Class

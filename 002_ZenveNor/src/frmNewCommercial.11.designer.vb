@@ -1,0 +1,66 @@
+Partial Class frmNewCommercial
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbCommunityEstimate As System.Windows.Forms.TextBox
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents pbAdjustment1Help As System.Windows.Forms.PictureBox
+    Friend WithEvents bcgWorker1 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
+    Friend WithEvents tbLocalMultiplier As System.Windows.Forms.TextBox
+    Friend WithEvents tbBaseCostPerSF As System.Windows.Forms.TextBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents pbElement1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents pbHelpDepreciation As System.Windows.Forms.PictureBox
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents cbNoPyhsicalDamage As System.Windows.Forms.CheckBox
+    Friend WithEvents UltraPanel1 As Infragistics.Win.Misc.UltraPanel
+    Friend WithEvents UltraLabel2 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents UltraLabel1 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents UltraGroupBox2 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents UltraGroupBox1 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents UltraGroupBox3 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents UltraGroupBox4 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents UltraGroupBox6 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents btnGetCarryOver As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraGroupBox5 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents UltraGroupBox7 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents UltraGroupBox8 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents UltraGroupBox9 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents UltraGroupBox10 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents UltraGroupBox11 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents UltraLabel4 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents GroupBox5 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents GroupBox3 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents UltraLabel5 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox6 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents UltraLabel6 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents UltraGroupBox16 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents lbDamageMessage As System.Windows.Forms.Label
+    Friend WithEvents UcPhotoManager2 As ZenveNor.ucPhotoManager
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents GroupBox10 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents GroupBox11 As Infragistics.Win.Misc.UltraGroupBox
+    Friend WithEvents btDetailedReport As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btSummaryReport As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UcSummaryView2 As ZenveNor.ucSummaryView
+    Friend WithEvents btAddField As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btCF3Remove As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btCF2Remove As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btCF1Remove As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents btCalculator As Infragistics.Win.Misc.UltraButton
+    Friend WithEvents UltraLabel3 As Infragistics.Win.Misc.UltraLabel
+    Friend WithEvents cbDepreciationRating As System.Windows.Forms.ComboBox
+
+    Public Event ShowHelp As delShowHelp
+End Class

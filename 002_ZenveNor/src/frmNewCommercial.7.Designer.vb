@@ -1,0 +1,66 @@
+Partial Class frmNewCommercial
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents tabDamage As System.Windows.Forms.TabPage
+    Friend WithEvents rtbCommunityUse As System.Windows.Forms.RichTextBox
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents cbDateOfFirmPanel As Infragistics.Win.UltraWinEditors.UltraDateTimeEditor
+    Friend WithEvents cbSuffix As System.Windows.Forms.ComboBox
+    Friend WithEvents cbFirmZone As System.Windows.Forms.ComboBox
+    Friend WithEvents tbFirmPanelNumber As System.Windows.Forms.TextBox
+    Friend WithEvents lbFirmPanelNumber As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents tbCommunityNFIPID As System.Windows.Forms.TextBox
+    Friend WithEvents cbFloodWay As System.Windows.Forms.ComboBox
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents tbBFE As System.Windows.Forms.TextBox
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents tbOtherCauseOfDamage As System.Windows.Forms.TextBox
+    Friend WithEvents lbOtherCauseOfDamage As System.Windows.Forms.Label
+    Friend WithEvents cbDateOfDamage As Infragistics.Win.UltraWinEditors.UltraDateTimeEditor
+    Friend WithEvents cbUnitOfMeasureTime As System.Windows.Forms.ComboBox
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents cbDamage As System.Windows.Forms.ComboBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents tbDurationOfFlood As System.Windows.Forms.TextBox
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents tbDepthOfFlood As System.Windows.Forms.TextBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents tbDepthOfFloodAboveFloor As System.Windows.Forms.TextBox
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+
+    Friend WithEvents tbInspectorPhoneNumber As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents cbDateOfInspection As Infragistics.Win.UltraWinEditors.UltraDateTimeEditor
+    Friend WithEvents tbInspectorName As System.Windows.Forms.TextBox
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents tabCost As System.Windows.Forms.TabPage
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cbPublicationDate As Infragistics.Win.UltraWinEditors.UltraDateTimeEditor
+    Friend WithEvents lbExplanation As System.Windows.Forms.Label
+    Friend WithEvents rtbExplanation As System.Windows.Forms.RichTextBox
+    Friend WithEvents lbReplacementCostSqFt As System.Windows.Forms.Label
+    Friend WithEvents lbTotalReplacementCostBaseCost As System.Windows.Forms.Label
+    Friend WithEvents lbComputedCashValue As System.Windows.Forms.Label
+    Friend WithEvents lbTotalRefinementCost As System.Windows.Forms.Label
+    Friend WithEvents Label130 As System.Windows.Forms.Label
+    Friend WithEvents Label129 As System.Windows.Forms.Label
+    Friend WithEvents lblDepreciationDesc As System.Windows.Forms.Label
+    Friend WithEvents Label123 As System.Windows.Forms.Label
+    Friend WithEvents Label122 As System.Windows.Forms.Label
+    Friend WithEvents Label114 As System.Windows.Forms.Label
+    Friend WithEvents Label113 As System.Windows.Forms.Label
+    Friend WithEvents Label112 As System.Windows.Forms.Label
+    Friend WithEvents cbDepreciation As System.Windows.Forms.ComboBox
+    Friend WithEvents tbDepreciationPercent As System.Windows.Forms.TextBox
+    Friend WithEvents tbReferenceDocument As System.Windows.Forms.TextBox
+    Friend WithEvents tbLumpSumRefine1Value As Infragistics.Win.UltraWinEditors.UltraCurrencyEditor
+    Friend WithEvents tbAddRefine3UnitCost As Infragistics.Win.UltraWinEditors.UltraCurrencyEditor
+    Friend WithEvents tbLumpSumRefine2Value As Infragistics.Win.UltraWinEditors.UltraCurrencyEditor
+End Class

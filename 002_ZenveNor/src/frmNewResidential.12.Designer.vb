@@ -1,0 +1,4 @@
+Partial Class frmNewResidential
+    Inherits System.Windows.Forms.Form
+
+End Class
