@@ -542,8 +542,8 @@ Public Class FieldInspectorDB
 
     End Sub
     ''' <summary>
-    ''' Updates the local database. Its positional order is InspectorID, DataBaseID, InspectorName,
-    ''' Password, PhoneNumber, and it must match the local copy of qryUpdateFieldInspector.
+    ''' Updates the local database in the same positional order as updateInspector: InspectorName,
+    ''' Active, PhoneNumber, Password, InspectorID. DataBaseID is not written.
     ''' </summary>
     Public Shared Sub updateInspectorLocal(ByVal InspectorID As String, ByVal InspectorName As String, ByVal Active As Boolean, ByVal PhoneNumber As String, ByVal DataBaseID As String, ByVal Password As String)
         Dim MyConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
@@ -558,28 +558,24 @@ Public Class FieldInspectorDB
         parameter5 = New OleDbParameter
         parameter5.ParameterName = "InspectorID"
         parameter5.Value = InspectorID
-        MyCommand.Parameters.Add(parameter5)
 
         Dim OleDbParameter2 As OleDbParameter
-        'DatabaseID
+        'Active
         OleDbParameter2 = New OleDbParameter
-        OleDbParameter2.ParameterName = "DataBaseID"
-        OleDbParameter2.Value = DataBaseID
-        MyCommand.Parameters.Add(OleDbParameter2)
+        OleDbParameter2.ParameterName = "Active"
+        OleDbParameter2.Value = Active
 
         Dim parameter0 As OleDbParameter
         'InspectorName
         parameter0 = New OleDbParameter
         parameter0.ParameterName = "InspectorName"
         parameter0.Value = InspectorName
-        MyCommand.Parameters.Add(parameter0)
 
         Dim parameter3 As OleDbParameter
         'Password
         parameter3 = New OleDbParameter
         parameter3.ParameterName = "Password"
         parameter3.Value = Password
-        MyCommand.Parameters.Add(parameter3)
 
         Dim parameter2 As OleDbParameter
         'PhoneNumber
@@ -587,7 +583,11 @@ Public Class FieldInspectorDB
         parameter2.ParameterName = "PhoneNumber"
         parameter2.Value = PhoneNumber
         If parameter2.Value Is Nothing Then parameter2.Value = ""
+        MyCommand.Parameters.Add(parameter0)
+        MyCommand.Parameters.Add(OleDbParameter2)
         MyCommand.Parameters.Add(parameter2)
+        MyCommand.Parameters.Add(parameter3)
+        MyCommand.Parameters.Add(parameter5)
 
         Dim tmp As OleDbDataReader = MyCommand.ExecuteReader()
         tmp.Close()

@@ -146,17 +146,17 @@ Partial Public Class ReportUtility
                 ' An override here holds a county ID rather than a name, so it is passed through
                 ' CInt to the same lookup. The state, structure use, quality, firm zone and
                 ' floodway overrides below work the same way.
-                row.Item(12) = County.getCounty(subjectProperty.ThePropertyAddress.CountyID).CountyName
+                row.Item(12) = County.getCounty(subjectProperty.ThePropertyAddress.CountyID).County
             Else
-                row.Item(12) = County.getCounty(CInt(temper)).CountyName
+                row.Item(12) = County.getCounty(CInt(temper)).County
             End If
 
             temper = ""
             temper = CStr(overrideHash(21))
             If temper = "" Then
-                row.Item(13) = State.getState(subjectProperty.ThePropertyAddress.StateID).StateName
+                row.Item(13) = State.getState(subjectProperty.ThePropertyAddress.StateID).State
             Else
-                row.Item(13) = State.getState(CInt(temper)).StateName
+                row.Item(13) = State.getState(CInt(temper)).State
             End If
 
             temper = ""

@@ -148,7 +148,7 @@ Partial Public Class ReportUtility
 
         ' The parts are joined with single spaces even when one is empty, so a blank second
         ' line leaves two spaces.
-        newrow("BStreet") = tempstreetaddress & " " & tempaddress2 & " " & StreetSuffix.getStreetSuffix(tempsuffix).Suffix
+        newrow("BStreet") = tempstreetaddress & " " & tempaddress2 & " " & StreetSuffix.getStreetSuffix(tempsuffix).StreetSuffix
 
         ' city
         checkval = overrideHash(23)
@@ -161,19 +161,19 @@ Partial Public Class ReportUtility
         ' County
         checkval = overrideHash(20)
         If checkval = "" Then
-            newrow("BCounty") = County.getCounty(currentProperty.ThePropertyAddress.CountyID).CountyName
+            newrow("BCounty") = County.getCounty(currentProperty.ThePropertyAddress.CountyID).County
         Else
             ' County, state, type and the other list overrides hold an ID as text; CInt throws
             ' on text that is not a number.
-            newrow("BCounty") = County.getCounty(CInt(checkval)).CountyName
+            newrow("BCounty") = County.getCounty(CInt(checkval)).County
         End If
 
         ' State
         checkval = overrideHash(21)
         If checkval = "" Then
-            newrow("BState") = State.getState(currentProperty.ThePropertyAddress.StateID).StateName
+            newrow("BState") = State.getState(currentProperty.ThePropertyAddress.StateID).State
         Else
-            newrow("BState") = State.getState(CInt(checkval)).StateName
+            newrow("BState") = State.getState(CInt(checkval)).State
         End If
 
         ' zip code
@@ -215,7 +215,7 @@ Partial Public Class ReportUtility
             tempsuffix = currentProperty.OwnerAddress.StreetSuffixID
         End If
 
-        newrow("MStreet") = tempstreetaddress & " " & tempaddress2 & " " & StreetSuffix.getStreetSuffix(tempsuffix).Suffix
+        newrow("MStreet") = tempstreetaddress & " " & tempaddress2 & " " & StreetSuffix.getStreetSuffix(tempsuffix).StreetSuffix
 
         ' city
         checkval = overrideHash(57)
@@ -228,17 +228,17 @@ Partial Public Class ReportUtility
         ' County
         checkval = overrideHash(54)
         If checkval = "" Then
-            newrow("MCounty") = County.getCounty(currentProperty.OwnerAddress.CountyID).CountyName
+            newrow("MCounty") = County.getCounty(currentProperty.OwnerAddress.CountyID).County
         Else
-            newrow("MCounty") = County.getCounty(CInt(checkval)).CountyName
+            newrow("MCounty") = County.getCounty(CInt(checkval)).County
         End If
 
         ' State
         checkval = overrideHash(55)
         If checkval = "" Then
-            newrow("MState") = State.getState(currentProperty.OwnerAddress.StateID).StateName
+            newrow("MState") = State.getState(currentProperty.OwnerAddress.StateID).State
         Else
-            newrow("MState") = State.getState(CInt(checkval)).StateName
+            newrow("MState") = State.getState(CInt(checkval)).State
         End If
 
         ' zip code
@@ -383,9 +383,9 @@ Partial Public Class ReportUtility
         ' quality
         checkval = overrideHash(4)
         If checkval = "" Then
-            newrow("Quality") = Quality.getQuality(currentProperty.QualityID).QualityType
+            newrow("Quality") = Quality.getQuality(currentProperty.QualityID).Quality
         Else
-            newrow("Quality") = Quality.getQuality(CInt(checkval)).QualityType
+            newrow("Quality") = Quality.getQuality(CInt(checkval)).Quality
         End If
 
 
@@ -530,7 +530,7 @@ Partial Public Class ReportUtility
             ' Each refinement fills the next numbered set of Adjustment columns. The table
             ' must have a column set for every refinement, because a missing column name makes
             ' the DataRow indexer throw.
-            newrow("Adjustment" & iCount & "Name") = refinementItem.Name
+            newrow("Adjustment" & iCount & "Name") = refinementItem.Refinement
             newrow("Adjustment" & iCount & "Qty") = refinementItem.Quantity
             newrow("Adjustment" & iCount & "Unit") = refinementItem.Units
             newrow("Adjustment" & iCount & "UnitCost") = String.Format("{0:C}", refinementItem.UnitCost)
@@ -910,13 +910,13 @@ Partial Public Class ReportUtility
                         Select Case cfc.Count
 
                             Case 1
-                                newrow("CF2Name") = cf.FieldName
+                                newrow("CF2Name") = cf.CustomField
                                 newrow("CF2Value") = cf.theValue
                             Case 2
-                                newrow("CF1Name") = cf.FieldName
+                                newrow("CF1Name") = cf.CustomField
                                 newrow("CF1Value") = cf.theValue
                             Case 3
-                                newrow("CF1Name") = cf.FieldName
+                                newrow("CF1Name") = cf.CustomField
                                 newrow("CF1Value") = cf.theValue
                         End Select
 
@@ -925,16 +925,16 @@ Partial Public Class ReportUtility
                         Select Case cfc.Count
 
                             Case 2
-                                newrow("CF3Name") = cf.FieldName
+                                newrow("CF3Name") = cf.CustomField
                                 newrow("CF3Value") = cf.theValue
                             Case 3
-                                newrow("CF2Name") = cf.FieldName
+                                newrow("CF2Name") = cf.CustomField
                                 newrow("CF2Value") = cf.theValue
 
                         End Select
 
                     Case 2
-                        newrow("CF3Name") = cf.FieldName
+                        newrow("CF3Name") = cf.CustomField
                         newrow("CF3Value") = cf.theValue
                 End Select
                 scount += 1

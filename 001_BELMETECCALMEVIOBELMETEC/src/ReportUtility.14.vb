@@ -12,7 +12,7 @@ Imports System.Web.Hosting.HostingEnvironment
 Imports System.Guid
 
 Partial Public Class ReportUtility
-    Inherits BELMETEC.CALMEVIO.BELMETEC.DataAccess
+    Inherits DataAccess
 
 
     ''' <summary>
@@ -189,18 +189,18 @@ Partial Public Class ReportUtility
         If yesOrNo = "" Then
             ' Override values for county, state, stories, structure use, sprinkler, conveyance,
             ' quality, FIRM zone and floodway are IDs passed to the lookup, not display text.
-            adjRow("BCounty") = County.getCounty(CommunityPropertyInfo.ThePropertyAddress.CountyID).CountyName
+            adjRow("BCounty") = County.getCounty(CommunityPropertyInfo.ThePropertyAddress.CountyID).County
         Else
-            adjRow("BCounty") = County.getCounty(yesOrNo).CountyName
+            adjRow("BCounty") = County.getCounty(yesOrNo).County
         End If
 
         '21
         yesOrNo = ""
         yesOrNo = overrideHash(21)
         If yesOrNo = "" Then
-            adjRow("BState") = State.getState(CommunityPropertyInfo.ThePropertyAddress.StateID).StateAbbreviationName
+            adjRow("BState") = State.getState(CommunityPropertyInfo.ThePropertyAddress.StateID).StateAbb
         Else
-            adjRow("BState") = State.getState(yesOrNo).StateAbbreviationName
+            adjRow("BState") = State.getState(yesOrNo).StateAbb
         End If
         '22
         yesOrNo = ""
@@ -265,17 +265,17 @@ Partial Public Class ReportUtility
         yesOrNo = ""
         yesOrNo = overrideHash(54)
         If yesOrNo = "" Then
-            adjRow("MCounty") = County.getCounty(CommunityPropertyInfo.OwnerAddress.CountyID).CountyName
+            adjRow("MCounty") = County.getCounty(CommunityPropertyInfo.OwnerAddress.CountyID).County
         Else
-            adjRow("MCounty") = County.getCounty(yesOrNo).CountyName
+            adjRow("MCounty") = County.getCounty(yesOrNo).County
         End If
         '55
         yesOrNo = ""
         yesOrNo = overrideHash(55)
         If yesOrNo = "" Then
-            adjRow("MState") = State.getState(CommunityPropertyInfo.OwnerAddress.StateID).StateAbbreviationName
+            adjRow("MState") = State.getState(CommunityPropertyInfo.OwnerAddress.StateID).StateAbb
         Else
-            adjRow("MState") = State.getState(yesOrNo).StateAbbreviationName
+            adjRow("MState") = State.getState(yesOrNo).StateAbb
         End If
 
 
@@ -377,9 +377,9 @@ Partial Public Class ReportUtility
         yesOrNo = ""
         yesOrNo = overrideHash(4)
         If yesOrNo = "" Then
-            adjRow("Quality") = Quality.getQuality(CommunityPropertyInfo.QualityID).QualityType
+            adjRow("Quality") = Quality.getQuality(CommunityPropertyInfo.QualityID).Quality
         Else
-            adjRow("Quality") = Quality.getQuality(yesOrNo).QualityType
+            adjRow("Quality") = Quality.getQuality(yesOrNo).Quality
         End If
         adjRow("InspectorName") = registeredAssessment.TheInspector.InspectorName
         adjRow("InspectionDate") = registeredAssessment.DateOfAssessment
@@ -486,7 +486,7 @@ Partial Public Class ReportUtility
         ' writing a missing DataRow column throws.
         For Each refinement As Refinement In RefinementCollection
 
-            adjRow("Adjustment" & CStr(refineCount) & "Name") = refinement.RefinementType
+            adjRow("Adjustment" & CStr(refineCount) & "Name") = refinement.Refinement
             adjRow("Adjustment" & CStr(refineCount) & "Qty") = refinement.Quantity
             adjRow("Adjustment" & CStr(refineCount) & "Unit") = refinement.Units
 
@@ -734,15 +734,15 @@ Partial Public Class ReportUtility
 
                         Select Case CFCollection.Count
                             Case 1
-                                adjRow("CF2Name") = cf.CustomFieldType
+                                adjRow("CF2Name") = cf.CustomField
                                 adjRow("CF2Value") = cf.theValue
 
                             Case 2
-                                adjRow("CF1Name") = cf.CustomFieldType
+                                adjRow("CF1Name") = cf.CustomField
                                 adjRow("CF1Value") = cf.theValue
 
                             Case 3
-                                adjRow("CF1Name") = cf.CustomFieldType
+                                adjRow("CF1Name") = cf.CustomField
                                 adjRow("CF1Value") = cf.theValue
 
                         End Select
@@ -750,16 +750,16 @@ Partial Public Class ReportUtility
                     Case 1
                         Select Case CFCollection.Count
                             Case 2
-                                adjRow("CF3Name") = cf.CustomFieldType
+                                adjRow("CF3Name") = cf.CustomField
                                 adjRow("CF3Value") = cf.theValue
 
                             Case 3
-                                adjRow("CF2Name") = cf.CustomFieldType
+                                adjRow("CF2Name") = cf.CustomField
                                 adjRow("CF2Value") = cf.theValue
 
                         End Select
                     Case 2
-                        adjRow("CF3Name") = cf.CustomFieldType
+                        adjRow("CF3Name") = cf.CustomField
                         adjRow("CF3Value") = cf.theValue
                 End Select
                 r = r + 1

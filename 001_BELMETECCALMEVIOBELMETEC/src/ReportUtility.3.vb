@@ -119,21 +119,21 @@ Partial Public Class ReportUtility
                 If Prop.ThePropertyAddress.Zip.Contains(zipFilter) Then
                     theRow = thePropertyTable.NewRow
                     theRow.Item(0) = Prop.ThePropertyID
-                    theRow.Item(1) = Prop.ThePropertyAddress.AddressLine1 & " " & Prop.ThePropertyAddress.AddressLine2 & " " & StreetSuffix.getStreetSuffix(Prop.ThePropertyAddress.StreetSuffixID).StreetSuffixAbb & ", " & Prop.ThePropertyAddress.City & ", " & State.getState(Prop.ThePropertyAddress.StateID).StateAbb & " " & Prop.ThePropertyAddress.Zip
+                    theRow.Item(1) = Prop.ThePropertyAddress.AddressLine1 & " " & Prop.ThePropertyAddress.AddressLine2 & " " & StreetSuffix.getStreetSuffix(Prop.ThePropertyAddress.StreetSuffixID).StreetSuffix & ", " & Prop.ThePropertyAddress.City & ", " & State.getState(Prop.ThePropertyAddress.StateID).StateAbb & " " & Prop.ThePropertyAddress.Zip
                     ' This column holds the community name ID from the property's NFIP record, and
                     ' the NFIPIDProperty filter is written against it.
                     theRow.Item(2) = NFIPInfo.getNFIPInfoByPropertyID(Prop.ThePropertyID).CommunityNameID
                     theRow.Item(3) = Prop.ThePropertyAddress.City & ", " & State.getState(Prop.ThePropertyAddress.StateID).StateAbb
-                    theRow.Item(4) = County.getCounty(Prop.ThePropertyAddress.CountyID).CountyName
+                    theRow.Item(4) = County.getCounty(Prop.ThePropertyAddress.CountyID).County
                     thePropertyTable.Rows.Add(theRow)
                 End If
             Else
                 theRow = thePropertyTable.NewRow
                 theRow.Item(0) = Prop.ThePropertyID
-                theRow.Item(1) = Prop.ThePropertyAddress.AddressLine1 & " " & Prop.ThePropertyAddress.AddressLine2 & " " & StreetSuffix.getStreetSuffix(Prop.ThePropertyAddress.StreetSuffixID).StreetSuffixAbb & ", " & Prop.ThePropertyAddress.City & ", " & State.getState(Prop.ThePropertyAddress.StateID).StateAbb & " " & Prop.ThePropertyAddress.Zip
+                theRow.Item(1) = Prop.ThePropertyAddress.AddressLine1 & " " & Prop.ThePropertyAddress.AddressLine2 & " " & StreetSuffix.getStreetSuffix(Prop.ThePropertyAddress.StreetSuffixID).StreetSuffix & ", " & Prop.ThePropertyAddress.City & ", " & State.getState(Prop.ThePropertyAddress.StateID).StateAbb & " " & Prop.ThePropertyAddress.Zip
                 theRow.Item(2) = NFIPInfo.getNFIPInfoByPropertyID(Prop.ThePropertyID).CommunityNameID
                 theRow.Item(3) = Prop.ThePropertyAddress.City & ", " & State.getState(Prop.ThePropertyAddress.StateID).StateAbb
-                theRow.Item(4) = County.getCounty(Prop.ThePropertyAddress.CountyID).CountyName
+                theRow.Item(4) = County.getCounty(Prop.ThePropertyAddress.CountyID).County
                 thePropertyTable.Rows.Add(theRow)
             End If
             ' The progress counter is compared for exact equality with a Double. onePercentValue

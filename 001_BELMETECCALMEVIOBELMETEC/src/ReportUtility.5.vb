@@ -239,7 +239,7 @@ Partial Public Class ReportUtility
                     Else
                         ' The override holds an ID that is looked up to get the name. CInt
                         ' throws on a non-numeric override, which loses the whole table.
-                        drrow.Item(12) = County.getCounty(CInt(tempString)).CountyName
+                        drrow.Item(12) = County.getCounty(CInt(tempString)).County
                     End If
 
                     tempString = ""
@@ -249,7 +249,7 @@ Partial Public Class ReportUtility
                     If tempString = "" Then
                         drrow.Item(13) = dr.Item("State")
                     Else
-                        drrow.Item(13) = State.getState(CInt(tempString)).StateName
+                        drrow.Item(13) = State.getState(CInt(tempString)).State
                     End If
 
                     tempString = ""
@@ -296,7 +296,7 @@ Partial Public Class ReportUtility
                     If tempString = "" Then
                         drrow.Item(18) = dr.Item("ResidenceType")
                     Else
-                        drrow.Item(18) = ResidenceType.getResidenceTypeInfo(CInt(tempString)).ResidenceTypeName
+                        drrow.Item(18) = ResidenceType.getResidenceTypeInfo(CInt(tempString)).ResidenceType
                     End If
 
                     tempString = "" 'for quality override
@@ -306,7 +306,7 @@ Partial Public Class ReportUtility
                     If tempString = "" Then
                         drrow.Item(19) = dr.Item("Quality")
                     Else
-                        drrow.Item(19) = Quality.getQuality(CInt(tempString)).QualityName
+                        drrow.Item(19) = Quality.getQuality(CInt(tempString)).Quality
                     End If
 
                     drrow.Item(20) = dr.Item("DateOfInspection")
@@ -375,7 +375,7 @@ Partial Public Class ReportUtility
                     If tempString = "" Then
                         drrow.Item(32) = dr.Item("FirmZone")
                     Else
-                        drrow.Item(32) = FirmZoneDB.getFirmZone(CInt(tempString)).FirmZoneName
+                        drrow.Item(32) = FirmZoneDB.getFirmZone(CInt(tempString)).FirmZone
                     End If
 
                     tempString = ""

@@ -224,7 +224,7 @@ Partial Public Class ReportUtility
                         ' A correction for this field holds an ID that is looked up to a name,
                         ' while the recorded column already holds the name. State, StructureUse,
                         ' Quality, FirmZone and FloodWay below work the same way.
-                        row.Item(12) = County.getCounty(overrideString).CountyName
+                        row.Item(12) = County.getCounty(overrideString).County
                     End If
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 13
@@ -234,7 +234,7 @@ Partial Public Class ReportUtility
                     If overrideString = "" Then
                         row.Item(13) = (insData.Item("State"))
                     Else
-                        row.Item(13) = State.getState(overrideString).StateName
+                        row.Item(13) = State.getState(overrideString).State
                     End If
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 14

@@ -153,18 +153,18 @@ Partial Public Class ReportUtility
             ' state, residence type, quality, firm zone and floodway overrides work the same way.
             ov = overrideHash(20)
             If ov = "" Then
-                row(12) = County.getCounty(theProperty.ThePropertyAddress.CountyID).CountyName
+                row(12) = County.getCounty(theProperty.ThePropertyAddress.CountyID).County
             Else
-                row(12) = County.getCounty(ov).CountyName
+                row(12) = County.getCounty(ov).County
             End If
 
             'rstate 21
             ov = ""
             ov = overrideHash(21)
             If ov = "" Then
-                row(13) = State.getState(theProperty.ThePropertyAddress.StateID).StateName
+                row(13) = State.getState(theProperty.ThePropertyAddress.StateID).State
             Else
-                row(13) = State.getState(ov).StateName
+                row(13) = State.getState(ov).State
             End If
 
             'rzip 22
@@ -212,9 +212,9 @@ Partial Public Class ReportUtility
             ov = ""
             ov = overrideHash(4)
             If ov = "" Then
-                row(19) = Quality.getQuality(theProperty.QualityID).QualityName
+                row(19) = Quality.getQuality(theProperty.QualityID).Quality
             Else
-                row(19) = Quality.getQuality(ov).QualityName
+                row(19) = Quality.getQuality(ov).Quality
             End If
 
             'dateassess

@@ -1195,7 +1195,7 @@ Public Class Utilities
         Dim dsAssessment As New DataTable("tblAssesments")
         dsAssessment = CreateAssesmentTable()
 
-        dsProperty.Columns(12).Caption = CustomFieldDB.GetCustomField(CustomFieldID).b
+        dsProperty.Columns(12).Caption = CustomFieldDB.GetCustomField(CustomFieldID).CustomField
         dsProperty.Columns.RemoveAt(11)
         dsProperty.Columns.RemoveAt(10)
 

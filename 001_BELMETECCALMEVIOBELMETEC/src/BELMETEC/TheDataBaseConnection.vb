@@ -1,5 +1,4 @@
 Imports BELMETEC.CALMEVIO.BELMETEC
-Namespace Global.BELMETEC
 ''' <summary>
 ''' Keeps one local and one server connection per process. Each is created on first request and
 ''' reopened when needed.
@@ -74,4 +73,3 @@ Public Class TheDataBaseConnection
     End Sub
 
 End Class
-End Namespace

@@ -25,7 +25,7 @@ Public Class ZipTool
 
                 ' Step 3: Set our properties
                 ' Zip64 extensions are turned off
-                ZipStream.UseZip64 = UseZip64.Off
+                ZipStream.UseZip64 = ICSharpCode.SharpZipLib.Zip.UseZip64.Off
                 ' A higher compression level means smaller files, 
                 ' but more compression time and CPU usage (range is 0-9)
                 ZipStream.SetLevel(9)

@@ -53,7 +53,7 @@ Namespace My
 
         Private Sub MyApplication_Shutdown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shutdown
 
-            BELMETEC.TheDataBaseConnection.CloseConnections()
+            BELMETEC.CALMEVIO.BELMETEC.TheDataBaseConnection.CloseConnections()
 
         End Sub
 
