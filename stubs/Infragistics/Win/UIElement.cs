@@ -20,7 +20,6 @@ namespace Infragistics.Win
             foreach (var c in contexts) if (c != null && type.IsInstanceOfType(c)) return c;
             return Parent == null ? null : Parent.GetContext(type);
         }
-        public object GetContext() { return contexts.Length > 0 ? contexts[0] : null; }
     }
 
     public class UIElementEventArgs : EventArgs
@@ -36,6 +35,5 @@ namespace Infragistics.Win
         readonly Func<object> currentEditText;
         public EmbeddableEditorBase(Func<object> currentEditText) { this.currentEditText = currentEditText; }
         public object CurrentEditText { get { return currentEditText(); } }
-        public bool IsInEditMode { get { return currentEditText() != null; } }
     }
 }

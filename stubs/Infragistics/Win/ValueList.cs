@@ -24,7 +24,6 @@ namespace Infragistics.Win
         public object DataValue { get; set; }
         public string DisplayText { get { return displayText ?? (DataValue == null ? "" : DataValue.ToString()); } set { displayText = value; } }
         public CheckState CheckState { get; set; }
-        public object Tag { get; set; }
         public override string ToString() { return DisplayText; }
         /// <summary>True when v is this item's DataValue (also when both read the same as text, e.g. 3 and "3").</summary>
         public bool Matches(object v)
@@ -46,7 +45,6 @@ namespace Infragistics.Win
         public ValueListItem Add(ValueListItem item) { items.Add(item); OnChanged(); return item; }
         public void AddRange(ValueListItem[] range) { items.AddRange(range); OnChanged(); }
         public void RemoveAt(int i) { items.RemoveAt(i); OnChanged(); }
-        public void Remove(ValueListItem item) { if (items.Remove(item)) OnChanged(); }
         public void Clear() { items.Clear(); OnChanged(); }
         public int IndexOf(ValueListItem item) { return items.IndexOf(item); }
         public ValueListItem[] All { get { return items.ToArray(); } }
@@ -59,7 +57,6 @@ namespace Infragistics.Win
         readonly ValueListItemsCollection items = new ValueListItemsCollection();
         public ValueList() { }
         public ValueListItemsCollection ValueListItems { get { return items; } }
-        public string Key { get; set; }
         /// <summary>Index of the first item whose DisplayText starts with s (case-insensitive), -1 if none.</summary>
         public int FindString(string s)
         {
@@ -74,6 +71,5 @@ namespace Infragistics.Win
             foreach (var it in items) if (string.Equals(it.DisplayText, text, StringComparison.OrdinalIgnoreCase)) return it.DataValue;
             return text;
         }
-        public override string ToString() { return Key ?? base.ToString(); }
     }
 }
