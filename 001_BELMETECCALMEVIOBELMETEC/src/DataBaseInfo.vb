@@ -77,7 +77,7 @@ Public Class DataBaseInfo
     End Sub
 
     '*  Creates a DataBaseInfo object from a DataReader.
-    Public Sub New(ByVal reader As Data.OleDb.OleDbDataReader)
+    Public Sub New(ByVal reader As OleDb.OleDbDataReader)
 
         Dim tempDataBaseInfo As New DataBaseInfo()
 

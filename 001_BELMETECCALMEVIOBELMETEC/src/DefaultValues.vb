@@ -262,7 +262,7 @@ Public Class DefaultValues
     End Sub
 
     '*  Creates a DefaultValues object from a DataReader.
-    Public Sub New(ByVal reader As Data.OleDb.OleDbDataReader, Optional ByVal TheDataBase As String = "Local")
+    Public Sub New(ByVal reader As OleDb.OleDbDataReader, Optional ByVal TheDataBase As String = "Local")
 
         ' The fields are set on this object, not on tempDefaultValues. A DBNull column leaves
         ' its field at Nothing, or 0 for the numeric fields. The reader must be on a row, and

@@ -183,7 +183,7 @@ Public Class OwnerAddress
     ''' Read and got True. Every named column must be in the result set, or reader.Item throws.
     ''' The PropertyID column fills ThePropertyID.
     ''' </summary>
-    Public Sub New(ByVal reader As System.Data.OleDb.OleDbDataReader)
+    Public Sub New(ByVal reader As OleDb.OleDbDataReader)
         With New OwnerAddress
             ' A DBNull column leaves its field at the type default: Nothing for strings, 0 for
             ' the IDs and False for SameChecked.

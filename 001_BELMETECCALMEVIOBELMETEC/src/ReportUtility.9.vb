@@ -136,7 +136,7 @@ Partial Public Class ReportUtility
                 ov3 = theProperty.ThePropertyAddress.StreetSuffixID
             End If
 
-            row(10) = ov1 & " " & ov2 & " " & StreetSuffix.getStreetSuffix(ov3).StreetSuffixText
+            row(10) = ov1 & " " & ov2 & " " & StreetSuffix.getStreetSuffix(ov3).StreetSuffix
 
 
             'rcity 23

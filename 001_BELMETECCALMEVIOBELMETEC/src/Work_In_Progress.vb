@@ -496,7 +496,7 @@ Public Class NFIPInfoDB
         m_paramNFIPInfoID.Value = theNFIP.NFIPInfoID
         m_cmd.Parameters.Add(m_paramNFIPInfoID)
         '------------------------------------------------------
-        Dim Result As System.Data.OleDb.OleDbDataReader
+        Dim Result As OleDb.OleDbDataReader
         Result = m_cmd.ExecuteReader()
         Result.Close()
         m_conn.Close()
@@ -698,7 +698,7 @@ Public Class NFIPInfoDB
         m_paramNFIPInfoID.Value = theNFIP.NFIPInfoID
         m_cmd.Parameters.Add(m_paramNFIPInfoID)
         '------------------------------------------------------
-        Dim Result As System.Data.OleDb.OleDbDataReader
+        Dim Result As OleDb.OleDbDataReader
         Result = m_cmd.ExecuteReader()
         Result.Close()
         m_conn.Close()

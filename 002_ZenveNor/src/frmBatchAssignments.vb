@@ -360,7 +360,7 @@ Public Class frmBatchAssignments
 
         Dim theProperties As New ThePropertyCollection
 
-        theProperties = TheProperty.getAllProperties
+        theProperties = BELMETEC.CALMEVIO.BELMETEC.TheProperty.getAllProperties
 
         Dim theProperty As TheProperty
         For Each theProperty In theProperties

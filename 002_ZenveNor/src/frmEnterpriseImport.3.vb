@@ -269,7 +269,7 @@ Partial Public Class frmEnterpriseImport
         theConfirm.theQuestion = "Does this Excel sheet contain column headers?"
         theConfirm.bt1Text = "Yes"
         theConfirm.bt2Text = "No"
-        Dim theData As System.Data.OleDb.OleDbConnection
+        Dim theData As OleDb.OleDbConnection
         Dim X, Y As Integer
         Dim thePoint As Point = New Point(0, 0)
         Dim here = Me.PointToScreen(thePoint)
@@ -288,13 +288,13 @@ Partial Public Class frmEnterpriseImport
                 If noHeaderInfo.Extension = ".xlsx" Or noHeaderInfo.Extension = ".xlsm" Or noHeaderInfo.Extension = ".xlsb" Then
                     ' The Jet provider reads only the .xls format, so .xlsx, .xlsm and .xlsb need
                     ' ACE 12.0 with Excel 12.0 properties.
-                    theData = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;" _
+                    theData = New OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;" _
                      & "Data Source='" & OriginalFileLocation & "';" _
                      & "Extended Properties='Excel 12.0;" _
                      & "HDR=No;" _
                      & "IMEX=1'")
                 Else
-                    theData = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;" _
+                    theData = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;" _
                       & "Data Source='" & OriginalFileLocation & "';" _
                       & "Extended Properties='Excel 8.0;HDR=No;IMEX=1'")
                 End If
@@ -303,11 +303,11 @@ Partial Public Class frmEnterpriseImport
                 Dim ext As String = finfo.Extension
                 Select Case ext
                     Case ".xls"
-                        theData = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;" _
+                        theData = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;" _
                           & "Data Source='" & OriginalFileLocation & "';" _
                           & "Extended Properties='Excel 8.0;HDR=Yes;IMEX=1'")
                     Case ".xlsx", ".xlsm", ".xlsb"
-                        theData = New System.Data.OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;" _
+                        theData = New OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;" _
                          & "Data Source='" & OriginalFileLocation & "';" _
                          & "Extended Properties='Excel 12.0;" _
                          & "HDR=YES;" _
@@ -324,7 +324,7 @@ Partial Public Class frmEnterpriseImport
                 Me.sheetName = Me.sheetName & "$"
             End If
 
-            Dim adapter As New System.Data.OleDb.OleDbDataAdapter( _
+            Dim adapter As New OleDb.OleDbDataAdapter( _
              "select * from [" + Me.sheetName + "]", theData)
 
             ' Maps the adapter's default "Table" to "TestTable", so Tables(0) of the filled set

@@ -1408,7 +1408,7 @@ Public Class frmExportData
         Dim createDir As Boolean = True
         Dim counter As Integer = 0
 
-        If FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
+        If FolderBrowserDialog1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 
 
             SelectedPath = FolderBrowserDialog1.SelectedPath

@@ -181,14 +181,14 @@ Partial Public Class frmImport
                     newView.overwriteProperty = CType(row("OverwriteProp"), Boolean)
                     ' These columns are read by position, so the column order of Tables(0) must
                     ' stay fixed.
-                    newView.streetAddress = row.ItemArray.Item(2).ToString
-                    newView.fileReference = row.ItemArray.Item(3).ToString
-                    newView.recordOfDateExisting = row.ItemArray.Item(5).ToString
-                    newView.dateOfLastMod = row.ItemArray.Item(6).ToString
-                    newView.showOverwriteProperty = row.ItemArray.Item(8).ToString
+                    newView.streetAddress = row.ItemArray(2).ToString
+                    newView.fileReference = row.ItemArray(3).ToString
+                    newView.recordOfDateExisting = row.ItemArray(5).ToString
+                    newView.dateOfLastMod = row.ItemArray(6).ToString
+                    newView.showOverwriteProperty = row.ItemArray(8).ToString
 
                     'checkbox logic
-                    If CType(row.ItemArray.Item(4), Boolean) = True Then
+                    If CType(row.ItemArray(4), Boolean) = True Then
                         ' When column 4 is true the property may be imported, so only the import
                         ' box toggles and the overwrite box is locked. Otherwise it is the
                         ' reverse.
@@ -196,7 +196,7 @@ Partial Public Class frmImport
                         newView.cbOverwriteProperty.AutoCheck = False
                         ' An empty string or "False" means unchecked. Any other text means
                         ' checked.
-                        If row.ItemArray.Item(1).ToString = "" Or row.ItemArray.Item(1).ToString = "False" Then
+                        If row.ItemArray(1).ToString = "" Or row.ItemArray(1).ToString = "False" Then
                             newView.cbImportProperty.Checked = False
                         Else
                             newView.cbImportProperty.Checked = True
@@ -205,16 +205,16 @@ Partial Public Class frmImport
                     Else
                         newView.cbImportProperty.AutoCheck = False
                         newView.cbOverwriteProperty.AutoCheck = True
-                        If row.ItemArray.Item(8).ToString = "" Or row.ItemArray.Item(8).ToString = "False" Then
+                        If row.ItemArray(8).ToString = "" Or row.ItemArray(8).ToString = "False" Then
                             newView.cbOverwriteProperty.Checked = False
                         Else
                             newView.cbOverwriteProperty.Checked = True
                         End If
                     End If
 
-                    newView.lblPropertyAddress.Text = row.ItemArray.Item(2).ToString
-                    newView.lblDateOfExisitingRecord.Text = row.ItemArray.Item(5).ToString
-                    newView.lblDateOfIncomingRecord.Text = row.ItemArray.Item(6).ToString
+                    newView.lblPropertyAddress.Text = row.ItemArray(2).ToString
+                    newView.lblDateOfExisitingRecord.Text = row.ItemArray(5).ToString
+                    newView.lblDateOfIncomingRecord.Text = row.ItemArray(6).ToString
 
                     Dim dtNew As New DataTable
                     dtNew.Columns.Add("Import Assessment")

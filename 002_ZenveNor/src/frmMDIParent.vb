@@ -273,6 +273,24 @@ Public Class frmMDIParent
         Next
     End Sub
     ''' <summary>
+    ''' Rebuilds the bottom strip: the drop-down holds the quick-launch tasks StatusStrip_ItemClicked
+    ''' opens, then one button per open child window, named as the child, for StatusStrip_DDClicked.
+    ''' </summary>
+    Public Sub loadStatusBar()
+        If ToolStripDropDownButton1.DropDownItems.Count = 0 Then
+            For Each theTask As String In New String() {"Home", "Import SDE Data", "Export SDE Data", "Report", "Enterprise Import", "Search", "Synchronize Assignments", "New Property", "Batch Assignments", "Import RSDE Properties", "Assignment Search", "Full SDE Export", "Create Lat/Long Data", "Import Lat/Long Data"}
+                ToolStripDropDownButton1.DropDownItems.Add(theTask, Nothing, AddressOf StatusStrip_ItemClicked)
+            Next
+        End If
+        ToolStrip1.Items.Clear()
+        ToolStrip1.Items.Add(ToolStripDropDownButton1)
+        For Each xForm As Form In Me.MdiChildren
+            If Not xForm.IsDisposed AndAlso Not xForm.Disposing AndAlso xForm.Name <> "" Then
+                ToolStrip1.Items.Add(New ToolStripButton(xForm.Text, Nothing, AddressOf StatusStrip_DDClicked, xForm.Name))
+            End If
+        Next
+    End Sub
+    ''' <summary>
     ''' Forms are compared by type. If one of the same type is already open, it is activated and f
     ''' is never shown.
     ''' </summary>

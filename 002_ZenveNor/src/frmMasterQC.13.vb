@@ -437,7 +437,7 @@ Partial Public Class frmMasterQC
 
         'Checks the file name and determines if the name has already been used adding a number to the end of the previous file 
         'QA Documentation Changes Adding a file name to the export 02/02/10
-        strfileName = CommonFunctions.CheckFileName("FullSDEData")
+        strfileName = CheckFileName("FullSDEData")
 
         '' -- Export the grid to an Excel workbook --
         UltraGridExcelExporter1.Export(ugRecords, strDestinationFolder & strfileName)

@@ -356,7 +356,7 @@ Partial Public Class frmNewCommercial
             Dim SaveValue As Boolean = False
             'there are unmasked changes so a dialog comes up asking if the assessment is to be saved
             Dim frm As New frmVerifiySave
-            If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            If frm.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             End If
             SaveValue = frm.SaveValue
             If SaveValue = True Then
@@ -458,7 +458,7 @@ Partial Public Class frmNewCommercial
             Dim showErrorsNonRes As New frmShowErrorsNon
             showErrorsNonRes.theForm = Me
             showErrorsNonRes.loadData()
-            If showErrorsNonRes.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            If showErrorsNonRes.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
             End If
             ThisAssessment.IsComplete = showErrorsNonRes.IsComplete
             saveIsValid = showErrorsNonRes.isValid

@@ -536,7 +536,7 @@ Partial Public Class frmNewCommercial
 
         ' The dialog result does not gate the save. Any non-Nothing PassOutSquareFoot is stored,
         ' whichever button closed the dialog.
-        If sfc.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+        If sfc.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK Then
 
         End If
         If Not sfc.PassOutSquareFoot Is Nothing Then

@@ -656,12 +656,12 @@ Partial Public Class frmNewResidential
 
             UcSummaryView1.AssessmentID = AssessmentID
             UcSummaryView1.Address = tbAddressLine1.Text & " " & tbAddressLine2.Text & " " & cbStreetSuffix.Text
-            UcSummaryView1.City() = tbCity.Text
-            UcSummaryView1.DamageDate() = ThisAssessment.DateOfDamage
-            UcSummaryView1.InspectionDate() = ThisAssessment.DateOfAssessment
-            UcSummaryView1.OwnerName() = tbFirstName.Text & " " & tbLastName.Text
-            UcSummaryView1.PercentDamaged() = ThisAssessment.TheAssessmentPreview.PercentDamaged
-            UcSummaryView1.State() = cbState.Text
+            UcSummaryView1.City = tbCity.Text
+            UcSummaryView1.DamageDate = ThisAssessment.DateOfDamage
+            UcSummaryView1.InspectionDate = ThisAssessment.DateOfAssessment
+            UcSummaryView1.OwnerName = tbFirstName.Text & " " & tbLastName.Text
+            UcSummaryView1.PercentDamaged = ThisAssessment.TheAssessmentPreview.PercentDamaged
+            UcSummaryView1.State = cbState.Text
             pnlSummary.Visible = True
 
         End If

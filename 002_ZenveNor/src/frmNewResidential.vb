@@ -55,6 +55,6 @@ Partial Public Class frmNewResidential
     ''' nothing when no handler is attached, so raising it before anything subscribes is not an
     ''' error.
     ''' </summary>
-    Private Event ShowHelp As delShowHelp
+    Public Event ShowHelp As delShowHelp
 
 End Class

@@ -216,6 +216,15 @@ Public Class ucExportView
             Me.ToolTip.ToolTipTitle = "Export this Property"
         End If
     End Sub
+    ''' <summary>
+    ''' The grid shares the ToolTip manager with the property check box; over an assessment's
+    ''' export box it names that box, elsewhere in the grid it stays quiet.
+    ''' </summary>
+    Private Sub ultraGrid1_MouseEnterElement(ByVal sender As Object, ByVal e As Infragistics.Win.UIElementEventArgs)
+        Dim cell As UltraGridCell = e.Element.GetContext(GetType(UltraGridCell))
+        Me.ToolTip.Enabled = cell IsNot Nothing AndAlso cell.Column.Key = "Export Assessment"
+        Me.ToolTip.ToolTipTitle = "Export this Assessment"
+    End Sub
     Private Sub cbExportProperty_CheckedChanged(sender As Object, e As EventArgs) Handles cbExportProperty.CheckedChanged
         ' Checking the property does not tick its assessments. Only unchecking cascades down to
         ' them.

@@ -353,6 +353,16 @@ Public Class ucSearchResultsView
         ToolTipStructureType.ShowToolTip(pbStructureType)
     End Sub
 
+    ''' <summary>
+    ''' Over the Edit and Delete cells the grid's tool tip says what a click does, as the property's
+    ''' own edit and delete pictures do.
+    ''' </summary>
+    Private Sub ultraGrid1_MouseEnterElement(ByVal sender As Object, ByVal e As Infragistics.Win.UIElementEventArgs)
+        Dim cell As Infragistics.Win.UltraWinGrid.UltraGridCell = e.Element.GetContext(GetType(Infragistics.Win.UltraWinGrid.UltraGridCell))
+        ToolTip.Enabled = cell IsNot Nothing AndAlso (cell.Column.ToString = "Edit" Or cell.Column.ToString = "Delete")
+        If ToolTip.Enabled Then ToolTip.ToolTipTitle = If(cell.Column.ToString = "Edit", "Edit/View Assessment", "Delete Assessment")
+    End Sub
+
     Public Sub openProperty()
 
         'get the property that was clicked and open it for display

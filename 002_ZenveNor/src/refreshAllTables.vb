@@ -1,0 +1,48 @@
+Imports System.Data.OleDb
+
+''' <summary>
+''' Lists every table of the local database with its number of rows, read again on Refresh.
+''' </summary>
+Public Class refreshAllTables
+
+    Private Sub refreshAllTables_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        loadTables()
+    End Sub
+
+    Private Sub btRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btRefresh.Click
+        loadTables()
+    End Sub
+
+    ''' <summary>
+    ''' Access's own MSys tables are left out.
+    ''' </summary>
+    Private Sub loadTables()
+        Me.Cursor = Cursors.WaitCursor
+        Try
+            Dim dt As New DataTable
+            dt.Columns.Add("Table")
+            dt.Columns.Add("Rows", GetType(Integer))
+            Dim cnn As OleDbConnection = BELMETEC.CALMEVIO.BELMETEC.TheDataBaseConnection.getLocalDatabaseConnection
+            For Each r As DataRow In cnn.GetSchema("Tables").Rows
+                If Not r(2).ToString.StartsWith("MSys") Then
+                    dt.Rows.Add(r(2), New OleDbCommand("SELECT COUNT(*) FROM [" & r(2) & "]", cnn).ExecuteScalar)
+                End If
+            Next
+            cnn.Close()
+            dgvTables.DataSource = dt
+        Catch ex As Exception
+            Dim info As New System.Collections.Specialized.NameValueCollection
+            info.Add("Form Name", Me.Name)
+            info.Add("Date / Time", Now())
+            info.Add("Stack Trace", ex.StackTrace)
+            info.Add("The Source", ex.Source)
+            ErrorWriter.Publish(ex, info)
+            Dim theMessage As New frmMessage
+            theMessage.BannerText = "Refresh All Tables"
+            theMessage.theMessage = "The tables could not be read, please try again."
+            theMessage.ShowDialog()
+        End Try
+        Me.Cursor = Cursors.Default
+    End Sub
+
+End Class
