@@ -14,7 +14,7 @@ Public Class refreshAllTables
     End Sub
 
     ''' <summary>
-    ''' Access's own MSys tables are left out.
+    ''' Only the user tables (type TABLE): no saved queries, no system tables.
     ''' </summary>
     Private Sub loadTables()
         Me.Cursor = Cursors.WaitCursor
@@ -23,10 +23,8 @@ Public Class refreshAllTables
             dt.Columns.Add("Table")
             dt.Columns.Add("Rows", GetType(Integer))
             Dim cnn As OleDbConnection = BELMETEC.CALMEVIO.BELMETEC.TheDataBaseConnection.getLocalDatabaseConnection
-            For Each r As DataRow In cnn.GetSchema("Tables").Rows
-                If Not r(2).ToString.StartsWith("MSys") Then
-                    dt.Rows.Add(r(2), New OleDbCommand("SELECT COUNT(*) FROM [" & r(2) & "]", cnn).ExecuteScalar)
-                End If
+            For Each r As DataRow In cnn.GetSchema("Tables", New String() {Nothing, Nothing, Nothing, "TABLE"}).Rows
+                dt.Rows.Add(r(2), New OleDbCommand("SELECT COUNT(*) FROM [" & r(2) & "]", cnn).ExecuteScalar)
             Next
             cnn.Close()
             dgvTables.DataSource = dt
