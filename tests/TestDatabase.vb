@@ -13,7 +13,7 @@ End Class
 ''' <summary>
 ''' Class fixture: a copy of the built database in a temp folder. The program finds its data through
 ''' the database in its exe folder (Utilities.getDataPath; My.Application.Info.DirectoryPath is the
-''' folder of the 001 assembly, which xunit shadow-copies), so that file is made a "Client" whose
+''' folder of the 001 assembly, which xunit shadow-copies), so that file is made a "Server" whose
 ''' server path is the copy, and is put back on Dispose.
 ''' </summary>
 Public Class TestDatabase
@@ -36,7 +36,7 @@ Public Class TestDatabase
         If Not File.Exists(exeDb) Then File.Copy(built, exeDb)
         File.Copy(exeDb, Path.Combine(Folder, "exe.bak"))
         Try
-            Run(exeDb, "DELETE FROM tblDatabaseInfo; INSERT INTO tblDatabaseInfo (DataBaseID, DataBaseType, DataBaseName, ServerConnectionString) VALUES ('test', 'Client', 'Test', ?)", Folder & "\" & DbName)
+            Run(exeDb, "DELETE FROM tblDatabaseInfo; INSERT INTO tblDatabaseInfo (DataBaseID, DataBaseType, DataBaseName, ServerConnectionString) VALUES ('test', 'Server', 'Test', ?)", Folder & "\" & DbName)
             Repoint()
         Catch
             Dispose()

@@ -6,7 +6,7 @@ Public Class Inspector
     Private m_InspectorID As String
     Private m_AssessmentID As String
     Private m_InspectorName As String
-    Private m_InspectorPhoneNumber As String
+    Private m_InspectorPhoneNumber As String = ""
 #End Region
 
 

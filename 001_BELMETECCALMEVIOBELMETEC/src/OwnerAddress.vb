@@ -20,7 +20,7 @@ Public Class OwnerAddress
     Private m_StateID As Integer
     Private m_Zip As String
     Private m_City As String
-    Private m_AddressPhone As String
+    Private m_AddressPhone As String = ""
     Private m_CareOf As String
     Private m_SameChecked As Boolean
 

@@ -146,14 +146,14 @@ Partial Public Class ReportUtility
                     Dim newRow As DataRow
                     newRow = reportTable.NewRow
                     ' Source positions must match the column order returned by
-                    ' getValuesForNewCommunityReport, where OwnerName sits at 19 and theCounty at
-                    ' 16.
+                    ' getValuesForNewCommunityReport, where AssessmentID sits at 19 and
+                    ' AssessmentDate at 16.
                     newRow(0) = myRow(0) 'SequenceFound
                     newRow(1) = myRow(1) 'CommunityName
                     newRow(2) = myRow(2) 'PropertyName
                     newRow(3) = myRow(3) 'PropertyAddress
-                    newRow(4) = myRow(19) 'OwnerName
-                    newRow(5) = myRow(16) 'theCounty
+                    newRow(4) = myRow(19) 'AssessmentID
+                    newRow(5) = myRow(16) 'AssessmentDate
                     ' "Not Provided" is shown only when both parts are empty. A single empty part
                     ' still gives text that starts or ends with the comma.
                     If myRow(4) = "" And myRow(5) = "" Then
@@ -297,8 +297,8 @@ Partial Public Class ReportUtility
                             newRow(1) = myRow(1) 'CommunityName
                             newRow(2) = myRow(2) 'PropertyName
                             newRow(3) = myRow(3) 'PropertyAddress
-                            newRow(4) = myRow(19) 'OwnerName
-                            newRow(5) = myRow(16) 'theCounty
+                            newRow(4) = myRow(19) 'AssessmentID
+                            newRow(5) = myRow(16) 'AssessmentDate
                             If myRow(4) = "" And myRow(5) = "" Then
                                 newRow(6) = "Not Provided"
                             Else

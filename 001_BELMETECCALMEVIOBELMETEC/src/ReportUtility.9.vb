@@ -289,9 +289,9 @@ Partial Public Class ReportUtility
             ov = ""
             ov = overrideHash(29)
             If ov = "" Then
-                row(32) = FirmZoneDB.getFirmZone(theProperty.NFIPInfo.FirmZoneID).FirmZoneID
+                row(32) = FirmZoneDB.getFirmZone(theProperty.NFIPInfo.FirmZoneID).FirmZone
             Else
-                row(32) = FirmZoneDB.getFirmZone(ov).FirmZoneID
+                row(32) = FirmZoneDB.getFirmZone(ov).FirmZone
             End If
 
             'bfe 32

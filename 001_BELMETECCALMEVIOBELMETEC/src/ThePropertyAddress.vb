@@ -22,8 +22,8 @@ Public Class ThePropertyAddress
     Private m_StateID As Integer
     Private m_Zip As String
     Private m_City As String
-    Private m_AddressPhone As String
-    Private m_CellPhone As String
+    Private m_AddressPhone As String = ""
+    Private m_CellPhone As String = ""
 
     Public Property ThePropertyAddressID() As String
         Get

@@ -1757,7 +1757,7 @@ Public Class Utilities
 
         theReader.Close()
         cnn.Close()
-        If (Not (DatabaseType.ToLower = "stand alone") And ServerConnectionString.Length > 0) Then
+        If (DatabaseType.ToLower = "server" And ServerConnectionString.Length > 0) Then
             myPath = ServerConnectionString.Replace("\dbSubstantialDamageEstimator.mdb", "")
         End If
 

@@ -573,7 +573,7 @@ Public Class frmCustomFields
 
     End Sub
 
-    Private Sub btSaveAuto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btSaveAuto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSaveAuto.Click
         Try
 
             Dim thecf As New CALMEVIO.BELMETEC.CustomField

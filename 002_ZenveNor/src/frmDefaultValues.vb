@@ -756,7 +756,8 @@ Public Class frmDefaultValues
                     noErrors2 = CBool(theResult)
                 End If
             End If
-            ' doSave is cleared before Close so that FormClosing does not ask a second time.
+            ' doSave is cleared and isloading set before Close so that FormClosing does not ask a
+            ' second time when closing validates the controls again.
             If noErrors2 And Not Me.newDV Then
                 getValues()
                 CALMEVIO.BELMETEC.DefaultValues.updDefaultValues(Me.ThisDefaultValue)
@@ -766,6 +767,7 @@ Public Class frmDefaultValues
                 theMessage.theMessage = "The default values were saved."
                 theMessage.ShowDialog()
                 Me.doSave = False
+                Me.isloading = True
                 Me.Close()
             ElseIf noErrors2 And Me.newDV Then
                 getValues()
@@ -776,6 +778,7 @@ Public Class frmDefaultValues
                 theMessage.theMessage = "The default values were saved."
                 theMessage.ShowDialog()
                 Me.doSave = False
+                Me.isloading = True
                 Me.Close()
             Else
                 theMessage = New frmMessage
@@ -784,6 +787,7 @@ Public Class frmDefaultValues
                 theMessage.theMessage = "The default values were not saved."
                 theMessage.ShowDialog()
                 Me.doSave = False
+                Me.isloading = True
                 ' The not-saved path also closes the form.
                 Me.Close()
             End If

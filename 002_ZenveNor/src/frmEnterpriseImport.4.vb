@@ -47,7 +47,7 @@ Partial Public Class frmEnterpriseImport
                 ' Index 1, or headers the user has already typed, parses the file. Index 2 shows
                 ' the controls for typing headers. Any other selection asks the user to choose.
                 If cbHeaders.SelectedIndex = 1 Or madeColumns = True Then
-                    s = System.IO.File.OpenText(OriginalFileName)
+                    s = System.IO.File.OpenText(OriginalFileLocation)
                     ' The whole file is read into memory at once.
                     theString = s.ReadToEnd()
                     If madeColumns = True Then
@@ -60,10 +60,9 @@ Partial Public Class frmEnterpriseImport
                         t &= theString
                         theString = t
                     End If
-                    ' Line breaks are removed rather than replaced by the separator, so the file
-                    ' becomes one flat run of values. The rows below are rebuilt purely by
-                    ' counting nupNumberOfColumns values per row.
-                    theString = theString.Replace(vbCrLf, "")
+                    ' Line breaks become separators, so the file is one flat run of values. The
+                    ' rows below are rebuilt purely by counting nupNumberOfColumns values per row.
+                    theString = theString.Replace(vbCrLf, theSeparator)
                     theHeaderString = theSeparator
                     ' A String passed where Split expects Char is converted to its first
                     ' character, so a multi-character separator splits on its first character

@@ -199,7 +199,7 @@ Partial Public Class frmEnterpriseImport
 
 
 #Region " Mapping and Loading of CSV and Excel into Grid "
-    Private Sub cbHeaders_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbHeaders_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbHeaders.SelectedIndexChanged
         If sender.selectedIndex = 2 Then
             lbAddHeaders.Visible = True
             tbColumnHeaders.Visible = True

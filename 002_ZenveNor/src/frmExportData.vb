@@ -362,7 +362,7 @@ Public Class frmExportData
                                         CType(item("PropertyID"), String), _
                                         " " & SelectedPath)
                             If customFieldSet.Tables(0).Rows.Count <> 0 Then
-                                Dim customFieldDataPath As String = " " & SelectedPath & "\CustomFieldData.xml"
+                                Dim customFieldDataPath As String = SelectedPath & "\CustomFieldData.xml"
                                 customFieldSet.WriteXml(customFieldDataPath)
                             End If
                             exportProperty = True
@@ -401,7 +401,7 @@ Public Class frmExportData
                         Dim propertyDataPath As String = ""
                         If ExportDataSet.Tables(0).Rows.Count <> 0 Then
                             updatePropertyTable(ExportDataSet.Tables(0).Rows(0))
-                            propertyDataPath = " " & SelectedPath & "\" & PropertyPathPart & "\PropertyData.xml"
+                            propertyDataPath = SelectedPath & "\" & PropertyPathPart & "\PropertyData.xml"
                             ExportDataSet.WriteXml(propertyDataPath)
                         End If
 
@@ -475,10 +475,10 @@ Public Class frmExportData
 
             Next
 
-            Dim summaryDataPath As String = " " & SelectedPath & "\SummaryData.xml"
+            Dim summaryDataPath As String = SelectedPath & "\SummaryData.xml"
             SummaryDataSet.WriteXml(summaryDataPath)
             If deletionDataSet.Tables(0).Rows.Count > 0 Then
-                Dim deletionDataPath As String = " " & SelectedPath & "\DeletionData.xml"
+                Dim deletionDataPath As String = SelectedPath & "\DeletionData.xml"
                 deletionDataSet.WriteXml(deletionDataPath)
             End If
 
@@ -1042,8 +1042,8 @@ Public Class frmExportData
         newRow.Item(4) = previewRow.Item(5)
         newRow.Item(5) = previewRow.Item(4)
         newRow.Item(6) = previewRow.Item(15)
-        newRow.Item(7) = assessmentRow.Item(17)
-        newRow.Item(8) = assessmentRow.Item(2)
+        newRow.Item(7) = assessmentRow.Item("IsComplete")
+        newRow.Item(8) = assessmentRow.Item("DateOfLastModification")
         SummaryDataSet.Tables(1).Rows.Add(newRow)
     End Sub
     Private Sub ugRecords_CellChange(ByVal sender As System.Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles ugRecords.CellChange

@@ -5,7 +5,7 @@ Public Class frmInitialSyn
     Dim ServerInspectors As FieldInspectorCollection = New FieldInspectorCollection
     Dim theMessage As frmMessage
 
-    Private Sub btSynchronization_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btSynchronization_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSynchronization.Click
         ServerInspectors.Clear()
         Dim strLocalSyn As String = ""
 
@@ -24,11 +24,12 @@ Public Class frmInitialSyn
             theMessage.theMessage = "Please ensure that your Server database is accessible."
             theMessage.ShowDialog()
             Me.Close()
+            Exit Sub
         End Try
 
         Try
             For Each inspector As FieldInspector In ServerInspectors
-                FieldInspector.addInspectorLocal(inspector.FieldInspectorID _
+                If inspector.FieldInspectorName <> "Unassigned" Then FieldInspector.addInspectorLocal(inspector.FieldInspectorID _
                                                  , inspector.FieldInspectorName _
                                                  , inspector.Active _
                                                  , inspector.PhoneNumber _

@@ -1272,7 +1272,7 @@ Public Class frmMDIParent
         theLoc = New Point(theW, theH)
         Dim theInspectors As New BELMETEC.CALMEVIO.BELMETEC.FieldInspectorCollection
         theInspectors = BELMETEC.CALMEVIO.BELMETEC.FieldInspector.getAllInspectorsLocal
-        If theInspectors.Count > 0 Then
+        If theInspectors.Count > 0 And Not (theInspectors.Count = 1 AndAlso theInspectors.item(0).FieldInspectorName = "Unassigned") Then
             Dim frm As New frmLogin
             If (frm.ShowDialog(Me) = Windows.Forms.DialogResult.OK) Then
             End If

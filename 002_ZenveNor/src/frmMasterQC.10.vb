@@ -308,17 +308,19 @@ Partial Public Class frmMasterQC
 
     End Sub
 
-    Private Sub ugRecords_Leave(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.ClickCellEventArgs)
+    Private Sub ugRecords_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ugRecords.Leave
 
         'this is screwing up when we click on the datepicker in the grid, because the datepicker has no activation property and it reverts back, if it gets caught in here
-        Select Case e.Cell.Row.Cells(e.Cell.Column.Index).Activation
+        ' Leave carries no cell: the cell is the one ClickCell last stored.
+        If lastRow >= ugRecords.Rows.Count Then Exit Sub
+        Select Case ugRecords.Rows(lastRow).Cells(lastColumn).Activation
 
             ' Locked cells only show the message and keep their colour. Other cells go back to the
             ' default back colour.
             Case Infragistics.Win.UltraWinGrid.Activation.NoEdit, Infragistics.Win.UltraWinGrid.Activation.Disabled
                 MsgBox("You can not edit this vlaue from this form. To edit you must be inside the actual assessment.")
             Case Else
-                e.Cell.Row.Cells(e.Cell.Column.Index).ActiveAppearance.BackColor = Control.DefaultBackColor
+                ugRecords.Rows(lastRow).Cells(lastColumn).ActiveAppearance.BackColor = Control.DefaultBackColor
         End Select
 
     End Sub

@@ -54,4 +54,16 @@ Partial Public Class frmNewBulkEditor
 
     End Sub
 
+    Private Sub btnClearAllFilters_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearAllFilters.Click
+
+        cbStructureType.SelectedIndex = 0
+        cbSearchItems.SelectedIndex = 0
+        cbAssessmentDate.Value = Nothing
+        cbMinDamaged.SelectedIndex = -1
+        cbMaxDamaged.SelectedIndex = -1
+        tbSearchCriteria.Text = ""
+        loadGrid(False)
+
+    End Sub
+
 End Class

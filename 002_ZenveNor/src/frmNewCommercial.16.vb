@@ -285,7 +285,8 @@ Partial Public Class frmNewCommercial
 
 
     Private Sub btAddField_Click(ByVal sender As Object, _
-                               ByVal e As System.EventArgs)
+                               ByVal e As System.EventArgs) _
+                          Handles btAddField.Click
         ' Index 0 is the empty choice. At most three fields are allowed, one for each of the gbCF1
         ' to gbCF3 panels.
         If cbCustomeFields.SelectedIndex > 0 And WorkCustomFields.Count < 3 Then
@@ -301,7 +302,8 @@ Partial Public Class frmNewCommercial
     ''' because with no match the index equals Count and RemoveAt throws.
     ''' </summary>
     Private Sub btCF1Remove_Click(ByVal sender As Object, _
-                                 ByVal e As System.EventArgs)
+                                 ByVal e As System.EventArgs) _
+                          Handles btCF1Remove.Click
         Dim cfcount As Integer = 0
         For Each cf As CALMEVIO.BELMETEC.CustomField In WorkCustomFields
             If cf.CustomField = gbCF1.Text Then
@@ -317,7 +319,8 @@ Partial Public Class frmNewCommercial
     End Sub
 
     Private Sub btCF2Remove_Click(ByVal sender As Object, _
-                                 ByVal e As System.EventArgs)
+                                 ByVal e As System.EventArgs) _
+                          Handles btCF2Remove.Click
         Dim cfcount As Integer = 0
         For Each cf As CALMEVIO.BELMETEC.CustomField In WorkCustomFields
             If cf.CustomField = gbCF2.Text Then
@@ -331,7 +334,8 @@ Partial Public Class frmNewCommercial
     End Sub
 
     Private Sub btCF3Remove_Click(ByVal sender As Object, _
-                                 ByVal e As System.EventArgs)
+                                 ByVal e As System.EventArgs) _
+                          Handles btCF3Remove.Click
         Dim cfcount As Integer = 0
         For Each cf As CALMEVIO.BELMETEC.CustomField In WorkCustomFields
             If cf.CustomField = gbCF3.Text Then

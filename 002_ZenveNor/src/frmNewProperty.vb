@@ -1163,6 +1163,8 @@ Public Class frmNewProperty
                 ' Both flags are set before Close so that FormClosing neither asks again nor
                 ' deletes the record.
                 alreadySaved = True
+                ' Mono validates every child on Close; isloading keeps those handlers from setting doSave again.
+                isloading = True
                 Me.Close()
             End If
         Catch ex As Exception
@@ -1217,7 +1219,7 @@ Public Class frmNewProperty
         ThisProperty.NFIPInfo.CommunityName = Me.tbCommunityName.Text
         ThisProperty.NFIPInfo.CommunityNameID = Me.tbCommunityID.Text
         ThisProperty.NFIPInfo.FirmPanelNumber = Me.tbFirmPanelNumber.Text
-        ThisProperty.NFIPInfo.FirmZoneID = Me.cbFirmZone.SelectedIndex
+        ThisProperty.NFIPInfo.FirmZoneID = Me.cbFirmZone.SelectedValue
         ThisProperty.NFIPInfo.FirmPanelDate = Me.cbDateOfFirmPanelNon.Text
         ' SelectedIndex -1 means nothing was picked, and it is stored as "Select One", the same
         ' text as item 0.

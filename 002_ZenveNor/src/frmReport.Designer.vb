@@ -36,6 +36,7 @@ Partial Class frmReport
         Me.lblTitle.TabIndex = 0
         Me.lblTitle.Text = "Select Report:"
         Me.lblTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblTitle.UseMnemonic = False
         '
         'cboReports
         '

@@ -30,7 +30,7 @@ Public Class frmReport
             tcReport.TabPages.Clear()
             Dim rowCount As Integer = 0
             For Each dt As DataTable In GetReportData(ReportTitle, AssessmentID).Tables
-                Dim page As New TabPage(dt.TableName)
+                Dim page As New TabPage(dt.TableName.Replace("&", "&&"))
                 page.Controls.Add(New DataGridView With {.Dock = DockStyle.Fill, .ReadOnly = True, .AllowUserToAddRows = False, _
                     .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.DisplayedCells, .DataSource = If(dt.Rows.Count = 1, Transpose(dt), dt)})
                 tcReport.TabPages.Add(page)

@@ -581,12 +581,12 @@ Public Class frmShowErrorsNon
     End Sub
 
     ''' <summary>
-    ''' Save is visible only when loadData found no blocking errors. Hide leaves the instance alive,
-    ''' so the caller can still read isValid.
+    ''' Save is visible only when loadData found no blocking errors. Closing a modal dialog leaves
+    ''' the instance alive, so the caller can still read isValid.
     ''' </summary>
     Private Sub btSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSave.Click
         isValid = True
-        Me.Hide()
+        Me.Close()
 
     End Sub
 
@@ -595,7 +595,7 @@ Public Class frmShowErrorsNon
     ''' </summary>
     Private Sub btFix_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFix.Click
         isValid = False
-        Me.Hide()
+        Me.Close()
     End Sub
 
     ''' <summary>

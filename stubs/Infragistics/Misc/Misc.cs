@@ -78,6 +78,8 @@ namespace Infragistics.Win.Misc
         UIElementBorderStyle borderStyle;
         public UltraPanel() { Controls.Add(clientArea); }
         public UltraPanelClientArea ClientArea { get { return clientArea; } }
+        // Sized with the panel at once (not at the next layout), so anchored children keep their designed distances.
+        protected override void OnSizeChanged(EventArgs e) { clientArea.Size = ClientSize; base.OnSizeChanged(e); }
         public Appearance Appearance { get { return appearance ?? (appearance = new Appearance()); } set { appearance = value; if (value != null) value.ApplyTo(this); } }
         public new UIElementBorderStyle BorderStyle
         {

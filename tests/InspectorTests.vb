@@ -1,0 +1,134 @@
+Imports System.IO
+Imports System.Reflection
+Imports BELMETEC.CALMEVIO.BELMETEC
+Imports Xunit
+
+''' <summary>Driving the program's forms: its main window, controls by name, and the messages its dialogs show.</summary>
+Friend Module Ui
+    ''' <summary>The main window instance the forms reach through My.Forms.</summary>
+    Function Mdi() As frmMDIParent
+        Dim forms = GetType(frmMDIParent).Assembly.GetType("ZenveNor.My.MyProject").GetProperty("Forms", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+        Return CType(forms.GetType().GetProperty("frmMDIParent").GetValue(forms), frmMDIParent)
+    End Function
+
+    Function Ctl(Of T As Control)(ByVal f As Control, ByVal name As String) As T
+        Return CType(f.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>Runs act and closes every frmMessage it shows, returning their texts.</summary>
+    Function Messages(ByVal act As Action) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each m In Application.OpenForms.OfType(Of frmMessage)().Where(Function(x) x.Visible).ToList()
+                                   seen.Add(m.theMessage)
+                                   m.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    Function Click(ByVal f As Control, ByVal button As String) As List(Of String)
+        Return Messages(Sub() Ctl(Of Button)(f, button).PerformClick())
+    End Function
+End Module
+
+''' <summary>Inspector jobs (J25-J29) on a Client database whose server is another file.</summary>
+<Collection("Database")>
+Public Class InspectorTests
+    Implements IClassFixture(Of TestDatabase)
+
+    Private ReadOnly db As TestDatabase
+    Private ReadOnly server As String
+
+    Public Sub New(ByVal db As TestDatabase)
+        Me.db = db
+        server = Path.Combine(db.Folder, "server.mdb")
+        If Not File.Exists(server) Then
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, TestDatabase.DbName), server)
+            TestDatabase.Run(server, "INSERT INTO tblDatabaseInfo VALUES ('srv', 'Server', 'Srv', ?)", server)
+            TestDatabase.Run(db.DataFile, "INSERT INTO tblDatabaseInfo VALUES ('cli', 'Client', 'Cli', ?)", server)
+        End If
+        Mdi().theDataBase = DataBaseInfo.getDataBaseType()
+        Mdi().theFieldInspector = New FieldInspector
+    End Sub
+
+    Private Function Phone(ByVal file As String, ByVal id As String) As Object
+        Dim t = TestDatabase.Run(file, "SELECT PhoneNumber FROM tblFieldInspector WHERE FieldInspectorID = ?", id)
+        Return If(t.Rows.Count = 1, t.Rows(0)(0), Nothing)
+    End Function
+
+    <Fact>
+    Public Sub Login_RefusesAWrongPassword()
+        FieldInspector.addInspectorLocal("ann", "Ann", True, "1", "srv", "secret")
+        Using f As New frmLogin
+            f.Show()
+            Ctl(Of ComboBox)(f, "cbInspectors").SelectedValue = "ann"
+            Ctl(Of TextBox)(f, "tbPassword").Text = "Secret"
+            Assert.Equal({"The password you have entered is incorrect."}, Click(f, "btLogin"))
+            Assert.Null(Mdi().theFieldInspector.FieldInspectorID)
+            Ctl(Of TextBox)(f, "tbPassword").Text = "secret"
+            Assert.Equal({"You have logged in."}, Click(f, "btLogin"))
+        End Using
+        Assert.Equal("ann", Mdi().theFieldInspector.FieldInspectorID)
+    End Sub
+
+    <Fact>
+    Public Sub AddInspector_NeedsAPasswordAndWritesTheServer()
+        Using f As New frmAddInspector
+            f.Show()
+            Ctl(Of TextBox)(f, "tbInspectorName").Text = "Bea"
+            Ctl(Of TextBox)(f, "tbPhoneNumber").Text = "555-1"
+            Assert.Equal({"Please enter all required fields."}, Click(f, "btSave"))
+            Ctl(Of TextBox)(f, "tbPassword").Text = "pw"
+            Assert.Equal({"The inspector was saved."}, Click(f, "btSave"))
+        End Using
+        Dim t = TestDatabase.Run(server, "SELECT FieldInspectorID, DataBaseID FROM tblFieldInspector WHERE FieldInspectorName = 'Bea'")
+        Assert.Equal("cli", t.Rows(0)("DataBaseID"))
+        Assert.Equal("555-1", Phone(server, t.Rows(0)(0)))
+        Assert.Null(Phone(db.DataFile, t.Rows(0)(0)))
+    End Sub
+
+    <Fact>
+    Public Sub UpdateInspector_SavesOnTheServerAndHere()
+        FieldInspector.addInspector("cy", "Cy", True, "555-0", "srv", "pw")
+        FieldInspector.addInspectorLocal("cy", "Cy", True, "555-0", "srv", "pw")
+        Mdi().theFieldInspector = FieldInspector.getFieldInspector("cy")
+        Using f As New frmUpdateInspector
+            f.Show()
+            Ctl(Of TextBox)(f, "tbPhoneNumber").Text = "555-9"
+            Assert.Equal({"Your information was saved."}, Click(f, "btSave"))
+        End Using
+        Assert.Equal("555-9", Phone(server, "cy"))
+        Assert.Equal("555-9", Phone(db.DataFile, "cy"))
+        Assert.Equal("Cy", FieldInspector.getFieldInspector("cy").FieldInspectorName)
+    End Sub
+
+    <Fact>
+    Public Sub SynchronizeInspectors_AddsAndUpdatesFromTheServer()
+        FieldInspector.addInspector("di", "Di", True, "2", "srv", "pw")
+        FieldInspector.addInspector("ed", "Ed", True, "3", "srv", "pw")
+        FieldInspector.addInspectorLocal("ed", "Ed", True, "old", "srv", "pw")
+        Utilities.SynchronizeInspectors()
+        Assert.Equal("2", Phone(db.DataFile, "di"))
+        Assert.Equal("3", Phone(db.DataFile, "ed"))
+        Assert.Equal(1, TestDatabase.Run(db.DataFile, "SELECT * FROM tblFieldInspector WHERE FieldInspectorName = 'Unassigned'").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub InitialSynchronization_CopiesTheServerInspectors()
+        TestDatabase.Run(db.DataFile, "DELETE FROM tblFieldInspector WHERE FieldInspectorID <> 'Unassigned'")
+        FieldInspector.addInspector("fay", "Fay", True, "4", "srv", "pw")
+        Using f As New frmInitialSyn
+            f.Show()
+            Assert.Equal({"Synchronization Successful."}, Click(f, "btSynchronization"))
+        End Using
+        Assert.Equal("4", Phone(db.DataFile, "fay"))
+    End Sub
+End Class

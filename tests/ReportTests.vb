@@ -1,0 +1,133 @@
+Imports BELMETEC.CALMEVIO.BELMETEC
+Imports Xunit
+
+''' <summary>The reports (J38-J42) through frmReport's builder calls, on assessments saved as the assessment forms save them.</summary>
+<Collection("Database")>
+Public Class ReportTests
+    Implements IClassFixture(Of TestDatabase)
+
+    Private ReadOnly db As TestDatabase
+
+    Public Sub New(ByVal db As TestDatabase)
+        Me.db = db
+    End Sub
+
+    ''' <summary>A saved assessment as frmNewResidential/frmNewCommercial write it: placeholders on open, then the full save.</summary>
+    Private Shared Function SaveAssessment(ByVal structureType As String, ByVal last As String, ByVal percent As String, ByVal damage As String) As String
+        Dim p As New TheProperty() With {.ThePropertyID = Guid.NewGuid().ToString(), .StructureType = structureType, .OriginalDataBaseID = "test", .IsOverwritable = True}
+        p.TheAdjustments = New Adjustments() With {.AdjustmentsID = Guid.NewGuid().ToString(), .PropertyID = p.ThePropertyID, .ConveyanceID = 1, .ExteriorFinishID = 1, .FoundationID = 1, .HVACID = 1, .RoofingID = 1, .SprinklerID = 1, .StoryID = 1, .SuperstructureID = 1}
+        p.TheSquareFoot.SquareFootID = Guid.NewGuid().ToString() : p.TheSquareFoot.PropertyID = p.ThePropertyID : p.TheSquareFoot.TotalSquareFoot = 0
+        p.NFIPInfo.NFIPInfoID = Guid.NewGuid().ToString() : p.NFIPInfo.PropertyID = p.ThePropertyID
+        With p.OwnerAddress : .OwnerAddressID = Guid.NewGuid().ToString() : .ThePropertyID = p.ThePropertyID : .StateID = 60 : .StreetSuffixID = 203 : .CountyID = 3252 : End With
+        With p.ThePropertyAddress : .ThePropertyAddressID = Guid.NewGuid().ToString() : .ThePropertyID = p.ThePropertyID : .StateID = 60 : .StreetSuffixID = 203 : .CountyID = 3252 : End With
+        TheProperty.AddBasePropertyInfo(p)
+        Dim a As New Assessment() With {.AssessmentID = Guid.NewGuid().ToString(), .PropertyID = p.ThePropertyID, .LocalMultiplier = 1}
+        With a
+            .TheAssessmentPreview.AssessmentPreviewID = Guid.NewGuid().ToString() : .TheAssessmentPreview.AssessmentID = a.AssessmentID
+            .TheDepreciation.AssessmentID = a.AssessmentID : .TheDepreciation.DepreciationID = Guid.NewGuid().ToString() : .TheDepreciation.DepreciationValue = -1 : .TheDepreciation.Explanation = ""
+            .TheInspector.AssessmentID = a.AssessmentID : .TheInspector.InspectorID = Guid.NewGuid().ToString()
+            .TheOutputSummary.AssessmentID = a.AssessmentID : .TheOutputSummary.OutputSummaryID = Guid.NewGuid().ToString() : .TheOutputSummary.CostOFRepairsID = 1 : .TheOutputSummary.ValueOfBuildingID = 1
+            .TheSquareFoot.AssessmentID = a.AssessmentID : .TheSquareFoot.SquareFootID = Guid.NewGuid().ToString() : .TheSquareFoot.TotalSquareFoot = 0
+            .TheAdditionalAdjustments.AdditionalAdjustmentsID = Guid.NewGuid().ToString() : .TheAdditionalAdjustments.AssessmentID = a.AssessmentID
+        End With
+        Assessment.AddBasicAssessment(a)
+        ' the save
+        p.ResidenceTypeID = 1 : p.QualityID = 2 : p.StructureUseID = 2 : p.StoriesID = 1 : p.YearOfConstruction = "1978" : p.Subdivision = "Oak Hills" : p.ParcelNumber = "P-" & last
+        With p.ThePropertyAddress : .FirstName = "Ann" : .LastName = last : .AddressLine1 = "12" : .AddressLine2 = last & " St" : .City = "Mobile" : .Zip = "36602" : .StateID = 1 : .CountyID = 1 : End With
+        p.NFIPInfo.CommunityName = "Mobile City" : p.NFIPInfo.CommunityNameID = "015007" : p.NFIPInfo.FirmZoneID = 7 : p.NFIPInfo.FloodWayID = 1
+        TheProperty.UpdateFullProperty(p)
+        With a
+            .DateOfAssessment = "12/01/2026" : .BaseCostPerSF = 100 : .LocalMultiplier = "1.1" : .DamageTypeID = 2 : .DateOfDamage = "11/20/2026" : .DateOfLastModification = Now : .IsComplete = True
+            .TheInspector.InspectorName = "Bo Inspector" : .TheInspector.InspectorPhoneNumber = "(251) 555-0100"
+            .TheDepreciation.DepreciationValueID = 1 : .TheDepreciation.DepreciationValue = 0.85
+            .TheAssessmentPreview.ValueDetermination = "Computed Actual Cash Value" : .TheAssessmentPreview.CostDetermination = "Computed Damages"
+            .TheAssessmentPreview.ComputedValue = "$140,250.00" : .TheAssessmentPreview.ComputedDamage = damage : .TheAssessmentPreview.PercentDamaged = percent : .TheAssessmentPreview.TaxValue = ""
+            .TheAssessmentPreview.CauseOfDamage = "Flood" : .TheAssessmentPreview.DateOfDamage = "11/20/2026" : .TheAssessmentPreview.Duration = "2 Days" : .TheAssessmentPreview.ReplacementCost = "$167,200.00"
+        End With
+        Assessment.UpdateAssessment(a)
+        Refinement.udpAssessment_Refinement(a.AssessmentID, 3, 100, 20)
+        For Each d As DamageItem In If(structureType = "Residential", DamageItem.getDamageItemByTypeID(1), DamageItem.getDamageItemByGroupID(2))
+            DamageItem.updAssessment_Damage(a.AssessmentID, d.DamageID, 40)
+        Next
+        SquareFoot.delSquareFoot(a.TheSquareFoot.SquareFootID, "Assessment")
+        a.TheSquareFoot.TotalSquareFoot = 1500
+        SquareFoot.AddSquareFootForAssessment(a.TheSquareFoot, a.AssessmentID, "Assessment")
+        Return a.AssessmentID
+    End Function
+
+    Private Shared Function Row(ByVal dt As DataTable, ByVal id As String) As DataRow
+        Return dt.Select("AssessmentID = '" & id & "'")(0)
+    End Function
+
+    <Fact>
+    Public Sub J38_AllRecordsReports_ListEachAssessmentWithItsFigures()
+        Dim r1 = SaveAssessment("Residential", "Lee", "42.8 %", "$60,000.00")
+        Dim r2 = SaveAssessment("Residential", "Diaz", "71.3 %", "$100,000.00")
+        Dim n1 = SaveAssessment("NonResidential", "Shop", "12.5 %", "$17,500.00")
+        Dim community = frmReport.GetReportData("Community Report", "All").Tables(0)
+        ' the builder copies AssessmentID and AssessmentDate by position from qryReportSDECommunity
+        Assert.Equal("12/01/2026", Row(community, r1)("AssessmentDate"))
+        Assert.Equal("Diaz, Ann", Row(community, r2)("OwnerName"))
+        Assert.Equal("Offices", Row(community, n1)("StructureType"))
+        Assert.Equal("$17,500.00", Row(community, n1)("RepairValue"))
+        Dim substantial = frmReport.GetReportData("Structure & Percent Damage (Substantially Damaged Residential)", "All").Tables(0)
+        Assert.Equal(1, substantial.Select("AssessmentID IN ('" & r1 & "', '" & r2 & "', '" & n1 & "')").Length)
+        Assert.Equal("71.3 %", Row(substantial, r2)("PercentDamaged"))
+        Dim summary = frmReport.GetReportData("Summary Report", "All")
+        Assert.Equal(2, summary.Tables.Count)
+        Assert.Single(summary.Tables(1).Select("Parcel = 'P-Shop'"))
+    End Sub
+
+    <Fact>
+    Public Sub J39_CurrentStructureReports_ResidentialAndNonResidential()
+        Dim r = SaveAssessment("Residential", "Lee", "42.8 %", "$60,000.00")
+        Dim summary = frmReport.GetReportData("All Residences (Summary Report)", r).Tables(0).Rows(0)
+        Assert.Equal("A1-A30", summary("FirmZone"))
+        Assert.Equal("Flood", summary("CauseOfDamage"))
+        Dim detail = frmReport.GetReportData("All Residences (Detailed Report)", r).Tables(0).Rows(0)
+        Assert.Equal(165000.0, CDbl(detail("BaseCost")))
+        Assert.Equal("Open Porch", detail("Adjustment1Name"))
+        Dim n = SaveAssessment("NonResidential", "Shop", "12.5 %", "$17,500.00")
+        ' a non-residential group has as many damage items as the form and the report have rows (7)
+        Dim nonRes = frmReport.GetReportData("All Non-Residential (Detailed Report)", n).Tables(0).Rows(0)
+        Assert.Equal("Interiors", nonRes("Damage7Name"))
+        Assert.Equal("Offices", frmReport.GetReportData("All Non-Residential (Summary Report)", n).Tables(0).Rows(0)("theUse"))
+    End Sub
+
+    <Fact>
+    Public Sub J40_DetailedReports_OneFilePerAssessment()
+        Dim r = SaveAssessment("Residential", "Lee", "42.8 %", "$60,000.00")
+        Dim n = SaveAssessment("NonResidential", "Shop", "12.5 %", "$17,500.00")
+        Dim folder = IO.Path.Combine(db.Folder, "reports")
+        IO.Directory.CreateDirectory(folder)
+        Dim written = frmGenerateDetailedReports.WriteDetailedReports(folder)
+        Assert.Equal(IO.Directory.GetFiles(folder).Length, written)
+        Assert.Contains("BName: Lee, Ann", IO.File.ReadAllText(IO.Path.Combine(folder, "Detailed Report " & r & ".txt")))
+        Assert.Contains("StructureUse: Offices", IO.File.ReadAllText(IO.Path.Combine(folder, "Detailed Report " & n & ".txt")))
+    End Sub
+
+    <Fact>
+    Public Sub J41_MissingPhotos_ListsAttachmentsWhoseFileIsGone()
+        Dim r = SaveAssessment("Residential", "Lee", "42.8 %", "$60,000.00")
+        PhotoOperation.addPhoto(Guid.NewGuid().ToString(), "front", r, True, "C:\gone\front.jpg", True)
+        Using f As New frmMissingPhotos
+            f.getMissingPhotos()
+            Dim grid = DirectCast(f.Controls.Find("grdMissingPhotos", True)(0), DataGridView)
+            Dim found = DirectCast(grid.DataSource, DataTable).Select("AssessmentID = '" & r & "'")
+            Assert.Equal("12 Lee St", found(0)("Address"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J42_RefreshAllTables_CountsEachTablesRows()
+        SaveAssessment("Residential", "Lee", "42.8 %", "$60,000.00")
+        Using f As New refreshAllTables
+            f.Show()
+            Dim grid = DirectCast(f.Controls.Find("dgvTables", True)(0), DataGridView)
+            Dim counts = DirectCast(grid.DataSource, DataTable)
+            Assert.Equal(CLng(TestDatabase.Run(db.DataFile, "SELECT COUNT(*) FROM tblAssessment").Rows(0)(0)), CLng(counts.Select("Table = 'tblAssessment'")(0)("Rows")))
+            Assert.Empty(counts.Select("Table = 'MSysQueries' OR Table LIKE 'qry*'"))
+        End Using
+    End Sub
+
+End Class
