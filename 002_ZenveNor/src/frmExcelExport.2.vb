@@ -35,11 +35,11 @@ Partial Public Class frmExcelExport
     Public Shared onePercentValue As Double = 0
     Public Shared inProgress As Boolean = True
 
-    Private Sub frmExcelExport_Disposed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmExcelExport_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         frmMDIParent.loadStatusBar()
     End Sub
 
-    Private Sub frmExcelExport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmExcelExport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.UltraPanel1.Visible = False
 
         Dim thisFileName As String = "frmExcelExport"

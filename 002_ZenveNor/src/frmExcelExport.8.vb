@@ -88,6 +88,11 @@ Partial Public Class frmExcelExport
       Return theFileName
    End Function
 
+   Private Sub btnFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFilter.Click
+      getValuesForSearch()
+      getResults()
+   End Sub
+
    Private Sub btnClearAllFilters_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearAllFilters.Click
       tbSearchCriteria.ReadOnly = True
       'clear search filters

@@ -36,7 +36,7 @@ Partial Public Class frmExcelExport
     Private theResult As DataTable
     Private PropertyTableNotEmpty As Boolean
     Private maxNumberOfAttachments As Integer
-    Private wSearchItem As SearchItems
+    Private wSearchItem As New SearchItems
     Public searchCriteria As String
     Public searchItem As String
     Public viewAll As Boolean

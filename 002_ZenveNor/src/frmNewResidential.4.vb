@@ -63,6 +63,7 @@ Partial Public Class frmNewResidential
 
             .NFIPInfo.NFIPInfoID = Guid.NewGuid.ToString
             .NFIPInfo.PropertyID = PropertyID
+            .NFIPInfo.FirmZoneID = 1
 
             .OwnerAddress.OwnerAddressID = Guid.NewGuid.ToString
             .OwnerAddress.ThePropertyID = PropertyID

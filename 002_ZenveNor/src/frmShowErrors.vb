@@ -576,8 +576,9 @@ Public Class frmShowErrors
     ''' </summary>
     Private Sub btSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSave.Click
         Me.isValid = True
-        ' Hide ends the modal display without running the close path, so the caller can still read
-        ' this dialog's fields.
+        ' The result ends the modal display (and lets Mono re-enable the forms behind it); the form
+        ' is hidden, not disposed, so the caller can still read this dialog's fields.
+        Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Hide()
     End Sub
 
@@ -586,6 +587,7 @@ Public Class frmShowErrors
     ''' </summary>
     Private Sub btFix_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFix.Click
         Me.isValid = False
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
         Me.Hide()
     End Sub
 

@@ -38,6 +38,8 @@ Public Class frmSquareFootCalculator
     ''' every add, edit and delete.
     ''' </summary>
     Private Sub LoadDataIntoGrid()
+        ' A shape dialog that ends by hiding leaves this form disabled under Mono.
+        Me.Enabled = True
         lbTotalSqFt.Text = "0"
         ' createDataSet adds into StructureSqFt instead of setting it. It must start at zero here,
         ' or each reload would add the previous total again.
@@ -642,6 +644,8 @@ Public Class frmSquareFootCalculator
         End Try
         PromptMessage = False
         DidSave = True
+        ' Mono re-enables the forms a dialog disabled only when it closes with a result set.
+        Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Hide()
     End Sub
 

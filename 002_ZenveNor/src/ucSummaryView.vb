@@ -46,11 +46,12 @@ Public Class ucSummaryView
         Me.pbMain.SizeMode = PictureBoxSizeMode.Zoom
 
         If attachments.Count > 0 And oAttach.Path IsNot Nothing Then
-            Me.pbMain.ImageLocation = oAttach.Path
+            ' The same image is not asked for again: a second load while one is running throws.
+            If Me.pbMain.ImageLocation <> oAttach.Path Then Me.pbMain.ImageLocation = oAttach.Path
         Else
             ' This relative path resolves against the process's working directory, not necessarily
             ' the executable folder.
-            Me.pbMain.ImageLocation = "Images\ImageNotAvailable.jpg"
+            If Me.pbMain.ImageLocation <> "Images\ImageNotAvailable.jpg" Then Me.pbMain.ImageLocation = "Images\ImageNotAvailable.jpg"
         End If
 
         Me.tbAddress.Text = Address

@@ -26,7 +26,7 @@ INSERT INTO MSysQueries (Name, SQL) VALUES ('qryGetTheState', 'SELECT StateID, S
 INSERT INTO MSysQueries (Name, SQL) VALUES ('qryGetState_Name', 'SELECT StateID, StateAbb, State FROM tblState WHERE State = @State');
 INSERT INTO MSysQueries (Name, SQL) VALUES ('qryGetState_Abb', 'SELECT StateID, StateAbb, State FROM tblState WHERE StateAbb = REPLACE(@State, ''.'', '''')');
 INSERT INTO MSysQueries (Name, SQL) VALUES ('qryGetLongLats', 'SELECT LongMax, LongMin, LatMax, LatMin FROM tblState WHERE StateID = @StateID');
-INSERT INTO MSysQueries (Name, SQL) VALUES ('qryGetCountyByStateID', 'SELECT CountyID, County FROM tblCounty WHERE StateID = @StateID OR CountyID = 0 ORDER BY CountyID <> 0, County');
+INSERT INTO MSysQueries (Name, SQL) VALUES ('qryGetCountyByStateID', 'SELECT CountyID, County FROM tblCounty WHERE StateID = @StateID OR CountyID = 0 OR StateID = 60 ORDER BY CountyID <> 0, County');
 INSERT INTO MSysQueries (Name, SQL) VALUES ('qryGetCountyByID', 'SELECT CountyID, County, StateID FROM tblCounty WHERE CountyID = @CountyID');
 INSERT INTO MSysQueries (Name, SQL) VALUES ('qryGetCountyIDByStateIDandName', 'SELECT CountyID FROM tblCounty WHERE StateID = @theStateID AND County = @CountyName');
 INSERT INTO MSysQueries (Name, SQL) VALUES ('qryGetCountyByName', 'SELECT CountyID, County, StateID FROM tblCounty WHERE County = @CountyName');

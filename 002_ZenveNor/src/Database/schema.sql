@@ -35,7 +35,7 @@ CREATE TABLE tblPropertyOverride (PropertyOverrideID TEXT COLLATE NOCASE PRIMARY
 
 -- Assessment data, keyed by AssessmentID; children go with their assessment
 CREATE TABLE tblAssessment (AssessmentID TEXT COLLATE NOCASE PRIMARY KEY, PropertyID TEXT COLLATE NOCASE REFERENCES tblProperty ON DELETE CASCADE, DateOfAssessment TEXT COLLATE NOCASE,
-  LocalMultiplier TEXT COLLATE NOCASE, CommunityUse TEXT COLLATE NOCASE, BaseCostPerSqFt DOUBLE, DateOfLastModification DATETIME, AssessmentDepreciation DOUBLE, DamageTypeID INT,
+  LocalMultiplier TEXT COLLATE NOCASE, CommunityUse TEXT COLLATE NOCASE, BaseCostPerSqFt DOUBLE, DateOfLastModification DATETIME, AssessmentDepreciation DOUBLE DEFAULT 0, DamageTypeID INT,
   DepthOfFloodAboveFloor TEXT COLLATE NOCASE, DepthOfFlood TEXT COLLATE NOCASE, DurationOfFlood TEXT COLLATE NOCASE, UnitMeasureOfTime TEXT COLLATE NOCASE, OtherDamage TEXT COLLATE NOCASE,
   DateOfDamage TEXT COLLATE NOCASE, IsComplete BIT, RepairRecon TEXT COLLATE NOCASE, PreExistingImprovements TEXT COLLATE NOCASE, IsPreview BIT);
 CREATE TABLE tblAssessmentPreview (AssessmentPreviewID TEXT COLLATE NOCASE PRIMARY KEY, AssessmentID TEXT COLLATE NOCASE REFERENCES tblAssessment ON DELETE CASCADE,

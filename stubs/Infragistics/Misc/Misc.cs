@@ -63,6 +63,12 @@ namespace Infragistics.Win.Misc
     {
         Appearance appearance;
         public Appearance Appearance { get { return appearance ?? (appearance = new Appearance()); } set { appearance = value; if (value != null) value.ApplyTo(this); } }
+        // A docked label wraps its text to its width (the library's WrapText) instead of growing to one long line.
+        public override Size GetPreferredSize(Size proposedSize)
+        {
+            if (Dock == DockStyle.None) return base.GetPreferredSize(proposedSize);
+            return new Size(Width, TextRenderer.MeasureText(Text, Font, new Size(Width, 0), TextFormatFlags.WordBreak).Height);
+        }
     }
 
     /// <summary>The inner area of an UltraPanel that holds its child controls.</summary>

@@ -204,7 +204,7 @@ namespace Infragistics.Win.UltraWinGrid
     {
         readonly UltraGridColumn column; string caption; Appearance appearance;
         internal ColumnHeader(UltraGridColumn column) { this.column = column; }
-        public string Caption { get { return caption ?? column.Key; } set { caption = value; column.Changed(); } }
+        public string Caption { get { return caption ?? (column.dataColumn != null ? column.dataColumn.Caption : column.Key); } set { caption = value; column.Changed(); } }
         public int VisiblePosition
         {
             get { return column.band == null ? column.pos : column.band.Ordered().IndexOf(column); }

@@ -368,7 +368,7 @@ namespace Infragistics.Win.UltraWinGrid
             var act = c.ActivationResolved; var st = c.StyleResolved; var click = DisplayLayout.Override.CellClickAction;
             if (act == Activation.Disabled) return;
             if (st == ColumnStyle.Button) { if (ClickCellButton != null) ClickCellButton(this, new CellEventArgs(c)); return; }
-            if (act != Activation.AllowEdit || click == CellClickAction.RowSelect || click == CellClickAction.CellSelect || st == ColumnStyle.Image) return;
+            if (act != Activation.AllowEdit || st != ColumnStyle.CheckBox && (click == CellClickAction.RowSelect || click == CellClickAction.CellSelect) || st == ColumnStyle.Image) return;
             var a = new CancelableCellEventArgs(c);
             if (BeforeCellActivate != null) BeforeCellActivate(this, a);
             DataGridViewRow g;
