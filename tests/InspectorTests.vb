@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports BELMETEC.CALMEVIO.BELMETEC
 Imports Xunit
 
-''' <summary>Driving the program's forms: its main window, controls by name, and the messages its dialogs show.</summary>
+''' <summary>Driving the program's forms: its main window, controls by name, and the dialogs they show.</summary>
 Friend Module Ui
     ''' <summary>The main window instance the forms reach through My.Forms.</summary>
     Function Mdi() As frmMDIParent
@@ -15,48 +15,75 @@ Friend Module Ui
         Return CType(f.Controls.Find(name, True)(0), T)
     End Function
 
-    ''' <summary>Runs act and closes every frmMessage it shows, returning their texts.</summary>
-    Function Messages(ByVal act As Action) As List(Of String)
-        Dim seen As New List(Of String)
+    ''' <summary>Runs act, closing every frmMessage shown and returning its text, while answer handles the
+    ''' other open forms; then waits for at least wait messages (jobs that finish on a worker).</summary>
+    Function Messages(ByVal act As Action, Optional ByVal answer As Action(Of Form) = Nothing, Optional ByVal wait As Integer = 0) As List(Of String)
+        Dim seen As New List(Of String), busy As Boolean
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
-                               For Each m In Application.OpenForms.OfType(Of frmMessage)().Where(Function(x) x.Visible).ToList()
-                                   seen.Add(m.theMessage)
-                                   m.Close()
+                               For Each m In Application.OpenForms.OfType(Of Form)().Where(Function(x) x.Visible).ToList()
+                                   If TypeOf m Is frmMessage Then
+                                       seen.Add(CType(m, frmMessage).theMessage)
+                                       m.Close()
+                                   ElseIf answer IsNot Nothing AndAlso Not busy Then
+                                       busy = True
+                                       answer(m)
+                                       busy = False
+                                   End If
                                Next
                            End Sub
         t.Start()
         Try
             act()
+            Pump(Function() seen.Count >= wait)
         Finally
             t.Dispose()
         End Try
         Return seen
     End Function
 
-    Function Click(ByVal f As Control, ByVal button As String) As List(Of String)
-        Return Messages(Sub() Ctl(Of Button)(f, button).PerformClick())
+    Sub Pump(ByVal done As Func(Of Boolean))
+        Dim t0 = Now
+        While Not done() AndAlso (Now - t0).TotalSeconds < 30
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+
+    Function Click(ByVal f As Control, ByVal button As String, Optional ByVal wait As Integer = 0) As List(Of String)
+        Return Messages(Sub() Ctl(Of Button)(f, button).PerformClick(), Nothing, wait)
+    End Function
+
+    ''' <summary>Makes the test database a "Server" (one file) or a "Client" whose server is server.mdb beside it.</summary>
+    Function Become(ByVal db As TestDatabase, ByVal type As String) As String
+        Dim server = Path.Combine(db.Folder, "server.mdb")
+        If Not File.Exists(server) Then
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, TestDatabase.DbName), server)
+            TestDatabase.Run(server, "INSERT INTO tblDatabaseInfo VALUES ('srv', 'Server', 'Srv', ?)", server)
+        End If
+        TestDatabase.Run(db.DataFile, "DELETE FROM tblDatabaseInfo; INSERT INTO tblDatabaseInfo VALUES (?, ?, 'Test', ?)", If(type = "Server", "srv", "cli"), type, If(type = "Server", db.DataFile, server))
+        Mdi().theDataBase = DataBaseInfo.getDataBaseType()
+        Mdi().theFieldInspector = New FieldInspector
+        Return server
     End Function
 End Module
 
 ''' <summary>Inspector jobs (J25-J29) on a Client database whose server is another file.</summary>
 <Collection("Database")>
 Public Class InspectorTests
-    Implements IClassFixture(Of TestDatabase)
+    Implements IClassFixture(Of TestDatabase), IDisposable
 
     Private ReadOnly db As TestDatabase
+    Private ReadOnly context As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Threading.SynchronizationContext.SetSynchronizationContext(context)
+    End Sub
     Private ReadOnly server As String
 
     Public Sub New(ByVal db As TestDatabase)
         Me.db = db
-        server = Path.Combine(db.Folder, "server.mdb")
-        If Not File.Exists(server) Then
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, TestDatabase.DbName), server)
-            TestDatabase.Run(server, "INSERT INTO tblDatabaseInfo VALUES ('srv', 'Server', 'Srv', ?)", server)
-            TestDatabase.Run(db.DataFile, "INSERT INTO tblDatabaseInfo VALUES ('cli', 'Client', 'Cli', ?)", server)
-        End If
-        Mdi().theDataBase = DataBaseInfo.getDataBaseType()
-        Mdi().theFieldInspector = New FieldInspector
+        server = Become(db, "Client")
     End Sub
 
     Private Function Phone(ByVal file As String, ByVal id As String) As Object

@@ -13,7 +13,7 @@ Public Class ReportTests
     End Sub
 
     ''' <summary>A saved assessment as frmNewResidential/frmNewCommercial write it: placeholders on open, then the full save.</summary>
-    Private Shared Function SaveAssessment(ByVal structureType As String, ByVal last As String, ByVal percent As String, ByVal damage As String) As String
+    Friend Shared Function SaveAssessment(ByVal structureType As String, ByVal last As String, ByVal percent As String, ByVal damage As String) As String
         Dim p As New TheProperty() With {.ThePropertyID = Guid.NewGuid().ToString(), .StructureType = structureType, .OriginalDataBaseID = "test", .IsOverwritable = True}
         p.TheAdjustments = New Adjustments() With {.AdjustmentsID = Guid.NewGuid().ToString(), .PropertyID = p.ThePropertyID, .ConveyanceID = 1, .ExteriorFinishID = 1, .FoundationID = 1, .HVACID = 1, .RoofingID = 1, .SprinklerID = 1, .StoryID = 1, .SuperstructureID = 1}
         p.TheSquareFoot.SquareFootID = Guid.NewGuid().ToString() : p.TheSquareFoot.PropertyID = p.ThePropertyID : p.TheSquareFoot.TotalSquareFoot = 0

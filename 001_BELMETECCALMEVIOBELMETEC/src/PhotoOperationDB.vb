@@ -165,9 +165,9 @@ Public Class PhotoOperationDB
 
         PathParam = New OleDbParameter
         PathParam.ParameterName = "thePath"
-        ' The path is stored lower-cased. A Nothing path throws here, before the connection runs
-        ' any query.
-        PathParam.Value = Path.ToLower
+        ' The path keeps its case, which a case-sensitive file system needs; the column compares
+        ' without case. A Nothing path throws here, before the connection runs any query.
+        PathParam.Value = Path.ToString
         cmdAssessment.Parameters.Add(PathParam)
 
         AssessmentIDParam = New OleDbParameter
@@ -325,8 +325,8 @@ Public Class PhotoOperationDB
 
         PathParam = New OleDbParameter
         PathParam.ParameterName = "Path"
-        ' Lower-cased to match the form addPhoto stores. A Nothing path throws here.
-        PathParam.Value = Path.ToLower
+        ' A Nothing path throws here.
+        PathParam.Value = Path.ToString
         cmdAssessment.Parameters.Add(PathParam)
 
         AssessmentIDParam = New OleDbParameter

@@ -68,6 +68,7 @@ Public Class frmAssignmentDetails
         If theAssignment.wProperty.IsOverwritable = False Then
             btSaveClose.Visible = False
         End If
+        doShowButtons()
         'make sure user is assigned to the assignment otherwise can not open up assessments.
         Dim theInspector As New FieldInspector
         theInspector = frmMDIParent.theFieldInspector
@@ -84,9 +85,6 @@ Public Class frmAssignmentDetails
         End If
 
         LoadCustomFieldPanelWithData()
-        ' This runs after the inspector check above. On a "Client" database it sets the matching
-        ' button visible again, so its result wins over that check.
-        doShowButtons()
         setEdit()
         ' If the address lines and suffix text are all blank, the text is only spaces, and the
         ' Trim check below replaces it.

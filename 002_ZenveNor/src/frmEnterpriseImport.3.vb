@@ -245,7 +245,7 @@ Partial Public Class frmEnterpriseImport
         conn.Open()
         dt = conn.GetSchema("Tables", restrictions)
         conn.Close()
-        Dim theValues(dt.Rows.Count + 1) As String
+        Dim theValues(dt.Rows.Count) As String
         ' The first pass fills slot 0, and the extra increment makes the loop continue at i = 1.
         ' With 3 tables, theValues(1..3) take rows 0..2.
         For i = -1 To dt.Rows.Count

@@ -167,7 +167,7 @@ Public Class frmImportRSDE
         popup.Dispose()
     End Sub
 
-    Private Sub btImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btImport.Click
         If bcgWorker.IsBusy Then
             bcgWorker.CancelAsync()
             MsgBox("Please try again ...", MsgBoxStyle.Information, "Property Preview")
@@ -397,7 +397,7 @@ ruok:
         End Try
     End Sub
 
-    Private Sub btAllSDE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btAllSDE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btAllSDE.Click
         ' The button text doubles as the toggle state; with no rows, the text does not change.
         If btAllSDE.Text = "Select All" Then
             Dim myEnumer As Infragistics.Win.UltraWinGrid.RowEnumerator = uwgImport.DisplayLayout.Rows.GetEnumerator
@@ -1209,10 +1209,10 @@ ruok:
                                     aCustomField.CustomFieldID = Guid.NewGuid.ToString
                                     aCustomField.CustomField = newRow.Cells(2).Value.ToString
                                     BELMETEC.CALMEVIO.BELMETEC.CustomField.AddCustomField(aCustomField.CustomFieldID, aCustomField.CustomField, aCustomField.OriginalDatabaseID, False, False)
-                                    Dim theVale As String = GetTheValue(ProjectID, newRow.Cells(2).Value.ToString)
-                                    aCustomField.theValue = theVale
-                                    BELMETEC.CALMEVIO.BELMETEC.CustomField.AddCustomFieldForProperty(aCustomField, aProperty.ThePropertyID)
                                 End If
+                                Dim theVale As String = GetTheValue(ProjectID, newRow.Cells(2).Value.ToString)
+                                aCustomField.theValue = theVale
+                                BELMETEC.CALMEVIO.BELMETEC.CustomField.AddCustomFieldForProperty(aCustomField, aProperty.ThePropertyID)
 
 
                             Else

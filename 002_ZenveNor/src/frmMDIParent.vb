@@ -604,9 +604,9 @@ Public Class frmMDIParent
 
             theLastFive = New BELMETEC.CALMEVIO.BELMETEC.LastFiveAssessmentsCollection
             theLastFive = BELMETEC.CALMEVIO.BELMETEC.LastFiveAssessments.getAssessments()
-            theLastFive = reorderZorder(theLastFive)
-
+            ' The shared list must hold the entries before reorderZorder writes it back.
             MakeArrayList(theLastFive)
+            theLastFive = reorderZorder(theLastFive)
 
             For Each theLastFiveAssessment In theLastFive
                 Select Case theLastFiveAssessment.ZOrder
@@ -692,9 +692,10 @@ Public Class frmMDIParent
 
     End Sub
     ''' <summary>
-    ''' Dispatches by the type name in ToString. Other child forms ignore Save.
+    ''' Dispatches by the type name in ToString. Other child forms (or none) ignore Save.
     ''' </summary>
     Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
+        If Me.ActiveMdiChild Is Nothing Then Exit Sub
         Dim theFormType As String = Me.ActiveMdiChild.ToString
 
         If theFormType.Contains("frmNewCommercial") Then
@@ -1823,12 +1824,14 @@ Public Class frmMDIParent
 
         ' Attachment files in all subfolders are deleted permanently, not sent to the recycle bin,
         ' as soon as "Yes" is chosen. The table wipe follows afterwards on the worker.
+        ' (UICancelOption is passed: Mono's three-argument DeleteFile deletes a directory instead.)
         Dim thePhotoLoc As String = System.Windows.Forms.Application.StartupPath & "\SDEAttachments"
         If deleteAllRecords Then
             For Each fileName As String In My.Computer.FileSystem.GetFiles(thePhotoLoc, Microsoft.VisualBasic.FileIO.SearchOption.SearchAllSubDirectories, "*.*")
                 My.Computer.FileSystem.DeleteFile(fileName, _
                     Microsoft.VisualBasic.FileIO.UIOption.OnlyErrorDialogs, _
-                    Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently)
+                    Microsoft.VisualBasic.FileIO.RecycleOption.DeletePermanently, _
+                    Microsoft.VisualBasic.FileIO.UICancelOption.ThrowException)
             Next
         End If
 

@@ -594,6 +594,8 @@ Partial Public Class frmNewCommercial
 
             .NFIPInfo.NFIPInfoID = Guid.NewGuid.ToString
             .NFIPInfo.PropertyID = Me.PropertyID
+            ' "Select One", the zone the write stores for an unset one.
+            .NFIPInfo.FirmZoneID = 1
 
             .OwnerAddress.OwnerAddressID = Guid.NewGuid.ToString
             .OwnerAddress.ThePropertyID = Me.PropertyID

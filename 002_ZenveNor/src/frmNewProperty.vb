@@ -1334,6 +1334,21 @@ Public Class frmNewProperty
         End If
     End Sub
     ''' <summary>
+    ''' Takes the field named by the Remove button's group box out of WorkCustomFields; the box is
+    ''' hidden first because the redraw leaves the boxes alone when no field is left.
+    ''' </summary>
+    Private Sub btCFRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCF1Remove.Click, btCF2Remove.Click, btCF3Remove.Click
+        Dim iRemover As Integer = 0
+        For Each aCustomPair As CustomField In WorkCustomFields
+            If aCustomPair.CustomField = CType(sender, Control).Parent.Text Then Exit For
+            iRemover += 1
+        Next
+        WorkCustomFields.RemoveAt(iRemover)
+        CType(sender, Control).Parent.Visible = False
+        ReLoadCustomFieldPanel()
+        doSave = True
+    End Sub
+    ''' <summary>
     ''' Redraws from WorkCustomFields, so values already stored by the slot Validating handlers
     ''' reappear. Slots shift as the count grows: a single field shown in slot 2 moves to slot 1
     ''' when a second is added, and the new one goes to slot 3.

@@ -402,6 +402,7 @@ Partial Public Class frmNewResidential
             If TypeOf (item) Is TextBox Then
                Dim myTextBox As New TextBox
                myTextBox = DirectCast(item, TextBox)
+               theHash.Add(myTextBox.Name, myTextBox.Text)
 
             ElseIf TypeOf (item) Is ComboBox Then
                Dim myComboBox As New ComboBox

@@ -274,6 +274,20 @@ Public Class frmPropertyPreview
     End Sub
 
     ''' <summary>
+    ''' Takes the field named by the Remove button's group box off the property and redraws the
+    ''' panel; the box is hidden first because the redraw leaves the boxes alone when none is left.
+    ''' </summary>
+    Private Sub btCFRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCF1Remove.Click, btCF2Remove.Click, btCF3Remove.Click
+        Dim fields As BELMETEC.CALMEVIO.BELMETEC.CustomFieldCollection = BELMETEC.CALMEVIO.BELMETEC.CustomField.GetCustomFieldsForProperty(PropertyID)
+        BELMETEC.CALMEVIO.BELMETEC.CustomField.DeleteCustomFieldForProperty(PropertyID)
+        For Each CF As BELMETEC.CALMEVIO.BELMETEC.CustomField In fields
+            If CF.CustomField <> CType(sender, Control).Parent.Text Then BELMETEC.CALMEVIO.BELMETEC.CustomField.AddCustomFieldForProperty(CF, PropertyID)
+        Next
+        CType(sender, Control).Parent.Visible = False
+        LoadCustomFieldPanel()
+    End Sub
+
+    ''' <summary>
     ''' The boxes are laid out by field count. One field uses the middle box, two use the top and
     ''' bottom boxes, and three use all three. With zero or more than three fields no case matches,
     ''' and all boxes keep their designer state of hidden.

@@ -703,16 +703,16 @@ Public Class frmSearchResults
 
         Dim theResults As Hashtable = e.Result
         currentPage = 1
-        numOfPagesToCreate = CInt((Math.Round(CDbl(TotalNumofPropertyRecords) / recordsPerPage + 0.4)))
+        ' Pages step through the result rows (one per assessment), as loadSearchResultsGrid does.
+        Dim resultSet As DataSet = theResults("newDataSet")
+        numOfPagesToCreate = If(resultSet.Tables.Count > 0, CInt(Math.Ceiling(resultSet.Tables(0).Rows.Count / recordsPerPage)), 0)
         lastRecordSet = 0
         If numOfPagesToCreate = 0 Then
             numOfPagesToCreate = 1
         End If
         lblPageNum.Text = "Page " & currentPage.ToString & " of " & numOfPagesToCreate.ToString
-        If numOfPagesToCreate > 1 Then
-            lnkNext.Enabled = True
-
-        End If
+        lnkPrev.Enabled = False
+        lnkNext.Enabled = numOfPagesToCreate > 1
         ds = theResults("newDataSet")
         loadSearchResultsGrid(theResults("newDataSet"))
 

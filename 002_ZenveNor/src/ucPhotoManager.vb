@@ -102,7 +102,7 @@ Public Class ucPhotoManager
                     ''Load Pictures to the panel
                     Dim imgLoc As String = imageItem.Path
                     Desc = imageItem.Description
-                    Dim b As New Bitmap(imgLoc)
+                    Dim b As New Bitmap(LoadImage(imgLoc))
 
 
                     Dim imgThumb As Image = b.GetThumbnailImage(TMPHEIGHT, TMPWIDTH, New Image.GetThumbnailImageAbort(AddressOf ThumbNailAbort), IntPtr.Zero)
@@ -110,7 +110,7 @@ Public Class ucPhotoManager
                     Dim pictureBox1 As New PictureBox
                     pictureBox1.ImageLocation = imgLoc
                     pictureBox1.SizeMode = PictureBoxSizeMode.Zoom
-                    pictureBox1.Load()
+                    pictureBox1.Image = b
                     pictureBox1.Cursor = System.Windows.Forms.Cursors.Hand
 
                     pictureBox1.AutoSize = False
@@ -168,7 +168,7 @@ Public Class ucPhotoManager
                     End If
 
                     If imageItem.DisplayDefault Then
-                        Me.picDetailer.Load(imgLoc)
+                        Me.picDetailer.Image = LoadImage(imgLoc)
                         Me.txtDesc.Text = imageItem.Description
                         Continue For
                     End If
@@ -270,6 +270,14 @@ Public Class ucPhotoManager
     ''' <summary>
     ''' Callback required by GetThumbnailImage. Returning False never asks for an abort.
     ''' </summary>
+    ''' <summary>
+    ''' Reads a stored photo through the file layer, which takes the program's "\" and lower-cased
+    ''' paths under Mono; GDI+ itself would be handed the path as it stands.
+    ''' </summary>
+    Friend Shared Function LoadImage(ByVal path As String) As Image
+        Return Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(path)))
+    End Function
+
     Private Function ThumbNailAbort() As Boolean
         Return False
     End Function
@@ -402,7 +410,7 @@ Public Class ucPhotoManager
                             ' width and height of the saved copy are unchanged.
                             origImage.SetResolution(res100, res100)
 
-                            origImage.Save(Me.OUTGOINGDIRECTORY & "\" & OriginalFileName)
+                            origImage.Save((Me.OUTGOINGDIRECTORY & "\" & OriginalFileName).Replace("\", "/"))
                             Me.NewFileName = OriginalFileName
                             Me.OriginalFileLocation = Me.OUTGOINGDIRECTORY & "\" & NewFileName
                             Me.Desc = txtDesc.Text()
@@ -477,7 +485,7 @@ Public Class ucPhotoManager
                         Me.picDetailer.ImageLocation = Me.OriginalFileLocation
                         Me.picDetailer.SizeMode = PictureBoxSizeMode.Zoom
                         Me.picDetailer.Load()
-                        origImage.Save(Me.OUTGOINGDIRECTORY & "\" & OriginalFileName)
+                        origImage.Save((Me.OUTGOINGDIRECTORY & "\" & OriginalFileName).Replace("\", "/"))
                         Me.NewFileName = OriginalFileName
                         Me.OriginalFileLocation = Me.OUTGOINGDIRECTORY & "\" & NewFileName
 
@@ -620,7 +628,7 @@ Public Class ucPhotoManager
             Me.picDetailer.SizeMode = PictureBoxSizeMode.Zoom
             Me.picDetailer.Name = sLoc
             m_attachPath = sLoc
-            Me.picDetailer.Load()
+            Me.picDetailer.Image = LoadImage(sLoc)
 
             Dim p As New PhotoOperationCollection()
             Dim imgitem As PhotoOperation

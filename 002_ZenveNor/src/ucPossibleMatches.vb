@@ -9,10 +9,21 @@ Public Class ucPossibleMatches
     Private popup As New frmProcessing
 
 
+	''' <summary>
+	''' Lists, in the background, the other properties whose street number and street name match
+	''' IncomingProperty's; the percentage also counts matching suffix, city and zip.
+	''' </summary>
 	Public Sub LoadData()
-
-
+		If bcgWorker.IsBusy Then Exit Sub
+		If popup.IsDisposed Then popup = New frmProcessing
+		popup.BannerText = "Matching Addresses..."
+		popup.Show()
+		bcgWorker.RunWorkerAsync()
 	End Sub
+
+	Private Shared Function SameText(ByVal a As String, ByVal b As String) As Boolean
+		Return Trim(a) <> "" AndAlso String.Compare(Trim(a), Trim(b), True) = 0
+	End Function
 
 	Private Function CreateDataTable() As DataTable
 
@@ -64,14 +75,27 @@ Public Class ucPossibleMatches
 	End Sub
 
 	Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bcgWorker.DoWork
-
-
+		theData.Rows.Clear()
+		MatchedProperties.Clear()
+		Dim a As ThePropertyAddress = IncomingProperty.ThePropertyAddress
+		For Each p As TheProperty In ThePropertyDB.getAllProperties()
+			Dim b As ThePropertyAddress = p.ThePropertyAddress
+			If p.ThePropertyID <> IncomingProperty.ThePropertyID AndAlso SameText(a.AddressLine1, b.AddressLine1) AndAlso SameText(a.AddressLine2, b.AddressLine2) Then
+				Dim hits As Integer = 2 + If(a.StreetSuffixID = b.StreetSuffixID, 1, 0) + If(SameText(a.City, b.City), 1, 0) + If(SameText(a.Zip, b.Zip), 1, 0)
+				theData.Rows.Add(False, p.ThePropertyID, Format(hits / 5, "0%"), b.AddressLine1 & " " & b.AddressLine2 & ", " & b.City & " " & b.Zip)
+				MatchedProperties(p.ThePropertyID) = p
+			End If
+		Next
 	End Sub
 
 	Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bcgWorker.RunWorkerCompleted
 
 		' RunWorkerCompleted fires on success and on error, so the popup closes either way.
 		popup.Close()
+		UltraGrid1.DataSource = theData
+		UltraGrid1.DisplayLayout.Bands(0).Columns("Checked").Header.Caption = "Check to Select"
+		UltraGrid1.DisplayLayout.Bands(0).Columns("theID").Hidden = True
+		Me.Visible = theData.Rows.Count > 0
 	End Sub
 
 	Private Sub ucPossibleMatches_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed

@@ -47,11 +47,11 @@ Public Class ucSummaryView
 
         If attachments.Count > 0 And oAttach.Path IsNot Nothing Then
             ' The same image is not asked for again: a second load while one is running throws.
-            If Me.pbMain.ImageLocation <> oAttach.Path Then Me.pbMain.ImageLocation = oAttach.Path
+            If Me.pbMain.ImageLocation <> oAttach.Path Then Me.pbMain.Image = ucPhotoManager.LoadImage(oAttach.Path)
         Else
             ' This relative path resolves against the process's working directory, not necessarily
             ' the executable folder.
-            If Me.pbMain.ImageLocation <> "Images\ImageNotAvailable.jpg" Then Me.pbMain.ImageLocation = "Images\ImageNotAvailable.jpg"
+            If Me.pbMain.ImageLocation <> "Images/ImageNotAvailable.jpg" Then Me.pbMain.ImageLocation = "Images/ImageNotAvailable.jpg"
         End If
 
         Me.tbAddress.Text = Address

@@ -78,6 +78,17 @@ INSERT INTO tblStreetSuffix (StreetSuffixID, StreetSuffix) VALUES
 (106, 'Square'), (107, 'Station'), (108, 'Stream'), (109, 'Street'), (110, 'Summit'), (111, 'Terrace'), (112, 'Trace'), (113, 'Track'), (114, 'Trail'),
 (115, 'Tunnel'), (116, 'Turnpike'), (117, 'Union'), (118, 'Valley'), (119, 'Viaduct'), (120, 'View'), (121, 'Village'), (122, 'Ville'), (123, 'Vista'),
 (124, 'Walk'), (125, 'Way'), (126, 'Wells'), (203, 'Not Entered');
+-- The forms store a suffix's list position as its ID, so IDs run without a gap up to 203.
+INSERT INTO tblStreetSuffix (StreetSuffixID, StreetSuffix) VALUES
+(127, 'Bluffs'), (128, 'Brooks'), (129, 'Centers'), (130, 'Circles'), (131, 'Cliffs'), (132, 'Commons'), (133, 'Corners'), (134, 'Courts'),
+(135, 'Coves'), (136, 'Crest'), (137, 'Crossroad'), (138, 'Crossroads'), (139, 'Drives'), (140, 'Estates'), (141, 'Extensions'), (142, 'Fall'),
+(143, 'Fields'), (144, 'Flats'), (145, 'Fords'), (146, 'Forge'), (147, 'Forges'), (148, 'Forks'), (149, 'Gardens'), (150, 'Glens'), (151, 'Greens'),
+(152, 'Groves'), (153, 'Harbors'), (154, 'Hills'), (155, 'Islands'), (156, 'Junctions'), (157, 'Keys'), (158, 'Knolls'), (159, 'Lakes'), (160, 'Land'),
+(161, 'Lights'), (162, 'Loaf'), (163, 'Lock'), (164, 'Locks'), (165, 'Lodge'), (166, 'Mall'), (167, 'Manors'), (168, 'Meadows'), (169, 'Mews'),
+(170, 'Mills'), (171, 'Mountains'), (172, 'Overpass'), (173, 'Parks'), (174, 'Parkways'), (175, 'Passage'), (176, 'Pines'), (177, 'Plains'),
+(178, 'Points'), (179, 'Ports'), (180, 'Ramp'), (181, 'Rapids'), (182, 'Ridges'), (183, 'Roads'), (184, 'Rue'), (185, 'Shoals'), (186, 'Shores'),
+(187, 'Springs'), (188, 'Spur'), (189, 'Spurs'), (190, 'Squares'), (191, 'Streets'), (192, 'Throughway'), (193, 'Trafficway'), (194, 'Underpass'),
+(195, 'Unions'), (196, 'Valleys'), (197, 'Views'), (198, 'Villages'), (199, 'Walks'), (200, 'Wall'), (201, 'Ways'), (202, 'Well');
 INSERT INTO tblStreetSuffixAbb (StreetSuffixAbbID, StreetSuffixAbb, StreetSuffixID) VALUES
 (1, 'ALY', 1), (2, 'ANX', 2), (3, 'ARC', 3), (4, 'AVE', 4), (5, 'AV', 4), (6, 'AVEN', 4), (7, 'BYU', 5), (8, 'BCH', 6), (9, 'BND', 7), (10, 'BLF', 8),
 (11, 'BTM', 9), (12, 'BLVD', 10), (13, 'BOUL', 10), (14, 'BLV', 10), (15, 'BR', 11), (16, 'BRG', 12), (17, 'BRK', 13), (18, 'BYP', 14), (19, 'CP', 15),
@@ -218,7 +229,7 @@ INSERT INTO tblDepreciationBasedOnRatings (GroupID, ConditionRatingID, Depreciat
 (13, 6, 0.027), (14, 1, 0.495), (14, 2, 0.36), (14, 3, 0.225), (14, 4, 0.135), (14, 5, 0.072), (14, 6, 0.027), (15, 1, 0.55), (15, 2, 0.4),
 (15, 3, 0.25), (15, 4, 0.15), (15, 5, 0.08), (15, 6, 0.03);
 INSERT INTO tblAssignmentStatus (AssignmentStatusID, AssignmentStatus) VALUES
-(1, 'Created'), (2, 'Assigned'), (3, 'Acknowledged'), (4, 'Assessment Started'), (5, 'Assessment Completed'), (6, 'Posted to Server');
+(1, 'Created'), (2, 'Assigned'), (3, 'Acknowledged'), (4, 'Assessment Started'), (5, 'Assessment Complete'), (6, 'Assignment Closed');
 -- New assignments are made for the inspector ID "Unassigned".
 INSERT INTO tblFieldInspector (FieldInspectorID, FieldInspectorName, Active, PhoneNumber, DataBaseID, Password) VALUES
 ('Unassigned', 'Unassigned', 1, '', NULL, '');

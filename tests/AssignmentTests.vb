@@ -1,0 +1,166 @@
+Imports System.IO
+Imports BELMETEC.CALMEVIO.BELMETEC
+Imports Infragistics.Win.UltraWinGrid
+Imports NPOI.HSSF.UserModel
+Imports Xunit
+
+''' <summary>Assignment jobs (J30-J35): made on a Server database, worked on a Client one.</summary>
+<Collection("Database")>
+Public Class AssignmentTests
+    Implements IClassFixture(Of TestDatabase), IDisposable
+
+    Private ReadOnly db As TestDatabase
+    Private ReadOnly context As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Threading.SynchronizationContext.SetSynchronizationContext(context)
+    End Sub
+
+    Public Sub New(ByVal db As TestDatabase)
+        Me.db = db
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        For Each f In {db.DataFile, Become(db, "Server")}
+            TestDatabase.Run(f, "INSERT OR IGNORE INTO tblFieldInspector VALUES ('ivy', 'Ivy', 1, '555', 'srv', 'pw')")
+        Next
+    End Sub
+
+    ''' <summary>A property in Alaska with no county chosen, as frmNewProperty makes one.</summary>
+    Private Shared Function NewProperty(ByVal owner As String) As TheProperty
+        Dim id = Guid.NewGuid().ToString()
+        Dim p As New TheProperty With {.ThePropertyID = id, .StructureType = "Residential", .OriginalDataBaseID = "srv", .IsOverwritable = True}
+        p.TheAdjustments.AdjustmentsID = Guid.NewGuid().ToString() : p.TheAdjustments.PropertyID = id
+        p.TheSquareFoot.SquareFootID = Guid.NewGuid().ToString() : p.TheSquareFoot.PropertyID = id : p.TheSquareFoot.TotalSquareFoot = "0"
+        p.NFIPInfo.NFIPInfoID = Guid.NewGuid().ToString() : p.NFIPInfo.PropertyID = id
+        For Each a In {p.OwnerAddress, p.ThePropertyAddress}
+            a.ThePropertyID = id : a.StateID = 2 : a.StreetSuffixID = 203 : a.CountyID = 3252 : a.FirstName = owner : a.LastName = "" : a.AddressLine1 = "1" : a.AddressLine2 = "Elm" : a.Zip = "" : a.City = "Town"
+        Next
+        p.OwnerAddress.OwnerAddressID = Guid.NewGuid().ToString() : p.ThePropertyAddress.ThePropertyAddressID = Guid.NewGuid().ToString()
+        Return p
+    End Function
+
+    Private Function Assigned(ByVal file As String, ByVal owner As String) As DataTable
+        Return TestDatabase.Run(file, "SELECT a.AssignmentID, a.FieldInspectorID, a.AssignmentStatusID FROM qryGetAllAssignments a INNER JOIN tblPropertyAddress p ON p.PropertyID = a.PropertyID WHERE p.FirstName = ?", owner)
+    End Function
+
+    Private Function Assign(ByVal owner As String) As String
+        Dim p = NewProperty(owner), id = Guid.NewGuid().ToString()
+        TheProperty.AddBasePropertyInfo(p)
+        If Mdi().theDataBase.DataBaseType = "Server" Then Assignment.AddNewAssignment(id, "ivy", p.ThePropertyID, "srv", "") Else AssignmentDB.AddNewAssignmentLocal(id, "ivy", p.ThePropertyID, "srv", "")
+        AssignmentStatus.updateStatus(id, 2, 1, Now, True)
+        Return id
+    End Function
+
+    <Fact>
+    Public Sub NewAssignment_ForAnExistingProperty()
+        Dim p = NewProperty("Ann")
+        TheProperty.AddBasePropertyInfo(p)
+        Using f As New frmNewAssignment With {.NewProperty = False}
+            Messages(Sub() f.Show(), Sub(d)
+                                         If TypeOf d Is frmSelectPropertyForAssignment AndAlso Ctl(Of UltraGrid)(d, "UltraGrid1").Rows.Count > 0 Then
+                                             CType(d, frmSelectPropertyForAssignment).PropertyID = p.ThePropertyID
+                                             Ctl(Of Button)(d, "Button1").PerformClick()
+                                         End If
+                                     End Sub)
+            Ctl(Of ComboBox)(f, "cbInspectors").SelectedValue = "ivy"
+            Assert.Equal({"Assignment Added."}, Messages(Sub() Ctl(Of Button)(f, "btAssign").PerformClick(), Sub(d) If TypeOf d Is frmConfirmString Then Ctl(Of Button)(d, "btYes").PerformClick()))
+        End Using
+        Dim a = Assigned(db.DataFile, "Ann")
+        Assert.Equal("ivy", a.Rows(0)("FieldInspectorID"))
+        Assert.Equal(2, a.Rows(0)("AssignmentStatusID"))
+    End Sub
+
+    <Fact>
+    Public Sub NewAssignment_WithANewProperty_NeedsAStructureType()
+        Dim server = Become(db, "Client")
+        Using f As New frmNewAssignment With {.NewProperty = True}
+            f.Show()
+            Ctl(Of TextBox)(f, "tbFirstName").Text = "Bo"
+            Ctl(Of ComboBox)(f, "cbInspectors").SelectedValue = "ivy"
+            Assert.Equal({"Please select a Structure Type."}, Click(f, "btAssign"))
+            Ctl(Of ComboBox)(f, "cbStructureType").SelectedIndex = 1
+            Assert.Equal({"Assignment Added."}, Click(f, "btAssign"))
+        End Using
+        Assert.Equal("ivy", Assigned(server, "Bo").Rows(0)("FieldInspectorID"))
+    End Sub
+
+    <Fact>
+    Public Sub BatchAssignments_AssignTheTickedProperties()
+        Dim ids = {NewProperty("Cy"), NewProperty("Cy")}.Select(Function(p)
+                                                                     TheProperty.AddBasePropertyInfo(p)
+                                                                     Return p.ThePropertyID
+                                                                 End Function).ToList()
+        If Not Mdi().Visible Then Mdi().Show()
+        Using f As New frmBatchAssignments With {.MdiParent = Mdi()}
+            Messages(AddressOf f.Show)
+            Dim g = Ctl(Of UltraGrid)(f, "UltraGrid1")
+            Pump(Function() g.Rows.Count > 0)
+            For Each r In g.Rows.GetRowEnumerator(GridRowType.DataRow, Nothing, Nothing)
+                If r.Band.ToString = "relation2" AndAlso ids.Contains(r.Cells("PropertyID").Value.ToString) Then r.Cells("Batch Inspector").Value = True
+            Next
+            Ctl(Of ComboBox)(f, "cbInspectors").SelectedValue = "ivy"
+            Assert.Equal({"Made 2 of 2 assignments."}, Click(f, "btSave", 1))
+        End Using
+        Mdi().Hide()
+        Assert.Equal(2, Assigned(db.DataFile, "Cy").Select("FieldInspectorID = 'ivy' AND AssignmentStatusID = 2").Length)
+    End Sub
+
+    <Fact>
+    Public Sub SearchAssignments_ExportsTheListToExcel()
+        Assign("Dee")
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
+        Dim m As List(Of String)
+        Using f As New frmSearchAssignments
+            f.Show()
+            m = Click(f, "Button1")
+        End Using
+        Dim xls = m(0).Substring(m(0).IndexOf(" : ") + 3).Replace("\", "/")
+        Dim rows As New List(Of String)
+        Using fs = File.OpenRead(xls)
+            Dim sheet = New HSSFWorkbook(fs).GetSheetAt(0)
+            For i = 1 To sheet.LastRowNum
+                rows.Add(String.Join("|", sheet.GetRow(i).Cells.Select(Function(c) c.ToString())))
+            Next
+        End Using
+        File.Delete(xls)
+        Assert.Contains(rows, Function(r) r.StartsWith("Assigned|Ivy|Dee"))
+    End Sub
+
+    <Fact>
+    Public Sub AssignmentDetails_OpensTheAssessmentOnlyForTheAssignedInspector()
+        Become(db, "Client")
+        Dim id = Assign("Eve")
+        Mdi().theFieldInspector = FieldInspector.getFieldInspector("ivy")
+        Using f As New frmAssignmentDetails With {.AssignmentID = id}
+            f.Show()
+            Assert.True(Ctl(Of Button)(f, "btAssessmentToSDERes").Visible)
+            Ctl(Of TextBox)(f, "tbCity").Text = "Newtown"
+            Assert.Equal({"Your changes have been saved."}, Click(f, "btSaveClose"))
+        End Using
+        Assert.Equal("Newtown", TestDatabase.Run(db.DataFile, "SELECT City FROM tblPropertyAddress WHERE FirstName = 'Eve'").Rows(0)(0))
+        Mdi().theFieldInspector = New FieldInspector
+        Using f As New frmAssignmentDetails With {.AssignmentID = id}
+            f.Show()
+            Assert.False(Ctl(Of Button)(f, "btAssessmentToSDERes").Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SynchronizeAssignments_DownloadsAndSendsStatusesBack()
+        Dim server = Become(db, "Client")
+        Dim p = NewProperty("Fay"), id = Guid.NewGuid().ToString()
+        TheProperty.AddBasePropertyInfoFromAssignment(p)
+        Assignment.AddNewAssignment(id, "ivy", p.ThePropertyID, "srv", "")
+        AssignmentStatusDB.updateStatusToMyServer(id, 2, 1, Now, True)
+        Mdi().theFieldInspector = FieldInspector.getFieldInspector("ivy")
+        For Each expect In {"Synchronization successful, downloaded 1 new assignment.", "Synchronization Successful."}
+            Using f As New frmSynAssignments
+                Messages(AddressOf f.Show)
+                Pump(Function() f.Enabled)
+                Assert.Equal({expect}, Click(f, "Button2", 1))
+            End Using
+            Assert.Equal("Fay", ThePropertyAddress.getPropertyAddress_PropertyID(p.ThePropertyID).FirstName)
+            AssignmentStatusDB.updateStatusToLocal(id, 4, 3, Now, True)
+        Next
+        Assert.Equal(4, AssignmentStatusDB.getActiveStatusFromServer(id).AssignmentStatusID)
+    End Sub
+End Class

@@ -1,0 +1,96 @@
+Imports BELMETEC.CALMEVIO.BELMETEC
+Imports Xunit
+
+''' <summary>Custom-field definitions (J54) and default values (J55) through their forms.</summary>
+<Collection("Database")>
+Public Class CustomFieldTests
+    Implements IClassFixture(Of TestDatabase)
+
+    Public Sub New(ByVal db As TestDatabase)
+        ProgramFolders()
+        Mdi().theDataBase = New DataBaseInfo With {.DataBaseID = "test", .DataBaseType = "Stand Alone"}
+    End Sub
+
+    ''' <summary>The folders the forms read beside the program: Documentation (ErrorWriter, next to the shadow-copied
+    ''' program) and Images (BaseDirectory &amp; "Images\...": the test host's base directory lacks the trailing separator).</summary>
+    Friend Shared Sub ProgramFolders()
+        IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(frmMDIParent).Assembly.Location), "Documentation"))
+        Dim images = AppDomain.CurrentDomain.BaseDirectory & "Images"
+        IO.Directory.CreateDirectory(images)
+        For Each ico In IO.Directory.GetFiles(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Images"))
+            IO.File.Copy(ico, IO.Path.Combine(images, IO.Path.GetFileName(ico)), True)
+        Next
+    End Sub
+
+    ''' <summary>Runs act and answers each dialog it opens as a user would (messages OK, save questions Save,
+    ''' a second "save?" on closing Close without Save), waiting for the dialog named last if given, and
+    ''' returns the dialogs' form names in order.</summary>
+    Friend Shared Function Dialogs(ByVal act As Action, Optional ByVal last As String = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim press As New Dictionary(Of String, String) From {{"frmConfirmString", "btYes"}, {"frmConfirm", "btNo"}, {"frmShowErrorsNon", "btSave"}, {"frmVerifiySave", "btNo"}}
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Modal).ToList()
+                                   Dim name = f.GetType().Name
+                                   seen.Add(name)
+                                   If press.ContainsKey(name) AndAlso Ctl(Of Button)(f, press(name)).Visible Then Ctl(Of Button)(f, press(name)).PerformClick() Else f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            act()
+            Dim wait = Now.AddSeconds(30)
+            Do While last IsNot Nothing AndAlso Not seen.Contains(last) AndAlso Now < wait
+                Application.DoEvents()
+            Loop
+        Finally
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    <Fact>
+    Public Sub J54_CustomFields_RefusesADuplicateNameAndSavesTheDisplayedFlags()
+        Using f As New frmCustomFields
+            f.Show()
+            Ctl(Of TextBox)(f, "tbNewName").Text = "Permit"
+            Ctl(Of CheckBox)(f, "cbIsUnique").Checked = True
+            Assert.Equal({"Permit was added to the database"}, Click(f, "btAddCustomField"))
+            Assert.True(CustomField.GetCustomFieldByName("permit").IsDefault)
+            Ctl(Of TextBox)(f, "tbNewName").Text = "PERMIT"
+            Assert.Equal({"This Custom Field is stored in the database, please choose another name."}, Click(f, "btAddCustomField"))
+            ' the one automatically displayed field sits in the middle slot
+            Ctl(Of CheckBox)(f, "cbADCF2Unique").Checked = False
+            Ctl(Of CheckBox)(f, "cbADCF2AD").Checked = False
+            Assert.Equal({"Your changes have been saved."}, Click(f, "btSaveAuto"))
+        End Using
+        Dim cf = CustomField.GetCustomFieldByName("Permit")
+        Assert.False(cf.IsDefault)
+        Assert.False(cf.IsUnique)
+        Assert.Equal(1, CustomField.getAllCustomFields().Count)
+    End Sub
+
+    <Fact>
+    Public Sub J55_DefaultValues_SavedOnceWithTheRefusedYearDroppedAndKeptOnClose()
+        DefaultValues.deleteDefaultValues()
+        Dim asked As List(Of String)
+        Using f As New frmDefaultValues
+            f.Show()
+            Ctl(Of TextBox)(f, "tbdvCity").Text = "Mobile"
+            Ctl(Of ComboBox)(f, "cbdvState").SelectedIndex = 1
+            Ctl(Of ComboBox)(f, "cbdvCounty").SelectedIndex = 1
+            Ctl(Of TextBox)(f, "tbdvInspectedBy").Text = "Joe Smith"
+            Ctl(Of TextBox)(f, "tbdvYearOfConstruction").Text = "19x5"
+            ' suggestions are asked about once, then the form saves and closes without asking again
+            asked = Dialogs(Sub() Ctl(Of Button)(f, "btndvSave").PerformClick())
+        End Using
+        Assert.Equal({"frmConfirmString", "frmMessage"}, asked)
+        Dim all = DefaultValues.getAllDefaultValues()
+        Assert.Equal(1, all.Count)
+        Assert.Equal("Mobile", all.item(0).City)
+        Assert.Equal("Joe Smith", all.item(0).InspectedBy)
+        Assert.True(all.item(0).CountyID > 0)
+        Assert.Equal("", all.item(0).YearOfConstruction)
+    End Sub
+
+End Class

@@ -1,0 +1,207 @@
+Imports System.ComponentModel
+Imports System.IO
+Imports System.Reflection
+Imports BELMETEC.CALMEVIO.BELMETEC
+Imports Xunit
+Imports ZenveNor
+
+''' <summary>The import and export jobs (J43-J47) through their forms' own handlers and workers on the test database.</summary>
+<Collection("Database")>
+Public Class ImportExportTests
+    Implements IClassFixture(Of TestDatabase)
+
+    Private ReadOnly db As TestDatabase
+
+    Public Sub New(ByVal db As TestDatabase)
+        Me.db = db
+    End Sub
+
+    ''' <summary>Calls a form's private handler, or reads (one argument: sets) its field or control.</summary>
+    Private Shared Function Mb(ByVal o As Object, ByVal name As String, ByVal ParamArray args() As Object) As Object
+        Dim fl = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.Static
+        Dim m = o.GetType().GetMethod(name, fl)
+        If m IsNot Nothing Then Return m.Invoke(o, args)
+        Dim p = o.GetType().GetProperty(name, fl)
+        If p IsNot Nothing Then Return p.GetValue(o)
+        Dim f = o.GetType().GetField(name, fl)
+        If args.Length = 1 Then f.SetValue(o, args(0))
+        Return f.GetValue(o)
+    End Function
+
+    ''' <summary>Runs a form's background-worker DoWork handler on this thread and returns its result.</summary>
+    Private Shared Function Work(ByVal o As Object, ByVal handler As String) As Object
+        Dim e As New DoWorkEventArgs(Nothing)
+        Mb(o, handler, Nothing, e)
+        Return e.Result
+    End Function
+
+    ''' <summary>A residential property with one assessment and a photo, saved as the property and assessment forms save them.</summary>
+    Private Function AddAssessment(ByVal last As String) As Assessment
+        Dim p As New TheProperty() With {.ThePropertyID = Guid.NewGuid().ToString(), .StructureType = "Residential", .OriginalDataBaseID = "test", .IsOverwritable = True}
+        p.TheAdjustments = New Adjustments() With {.AdjustmentsID = Guid.NewGuid().ToString(), .PropertyID = p.ThePropertyID, .ConveyanceID = 1, .ExteriorFinishID = 1, .FoundationID = 1, .HVACID = 1, .RoofingID = 1, .SprinklerID = 1, .StoryID = 1, .SuperstructureID = 1}
+        p.TheSquareFoot.SquareFootID = Guid.NewGuid().ToString() : p.TheSquareFoot.PropertyID = p.ThePropertyID : p.TheSquareFoot.TotalSquareFoot = 0
+        p.NFIPInfo.NFIPInfoID = Guid.NewGuid().ToString() : p.NFIPInfo.PropertyID = p.ThePropertyID
+        With p.OwnerAddress : .OwnerAddressID = Guid.NewGuid().ToString() : .ThePropertyID = p.ThePropertyID : .StateID = 60 : .StreetSuffixID = 203 : .CountyID = 3252 : End With
+        With p.ThePropertyAddress : .ThePropertyAddressID = Guid.NewGuid().ToString() : .ThePropertyID = p.ThePropertyID : .StateID = 60 : .StreetSuffixID = 203 : .CountyID = 3252 : End With
+        TheProperty.AddBasePropertyInfo(p)
+        Dim a As New Assessment() With {.AssessmentID = Guid.NewGuid().ToString(), .PropertyID = p.ThePropertyID, .LocalMultiplier = 1}
+        With a
+            .TheAssessmentPreview.AssessmentPreviewID = Guid.NewGuid().ToString() : .TheAssessmentPreview.AssessmentID = a.AssessmentID
+            .TheDepreciation.AssessmentID = a.AssessmentID : .TheDepreciation.DepreciationID = Guid.NewGuid().ToString() : .TheDepreciation.DepreciationValue = -1 : .TheDepreciation.Explanation = ""
+            .TheInspector.AssessmentID = a.AssessmentID : .TheInspector.InspectorID = Guid.NewGuid().ToString()
+            .TheOutputSummary.AssessmentID = a.AssessmentID : .TheOutputSummary.OutputSummaryID = Guid.NewGuid().ToString() : .TheOutputSummary.CostOFRepairsID = 1 : .TheOutputSummary.ValueOfBuildingID = 1
+            .TheSquareFoot.AssessmentID = a.AssessmentID : .TheSquareFoot.SquareFootID = Guid.NewGuid().ToString() : .TheSquareFoot.TotalSquareFoot = 0
+            .TheAdditionalAdjustments.AdditionalAdjustmentsID = Guid.NewGuid().ToString() : .TheAdditionalAdjustments.AssessmentID = a.AssessmentID
+        End With
+        Assessment.AddBasicAssessment(a)
+        p.ResidenceTypeID = 1 : p.QualityID = 2 : p.StructureUseID = 2 : p.StoriesID = 1 : p.YearOfConstruction = "1978" : p.Subdivision = "Oak Hills" : p.ParcelNumber = "P-" & last
+        With p.ThePropertyAddress : .FirstName = "Ann" : .LastName = last : .AddressLine1 = "12" : .AddressLine2 = last & " St" : .City = "Mobile" : .Zip = "36602" : .StateID = 1 : .CountyID = 1 : End With
+        p.NFIPInfo.CommunityName = "Mobile City" : p.NFIPInfo.CommunityNameID = "015007" : p.NFIPInfo.FirmZoneID = 7 : p.NFIPInfo.FloodWayID = 1
+        TheProperty.UpdateFullProperty(p)
+        With a
+            .DateOfAssessment = "12/01/2026" : .RepairRecon = "42.8 %" : .BaseCostPerSF = 100 : .LocalMultiplier = "1.1" : .DamageTypeID = 1 : .DateOfLastModification = Now : .IsComplete = True
+            .TheInspector.InspectorName = "Bo" : .TheDepreciation.DepreciationValueID = 1 : .TheDepreciation.DepreciationValue = 0.85
+            .TheAssessmentPreview.ValueDetermination = "Computed Actual Cash Value" : .TheAssessmentPreview.CostDetermination = "Computed Damages" : .TheAssessmentPreview.TaxValue = ""
+            .TheAssessmentPreview.ComputedValue = "$140,250.00" : .TheAssessmentPreview.ComputedDamage = "$60,000.00" : .TheAssessmentPreview.PercentDamaged = "42.8 %"
+            .TheAssessmentPreview.CauseOfDamage = "Flood" : .TheAssessmentPreview.DateOfDamage = "11/20/2026" : .TheAssessmentPreview.Duration = "2 Days" : .TheAssessmentPreview.ReplacementCost = "$167,200.00"
+        End With
+        Assessment.UpdateAssessment(a)
+        File.WriteAllText(Path.Combine(db.Folder, last & ".jpg"), "photo")
+        PhotoOperation.addPhoto(Guid.NewGuid().ToString(), "front", a.AssessmentID, True, db.Folder & "\" & last & ".jpg", True)
+        Return a
+    End Function
+
+    ''' <summary>Export SDE Data as frmExportData does it after "Check All" and "Export": returns the package folder.</summary>
+    Private Function ExportPackage() As String
+        Dim f As New frmExportData()
+        f.LoadDefaultValuesForSearch()
+        Mb(f, "ds", CType(Work(f, "BackgroundWorker1_DoWork"), Hashtable)("newDataSet"))
+        Work(f, "bcgWorker5_DoWork")
+        Dim folder = Path.Combine(db.Folder, "SDE Assessments")
+        Directory.CreateDirectory(folder)
+        Mb(f, "SelectedPath", folder)
+        Assert.Equal("Complete", Mb(f, "ExportData"))
+        Return folder
+    End Function
+
+    <Fact>
+    Public Sub ExportData_WritesSummaryPropertyAssessmentAndPhoto()
+        Dim a = AddAssessment("Lee")
+        Dim folder = ExportPackage()
+        Dim summary As New DataSet()
+        summary.ReadXml(Path.Combine(folder, "SummaryData.xml"))
+        Dim row = summary.Tables("Assessments").Select("AssessmentID = '" & a.AssessmentID & "'")(0)
+        Assert.Equal(Assessment.GetAssessment(a.AssessmentID).DateOfLastModification.ToString(), CDate(row("DateOfLastModification")).ToString())
+        Assert.True(CBool(row("IsComplete")))
+        Dim sub1 = Path.Combine(folder, Path.GetDirectoryName(row("FileReferenceA").ToString().Replace("\", "/")))
+        Assert.True(File.Exists(Path.Combine(sub1, "PropertyData.xml")))
+        Assert.True(File.Exists(Path.Combine(sub1, "AssessmentData1.xml")))
+        Assert.Equal("photo", File.ReadAllText(Path.Combine(sub1, "Lee.jpg")))
+    End Sub
+
+    <Fact>
+    Public Sub ImportData_BringsBackAnExportedPropertyAndAssessment()
+        Dim a = AddAssessment("Diaz")
+        Dim folder = ExportPackage()
+        ThePropertyDB.deleteProperty(a.PropertyID)
+        Dim f As New frmImport()
+        Mb(f, "frmImport_Load", Nothing, EventArgs.Empty)
+        Mb(f, "selectedPath", folder)
+        Dim summary As DataSet = Mb(f, "CreateSummaryDataSet")
+        summary.ReadXml(folder & "\SummaryData.xml")
+        Mb(f, "SummaryDataSet", summary)
+        Dim ds As DataSet = CType(Work(f, "BackgroundWorker_DoWork"), Hashtable)("newDataSet")
+        For Each r As DataRow In ds.Tables(0).Select("PropertyID = '" & a.PropertyID & "'") : r("Import Property") = True : Next
+        For Each r As DataRow In ds.Tables(1).Select("AssessmentID = '" & a.AssessmentID & "'") : r("Import Assessment") = True : Next
+        Mb(f, "ds", ds)
+        Work(f, "BackgroundWorker1_DoWork")
+        Assert.Equal("P-Diaz", ThePropertyDB.getTheProperty(a.PropertyID).ParcelNumber)
+        Dim back = Assessment.GetAssessment(a.AssessmentID)
+        Assert.Equal("12/01/2026", back.DateOfAssessment)
+        Dim photo = PhotoOperation.getAttachments(a.AssessmentID)
+        Assert.Equal(1, photo.Count)
+        Assert.Equal("photo", File.ReadAllText(photo.item(0).Path))
+    End Sub
+
+    <Fact>
+    Public Sub EnterpriseImport_CsvWithMappedColumns_AddsParsedProperties()
+        Dim csv = Path.Combine(db.Folder, "owners.csv")
+        File.WriteAllText(csv, "First,Last,Address,City,County,State,Zip,Parcel" & vbCrLf & "Cy,Fox,7 Elm Road,Mobile,Mobile,Alabama,36604,E-1" & vbCrLf & "Di,Ng,9 Bay Street,Mobile,Mobile,AL,36605,E-2" & vbCrLf)
+        Dim f As New frmEnterpriseImport()
+        Mb(f, "OriginalFileLocation", csv)
+        Mb(f, "fileUpload")
+        Mb(f, "cbValues").SelectedIndex = 1
+        Mb(f, "nupNumberOfColumns").Value = 8
+        Mb(f, "cbHeaders").SelectedIndex = 1
+        Mb(f, "btFormatCSV_Click", Mb(f, "btFormatCSV"), EventArgs.Empty)
+        Mb(f, "btCSVImport_Click", Nothing, EventArgs.Empty)
+        For Each m In {"cbOFN", "cbOLN", "cbAddressLine1", "cbCity", "cbCounty", "cbState", "cbZip", "cbParcelNumber"}.Select(Function(c, i) New With {c, i})
+            Mb(f, m.c).SelectedIndex = m.i + 1
+        Next
+        Mb(f, "cboOFNParse").SelectedIndex = 1
+        Mb(f, "cbAddressLine1Parse").SelectedIndex = 2
+        Mb(f, "importDataTable", Mb(f, "refreshDataTable"))
+        Mb(f, "loadMappings")
+        Assert.Contains("Wrote 2 records", Work(f, "bcgWorker1_DoWork").ToString())
+        Dim rows = TestDatabase.Run(db.DataFile, "SELECT a.* FROM tblProperty p INNER JOIN tblPropertyAddress a ON a.PropertyID = p.PropertyID WHERE p.ParcelNumber = ?", "E-2")
+        Assert.Equal("Di", rows.Rows(0)("FirstName"))
+        Assert.Equal("Ng", rows.Rows(0)("LastName"))
+        Assert.Equal("9", rows.Rows(0)("AddressLine1"))
+        Assert.Equal("Bay", rows.Rows(0)("AddressLine2").ToString().Trim())
+        Assert.Equal("Street", StreetSuffix.getStreetSuffix(rows.Rows(0)("StreetSuffixID")).StreetSuffix)
+        Assert.Equal("Alabama", State.getState(rows.Rows(0)("StateID")).State)
+    End Sub
+
+    <Fact>
+    Public Sub ImportRsde_SelectAllAndAttemptImport_AddsPropertiesWithMappedCustomField()
+        Dim rsde = Path.Combine(db.Folder, "RSDE.mdb")
+        File.WriteAllBytes(rsde, {})
+        Dim cols = "ParcelNumber,LotNumber,Subdivision,DateOfConstruction,Longitude,Latitude,Datum,FloorElevation,ResidenceInformation,Type,PanelNumber,FirmDate,BaseFloodElevation,Suffix,CommunityNumber,CommunityName,FirmZone,RegulatoryFloodway,OwnerFirstName,OwnerLastName,OwnerAddressNumber,OwnerAddressStreet,OwnerState,OwnerCounty,OwnerZip,OwnerCity,OwnerPhone,MailingAddressFirstName,MailingAddressLastName,MailingAddressNumber,MailingAddressStreet,MailingState,MailingCounty,MailingZip,MailingCity,MailingPhone,CareOf,InspectorName"
+        TestDatabase.Run(rsde, "CREATE TABLE tblProject (ProjectID INT, InspectionDate DATETIME, PermitNo TEXT, " & cols.Replace(",", " TEXT, ") & " TEXT)")
+        TestDatabase.Run(rsde, "CREATE TABLE tblRefinementData (ProjectID INT, SquareFootage DOUBLE, Length DOUBLE, Width DOUBLE, Stories DOUBLE)")
+        TestDatabase.Run(rsde, "CREATE TABLE tblPercentageBreakdown (ProjectID INT, Overhead DOUBLE, TotalDamages DOUBLE)")
+        For i = 1 To 2
+            TestDatabase.Run(rsde, "INSERT INTO tblProject (ProjectID, PermitNo, ParcelNumber, DateOfConstruction, OwnerFirstName, OwnerLastName, OwnerAddressNumber, OwnerAddressStreet, OwnerState, OwnerCounty, RegulatoryFloodway, Longitude, Latitude) VALUES (?, ?, ?, '3/15/1978', 'Ed', 'Roe', '5', 'Pine Avenue', 'AL', 'Mobile', 'No', '88.1W', '30.6N')", i, "PM-" & i, "R-" & i)
+            TestDatabase.Run(rsde, "INSERT INTO tblRefinementData VALUES (?, 1200, 40, 30, 1)", i)
+        Next
+        Dim f As New frmImportRSDE() With {.SourcePath = rsde}
+        Work(f, "bcgWorker1_DoWork")
+        Mb(f, "popup", New frmProcessing())
+        Mb(f, "bcgWorker1_RunWorkerCompleted", Nothing, New RunWorkerCompletedEventArgs("Imported", Nothing, False))
+        Mb(f, "btAllSDE_Click", Nothing, EventArgs.Empty)
+        Dim mapping As DataTable = Mb(f, "theData")
+        mapping.Select("[Name of existing Custom Field] = 'Create new Custom Field'")(0)("Mapped Name") = "PermitNo"
+        Work(f, "BackgroundWorker1_DoWork")
+        Dim rows = TestDatabase.Run(db.DataFile, "SELECT p.PropertyID, p.Longitude, a.AddressLine2, a.StreetSuffixID FROM tblProperty p INNER JOIN tblPropertyAddress a ON a.PropertyID = p.PropertyID WHERE p.ParcelNumber = ?", "R-2")
+        Assert.Equal("-88.1", rows.Rows(0)("Longitude"))
+        Assert.Equal("Avenue", StreetSuffix.getStreetSuffix(rows.Rows(0)("StreetSuffixID")).StreetSuffix)
+        Assert.Equal("PM-2", CustomField.GetCustomFieldsForProperty(rows.Rows(0)("PropertyID")).item(0).theValue)
+    End Sub
+
+    <Fact>
+    Public Sub ExcelExport_FilterNarrowsTheGridAndEmptyFilterMatchesNothing()
+        AddAssessment("Kim")
+        AddAssessment("Ota")
+        Dim f As New frmExcelExport()
+        f.Show()
+        Try
+            Mb(f, "cbStructureType").SelectedIndex = 1
+            Dim items As Infragistics.Win.UltraWinEditors.UltraComboEditor = Mb(f, "cbSearchItems")
+            items.SelectedIndex = items.Items.ToList().FindIndex(Function(v) v.DisplayText = "Building Address")
+            Dim popup As New frmShowProgress()
+            Mb(popup, "pbShowPercentage").Value = 100
+            Mb(f, "theProgressPopup", popup)
+            Mb(f, "_bcgWorker1", New BackgroundWorker() With {.WorkerReportsProgress = True})
+            For Each c In {New With {.text = "Kim St", .rows = 1}, New With {.text = "Nobody", .rows = 0}}
+                Mb(f, "tbSearchCriteria").Text = c.text
+                f.getValuesForSearch()
+                Work(f, "bcgWorker1_DoWork")
+                Dim result As DataTable = Mb(f, "theResult")
+                Assert.Equal(c.rows, result.Rows.Count)
+            Next
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+End Class

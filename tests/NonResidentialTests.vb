@@ -1,0 +1,78 @@
+Imports BELMETEC.CALMEVIO.BELMETEC
+Imports Xunit
+
+''' <summary>Non-residential assessment (J23-J24) through frmNewCommercial on the built database.</summary>
+<Collection("Database")>
+Public Class NonResidentialTests
+    Implements IClassFixture(Of TestDatabase)
+
+    Public Sub New(ByVal db As TestDatabase)
+        CustomFieldTests.ProgramFolders()
+        ' assessments open inside the main window, on a Stand Alone database
+        If TestDatabase.Run(db.DataFile, "SELECT * FROM tblDatabaseInfo").Rows.Count = 0 Then TestDatabase.Run(db.DataFile, "INSERT INTO tblDatabaseInfo (DataBaseID, DataBaseType, DataBaseName) VALUES ('test', 'Stand Alone', 'Test')")
+        If Not Mdi().Visible Then Mdi().Show()
+        Mdi().theDataBase = DataBaseInfo.getDataBaseType()
+    End Sub
+
+    ''' <summary>A new assessment for a retail store of 1-3 stories with a sprinkler, 4,000 sq ft at $100.</summary>
+    Private Shared Function RetailStore() As frmNewCommercial
+        Dim f As New frmNewCommercial With {.PropertyID = "New", .DataBaseID = "test", .MdiParent = Mdi()}
+        f.Show()
+        Ctl(Of ComboBox)(f, "cbStories").SelectedIndex = 1
+        Ctl(Of ComboBox)(f, "cbUse").SelectedValue = 3
+        Ctl(Of ComboBox)(f, "cbSprinkler").SelectedIndex = 1
+        Ctl(Of TextBox)(f, "tbTotalSquareFoot").Text = "4000"
+        Ctl(Of TextBox)(f, "tbBaseCostPerSF").Text = "100"
+        Ctl(Of ComboBox)(f, "cbDepreciationRating").SelectedIndex = 4
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub J23_CostEstimate_GroupSprinklerDepreciationAndPercentDamaged()
+        Using f = RetailStore()
+            ' group 3 gives Plumbing 20 %, the sprinkler adds 1.5 points and all shares are scaled back to 100
+            Assert.Equal("Plumbing", Ctl(Of Label)(f, "lbItem5Name").Text)
+            Assert.Equal("21.2", Ctl(Of Label)(f, "lbRevised5").Text)
+            Assert.Equal(400000.0, CDbl(Ctl(Of Label)(f, "lbTotalReplacementCost").Text))
+            ' rating 4 for the group depreciates 13.5 %
+            Assert.Equal(346000.0, CDbl(Ctl(Of Label)(f, "lbComputedCashValueOST").Text))
+            Ctl(Of TextBox)(f, "tbPercentDamaged1").Text = "50"
+            Ctl(Of TextBox)(f, "tbPercentDamaged2").Text = "40"
+            Ctl(Of TextBox)(f, "tbPercentDamaged7").Text = "60"
+            f.GetPercentDamaged()
+            Assert.Equal("30.1 %", Ctl(Of Label)(f, "lbPercentDamaged").Text)
+            CustomFieldTests.Dialogs(Sub() f.Close())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J24_Save_ReportsEmptyFieldsSavesWithACustomFieldAndReopens()
+        CustomField.AddCustomField("cf-depth", "Flood Depth", "test", False, False)
+        Dim pid, aid As String
+        Using f = RetailStore()
+            Ctl(Of ComboBox)(f, "cbCustomeFields").SelectedIndex = 1
+            Ctl(Of Button)(f, "btAddField").PerformClick()
+            Assert.Equal("Flood Depth", Ctl(Of GroupBox)(f, "gbCF2").Text)
+            Ctl(Of TextBox)(f, "tbCustomField2").Text = "3 ft"
+            ' with the community ID and inspection date given, the empty fields left only ask
+            Ctl(Of TextBox)(f, "tbCommunityNameID").Text = "015007"
+            Ctl(Of Infragistics.Win.UltraWinEditors.UltraDateTimeEditor)(f, "cbDateOfInspection").Value = Today
+            Dim asked = CustomFieldTests.Dialogs(Sub() f.SaveFunction(), "frmMessage")
+            Assert.Equal({"frmShowErrorsNon", "frmMessage"}, asked)
+            Assert.True(f.Enabled)
+            pid = f.PropertyID
+            aid = f.AssessmentID
+            CustomFieldTests.Dialogs(Sub() f.Close())
+        End Using
+        Assert.Equal(3, ThePropertyDB.getTheProperty(pid).StructureUseID)
+        Assert.Equal(346000.0, CDbl(Assessment.GetAssessment(aid).TheAssessmentPreview.ComputedValue))
+        Using f As New frmNewCommercial With {.PropertyID = pid, .AssessmentID = aid, .MdiParent = Mdi()}
+            f.Show()
+            Assert.Equal("Retail Store", Ctl(Of ComboBox)(f, "cbUse").Text)
+            Assert.Equal("Sprinkler System", Ctl(Of ComboBox)(f, "cbSprinkler").Text)
+            Assert.Equal("3 ft", Ctl(Of TextBox)(f, "tbCustomField2").Text)
+            CustomFieldTests.Dialogs(Sub() f.Close())
+        End Using
+    End Sub
+
+End Class

@@ -1,0 +1,225 @@
+Imports BELMETEC.CALMEVIO.BELMETEC
+Imports Infragistics.Win.UltraWinEditors
+Imports Infragistics.Win.UltraWinGrid
+Imports Xunit
+
+''' <summary>Residential assessment (J17-J22) through frmNewResidential and its dialogs on the built database.</summary>
+<Collection("Database")>
+Public Class ResidentialTests
+    Implements IClassFixture(Of TestDatabase)
+
+    Private ReadOnly db As TestDatabase
+
+    Public Sub New(ByVal db As TestDatabase)
+        Me.db = db
+        Mdi().theDataBase = New DataBaseInfo With {.DataBaseID = "test", .DataBaseType = "Stand Alone"}
+        ' as MDIParent_Load starts them: the forms queue their unsaved placeholder rows here
+        If Mdi().deleteAssessment Is Nothing Then Mdi().deleteAssessment = New Hashtable : Mdi().deleteProperties = New Hashtable
+        IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(ErrorWriter).Assembly.Location), "Documentation"))
+    End Sub
+
+    ''' <summary>A new single-family house on a basement with a metal roof: 2,500 sq ft at $100 with a
+    ''' geographic adjustment of 1.1, a 200 sq ft carport at $15, depreciation rating 4.</summary>
+    Private Shared Function House() As frmNewResidential
+        Dim f As New frmNewResidential With {.PropertyID = "New", .DataBaseID = "test"}
+        f.Show()
+        Ctl(Of ComboBox)(f, "cbResidenceType").SelectedValue = 1
+        Ctl(Of ComboBox)(f, "cbFoundation").SelectedValue = 3
+        Ctl(Of ComboBox)(f, "cbRoofing").SelectedValue = 2
+        Ctl(Of TextBox)(f, "tbTotalSquareFoot").Text = "2500"
+        Ctl(Of TextBox)(f, "tbBaseCostPerSF").Text = "100"
+        Ctl(Of TextBox)(f, "tbLocalMultiplier").Text = "1.1"
+        Ctl(Of TextBox)(f, "tbRefinement1Qty").Text = "200"
+        Ctl(Of UltraCurrencyEditor)(f, "tbRefinement1UnitCost").Value = 15D
+        Ctl(Of ComboBox)(f, "cbDepreciationRating").SelectedIndex = 4
+        Return f
+    End Function
+
+    ''' <summary>Runs act and answers each modal dialog it opens with reply (a button to press, Nothing to
+    ''' close it), until a frmMessage was seen if waitForMessage; returns the dialogs' names.</summary>
+    Private Shared Function Dialogs(ByVal act As Action, ByVal reply As Func(Of Form, String), Optional ByVal waitForMessage As Boolean = False) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Modal).ToList()
+                                   seen.Add(d.GetType().Name)
+                                   Dim b = reply(d)
+                                   If b Is Nothing Then d.Close() Else CType(If(d.Controls.Find(b, True).FirstOrDefault(), d.Controls.OfType(Of Button)().First(Function(x) x.Text = b)), Button).PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            act()
+            Dim wait = Now.AddSeconds(30)
+            Do While waitForMessage AndAlso Not seen.Contains("frmMessage") AndAlso Now < wait
+                Application.DoEvents()
+            Loop
+        Finally
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    <Fact>
+    Public Sub J17_CostEstimate_FromSquareFeetRefinementsFactorRowsAndDepreciation()
+        Using f = House()
+            ' 2,500 x 100 x 1.1 = 275,000, plus the carport 200 x 15 x 1.1 = 3,300
+            Assert.Equal(275000.0, CDbl(Ctl(Of Label)(f, "lbBaseCost").Text))
+            Assert.Equal(278300.0, CDbl(Ctl(Of Label)(f, "lbTotalReplacementCost").Text))
+            ' rating 4 of the residential group depreciates 15 %
+            Assert.Equal(236555.0, CDbl(Ctl(Of Label)(f, "lbComputedCashValueOST").Text))
+            ' foundation 10 % + 6 for a basement, roof + 1 for metal, all scaled back to 100; rounding goes to the largest
+            Assert.Equal("15.2", Ctl(Of Label)(f, "lbPercentBreakdown1").Text)
+            Assert.Equal("14", Ctl(Of Label)(f, "lbPercentBreakdown2").Text)
+            Ctl(Of TextBox)(f, "tbPercentDamaged1").Text = "50"
+            Ctl(Of TextBox)(f, "tbPercentDamaged2").Text = "20"
+            Ctl(Of TextBox)(f, "tbPercentDamaged5").Text = "100"
+            Assert.Equal(65400.5, CDbl(Ctl(Of Label)(f, "lbTotalEstimatedDamages").Text))
+            f.GetPercentDamaged()
+            Assert.Equal("27.6 %", Ctl(Of Label)(f, "lbPercentDamaged").Text)
+            ' the chosen market value and repair cost decide; over 50 % is substantial damage, 100 % at most
+            Ctl(Of TextBox)(f, "tbProfessionalAppraisal").Text = "120000"
+            Ctl(Of RadioButton)(f, "rbProfessionalAppraisal").Checked = True
+            Ctl(Of TextBox)(f, "tbContractorsEstimate").Text = "66000"
+            Ctl(Of RadioButton)(f, "rbContractorsEstimate").Checked = True
+            Assert.Equal("55.0 %", Ctl(Of Label)(f, "lbPercentDamaged").Text)
+            Assert.Equal("Substantially Damaged", Ctl(Of Label)(f, "lbDamageMessage").Text)
+            Ctl(Of TextBox)(f, "tbContractorsEstimate").Text = "300000"
+            f.GetPercentDamaged()
+            Assert.Equal("100.0 %", Ctl(Of Label)(f, "lbPercentDamaged").Text)
+            Dialogs(Sub() f.Close(), Function(d) If(TypeOf d Is frmVerifiySave, "btNo", Nothing))
+        End Using
+    End Sub
+
+    ''' <summary>Answers frmShowErrors with Save and closes messages, waiting for the save's message.</summary>
+    Private Shared Sub Save(ByVal act As Action)
+        Dialogs(act, Function(d) If(TypeOf d Is frmShowErrors, "btSave", Nothing), True)
+    End Sub
+
+    Private Shared Function BaseCost(ByVal aid As String) As Double
+        Return Assessment.GetAssessment(aid).BaseCostPerSF
+    End Function
+
+    <Fact>
+    Public Sub J18_Save_ListsTheMissingCommunityIdThenSavesReopensAndAsksOnClose()
+        Dim pid, aid As String
+        Using f = House()
+            pid = f.PropertyID : aid = f.AssessmentID
+            Dim listed As String = Nothing
+            ' without an NFIP community ID frmShowErrors lists it and only lets the user go back
+            Dim seen = Dialogs(Sub() f.SaveFunction(), Function(d)
+                                                           listed = CStr(Ctl(Of UltraGrid)(d, "ugStopErrors").Rows(0).Cells(1).Value)
+                                                           Return "btFix"
+                                                       End Function)
+            Assert.Equal({"frmShowErrors"}, seen)
+            Assert.Equal("NFIP Community ID", listed)
+            Assert.True(f.Enabled)
+            Assert.Equal(0.0, BaseCost(aid))
+            Ctl(Of TextBox)(f, "tbCommunityNameID").Text = "120001"
+            Save(Sub() f.SaveFunction())
+            Assert.Equal(100.0, BaseCost(aid))
+            ' a change closed with No is dropped
+            Ctl(Of TextBox)(f, "tbBaseCostPerSF").Text = "110"
+            Assert.Equal({"frmVerifiySave"}, Dialogs(Sub() f.Close(), Function(d) "btNo"))
+        End Using
+        Assert.Equal(100.0, BaseCost(aid))
+        Using f As New frmNewResidential With {.PropertyID = pid, .AssessmentID = aid}
+            f.Show()
+            Assert.Equal(236555.0, CDbl(Ctl(Of Label)(f, "lbComputedCashValueOST").Text))
+            Assert.Equal("15.2", Ctl(Of Label)(f, "lbPercentBreakdown1").Text)
+            ' a change closed with Yes is saved; the form stays open until the save is done
+            Ctl(Of TextBox)(f, "tbBaseCostPerSF").Text = "110"
+            Save(Sub() f.Close())
+            Assert.Equal(110.0, BaseCost(aid))
+            Assert.Empty(Dialogs(Sub() f.Close(), Function(d) "btNo"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J19_Calculator_TotalsLAndUShapesAndStaysUsableAfterTheShapeDialog()
+        Dim sf As New SquareFoot With {.SquareFootID = "sf"}
+        ' L: a 50 x 20 wing and a 20 x 20 wing, one story each
+        sf.LShapes.add(New LShape With {.LShapeID = "l", .LengthA = 50, .LengthB = 30, .LengthC = 20, .WidthA = 40, .WidthB = 20, .WidthC = 20, .StoriesA = 1, .StoriesB = 1})
+        Using c As New frmSquareFootCalculator With {.NumberOfStories = 1, .StructureType = "Residential", .PassInSquareFoot = sf}
+            c.Show()
+            Assert.Equal("1400", Ctl(Of Label)(c, "lbTotalSqFt").Text)
+            ' U: wings 40 x 10 and 30 x 10 joined by a 20-wide middle as long as the shorter inner gap, 30 - 10
+            Dialogs(Sub() Ctl(Of Button)(c, "btUShape").PerformClick(),
+                    Function(d)
+                        For Each v In {"tbLengthA=40", "tbWidthB=10", "tbStoriesA=1", "tbWidthC=20", "tbStoriesB=1", "tbLengthD=30", "tbWidthD=10", "tbStoriesC=1", "tbLengthB=10", "tbLengthC=10"}
+                            Ctl(Of TextBox)(d, v.Split("="c)(0)).Text = v.Split("="c)(1)
+                        Next
+                        Return "btSave"
+                    End Function)
+            Assert.Equal("2500", Ctl(Of Label)(c, "lbTotalSqFt").Text)
+            Assert.Equal(40.0, sf.UShapes.item(0).WidthA)
+            ' the hidden U dialog leaves Mono's calculator disabled unless it re-enables itself
+            Assert.True(c.Enabled)
+            Ctl(Of Button)(c, "btSave").PerformClick()
+            Assert.Equal(2500.0, c.PassOutSquareFoot.TotalSquareFoot)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J20_Photo_IsCopiedIntoAttachmentsShownAndMadeTheDefault()
+        Dim jpg = IO.Path.Combine(db.Folder, "Front.jpg")
+        Using b As New Bitmap(40, 30)
+            b.Save(jpg, Imaging.ImageFormat.Jpeg)
+        End Using
+        Using f = House()
+            Dim pm = Ctl(Of ucPhotoManager)(f, "UcPhotoManager1")
+            pm.PhotoControl_Load(pm, EventArgs.Empty)
+            ' what "Select Photo/File" does with the file chosen in its dialog
+            Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+            GetType(ucPhotoManager).GetField("OriginalFileLocation", flags).SetValue(pm, jpg)
+            Assert.Empty(Messages(Sub() GetType(ucPhotoManager).GetMethod("fileUpload", flags).Invoke(pm, Nothing)))
+            Dim photo = PhotoOperation.getAttachments(f.AssessmentID).Cast(Of PhotoOperation)().Single()
+            Assert.True(IO.File.Exists(photo.Path))
+            Assert.DoesNotContain("Front", photo.Path)
+            Dim strip = pm.Controls.Find("picTHMPanel", True)(0)
+            Assert.NotNull(strip.Controls.OfType(Of PictureBox)().Single().Image)
+            strip.Controls.OfType(Of CheckBox)().Single().Checked = True
+            Assert.True(PhotoOperation.getAttachments(f.AssessmentID).Cast(Of PhotoOperation)().Single().DisplayDefault)
+            Dialogs(Sub() f.Close(), Function(d) "btNo")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J21_CustomField_IsAddedFilledSavedAndReloaded()
+        CustomField.AddCustomField("cf-permit", "Permit No", "test", False, False)
+        Dim pid, aid As String
+        Using f = House()
+            pid = f.PropertyID : aid = f.AssessmentID
+            Ctl(Of ComboBox)(f, "cbCustomeFields").SelectedValue = "cf-permit"
+            Ctl(Of Button)(f, "btAddField").PerformClick()
+            Assert.Equal("Permit No", Ctl(Of GroupBox)(f, "gbCF1").Text)
+            Ctl(Of TextBox)(f, "tbCustomField1").Text = "P-9"
+            Ctl(Of TextBox)(f, "tbCommunityNameID").Text = "120001"
+            Save(Sub() f.SaveFunction())
+            Dialogs(Sub() f.Close(), Function(d) "btNo")
+        End Using
+        Using f As New frmNewResidential With {.PropertyID = pid, .AssessmentID = aid}
+            f.Show()
+            Assert.Equal("Permit No", Ctl(Of GroupBox)(f, "gbCF1").Text)
+            Assert.Equal("P-9", Ctl(Of TextBox)(f, "tbCustomField1").Text)
+            Dialogs(Sub() f.Close(), Function(d) "btNo")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J22_CarryOver_FillsTheNextAssessmentFromTheLastOneClosed()
+        Using f = House()
+            Ctl(Of TextBox)(f, "tbCity").Text = "Carryville"
+            Ctl(Of TextBox)(f, "tbInspectorName").Text = "Jane Inspector"
+            Dialogs(Sub() f.Close(), Function(d) "btNo")
+        End Using
+        Using f As New frmNewResidential With {.PropertyID = "New", .DataBaseID = "test"}
+            f.Show()
+            Dialogs(Sub() Ctl(Of Button)(f, "btnGetCarryOver").PerformClick(), Function(d) "OK")
+            Assert.Equal("Carryville", Ctl(Of TextBox)(f, "tbCity").Text)
+            Assert.Equal("Jane Inspector", Ctl(Of TextBox)(f, "tbInspectorName").Text)
+            Dialogs(Sub() f.Close(), Function(d) "btNo")
+        End Using
+    End Sub
+
+End Class

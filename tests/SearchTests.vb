@@ -1,0 +1,83 @@
+Imports System.Reflection
+Imports BELMETEC.CALMEVIO.BELMETEC
+Imports Xunit
+
+''' <summary>View/search (J36) and deleting a property (J37) through frmSearchResults and ucSearchResultsView.</summary>
+<Collection("Database")>
+Public Class SearchTests
+    Implements IClassFixture(Of TestDatabase), IDisposable
+
+    Private ReadOnly db As TestDatabase
+    Private ReadOnly context As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+
+    Public Sub New(ByVal db As TestDatabase)
+        Me.db = db
+        CustomFieldTests.ProgramFolders()
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Mdi().theDataBase = New DataBaseInfo With {.DataBaseID = "test", .DataBaseType = "Stand Alone"}
+        If TestDatabase.Run(db.DataFile, "SELECT * FROM tblProperty").Rows.Count > 0 Then Return
+        ' 12 properties (every third in Davis) with two assessments each: 24 result rows
+        For i = 1 To 12
+            Dim id = PropertyJobsTests.AddProperty(db.DataFile, "Elm", If(i Mod 3 = 0, "Davis", "Mobile"), 1)
+            For k = 0 To 1
+                Dim a = Guid.NewGuid().ToString()
+                TestDatabase.Run(db.DataFile, "INSERT INTO tblAssessment (AssessmentID, PropertyID, DateOfAssessment) VALUES (?, ?, '01/10/2026')", a, id)
+                TestDatabase.Run(db.DataFile, "INSERT INTO tblAssessmentPreview (AssessmentPreviewID, AssessmentID, PercentDamaged) VALUES (?, ?, ?)", Guid.NewGuid().ToString(), a, CStr(i * 7 + k))
+                TestDatabase.Run(db.DataFile, "INSERT INTO tblSDEVersions VALUES (?, ?, ?, '2.0.2')", Guid.NewGuid().ToString(), id, a)
+            Next
+        Next
+    End Sub
+
+    ''' <summary>The search's worker reports back through the WinForms context set above; the test host's is put back.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Threading.SynchronizationContext.SetSynchronizationContext(context)
+    End Sub
+
+    Private Shared Function OpenSearch() As frmSearchResults
+        ' a child of the hidden main window is not loaded by Show: its Load handler is run as Show would
+        Dim f As New frmSearchResults With {.MdiParent = Mdi()}
+        GetType(frmSearchResults).GetMethod("frmResult_Load", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
+        Pump(Function() Ctl(Of Control)(f, "lblPageNum").Text.EndsWith("of 3"))
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub J36_Search_FiltersByCityAndPercentSortsAndPagesEveryRow()
+        Dim ds = Utilities.getSearchByWhere("City LIKE 'Davis%'", "Active", "20", "50")
+        Assert.Equal({"21", "22", "42", "43"}, ds.Tables(1).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("PercentDamaged"))).OrderBy(Function(s) s))
+        Assert.Equal(0, Utilities.getSearchByWhere("City LIKE 'Nowhere%'", "Active", "", "").Tables(0).Rows.Count)
+        Utilities.PropertyColumnToSortBy = "City"
+        Utilities.ColumnSortOrder = "Desc"
+        Assert.Equal("Mobile", Utilities.getSearchByWhere("", "Active", "", "").Tables(0).Rows(0)("City"))
+        Utilities.PropertyColumnToSortBy = ""
+        Using f = OpenSearch()
+            ' ten rows a page: the 22-24 rows of 12 properties need three pages, the last property is on the third
+            Assert.Equal("Page 1 of 3", Ctl(Of Control)(f, "lblPageNum").Text)
+            Dim nextLink = Ctl(Of LinkLabel)(f, "lnkNext")
+            For i = 1 To 2
+                GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(nextLink, {New LinkLabelLinkClickedEventArgs(nextLink.Links(0))})
+            Next
+            Assert.Equal("Page 3 of 3", Ctl(Of Control)(f, "lblPageNum").Text)
+            Assert.False(nextLink.Enabled)
+            Dim rows = Utilities.getSearchByWhere("", "Active", "", "").Tables(0).Rows
+            Assert.Equal(rows(rows.Count - 1)("PropertyID"), Ctl(Of Control)(f, "FlowLayoutPanel1").Controls.OfType(Of ucSearchResultsView)().Last().PropertyID)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J37_DeleteProperty_RemovesItsAssessmentsVersionsAndRecentEntries()
+        Using f = OpenSearch()
+            Dim uc = Ctl(Of Control)(f, "FlowLayoutPanel1").Controls.OfType(Of ucSearchResultsView)().First()
+            Dim id = uc.PropertyID
+            Dim a = AssessmentDB.getAllAssessmentsForProperty(id).Cast(Of Assessment)().First().AssessmentID
+            TestDatabase.Run(db.DataFile, "INSERT INTO tblLastFiveAssesments VALUES (?, ?, '7 Elm', 'Residential', 0)", a, id)
+            Dim shown = Messages(Sub() uc.DeleteProperty(), Sub(m) If TypeOf m Is frmConfirm Then Ctl(Of Button)(m, "btYes").PerformClick())
+            Assert.Equal({"The property record was PERMANENTLY deleted!"}, shown)
+            Pump(Function() Ctl(Of Control)(f, "lblTotalNumofPropertyRecords").Text = "11")
+            For Each t In {"tblProperty", "tblAssessment", "tblSDEVersions", "tblLastFiveAssesments"}
+                Assert.Equal(0, TestDatabase.Run(db.DataFile, "SELECT * FROM " & t & " WHERE PropertyID = ?", id).Rows.Count)
+            Next
+            Assert.Equal(22, TestDatabase.Run(db.DataFile, "SELECT * FROM tblAssessmentPreview").Rows.Count)
+        End Using
+    End Sub
+End Class
