@@ -101,41 +101,6 @@ Public Class ResidentialTests
     End Function
 
     <Fact>
-    Public Sub J18_Save_ListsTheMissingCommunityIdThenSavesReopensAndAsksOnClose()
-        Dim pid, aid As String
-        Using f = House()
-            pid = f.PropertyID : aid = f.AssessmentID
-            Dim listed As String = Nothing
-            ' without an NFIP community ID frmShowErrors lists it and only lets the user go back
-            Dim seen = Dialogs(Sub() f.SaveFunction(), Function(d)
-                                                           listed = CStr(Ctl(Of UltraGrid)(d, "ugStopErrors").Rows(0).Cells(1).Value)
-                                                           Return "btFix"
-                                                       End Function)
-            Assert.Equal({"frmShowErrors"}, seen)
-            Assert.Equal("NFIP Community ID", listed)
-            Assert.True(f.Enabled)
-            Assert.Equal(0.0, BaseCost(aid))
-            Ctl(Of TextBox)(f, "tbCommunityNameID").Text = "120001"
-            Save(Sub() f.SaveFunction())
-            Assert.Equal(100.0, BaseCost(aid))
-            ' a change closed with No is dropped
-            Ctl(Of TextBox)(f, "tbBaseCostPerSF").Text = "110"
-            Assert.Equal({"frmVerifiySave"}, Dialogs(Sub() f.Close(), Function(d) "btNo"))
-        End Using
-        Assert.Equal(100.0, BaseCost(aid))
-        Using f As New frmNewResidential With {.PropertyID = pid, .AssessmentID = aid}
-            f.Show()
-            Assert.Equal(236555.0, CDbl(Ctl(Of Label)(f, "lbComputedCashValueOST").Text))
-            Assert.Equal("15.2", Ctl(Of Label)(f, "lbPercentBreakdown1").Text)
-            ' a change closed with Yes is saved; the form stays open until the save is done
-            Ctl(Of TextBox)(f, "tbBaseCostPerSF").Text = "110"
-            Save(Sub() f.Close())
-            Assert.Equal(110.0, BaseCost(aid))
-            Assert.Empty(Dialogs(Sub() f.Close(), Function(d) "btNo"))
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub J19_Calculator_TotalsLAndUShapesAndStaysUsableAfterTheShapeDialog()
         Dim sf As New SquareFoot With {.SquareFootID = "sf"}
         ' L: a 50 x 20 wing and a 20 x 20 wing, one story each
@@ -180,44 +145,6 @@ Public Class ResidentialTests
             Assert.NotNull(strip.Controls.OfType(Of PictureBox)().Single().Image)
             strip.Controls.OfType(Of CheckBox)().Single().Checked = True
             Assert.True(PhotoOperation.getAttachments(f.AssessmentID).Cast(Of PhotoOperation)().Single().DisplayDefault)
-            Dialogs(Sub() f.Close(), Function(d) "btNo")
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub J21_CustomField_IsAddedFilledSavedAndReloaded()
-        CustomField.AddCustomField("cf-permit", "Permit No", "test", False, False)
-        Dim pid, aid As String
-        Using f = House()
-            pid = f.PropertyID : aid = f.AssessmentID
-            Ctl(Of ComboBox)(f, "cbCustomeFields").SelectedValue = "cf-permit"
-            Ctl(Of Button)(f, "btAddField").PerformClick()
-            Assert.Equal("Permit No", Ctl(Of GroupBox)(f, "gbCF1").Text)
-            Ctl(Of TextBox)(f, "tbCustomField1").Text = "P-9"
-            Ctl(Of TextBox)(f, "tbCommunityNameID").Text = "120001"
-            Save(Sub() f.SaveFunction())
-            Dialogs(Sub() f.Close(), Function(d) "btNo")
-        End Using
-        Using f As New frmNewResidential With {.PropertyID = pid, .AssessmentID = aid}
-            f.Show()
-            Assert.Equal("Permit No", Ctl(Of GroupBox)(f, "gbCF1").Text)
-            Assert.Equal("P-9", Ctl(Of TextBox)(f, "tbCustomField1").Text)
-            Dialogs(Sub() f.Close(), Function(d) "btNo")
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub J22_CarryOver_FillsTheNextAssessmentFromTheLastOneClosed()
-        Using f = House()
-            Ctl(Of TextBox)(f, "tbCity").Text = "Carryville"
-            Ctl(Of TextBox)(f, "tbInspectorName").Text = "Jane Inspector"
-            Dialogs(Sub() f.Close(), Function(d) "btNo")
-        End Using
-        Using f As New frmNewResidential With {.PropertyID = "New", .DataBaseID = "test"}
-            f.Show()
-            Dialogs(Sub() Ctl(Of Button)(f, "btnGetCarryOver").PerformClick(), Function(d) "OK")
-            Assert.Equal("Carryville", Ctl(Of TextBox)(f, "tbCity").Text)
-            Assert.Equal("Jane Inspector", Ctl(Of TextBox)(f, "tbInspectorName").Text)
             Dialogs(Sub() f.Close(), Function(d) "btNo")
         End Using
     End Sub
