@@ -23,6 +23,7 @@ Public Class DataAccessTests
     <Fact>
     Public Sub DataBaseType_IsSetAndReadBack()
         Dim id = Guid.NewGuid().ToString()
+        TestDatabase.Run(db.DataFile, "DELETE FROM tblDatabaseInfo")
         Dim info = DataBaseInfo.SetDataBaseInfo(id, "Stand Alone", "Test DB")
         Assert.Equal(id, info.DataBaseID)
         Assert.Equal("Stand Alone", info.DataBaseType)

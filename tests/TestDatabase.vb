@@ -11,10 +11,10 @@ Public Class DatabaseCollection
 End Class
 
 ''' <summary>
-''' Class fixture: a copy of the built database in a temp folder. The program finds its data through
-''' the database in its exe folder (Utilities.getDataPath; My.Application.Info.DirectoryPath is the
-''' folder of the 001 assembly, which xunit shadow-copies), so that file is made a "Server" whose
-''' server path is the copy, and is put back on Dispose.
+''' Class fixture: the program's database in its exe folder (Utilities.getDataPath;
+''' My.Application.Info.DirectoryPath is the folder of the 001 assembly, which xunit may shadow-copy)
+''' is made a fresh copy of the built one, a "Server" that is its own server, and is put back on Dispose.
+''' Folder is a temp folder for other files.
 ''' </summary>
 Public Class TestDatabase
     Implements IDisposable
@@ -26,17 +26,17 @@ Public Class TestDatabase
 
     Public ReadOnly Property DataFile As String
         Get
-            Return Path.Combine(Folder, DbName)
+            Return exeDb
         End Get
     End Property
 
     Public Sub New()
         Directory.CreateDirectory(Folder)
-        File.Copy(built, DataFile)
         If Not File.Exists(exeDb) Then File.Copy(built, exeDb)
         File.Copy(exeDb, Path.Combine(Folder, "exe.bak"))
+        If Path.GetFullPath(built) <> Path.GetFullPath(exeDb) Then File.Copy(built, exeDb, True)
         Try
-            Run(exeDb, "DELETE FROM tblDatabaseInfo; INSERT INTO tblDatabaseInfo (DataBaseID, DataBaseType, DataBaseName, ServerConnectionString) VALUES ('test', 'Server', 'Test', ?)", Folder & "\" & DbName)
+            Run(exeDb, "DELETE FROM tblDatabaseInfo; INSERT INTO tblDatabaseInfo (DataBaseID, DataBaseType, DataBaseName, ServerConnectionString) VALUES ('test', 'Server', 'Test', ?)", exeDb)
             Repoint()
         Catch
             Dispose()

@@ -1757,9 +1757,6 @@ Public Class Utilities
 
         theReader.Close()
         cnn.Close()
-        If (DatabaseType.ToLower = "server" And ServerConnectionString.Length > 0) Then
-            myPath = ServerConnectionString.Replace("\dbSubstantialDamageEstimator.mdb", "")
-        End If
 
         Return myPath
 
