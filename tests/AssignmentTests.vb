@@ -9,7 +9,7 @@ Imports Xunit
 Public Class AssignmentTests
     Implements IClassFixture(Of TestDatabase), IDisposable
 
-    Private ReadOnly db As TestDatabase
+    Private ReadOnly db As TestDatabase, server As String
     Private ReadOnly context As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -22,6 +22,10 @@ Public Class AssignmentTests
         For Each f In {db.DataFile, Become(db, "Server")}
             TestDatabase.Run(f, "INSERT OR IGNORE INTO tblFieldInspector VALUES ('ivy', 'Ivy', 1, '555', 'srv', 'pw')")
         Next
+        server = Path.Combine(db.Folder, "hq.mdb")
+        If Not File.Exists(server) Then File.Copy(db.DataFile, server)
+        TestDatabase.Run(db.DataFile, "UPDATE tblDatabaseInfo SET ServerConnectionString = ?", server)
+        Mdi().theDataBase = DataBaseInfo.getDataBaseType()
     End Sub
 
     ''' <summary>A property in Alaska with no county chosen, as frmNewProperty makes one.</summary>
@@ -45,8 +49,14 @@ Public Class AssignmentTests
     Private Function Assign(ByVal owner As String) As String
         Dim p = NewProperty(owner), id = Guid.NewGuid().ToString()
         TheProperty.AddBasePropertyInfo(p)
-        If Mdi().theDataBase.DataBaseType = "Server" Then Assignment.AddNewAssignment(id, "ivy", p.ThePropertyID, "srv", "") Else AssignmentDB.AddNewAssignmentLocal(id, "ivy", p.ThePropertyID, "srv", "")
-        AssignmentStatus.updateStatus(id, 2, 1, Now, True)
+        If Mdi().theDataBase.DataBaseType = "Server" Then
+            TheProperty.AddBasePropertyInfoFromAssignment(p)
+            Assignment.AddNewAssignment(id, "ivy", p.ThePropertyID, "srv", "")
+            AssignmentStatusDB.updateStatusToMyServer(id, 2, 1, Now, True)
+        Else
+            AssignmentDB.AddNewAssignmentLocal(id, "ivy", p.ThePropertyID, "srv", "")
+            AssignmentStatus.updateStatus(id, 2, 1, Now, True)
+        End If
         Return id
     End Function
 
@@ -64,14 +74,13 @@ Public Class AssignmentTests
             Ctl(Of ComboBox)(f, "cbInspectors").SelectedValue = "ivy"
             Assert.Equal({"Assignment Added."}, Messages(Sub() Ctl(Of Button)(f, "btAssign").PerformClick(), Sub(d) If TypeOf d Is frmConfirmString Then Ctl(Of Button)(d, "btYes").PerformClick()))
         End Using
-        Dim a = Assigned(db.DataFile, "Ann")
+        Dim a = Assigned(server, "Ann")
         Assert.Equal("ivy", a.Rows(0)("FieldInspectorID"))
         Assert.Equal(2, a.Rows(0)("AssignmentStatusID"))
     End Sub
 
     <Fact>
     Public Sub NewAssignment_WithANewProperty_NeedsAStructureType()
-        Dim server = Become(db, "Client")
         Using f As New frmNewAssignment With {.NewProperty = True}
             f.Show()
             Ctl(Of TextBox)(f, "tbFirstName").Text = "Bo"
@@ -80,7 +89,7 @@ Public Class AssignmentTests
             Ctl(Of ComboBox)(f, "cbStructureType").SelectedIndex = 1
             Assert.Equal({"Assignment Added."}, Click(f, "btAssign"))
         End Using
-        Assert.Equal("ivy", Assigned(server, "Bo").Rows(0)("FieldInspectorID"))
+        Assert.Equal(2, Assigned(server, "Bo").Select("FieldInspectorID = 'ivy'")(0)("AssignmentStatusID"))
     End Sub
 
     <Fact>
@@ -101,18 +110,19 @@ Public Class AssignmentTests
             Assert.Equal({"Made 2 of 2 assignments."}, Click(f, "btSave", 1))
         End Using
         Mdi().Hide()
-        Assert.Equal(2, Assigned(db.DataFile, "Cy").Select("FieldInspectorID = 'ivy' AND AssignmentStatusID = 2").Length)
+        Assert.Equal(2, Assigned(server, "Cy").Select("FieldInspectorID = 'ivy' AND AssignmentStatusID = 2").Length)
     End Sub
 
     <Fact>
     Public Sub SearchAssignments_ExportsTheListToExcel()
         Assign("Dee")
-        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
+        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Path.Combine(db.Folder, "Desktop"))
         Dim m As List(Of String)
         Using f As New frmSearchAssignments
             f.Show()
             m = Click(f, "Button1")
         End Using
+        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Nothing)
         Dim xls = m(0).Substring(m(0).IndexOf(" : ") + 3).Replace("\", "/")
         Dim rows As New List(Of String)
         Using fs = File.OpenRead(xls)
@@ -121,7 +131,7 @@ Public Class AssignmentTests
                 rows.Add(String.Join("|", sheet.GetRow(i).Cells.Select(Function(c) c.ToString())))
             Next
         End Using
-        File.Delete(xls)
+        Assert.StartsWith(db.Folder, xls)
         Assert.Contains(rows, Function(r) r.StartsWith("Assigned|Ivy|Dee"))
     End Sub
 
@@ -157,10 +167,12 @@ Public Class AssignmentTests
                 Messages(AddressOf f.Show)
                 Pump(Function() f.Enabled)
                 Assert.Equal({expect}, Click(f, "Button2", 1))
+                Assert.True(f.IsDisposed)
             End Using
             Assert.Equal("Fay", ThePropertyAddress.getPropertyAddress_PropertyID(p.ThePropertyID).FirstName)
             AssignmentStatusDB.updateStatusToLocal(id, 4, 3, Now, True)
         Next
         Assert.Equal(4, AssignmentStatusDB.getActiveStatusFromServer(id).AssignmentStatusID)
+        Assert.Equal("Assessment Started", Assignment.getAllAssignments().Cast(Of Assignment).Single(Function(a) a.AssignmentID = id).CurrentStatus)
     End Sub
 End Class

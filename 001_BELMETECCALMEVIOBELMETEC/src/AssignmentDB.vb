@@ -142,6 +142,7 @@ Public Class AssignmentDB
                 If Not IsDBNull(theReader("FieldInspectorID")) Then .FieldInspectorID = theReader("FieldInspectorID")
                 If Not IsDBNull(theReader("DataBaseID")) Then .DataBaseID = theReader("DataBaseID")
                 If Not IsDBNull(theReader("LocalAssignmentID")) Then .LocalAssignmentID = theReader("LocalAssignmentID")
+                If Not IsDBNull(theReader("AssignmentStatus")) Then .CurrentStatus = theReader("AssignmentStatus")
                 .wProperty = TheProperty.getTheProperty(PropertyID)
             End With
             theCollection.add(theAssignment)

@@ -800,7 +800,7 @@ Public Class frmBatchAssignments
             ' adds all of the information from the new assignment to the server
             Assignment.AddNewAssignment(.AssignmentID, InspectorID, .wProperty.ThePropertyID, DataBaseID, .LocalAssignmentID)
 
-            AssignmentStatus.updateStatus(.AssignmentID, 2, 1, Now, True)
+            AssignmentStatusDB.updateStatusToMyServer(.AssignmentID, 2, 1, Now, True)
 
             ' adding custom fields
             Dim theCustomFields As New CustomFieldCollection

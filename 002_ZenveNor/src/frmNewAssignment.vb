@@ -694,7 +694,7 @@ Public Class frmNewAssignment
 
                     If cbInspectors.SelectedIndex > 0 Then
                         BELMETEC.CALMEVIO.BELMETEC.Assignment.AddNewAssignment(AssignmentID, cbInspectors.SelectedValue, wProperty.ThePropertyID, frmMDIParent.theDataBase.DataBaseID, LocalAssignmentID)
-                        BELMETEC.CALMEVIO.BELMETEC.AssignmentStatus.updateStatus(AssignmentID, 2, 1, Now, True)
+                        BELMETEC.CALMEVIO.BELMETEC.AssignmentStatusDB.updateStatusToMyServer(AssignmentID, 2, 1, Now, True)
                     Else
                         BELMETEC.CALMEVIO.BELMETEC.Assignment.AddNewAssignment(AssignmentID, "Unassigned", wProperty.ThePropertyID, frmMDIParent.theDataBase.DataBaseID, LocalAssignmentID)
                     End If
@@ -813,7 +813,7 @@ Public Class frmNewAssignment
 
                         'Now create the Assignment:
                         BELMETEC.CALMEVIO.BELMETEC.Assignment.AddNewAssignment(AssignmentID, cbInspectors.SelectedValue, wProperty.ThePropertyID, frmMDIParent.theDataBase.DataBaseID, LocalAssignmentID)
-                        BELMETEC.CALMEVIO.BELMETEC.AssignmentStatus.updateStatus(AssignmentID, 2, 1, Now, True)
+                        BELMETEC.CALMEVIO.BELMETEC.AssignmentStatusDB.updateStatusToMyServer(AssignmentID, 2, 1, Now, True)
 
                         '----------------------------------------------------------------------------------------------
                         'Now Send the assessments on the property to the server.  
@@ -1337,7 +1337,7 @@ Public Class frmNewAssignment
 
                 If cbInspectors.SelectedIndex > 0 Then
                     BELMETEC.CALMEVIO.BELMETEC.Assignment.AddNewAssignment(AssignmentID, cbInspectors.SelectedValue, wProperty.ThePropertyID, frmMDIParent.theDataBase.DataBaseID, LocalAssignmentID)
-                    BELMETEC.CALMEVIO.BELMETEC.AssignmentStatus.updateStatus(AssignmentID, 2, 1, Now, True)
+                    BELMETEC.CALMEVIO.BELMETEC.AssignmentStatusDB.updateStatusToMyServer(AssignmentID, 2, 1, Now, True)
                 Else
                     BELMETEC.CALMEVIO.BELMETEC.Assignment.AddNewAssignment(AssignmentID, "Unassigned", wProperty.ThePropertyID, frmMDIParent.theDataBase.DataBaseID, LocalAssignmentID)
                 End If
@@ -1454,7 +1454,7 @@ Public Class frmNewAssignment
                     'Now create the Assignment:
                     If cbInspectors.SelectedIndex > 0 Then
                         BELMETEC.CALMEVIO.BELMETEC.Assignment.AddNewAssignment(AssignmentID, cbInspectors.SelectedValue, wProperty.ThePropertyID, frmMDIParent.theDataBase.DataBaseID, LocalAssignmentID)
-                        BELMETEC.CALMEVIO.BELMETEC.AssignmentStatus.updateStatus(AssignmentID, 2, 1, Now, True)
+                        BELMETEC.CALMEVIO.BELMETEC.AssignmentStatusDB.updateStatusToMyServer(AssignmentID, 2, 1, Now, True)
                     Else
                         BELMETEC.CALMEVIO.BELMETEC.Assignment.AddNewAssignment(AssignmentID, "Unassigned", wProperty.ThePropertyID, frmMDIParent.theDataBase.DataBaseID, LocalAssignmentID)
                     End If

@@ -123,6 +123,7 @@ Public Class frmSearchAssignments
         Me.Cursor = Cursors.WaitCursor
         Dim tempp1, tempp2, tempp3, tempPoint1 As Drawing.Point
         Dim tempString As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) & "\"
+        System.IO.Directory.CreateDirectory(tempString)
         Dim theFileName As String = CheckFileName("AssignmentData")
         UltraGridExcelExporter1.Export(Me.UltraGrid1, tempString & theFileName)
         tempp1 = New Drawing.Point()

@@ -11,6 +11,7 @@ Public Class frmSynAssignments
         Catch ex As Exception
 
         End Try
+        frmMDIParent.loadStatusBar()
     End Sub
     Private OriginalFileLocation As String
     Private ServerDataBase As New DataBaseInfo
@@ -104,8 +105,8 @@ Public Class frmSynAssignments
             popup.Show()
             popup.Location = thePoint
 
-            ' Blocks a second click while the worker runs. The form is only re-enabled in the
-            ' bcgWorker1 completion; the bcgWorker2 path closes the form instead.
+            ' Blocks a second click while the worker runs. The bcgWorker2 completion enables the
+            ' form again only to close it, as a disabled form ignores Close.
             Me.Enabled = False
 
             bcgWorker2.RunWorkerAsync()
@@ -352,6 +353,7 @@ Public Class frmSynAssignments
 
         ' The form closes after every outcome, so the pending-status list is never reloaded after
         ' a synchronization.
+        Me.Enabled = True
         Me.Close()
 
 
