@@ -75,4 +75,22 @@ Public Class NonResidentialTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub J22_CarryOver_FillsCommunityNameAndInspectionDateAndCalculationsGoOn()
+        Mdi().CarryOverHash("CommunityName") = "Mobile County"
+        Mdi().CarryOverHash("DateOfInspection") = #12/10/2026#
+        Using f As New frmNewCommercial With {.PropertyID = "New", .DataBaseID = "test", .MdiParent = Mdi()}
+            f.Show()
+            Ctl(Of Button)(f, "btnGetCarryOver").PerformClick()
+            Assert.Equal("Mobile County", Ctl(Of TextBox)(f, "tbCommunityName").Text)
+            Assert.Equal(#12/10/2026#, CDate(Ctl(Of Infragistics.Win.UltraWinEditors.UltraDateTimeEditor)(f, "cbDateOfInspection").Value))
+            Ctl(Of ComboBox)(f, "cbStories").SelectedIndex = 1
+            Ctl(Of ComboBox)(f, "cbUse").SelectedValue = 3
+            Ctl(Of TextBox)(f, "tbBaseCostPerSF").Text = "100"
+            Ctl(Of TextBox)(f, "tbTotalSquareFoot").Text = "4000"
+            Assert.Equal(400000.0, CDbl(Ctl(Of Label)(f, "lbTotalReplacementCost").Text))
+            CustomFieldTests.Dialogs(Sub() f.Close())
+        End Using
+    End Sub
+
 End Class

@@ -15,13 +15,13 @@ Public Class ResidentialTests
         Mdi().theDataBase = New DataBaseInfo With {.DataBaseID = "test", .DataBaseType = "Stand Alone"}
         ' as MDIParent_Load starts them: the forms queue their unsaved placeholder rows here
         If Mdi().deleteAssessment Is Nothing Then Mdi().deleteAssessment = New Hashtable : Mdi().deleteProperties = New Hashtable
-        IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(ErrorWriter).Assembly.Location), "Documentation"))
+        CustomFieldTests.ProgramFolders()
     End Sub
 
     ''' <summary>A new single-family house on a basement with a metal roof: 2,500 sq ft at $100 with a
     ''' geographic adjustment of 1.1, a 200 sq ft carport at $15, depreciation rating 4.</summary>
-    Private Shared Function House() As frmNewResidential
-        Dim f As New frmNewResidential With {.PropertyID = "New", .DataBaseID = "test"}
+    Private Shared Function House(Optional ByVal parent As Form = Nothing) As frmNewResidential
+        Dim f As New frmNewResidential With {.PropertyID = "New", .DataBaseID = "test", .MdiParent = parent}
         f.Show()
         Ctl(Of ComboBox)(f, "cbResidenceType").SelectedValue = 1
         Ctl(Of ComboBox)(f, "cbFoundation").SelectedValue = 3
@@ -44,7 +44,9 @@ Public Class ResidentialTests
                                For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Modal).ToList()
                                    seen.Add(d.GetType().Name)
                                    Dim b = reply(d)
-                                   If b Is Nothing Then d.Close() Else CType(If(d.Controls.Find(b, True).FirstOrDefault(), d.Controls.OfType(Of Button)().First(Function(x) x.Text = b)), Button).PerformClick()
+                                   Dim c = If(b Is Nothing, Nothing, CType(If(d.Controls.Find(b, True).FirstOrDefault(), d.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text = b)), Button))
+                                   ' a button the dialog hides (Save with errors listed) closes it instead of waiting forever
+                                   If c Is Nothing OrElse Not c.Visible Then d.Close() Else c.PerformClick()
                                Next
                            End Sub
         t.Start()
@@ -91,10 +93,33 @@ Public Class ResidentialTests
         End Using
     End Sub
 
-    ''' <summary>Answers frmShowErrors with Save and closes messages, waiting for the save's message.</summary>
-    Private Shared Sub Save(ByVal act As Action)
-        Dialogs(act, Function(d) If(TypeOf d Is frmShowErrors, "btSave", Nothing), True)
+    ''' <summary>Answers frmVerifiySave and frmShowErrors with Save and closes messages, waiting for the
+    ''' save's message, whose text it returns.</summary>
+    Private Shared Function Save(ByVal act As Action) As String
+        Dim said As String = Nothing
+        Dialogs(act, Function(d)
+                         If TypeOf d Is frmMessage Then said = CType(d, frmMessage).theMessage
+                         Return If(TypeOf d Is frmShowErrors, "btSave", If(TypeOf d Is frmVerifiySave, "btYes", Nothing))
+                     End Function, True)
+        Return said
+    End Function
+
+    ''' <summary>What the form does when the user leaves the named box.</summary>
+    Private Shared Sub Leave(ByVal f As frmNewResidential, ByVal box As String)
+        GetType(frmNewResidential).GetMethod(box & "_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
     End Sub
+
+    ''' <summary>House() built 1990 with what a save requires (NFIP community ID, inspection date), as a child of the
+    ''' main window like every assessment form (the save reads it).</summary>
+    Private Shared Function SavableHouse() As frmNewResidential
+        If Not Mdi().Visible Then Mdi().Show()
+        Dim f = House(Mdi())
+        Ctl(Of TextBox)(f, "tbCommunityNameID").Text = "120345"
+        Leave(f, "tbCommunityNameID")
+        Ctl(Of UltraDateTimeEditor)(f, "cbDateOfInspection").Value = #12/10/2026#
+        Ctl(Of TextBox)(f, "cbDateOfConstruction").Text = "1990"
+        Return f
+    End Function
 
     Private Shared Function BaseCost(ByVal aid As String) As Double
         Return Assessment.GetAssessment(aid).BaseCostPerSF
@@ -145,6 +170,90 @@ Public Class ResidentialTests
             Assert.NotNull(strip.Controls.OfType(Of PictureBox)().Single().Image)
             strip.Controls.OfType(Of CheckBox)().Single().Checked = True
             Assert.True(PhotoOperation.getAttachments(f.AssessmentID).Cast(Of PhotoOperation)().Single().DisplayDefault)
+            Dialogs(Sub() f.Close(), Function(d) "btNo")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J18_Save_ListsEmptyRequiredFieldsThenSavesAndAsksOnCloseAnsweredBothWays()
+        Dim pid, aid As String
+        Using f = SavableHouse()
+            pid = f.PropertyID : aid = f.AssessmentID
+            Ctl(Of TextBox)(f, "tbCommunityNameID").Text = ""
+            Dim listed As New List(Of String)
+            Assert.Equal({"frmShowErrors"}, Dialogs(Sub() f.SaveFunction(), Function(d)
+                                                                              listed.AddRange(From r In CType(Ctl(Of UltraGrid)(d, "ugStopErrors").DataSource, DataTable).Rows.Cast(Of DataRow)() Select CStr(r(1)))
+                                                                              Return "btFix"
+                                                                          End Function))
+            Assert.Equal({"NFIP Community ID"}, listed)
+            Assert.Equal(0.0, BaseCost(aid))
+            Ctl(Of TextBox)(f, "tbCommunityNameID").Text = "120345"
+            Assert.Equal("Save Complete", Save(Sub() f.SaveFunction()))
+            Assert.Equal(100.0, BaseCost(aid))
+            ' a change closed with No is dropped
+            Ctl(Of TextBox)(f, "tbBaseCostPerSF").Text = "110"
+            Assert.Equal({"frmVerifiySave"}, Dialogs(Sub() f.Close(), Function(d) "btNo"))
+            Assert.True(f.IsDisposed)
+        End Using
+        Assert.Equal(100.0, BaseCost(aid))
+        Using f As New frmNewResidential With {.PropertyID = pid, .AssessmentID = aid, .MdiParent = Mdi()}
+            f.Show()
+            ' square feet are saved by the calculator (J19) alone; the carport and rating 4 come back
+            Assert.Equal(4, Ctl(Of ComboBox)(f, "cbDepreciationRating").SelectedIndex)
+            Assert.Equal(2805.0, CDbl(Ctl(Of Label)(f, "lbComputedCashValueOST").Text))
+            ' a change closed with Yes is saved; the form stays open until the save is done
+            Ctl(Of TextBox)(f, "tbBaseCostPerSF").Text = "110"
+            Assert.Equal("Save Complete", Save(Sub() f.Close()))
+            Assert.Equal(110.0, BaseCost(aid))
+            Assert.Empty(Dialogs(Sub() f.Close(), Function(d) "btNo"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J21_CustomField_IsSavedWithTheAssessmentShownOnReopenAndRemoved()
+        CustomField.AddCustomField("cf-parcel", "Parcel Code", "test", False, False)
+        Dim pid, aid As String
+        Using f = SavableHouse()
+            pid = f.PropertyID : aid = f.AssessmentID
+            Ctl(Of ComboBox)(f, "cbCustomeFields").SelectedIndex = Ctl(Of ComboBox)(f, "cbCustomeFields").FindStringExact("Parcel Code")
+            Ctl(Of Button)(f, "btAddField").PerformClick()
+            Ctl(Of TextBox)(f, "tbCustomField2").Text = "P-77"
+            Leave(f, "tbCustomField2")
+            Save(Sub() f.SaveFunction())
+            Dialogs(Sub() f.Close(), Function(d) "btNo")
+        End Using
+        Assert.Equal("P-77", CustomField.GetCustomFieldForAssessment(aid).item(0).theValue)
+        Using f As New frmNewResidential With {.PropertyID = pid, .AssessmentID = aid, .MdiParent = Mdi()}
+            f.Show()
+            Assert.Equal("Parcel Code", Ctl(Of GroupBox)(f, "gbCF2").Text)
+            Assert.Equal("P-77", Ctl(Of TextBox)(f, "tbCustomField2").Text)
+            ' removing the only field takes its box away and the save drops it
+            Ctl(Of Button)(f, "btCF2Remove").PerformClick()
+            Assert.False(Ctl(Of GroupBox)(f, "gbCF2").Visible)
+            Save(Sub() f.SaveFunction())
+            Assert.Equal(0, CustomField.GetCustomFieldForAssessment(aid).Count)
+            Dialogs(Sub() f.Close(), Function(d) "btNo")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J22_CarryOver_FillsTheNextAssessmentFromTheLastOneClosedAndCalculationsGoOn()
+        Using f = SavableHouse()
+            Ctl(Of TextBox)(f, "tbCommunityName").Text = "Mobile County"
+            Ctl(Of TextBox)(f, "tbAddressLine2").Text = "Oak"
+            Ctl(Of TextBox)(f, "tbCity").Text = "Mobile"
+            Ctl(Of TextBox)(f, "tbInspectorName").Text = "Jane Inspector"
+            Dialogs(Sub() f.Close(), Function(d) "btNo")
+        End Using
+        Using f As New frmNewResidential With {.PropertyID = "New", .DataBaseID = "test"}
+            f.Show()
+            Assert.Empty(Dialogs(Sub() Ctl(Of Button)(f, "btnGetCarryOver").PerformClick(), Function(d) "OK"))
+            Assert.Equal({"120345", "Mobile County", "Oak", "Mobile", "Jane Inspector"}, From b In {"tbCommunityNameID", "tbCommunityName", "tbAddressLine2", "tbCity", "tbInspectorName"} Select Ctl(Of TextBox)(f, b).Text)
+            Assert.Equal(#12/10/2026#, CDate(Ctl(Of UltraDateTimeEditor)(f, "cbDateOfInspection").Value))
+            ' and the form still calculates afterwards
+            Ctl(Of TextBox)(f, "tbTotalSquareFoot").Text = "2000"
+            Ctl(Of TextBox)(f, "tbBaseCostPerSF").Text = "100"
+            Assert.Equal(200000.0, CDbl(Ctl(Of Label)(f, "lbBaseCost").Text))
             Dialogs(Sub() f.Close(), Function(d) "btNo")
         End Using
     End Sub

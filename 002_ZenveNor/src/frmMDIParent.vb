@@ -576,8 +576,9 @@ Public Class frmMDIParent
         End Select
 
         ' The reordered list is written back so that SetLastFive, which reloads from the database,
-        ' shows the same order.
+        ' shows the same order; the running window's menu is rebuilt from it at once.
         BELMETEC.CALMEVIO.BELMETEC.LastFiveAssessments.UpdateTheLastFiveAssessments(theLastFiveAssessments)
+        frmMDIParent.SetLastFive()
 
 
     End Sub

@@ -466,6 +466,7 @@ Partial Public Class frmNewCommercial
             tbCommunityNameID.Text = frmMDIParent.CarryOverHash("CommunityID")
             ' Both community ID boxes receive the same stored ID.
             tbCommunityNFIPID.Text = frmMDIParent.CarryOverHash("CommunityID")
+            tbCommunityName.Text = frmMDIParent.CarryOverHash("CommunityName")
             tbAddressLine2.Text = frmMDIParent.CarryOverHash("StreetName")
             Try
                 ' A missing or non-integer entry is ignored and leaves the suffix as it was.
@@ -480,7 +481,7 @@ Partial Public Class frmNewCommercial
             tbInspectorPhoneNumber.Text = frmMDIParent.CarryOverHash("InspectorPhone")
 
             Try
-                cbDateOfInspection.Value = frmMDIParent.CarryOverHash("InspectorDate")
+                cbDateOfInspection.Value = frmMDIParent.CarryOverHash("DateOfInspection")
             Catch ex As Exception
                 ' If no stored date can be applied, today's date is used.
                 cbDateOfInspection.Value = Now.ToShortDateString()
@@ -499,9 +500,6 @@ Partial Public Class frmNewCommercial
             Catch ex As Exception
 
             End Try
-
-            ' Events are suppressed again once the lists are loaded.
-            StopEvents = True
         End If
 
     End Sub

@@ -476,6 +476,7 @@ Partial Public Class frmNewResidential
             tbSubdivision.Text = frmMDIParent.CarryOverHash("Subdivision")
             tbCommunityNameID.Text = frmMDIParent.CarryOverHash("CommunityID")
             tbCommunityNFIPID.Text = frmMDIParent.CarryOverHash("CommunityID")
+            tbCommunityName.Text = frmMDIParent.CarryOverHash("CommunityName")
             tbAddressLine2.Text = frmMDIParent.CarryOverHash("StreetName")
 
             Try
@@ -495,9 +496,8 @@ Partial Public Class frmNewResidential
                 cbDateOfInspection.Value = Now.ToShortDateString
             End Try
 
-            ' StopEvents is False only while street suffix, state and county are assigned, and it
-            ' is set back to True afterwards. State is assigned before county, and county only
-            ' when a state ended up selected at an index above 0.
+            ' State is assigned before county, and county only when a state ended up selected at an
+            ' index above 0.
             StopEvents = False
             Try
                 cbStreetSuffix.SelectedValue = CType(frmMDIParent.CarryOverHash("StreetSuffixID"), Integer)
@@ -506,8 +506,6 @@ Partial Public Class frmNewResidential
             Catch ex As Exception
 
             End Try
-
-            StopEvents = True
 
         End If
 

@@ -220,7 +220,7 @@ Partial Public Class frmNewResidential
       ' changing either.
       Select Case WorkCustomFields.Count
          Case 0
-
+            gbCF2.Visible = False
          Case 1
             gbCF1.Visible = False
             gbCF3.Visible = False

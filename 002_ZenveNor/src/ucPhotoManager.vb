@@ -571,6 +571,7 @@ Public Class ucPhotoManager
                 My.Computer.FileSystem.RenameFile(picName, strNewName)
                 'Insert new record for the file
                 PhotoOperationDB.addPhoto(System.Guid.NewGuid.ToString, p2.Description, AssessmentID, True, Replace(picName, fi.Name, strNewName), False)
+                m_attachPath = Replace(picName, fi.Name, strNewName)
                 'call again the loadattachments function to display all photos/files
                 Console.Write(picName & AssessmentID)
                 ' LoadAttachments only adds controls, so the strip is emptied first.
