@@ -26,27 +26,8 @@ Public Class CustomFieldTests
     ''' a second "save?" on closing Close without Save), waiting for the dialog named last if given, and
     ''' returns the dialogs' form names in order.</summary>
     Friend Shared Function Dialogs(ByVal act As Action, Optional ByVal last As String = Nothing) As List(Of String)
-        Dim seen As New List(Of String)
         Dim press As New Dictionary(Of String, String) From {{"frmConfirmString", "btYes"}, {"frmConfirm", "btNo"}, {"frmShowErrorsNon", "btSave"}, {"frmVerifiySave", "btNo"}}
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Modal).ToList()
-                                   Dim name = f.GetType().Name
-                                   seen.Add(name)
-                                   If press.ContainsKey(name) AndAlso Ctl(Of Button)(f, press(name)).Visible Then Ctl(Of Button)(f, press(name)).PerformClick() Else f.Close()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            act()
-            Dim wait = Now.AddSeconds(30)
-            Do While last IsNot Nothing AndAlso Not seen.Contains(last) AndAlso Now < wait
-                Application.DoEvents()
-            Loop
-        Finally
-            t.Dispose()
-        End Try
-        Return seen
+        Return Ui.Dialogs(act, Function(f) If(press.ContainsKey(f.GetType().Name), press(f.GetType().Name), Nothing), last)
     End Function
 
     <Fact>

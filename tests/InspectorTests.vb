@@ -15,6 +15,33 @@ Friend Module Ui
         Return CType(f.Controls.Find(name, True)(0), T)
     End Function
 
+    ''' <summary>Runs act and answers each modal dialog it opens with reply (a button's name or text to press,
+    ''' Nothing to close it), until a dialog named last was seen; returns the dialogs' names.</summary>
+    Function Dialogs(ByVal act As Action, ByVal reply As Func(Of Form, String), Optional ByVal last As String = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Modal).ToList()
+                                   seen.Add(d.GetType().Name)
+                                   Dim b = reply(d)
+                                   Dim c = If(b Is Nothing, Nothing, CType(If(d.Controls.Find(b, True).FirstOrDefault(), d.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text = b)), Button))
+                                   ' a button the dialog hides (Save with errors listed) closes it instead of waiting forever
+                                   If c Is Nothing OrElse Not c.Visible Then d.Close() Else c.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            act()
+            Dim wait = Now.AddSeconds(30)
+            Do While last IsNot Nothing AndAlso Not seen.Contains(last) AndAlso Now < wait
+                Application.DoEvents()
+            Loop
+        Finally
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
     ''' <summary>Runs act, closing every frmMessage shown and returning its text, while answer handles the
     ''' other open forms; then waits for at least wait messages (jobs that finish on a worker).</summary>
     Function Messages(ByVal act As Action, Optional ByVal answer As Action(Of Form) = Nothing, Optional ByVal wait As Integer = 0) As List(Of String)

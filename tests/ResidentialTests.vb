@@ -35,33 +35,6 @@ Public Class ResidentialTests
         Return f
     End Function
 
-    ''' <summary>Runs act and answers each modal dialog it opens with reply (a button to press, Nothing to
-    ''' close it), until a frmMessage was seen if waitForMessage; returns the dialogs' names.</summary>
-    Private Shared Function Dialogs(ByVal act As Action, ByVal reply As Func(Of Form, String), Optional ByVal waitForMessage As Boolean = False) As List(Of String)
-        Dim seen As New List(Of String)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each d In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Visible AndAlso x.Modal).ToList()
-                                   seen.Add(d.GetType().Name)
-                                   Dim b = reply(d)
-                                   Dim c = If(b Is Nothing, Nothing, CType(If(d.Controls.Find(b, True).FirstOrDefault(), d.Controls.OfType(Of Button)().FirstOrDefault(Function(x) x.Text = b)), Button))
-                                   ' a button the dialog hides (Save with errors listed) closes it instead of waiting forever
-                                   If c Is Nothing OrElse Not c.Visible Then d.Close() Else c.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            act()
-            Dim wait = Now.AddSeconds(30)
-            Do While waitForMessage AndAlso Not seen.Contains("frmMessage") AndAlso Now < wait
-                Application.DoEvents()
-            Loop
-        Finally
-            t.Dispose()
-        End Try
-        Return seen
-    End Function
-
     <Fact>
     Public Sub J17_CostEstimate_FromSquareFeetRefinementsFactorRowsAndDepreciation()
         Using f = House()
@@ -100,7 +73,7 @@ Public Class ResidentialTests
         Dialogs(act, Function(d)
                          If TypeOf d Is frmMessage Then said = CType(d, frmMessage).theMessage
                          Return If(TypeOf d Is frmShowErrors, "btSave", If(TypeOf d Is frmVerifiySave, "btYes", Nothing))
-                     End Function, True)
+                     End Function, "frmMessage")
         Return said
     End Function
 
