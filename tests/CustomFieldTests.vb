@@ -12,13 +12,16 @@ Public Class CustomFieldTests
     End Sub
 
     ''' <summary>The folders the forms read beside the program: Documentation (ErrorWriter, next to the shadow-copied
-    ''' program) and Images (BaseDirectory &amp; "Images\...": the test host's base directory lacks the trailing separator).</summary>
+    ''' program) and Images (BaseDirectory &amp; "Images\...": the test host's base directory lacks the trailing separator;
+    ''' and next to the shadow-copied program, where the attachments' type logos are read).</summary>
     Friend Shared Sub ProgramFolders()
-        IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetDirectoryName(GetType(frmMDIParent).Assembly.Location), "Documentation"))
-        Dim images = AppDomain.CurrentDomain.BaseDirectory & "Images"
-        IO.Directory.CreateDirectory(images)
-        For Each ico In IO.Directory.GetFiles(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Images"))
-            IO.File.Copy(ico, IO.Path.Combine(images, IO.Path.GetFileName(ico)), True)
+        Dim program = IO.Path.GetDirectoryName(GetType(frmMDIParent).Assembly.Location)
+        IO.Directory.CreateDirectory(IO.Path.Combine(program, "Documentation"))
+        For Each images In {AppDomain.CurrentDomain.BaseDirectory & "Images", IO.Path.Combine(program, "Images")}
+            IO.Directory.CreateDirectory(images)
+            For Each ico In IO.Directory.GetFiles(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Images"))
+                IO.File.Copy(ico, IO.Path.Combine(images, IO.Path.GetFileName(ico)), True)
+            Next
         Next
     End Sub
 

@@ -130,6 +130,8 @@ Public Class ResidentialTests
             b.Save(jpg, Imaging.ImageFormat.Jpeg)
         End Using
         Using f = House()
+            Dim tab = Ctl(Of TabPage)(f, "tabPhoto")
+            CType(tab.Parent, TabControl).SelectedTab = tab
             Dim pm = Ctl(Of ucPhotoManager)(f, "UcPhotoManager1")
             pm.PhotoControl_Load(pm, EventArgs.Empty)
             ' what "Select Photo/File" does with the file chosen in its dialog
@@ -143,6 +145,20 @@ Public Class ResidentialTests
             Assert.NotNull(strip.Controls.OfType(Of PictureBox)().Single().Image)
             strip.Controls.OfType(Of CheckBox)().Single().Checked = True
             Assert.True(PhotoOperation.getAttachments(f.AssessmentID).Cast(Of PhotoOperation)().Single().DisplayDefault)
+            ' a document shows its type's logo, keeps its description and is deleted again
+            Dim pdf = IO.Path.Combine(db.Folder, "Plan.pdf")
+            IO.File.WriteAllText(pdf, "%PDF-1.4")
+            GetType(ucPhotoManager).GetField("OriginalFileLocation", flags).SetValue(pm, pdf)
+            Assert.Empty(Messages(Sub() GetType(ucPhotoManager).GetMethod("fileUpload", flags).Invoke(pm, Nothing)))
+            Dim doc = PhotoOperation.getAttachments(f.AssessmentID).Cast(Of PhotoOperation)().Single(Function(a) Not a.Type)
+            Assert.True(IO.File.Exists(doc.Path))
+            Assert.Single(strip.Controls.OfType(Of PictureBox)(), Function(b) b.ImageLocation.EndsWith("pdf-logo.jpg"))
+            Ctl(Of TextBox)(pm, "txtDesc").Text = "site plan"
+            Ctl(Of Button)(pm, "btnUpdateDesc").PerformClick()
+            Assert.Equal("site plan", PhotoOperation.getPhotoByPath(f.AssessmentID, doc.Path).Description)
+            Dialogs(Sub() strip.Controls.OfType(Of Button)().Single(Function(b) b.Name = doc.Path).PerformClick(), Function(d) "btYes")
+            Assert.False(IO.File.Exists(doc.Path))
+            Assert.Equal(1, PhotoOperation.getAttachments(f.AssessmentID).Count)
             Dialogs(Sub() f.Close(), Function(d) "btNo")
         End Using
     End Sub
@@ -152,6 +168,7 @@ Public Class ResidentialTests
         Dim pid, aid As String
         Using f = SavableHouse()
             pid = f.PropertyID : aid = f.AssessmentID
+            Ctl(Of UltraCurrencyEditor)(f, "tbLumpSumRefine1Value").Value = 8000D
             Ctl(Of TextBox)(f, "tbCommunityNameID").Text = ""
             Dim listed As New List(Of String)
             Assert.Equal({"frmShowErrors"}, Dialogs(Sub() f.SaveFunction(), Function(d)
@@ -171,9 +188,9 @@ Public Class ResidentialTests
         Assert.Equal(100.0, BaseCost(aid))
         Using f As New frmNewResidential With {.PropertyID = pid, .AssessmentID = aid, .MdiParent = Mdi()}
             f.Show()
-            ' square feet are saved by the calculator (J19) alone; the carport and rating 4 come back
+            ' square feet are saved by the calculator (J19) alone; the carport, the $8,000 lump sum and rating 4 come back
             Assert.Equal(4, Ctl(Of ComboBox)(f, "cbDepreciationRating").SelectedIndex)
-            Assert.Equal(2805.0, CDbl(Ctl(Of Label)(f, "lbComputedCashValueOST").Text))
+            Assert.Equal(10285.0, CDbl(Ctl(Of Label)(f, "lbComputedCashValueOST").Text))
             ' a change closed with Yes is saved; the form stays open until the save is done
             Ctl(Of TextBox)(f, "tbBaseCostPerSF").Text = "110"
             Assert.Equal("Save Complete", Save(Sub() f.Close()))

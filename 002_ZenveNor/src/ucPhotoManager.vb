@@ -271,8 +271,8 @@ Public Class ucPhotoManager
     ''' Callback required by GetThumbnailImage. Returning False never asks for an abort.
     ''' </summary>
     ''' <summary>
-    ''' Reads a stored photo through the file layer, which takes the program's "\" and lower-cased
-    ''' paths under Mono; GDI+ itself would be handed the path as it stands.
+    ''' Reads a stored photo or a type logo through the file layer, which takes the program's "\" and
+    ''' lower-cased paths under Mono; GDI+ itself would be handed the path as it stands.
     ''' </summary>
     Friend Shared Function LoadImage(ByVal path As String) As Image
         Return Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(path)))
@@ -535,7 +535,7 @@ Public Class ucPhotoManager
 
                         Me.picDetailer.ImageLocation = My.Application.Info.DirectoryPath & sPath
                         Me.picDetailer.SizeMode = PictureBoxSizeMode.Zoom
-                        Me.picDetailer.Load()
+                        Me.picDetailer.Image = LoadImage(Me.picDetailer.ImageLocation)
                         Me.Desc = txtDesc.Text()
 
                         ''Copy the Original File into Outgoing File
@@ -554,9 +554,9 @@ Public Class ucPhotoManager
                     End If
                 End If 'If Not p.Path Is Nothing Then
 
-                ' The earlier record is read before delPhoto removes it, so its description can be
-                ' carried into the record inserted below. Swapping these two calls would lose the
-                ' description.
+                ' The earlier record is read before delPhoto removes it, so its description and type
+                ' can be carried into the record inserted below. Swapping these two calls would lose
+                ' them.
                 Dim p2 As PhotoOperation
                 'Delete selected files/photos
                 p2 = PhotoOperation.getPhotoByPath(AssessmentID, picName)
@@ -570,13 +570,13 @@ Public Class ucPhotoManager
                 ' "site.jpg" becomes "<new guid>.jpg".
                 My.Computer.FileSystem.RenameFile(picName, strNewName)
                 'Insert new record for the file
-                PhotoOperationDB.addPhoto(System.Guid.NewGuid.ToString, p2.Description, AssessmentID, True, Replace(picName, fi.Name, strNewName), False)
-                m_attachPath = Replace(picName, fi.Name, strNewName)
+                PhotoOperationDB.addPhoto(System.Guid.NewGuid.ToString, p2.Description, AssessmentID, p2.Type, Replace(picName, fi.Name, strNewName), False)
                 'call again the loadattachments function to display all photos/files
                 Console.Write(picName & AssessmentID)
                 ' LoadAttachments only adds controls, so the strip is emptied first.
                 picTHMPanel.Controls.Clear()
                 LoadAttachments()
+                m_attachPath = Replace(picName, fi.Name, strNewName)
 
 
             Else 'If OriginalFileLocation <> "" Then
@@ -706,7 +706,7 @@ Public Class ucPhotoManager
                 Me.picDetailer.Name = path
                 m_attachPath = path
                 Me.picDetailer.SizeMode = PictureBoxSizeMode.Zoom
-                Me.picDetailer.Load()
+                Me.picDetailer.Image = LoadImage(Me.picDetailer.ImageLocation)
 
                 Dim p As PhotoOperation = PhotoOperation.getPhotoByPath(AssessmentID, path)
                 Dim sDesc As String = ""

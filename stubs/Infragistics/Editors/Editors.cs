@@ -60,7 +60,8 @@ namespace Infragistics.Win.UltraWinEditors
         public decimal Value
         {
             get { return value; }
-            set { SetValue(value); ShowValue(); }
+            // Text shows the new value before ValueChanged is raised, as in the real editor (the handlers read Text)
+            set { bool changed = value != this.value; this.value = value; ShowValue(); if (changed && ValueChanged != null) ValueChanged(this, EventArgs.Empty); }
         }
         void SetValue(decimal v)
         {
