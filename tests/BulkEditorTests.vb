@@ -57,6 +57,12 @@ Public Class BulkEditorTests
             Assert.Equal(180000.0, Money(p, "TaxValue"))
             Assert.Equal(CStr(Math.Round(damage / 180000, 3) * 100) & "%", p("PercentDamaged"))
 
+            ' the edited record, its percent damaged saved as "x%", stays inside a 0 % to 100 % filter
+            Ctl(Of Infragistics.Win.UltraWinEditors.UltraComboEditor)(f, "cbMinDamaged").SelectedIndex = 0
+            Ctl(Of Infragistics.Win.UltraWinEditors.UltraComboEditor)(f, "cbMaxDamaged").SelectedIndex = 20
+            Ctl(Of Button)(f, "btnFilter").PerformClick()
+            Assert.Equal(1, grid.Rows.Count)
+
             Ctl(Of Button)(f, "btnClearAllFilters").PerformClick()
             Assert.Equal(total, grid.Rows.Count)
             Assert.Equal("", Ctl(Of Control)(f, "tbSearchCriteria").Text)

@@ -100,6 +100,15 @@ Public Class ImportExportTests
     End Sub
 
     <Fact>
+    Public Sub ExportData_FilterWithNoStructureType_LeavesClearFiltersUsable()
+        Using f As New frmExportData()
+            f.Show()
+            Ctl(Of Button)(f, "btnFilter").PerformClick()
+            Assert.True(Ctl(Of Button)(f, "btnClearAllFilters").Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ImportData_BringsBackAnExportedPropertyAndAssessment()
         Dim a = AddAssessment("Diaz")
         Dim folder = ExportPackage()
@@ -202,6 +211,25 @@ Public Class ImportExportTests
         Finally
             f.Dispose()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExcelExport_ClearFiltersFirst_ListsTheSavedAssessment()
+        AddAssessment("Ito")
+        Dim context = Threading.SynchronizationContext.Current
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Using f As New frmExcelExport()
+            f.Show()
+            ' the worker waits for its progress window to read 100 before it finishes
+            Dim shown = Messages(Sub()
+                                     Ctl(Of Button)(f, "btnClearAllFilters").PerformClick()
+                                     Pump(Function() Not CType(Mb(f, "_bcgWorker1"), BackgroundWorker).IsBusy)
+                                 End Sub, Sub(m) If TypeOf m Is frmShowProgress Then Mb(m, "pbShowPercentage").Value = 100)
+            Threading.SynchronizationContext.SetSynchronizationContext(context)
+            Assert.Empty(shown)
+            Dim grid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(f, "ugRecords")
+            Assert.Contains("P-Ito", grid.Rows.Cast(Of Infragistics.Win.UltraWinGrid.UltraGridRow)().Select(Function(r) CStr(r.Cells("Parcel").Value)))
+        End Using
     End Sub
 
 End Class

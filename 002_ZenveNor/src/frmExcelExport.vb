@@ -43,7 +43,7 @@ Partial Public Class frmExcelExport
     Public StructureType As String
     Public MinPercentDamaged As String
     Public MaxPercentDamaged As String
-    Public AssessmentDate As String
+    Public AssessmentDate As String = String.Empty
     Private theProgressPopup As frmShowProgress
     Private thePoint1 As Point
 #End Region

@@ -1127,10 +1127,10 @@ Public Class frmExportData
         Next
     End Sub
     Private Sub btnFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFilter.Click
-        UltraPanel2.Enabled = False
-        UltraPanel3.Enabled = False
         getValuesForSearch()
         If cbStructureType.SelectedIndex > 0 Then
+            UltraPanel2.Enabled = False
+            UltraPanel3.Enabled = False
             getResults()
         End If
 

@@ -12,7 +12,7 @@ Partial Public Class frmNewBulkEditor
         Try
             Dim allAssessments As New DataTable
             allAssessments = Utilities.getAllBulkEditorRecords()
-            ' PercentDamaged arrives as text with a " %" suffix, which a numeric range test cannot
+            ' PercentDamaged arrives as text with a " %" or "%" suffix, which a numeric range test cannot
             ' compare. This added Double column holds the parsed value for filtering only, and it
             ' is hidden further down.
             allAssessments.Columns.Add("PercentDamagedFilter", GetType(Double))
@@ -20,8 +20,8 @@ Partial Public Class frmNewBulkEditor
             For Each dr As DataRow In allAssessments.Rows
                 ' IsNumeric guards CDbl, so a blank or malformed value stores DBNull instead of
                 ' throwing. For example, "45.5 %" becomes 45.5.
-                If IsNumeric(dr.Item("PercentDamaged").ToString.Replace(" %", "")) Then
-                    dr.Item("PercentDamagedFilter") = CDbl(dr.Item("PercentDamaged").ToString.Replace(" %", ""))
+                If IsNumeric(dr.Item("PercentDamaged").ToString.Replace("%", "")) Then
+                    dr.Item("PercentDamagedFilter") = CDbl(dr.Item("PercentDamaged").ToString.Replace("%", ""))
                 Else
                     ' Rows holding DBNull here do not satisfy any min/max comparison, so a damage
                     ' range filter leaves them out.
