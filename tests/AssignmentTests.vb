@@ -84,16 +84,19 @@ Public Class AssignmentTests
         Using f As New frmNewAssignment With {.NewProperty = True}
             f.Show()
             Ctl(Of TextBox)(f, "tbFirstName").Text = "Bo"
+            Ctl(Of TextBox)(f, "tbYearOfConstruction").Text = "2004"
             Ctl(Of ComboBox)(f, "cbInspectors").SelectedValue = "ivy"
             Assert.Equal({"Please select a Structure Type."}, Click(f, "btAssign"))
             Ctl(Of ComboBox)(f, "cbStructureType").SelectedIndex = 1
             Assert.Equal({"Assignment Added."}, Click(f, "btAssign"))
         End Using
         Assert.Equal(2, Assigned(server, "Bo").Select("FieldInspectorID = 'ivy'")(0)("AssignmentStatusID"))
+        Assert.Equal("2004", TestDatabase.Run(server, "SELECT YearOfConstruction FROM tblProperty p INNER JOIN tblPropertyAddress a ON a.PropertyID = p.PropertyID WHERE a.FirstName = 'Bo'").Rows(0)(0))
     End Sub
 
     <Fact>
     Public Sub BatchAssignments_AssignTheTickedProperties()
+        Assign("Al")
         Dim ids = {NewProperty("Cy"), NewProperty("Cy")}.Select(Function(p)
                                                                      TheProperty.AddBasePropertyInfo(p)
                                                                      Return p.ThePropertyID
@@ -101,12 +104,15 @@ Public Class AssignmentTests
         If Not Mdi().Visible Then Mdi().Show()
         Using f As New frmBatchAssignments With {.MdiParent = Mdi()}
             Messages(AddressOf f.Show)
+            ' the pointer enters the window before the rows are loaded
+            GetType(Control).GetMethod("OnMouseEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
             Dim g = Ctl(Of UltraGrid)(f, "UltraGrid1")
             Pump(Function() g.Rows.Count > 0)
             For Each r In g.Rows.GetRowEnumerator(GridRowType.DataRow, Nothing, Nothing)
                 If r.Band.ToString = "relation2" AndAlso ids.Contains(r.Cells("PropertyID").Value.ToString) Then r.Cells("Batch Inspector").Value = True
             Next
             Ctl(Of ComboBox)(f, "cbInspectors").SelectedValue = "ivy"
+            Ctl(Of CheckBox)(f, "cbBatch").Checked = True
             Assert.Equal({"Made 2 of 2 assignments."}, Click(f, "btSave", 1))
         End Using
         Mdi().Hide()

@@ -169,7 +169,11 @@ Public Class InspectorTests
         FieldInspector.addInspector("di", "Di", True, "2", "srv", "pw")
         FieldInspector.addInspector("ed", "Ed", True, "3", "srv", "pw")
         FieldInspector.addInspectorLocal("ed", "Ed", True, "old", "srv", "pw")
-        Utilities.SynchronizeInspectors()
+        Using f As New frmSynInspectors
+            f.Show()
+            Assert.Equal({"Synchronization Complete"}, Click(f, "Button1", 1))
+            Assert.True(f.IsDisposed)
+        End Using
         Assert.Equal("2", Phone(db.DataFile, "di"))
         Assert.Equal("3", Phone(db.DataFile, "ed"))
         Assert.Equal(1, TestDatabase.Run(db.DataFile, "SELECT * FROM tblFieldInspector WHERE FieldInspectorName = 'Unassigned'").Rows.Count)

@@ -147,6 +147,10 @@ Public Class frmBatchAssignments
             End If
         Next
 
+        ' This ends the loading phase once the rows are bound, so later InitializeRow calls keep
+        ' user edits.
+        isLoading = False
+
         popup.Close()
 
     End Sub
@@ -604,7 +608,7 @@ Public Class frmBatchAssignments
 
 
                 ' Defaults are written only while isLoading is true. InitializeRow fires again
-                ' after edits, and once the mouse has entered the form the user's picks and Delete
+                ' after edits, and once the load has bound the rows the user's picks and Delete
                 ' ticks are kept.
                 If isLoading = True Then
                     e.Row.Cells("Select Inspector").ValueList = thevaluelist
@@ -636,11 +640,6 @@ Public Class frmBatchAssignments
 
         End Select
 
-    End Sub
-
-    Private Sub frmBatchAssignments_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseEnter
-        ' This ends the loading phase, so later InitializeRow calls keep user edits.
-        isLoading = False
     End Sub
 
     Private Sub btCheckAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCheckAll.Click

@@ -646,6 +646,7 @@ Public Class frmNewAssignment
                     wProperty.Longitude = tempLong
                     wProperty.LotNumber = tempLotNumber
                     wProperty.ParcelNumber = tempParcelNumber
+                    wProperty.YearOfConstruction = tbYearOfConstruction.Text
 
                     'This is making sure all the NFIP Info is filled in for wProperty
                     wProperty.NFIPInfo.BaseFloodElevation = tempBFE
@@ -1289,6 +1290,7 @@ Public Class frmNewAssignment
                 wProperty.Longitude = tempLong
                 wProperty.LotNumber = tempLotNumber
                 wProperty.ParcelNumber = tempParcelNumber
+                wProperty.YearOfConstruction = tbYearOfConstruction.Text
 
                 'This is making sure all the NFIP Info is filled in for wProperty
                 wProperty.NFIPInfo.BaseFloodElevation = tempBFE

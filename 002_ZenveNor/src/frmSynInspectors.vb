@@ -57,8 +57,8 @@ Public Class frmSynInspectors
             popup.Show()
             popup.Location = thePoint
 
-            ' Blocks further clicks while the worker runs; the form is never re-enabled, because
-            ' completion always closes it.
+            ' Blocks further clicks while the worker runs. The completion enables the form again
+            ' only to close it, as a disabled form ignores Close.
             Me.Enabled = False
             bcgWorker1.RunWorkerAsync()
         End If
@@ -88,6 +88,7 @@ Public Class frmSynInspectors
 
     Private Sub bcgWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bcgWorker1.RunWorkerCompleted
         popup.Close()
+        Me.Enabled = True
         ' Runs on the UI thread. Both outcomes show a message and then close this form.
         If e.Result = True Then
             theMessage.BannerText = "Synchronize Inspectors"
