@@ -75,6 +75,19 @@ Public Class CustomFieldTests
         Assert.Equal("Joe Smith", all.item(0).InspectedBy)
         Assert.True(all.item(0).CountyID > 0)
         Assert.Equal("", all.item(0).YearOfConstruction)
+        ' Delete, then new values: Save adds them as the new record
+        Using f As New frmDefaultValues
+            f.Show()
+            Assert.Equal({"frmMessage"}, Dialogs(Sub() Ctl(Of Button)(f, "btndvDelete").PerformClick()))
+            Ctl(Of TextBox)(f, "tbdvCity").Text = "Davis"
+            Ctl(Of ComboBox)(f, "cbdvState").SelectedIndex = 1
+            Ctl(Of TextBox)(f, "tbdvInspectedBy").Text = "Ann Lee"
+            Dialogs(Sub() Ctl(Of Button)(f, "btndvSave").PerformClick())
+        End Using
+        all = DefaultValues.getAllDefaultValues()
+        Assert.Equal(1, all.Count)
+        Assert.Equal("Davis", all.item(0).City)
+        Assert.Equal("Ann Lee", all.item(0).InspectedBy)
     End Sub
 
 End Class

@@ -1,5 +1,6 @@
 Imports System.Reflection
 Imports BELMETEC.CALMEVIO.BELMETEC
+Imports Infragistics.Win.UltraWinEditors
 Imports Xunit
 
 ''' <summary>View/search (J36) and deleting a property (J37) through frmSearchResults and ucSearchResultsView.</summary>
@@ -43,6 +44,12 @@ Public Class SearchTests
 
     <Fact>
     Public Sub J36_Search_FiltersByCityAndPercentSortsAndPagesEveryRow()
+        ' one property holds a custom field's value and has its assessments inspected on 11/30/2026
+        Dim one = CStr(TestDatabase.Run(db.DataFile, "SELECT PropertyID FROM tblProperty").Rows(0)(0))
+        Dim cf = Guid.NewGuid().ToString()
+        TestDatabase.Run(db.DataFile, "INSERT INTO tblCustomField (CustomFieldID, CustomField, IsDefault, isUnique) VALUES (?, 'Permit Number', 0, 0)", cf)
+        TestDatabase.Run(db.DataFile, "INSERT INTO tblProperty_CustomField VALUES (?, ?, 'PN-1001')", one, cf)
+        TestDatabase.Run(db.DataFile, "UPDATE tblAssessment SET DateOfAssessment = '11/30/2026' WHERE PropertyID = ?", one)
         Dim ds = Utilities.getSearchByWhere("City LIKE 'Davis%'", "Active", "20", "50")
         Assert.Equal({"21", "22", "42", "43"}, ds.Tables(1).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("PercentDamaged"))).OrderBy(Function(s) s))
         Assert.Equal(0, Utilities.getSearchByWhere("City LIKE 'Nowhere%'", "Active", "", "").Tables(0).Rows.Count)
@@ -61,6 +68,29 @@ Public Class SearchTests
             Assert.False(nextLink.Enabled)
             Dim rows = Utilities.getSearchByWhere("", "Active", "", "").Tables(0).Rows
             Assert.Equal(rows(rows.Count - 1)("PropertyID"), Ctl(Of Control)(f, "FlowLayoutPanel1").Controls.OfType(Of ucSearchResultsView)().Last().PropertyID)
+            ' the custom field and the typed value find that property; Clear Filters shows every property again
+            ' (the form is not shown: its buttons are clicked as the paging link is, and each search changes the count)
+            Dim count = Ctl(Of Control)(f, "lblTotalNumofPropertyRecords")
+            Dim total = Function(button As String) As String
+                            Dim before = count.Text
+                            GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ctl(Of Button)(f, button), {EventArgs.Empty})
+                            Pump(Function() count.Text <> before)
+                            Return count.Text
+                        End Function
+            Dim all = CStr(TestDatabase.Run(db.DataFile, "SELECT * FROM tblProperty").Rows.Count)
+            Ctl(Of ComboBox)(f, "cbTheCustomFields").SelectedIndex = 1
+            Ctl(Of TextBox)(f, "tbSearchCriteria").Text = "PN-1001"
+            Assert.Equal("1", total("btnFilter"))
+            Assert.Equal(one, Ctl(Of Control)(f, "FlowLayoutPanel1").Controls.OfType(Of ucSearchResultsView)().Single().PropertyID)
+            Assert.Equal(all, total("btnClearAllFilters"))
+            ' an inspection-date range in the two date boxes, kept as getValuesForSearch keeps them from the focused boxes
+            Ctl(Of UltraDateTimeEditor)(f, "cbAssessmentDate").Value = "11/25/2026"
+            Ctl(Of UltraDateTimeEditor)(f, "cbAssessmentDateTo").Value = "12/05/2026"
+            f.AssessmentDate = "11/25/2026"
+            f.AssessmentDateTo = "12/05/2026"
+            Assert.Equal("1", total("btnFilter"))
+            Assert.Equal(all, total("btnClearAllFilters"))
+            Assert.Null(Ctl(Of UltraDateTimeEditor)(f, "cbAssessmentDateTo").Value)
         End Using
     End Sub
 
@@ -68,6 +98,16 @@ Public Class SearchTests
     Public Sub J37_DeleteProperty_RemovesItsAssessmentsVersionsAndRecentEntries()
         Using f = OpenSearch()
             Dim uc = Ctl(Of Control)(f, "FlowLayoutPanel1").Controls.OfType(Of ucSearchResultsView)().First()
+            ' a window narrower than the font-scaled card narrows the card: its count, edit and trash pictures stay on it
+            f.Width -= 180
+            For Each c In {"lblNumberOfAssessmentsForProperty", "pbEdit", "pbDeleteProperty"}
+                Assert.InRange(Ctl(Of Control)(uc, c).Right, 1, uc.Width)
+            Next
+            ' and its count is drawn (Mono draws no text in a label lower than the font's line)
+            Dim count = Ctl(Of Control)(uc, "lblNumberOfAssessmentsForProperty")
+            Dim shot As New Drawing.Bitmap(count.Width, count.Height)
+            count.DrawToBitmap(shot, New Drawing.Rectangle(Drawing.Point.Empty, count.Size))
+            Assert.True(Enumerable.Range(0, shot.Width * shot.Height).Any(Function(p) shot.GetPixel(p Mod shot.Width, p \ shot.Width).GetBrightness() < 0.5))
             Dim id = uc.PropertyID
             Dim a = AssessmentDB.getAllAssessmentsForProperty(id).Cast(Of Assessment)().First().AssessmentID
             TestDatabase.Run(db.DataFile, "INSERT INTO tblLastFiveAssesments VALUES (?, ?, '7 Elm', 'Residential', 0)", a, id)

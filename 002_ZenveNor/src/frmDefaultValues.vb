@@ -49,8 +49,7 @@ Public Class frmDefaultValues
             loadErrorHandlerStuff()
             loadDropDowns()
             loadDefaultValuesInfo()
-            ' newDV and isEdit are set only here and keep their values for the life of the form,
-            ' including after Delete.
+            ' isEdit is set only here; Delete sets newDV again, so a save after it adds a new record.
             newDV = False
             isEdit = True
         End If
@@ -961,6 +960,7 @@ Public Class frmDefaultValues
             Exit Sub
         Else
             CALMEVIO.BELMETEC.DefaultValues.deleteDefaultValues()
+            newDV = True
             theMessage = New frmMessage
             theMessage.BannerText = "New Default Values"
             theMessage.theMessage = "The default values were deleted from the database."

@@ -309,6 +309,7 @@ Public Class frmSearchResults
         End If
         If Not cbTheCustomFields.SelectedItem Is Nothing Then
             CustomFieldID = cbTheCustomFields.SelectedItem.DataValue
+            CustomFieldString = tbSearchCriteria.Text
         End If
 
         ' SORT PROPERTY RECORS
@@ -975,6 +976,7 @@ Public Class frmSearchResults
         cbSortBy.Text = ""
 
         cbAssessmentDate.ResetText()
+        cbAssessmentDateTo.ResetText()
         cbMinDamaged.Text = ""
         cbMaxDamaged.Text = ""
 
@@ -984,6 +986,8 @@ Public Class frmSearchResults
         StructureType = "Select One"
         MinPercentDamaged = ""
         MaxPercentDamaged = ""
+        AssessmentDate = ""
+        AssessmentDateTo = ""
 
         getResults()
     End Sub

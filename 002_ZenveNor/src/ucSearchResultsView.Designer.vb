@@ -238,9 +238,10 @@ Partial Class ucSearchResultsView
         '
         'lblNumberOfAssessmentsForProperty
         '
+        Me.lblNumberOfAssessmentsForProperty.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lblNumberOfAssessmentsForProperty.Location = New System.Drawing.Point(917, 8)
         Me.lblNumberOfAssessmentsForProperty.Name = "lblNumberOfAssessmentsForProperty"
-        Me.lblNumberOfAssessmentsForProperty.Size = New System.Drawing.Size(29, 12)
+        Me.lblNumberOfAssessmentsForProperty.Size = New System.Drawing.Size(29, 14)
         Me.lblNumberOfAssessmentsForProperty.TabIndex = 24
         Me.lblNumberOfAssessmentsForProperty.Text = "0"
         '
@@ -265,6 +266,7 @@ Partial Class ucSearchResultsView
         '
         'pbEdit
         '
+        Me.pbEdit.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.pbEdit.BorderShadowColor = System.Drawing.Color.Empty
         Me.pbEdit.Image = CType(resources.GetObject("pbEdit.Image"), Object)
         Me.pbEdit.Location = New System.Drawing.Point(970, 5)
@@ -280,6 +282,7 @@ Partial Class ucSearchResultsView
         '
         'pbDeleteProperty
         '
+        Me.pbDeleteProperty.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.pbDeleteProperty.BorderShadowColor = System.Drawing.Color.Empty
         Me.pbDeleteProperty.Image = CType(resources.GetObject("pbDeleteProperty.Image"), Object)
         Me.pbDeleteProperty.ImageTransparentColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
