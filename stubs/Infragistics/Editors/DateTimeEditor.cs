@@ -98,7 +98,8 @@ namespace Infragistics.Win.UltraWinEditors
             var drop = new ToolStripDropDown { Padding = Padding.Empty };
             drop.Items.Add(new ToolStripControlHost(cal) { Padding = Padding.Empty, Margin = Padding.Empty });
             cal.DateSelected += delegate { drop.Close(); Value = cal.SelectionStart; Focus(); };
-            drop.Closed += delegate { drop.Dispose(); };
+            // Mono's drop-down keeps the keyboard after a Close by code (only its internal Dismiss lets it go), so the next key went to the disposed drop-down
+            drop.Closed += delegate { var k = typeof(ToolStrip).GetProperty("KeyboardActive", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance); if (k != null) k.SetValue(drop, false, null); drop.Dispose(); };
             drop.Show(this, new Point(0, Height));
         }
     }
