@@ -38,6 +38,11 @@ Public Class StartupTests
         Return o.GetType().GetProperty(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(o)
     End Function
 
+    ''' <summary>The user opens the main window's menu bar (Mono raises MenuActivate on the mouse-down).</summary>
+    Private Shared Sub OpenMenu()
+        GetType(MenuStrip).GetMethod("OnMenuActivate", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Member(Mdi(), "MenuStrip"), {EventArgs.Empty})
+    End Sub
+
     Private Function Count(ByVal table As String) As Integer
         Return TestDatabase.Run(db.DataFile, "SELECT * FROM " & table).Rows.Count
     End Function
@@ -61,6 +66,14 @@ Public Class StartupTests
         Assert.Equal(CStr(Count("tblProperty")), props.Text)
         ' the counters sit inside the main menu, not pushed off it by its panel's layout
         Assert.InRange(props.Bottom, 0, props.Parent.ClientSize.Height)
+        ' a property added in another window is counted when the user comes back through File > Main Menu
+        Using other As New Form With {.MdiParent = m}
+            other.Show()
+            TestDatabase.Run(db.DataFile, "INSERT INTO tblProperty (PropertyID) VALUES ('p-j2')")
+            OpenMenu()
+            Item("HomeToolStripMenuItem").PerformClick()
+            Assert.Equal(CStr(Count("tblProperty")), props.Text)
+        End Using
     End Sub
 
     <Fact>
@@ -79,6 +92,21 @@ Public Class StartupTests
         End Using
         Dim row = TestDatabase.Run(db.DataFile, "SELECT * FROM tblDatabaseInfo").Rows(0)
         Assert.Equal({"Stand Alone", "Field Office", Mdi().theDataBase.DataBaseID}, {row("DataBaseType"), row("DataBaseName"), row("DataBaseID")})
+    End Sub
+
+    <Fact>
+    Public Sub J3_FirstRunSetup_ExitApplicationEndsTheProgram()
+        TestDatabase.Run(db.DataFile, "DELETE FROM tblDatabaseInfo")
+        Dim m = Mdi(), pressed = False
+        ' the main window's Load asks for the database: Exit Application is pressed (a dialog still open after that is closed)
+        Dim seen = Dialogs(Sub() m.Show(), Function(d)
+                                               If pressed Then Return Nothing
+                                               pressed = True
+                                               Return "btExit"
+                                           End Function)
+        Assert.Equal({"frmSetDataBase"}, seen)
+        Pump(Function() m.IsDisposed)
+        Assert.True(m.IsDisposed)
     End Sub
 
     <Fact>
@@ -119,6 +147,10 @@ Public Class StartupTests
         Mdi().SetLastFive()
         Assert.Equal("1. 12 Main St Assessment of 01/01/2024", Item("ToolStripMenuItem2").Text)
         Assert.Equal(1, Count("tblLastFiveAssesments"))
+        ' an assessment deleted elsewhere leaves the list when the user opens the main window's menu
+        TestDatabase.Run(db.DataFile, "DELETE FROM tblLastFiveAssesments")
+        OpenMenu()
+        Assert.Equal("", Item("ToolStripMenuItem2").Text)
     End Sub
 
     <Fact>
@@ -187,8 +219,9 @@ Public Class StartupTests
     <Fact>
     Public Sub J12_WindowStrip_ListsOpenWindowsAndLaunchesTasks()
         Dim m = Shell()
-        Using other As New Form With {.MdiParent = m, .Name = "frmOther", .Text = "Other"}
+        Using other As New Form With {.MdiParent = m, .Name = "frmOther", .Text = "Other"}, latLong As New Form With {.MdiParent = m, .Name = "frmOtherLatLong", .Text = "Other Lat/Long"}
             other.Show()
+            latLong.Show()
             m.loadStatusBar()
             Dim strip = Ctl(Of ToolStrip)(m, "ToolStrip1")
             Assert.Contains("Other", strip.Items.Cast(Of ToolStripItem)().Select(Function(i) i.Text))

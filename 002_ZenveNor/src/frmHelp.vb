@@ -29,7 +29,7 @@ Public Class frmHelp
             If Not IO.File.Exists(theFile) Then
                 lblNote.Text = "The manual was not found."
             Else
-                System.Diagnostics.Process.Start(theFile)
+                System.Diagnostics.Process.Start("xdg-open", """" & theFile & """")
                 lblNote.Text = "The manual was opened in the PDF viewer; go to page " & thePage & "."
             End If
         Catch ex As Exception

@@ -109,10 +109,11 @@ Public Class frmMDIParent
         End If
     End Sub
     ''' <summary>
-    ''' Refreshes the recent list, the status bar and the totals whenever the window regains focus.
+    ''' Refreshes the recent list, the status bar and the totals whenever the window regains focus,
+    ''' is activated or its menu is opened (Mono raises no GotFocus here).
     ''' Failures are swallowed so that focus changes never raise errors.
     ''' </summary>
-    Private Sub frmMDIParent_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub frmMDIParent_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus, Me.Activated, MenuStrip.MenuActivate
         Try
             SetLastFive()
             loadStatusBar()
@@ -257,14 +258,13 @@ Public Class frmMDIParent
         End Select
     End Sub
     ''' <summary>
-    ''' The child name is matched by substring, so every child whose Name contains the sender's name
-    ''' is activated. The last one matched ends up on top.
+    ''' Activates the child whose Name is the sender's name.
     ''' </summary>
     Public Sub StatusStrip_DDClicked(ByVal sender As Object, _
     ByVal e As EventArgs)
 
         For Each xForm As Form In Me.MdiChildren
-            If xForm.Name.Contains(sender.name) Then
+            If xForm.Name = sender.name Then
                 xForm.Activate()
                 xForm.Show()
 
@@ -1468,6 +1468,9 @@ Public Class frmMDIParent
             If (frm.ShowDialog(Me) = Windows.Forms.DialogResult.OK) Then
             End If
             frm.Dispose()
+            ' Exit Application leaves no database: the window closes once its Load is done (under Mono
+            ' a Close inside Load is ignored or breaks the window's Show).
+            If theDataBase.DataBaseID Is Nothing Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
             getDataBaseNameToDisplay()
         End If
 

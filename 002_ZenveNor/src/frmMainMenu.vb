@@ -896,10 +896,10 @@ Public Class frmMainMenu
     End Sub
 
     ''' <summary>
-    ''' Counts are reloaded on both gaining and losing focus so the labels reflect records added in
-    ''' other child windows.
+    ''' Counts are reloaded on gaining focus or activation and on losing focus so the labels reflect
+    ''' records added in other child windows.
     ''' </summary>
-    Private Sub frmMainMenu_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
+    Private Sub frmMainMenu_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus, Me.Activated
         Call loadTotalCounts()
 
     End Sub

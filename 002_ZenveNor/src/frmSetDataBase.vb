@@ -102,7 +102,8 @@ Public Class frmSetDataBase
     Private Sub btExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExit.Click
         ' Set first so FormClosing does not cancel this form's close.
         Me.doExit = True
-        frmMDIParent.Close()
+        ' The main window closes itself when this dialog leaves it without a database.
+        Me.Close()
     End Sub
 
     Public Sub ddDataBaseType_MouseWheel(ByVal sender As Object, ByVal m As System.Windows.Forms.MouseEventArgs) Handles ddDataBaseType.MouseWheel
