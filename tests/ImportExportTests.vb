@@ -35,36 +35,10 @@ Public Class ImportExportTests
         Return e.Result
     End Function
 
-    ''' <summary>A residential property with one assessment and a photo, saved as the property and assessment forms save them.</summary>
+    ''' <summary>A residential property with one assessment (ReportTests.SaveAssessment, as the forms save them), its repair percentage and a photo.</summary>
     Private Function AddAssessment(ByVal last As String) As Assessment
-        Dim p As New TheProperty() With {.ThePropertyID = Guid.NewGuid().ToString(), .StructureType = "Residential", .OriginalDataBaseID = "test", .IsOverwritable = True}
-        p.TheAdjustments = New Adjustments() With {.AdjustmentsID = Guid.NewGuid().ToString(), .PropertyID = p.ThePropertyID, .ConveyanceID = 1, .ExteriorFinishID = 1, .FoundationID = 1, .HVACID = 1, .RoofingID = 1, .SprinklerID = 1, .StoryID = 1, .SuperstructureID = 1}
-        p.TheSquareFoot.SquareFootID = Guid.NewGuid().ToString() : p.TheSquareFoot.PropertyID = p.ThePropertyID : p.TheSquareFoot.TotalSquareFoot = 0
-        p.NFIPInfo.NFIPInfoID = Guid.NewGuid().ToString() : p.NFIPInfo.PropertyID = p.ThePropertyID
-        With p.OwnerAddress : .OwnerAddressID = Guid.NewGuid().ToString() : .ThePropertyID = p.ThePropertyID : .StateID = 60 : .StreetSuffixID = 203 : .CountyID = 3252 : End With
-        With p.ThePropertyAddress : .ThePropertyAddressID = Guid.NewGuid().ToString() : .ThePropertyID = p.ThePropertyID : .StateID = 60 : .StreetSuffixID = 203 : .CountyID = 3252 : End With
-        TheProperty.AddBasePropertyInfo(p)
-        Dim a As New Assessment() With {.AssessmentID = Guid.NewGuid().ToString(), .PropertyID = p.ThePropertyID, .LocalMultiplier = 1}
-        With a
-            .TheAssessmentPreview.AssessmentPreviewID = Guid.NewGuid().ToString() : .TheAssessmentPreview.AssessmentID = a.AssessmentID
-            .TheDepreciation.AssessmentID = a.AssessmentID : .TheDepreciation.DepreciationID = Guid.NewGuid().ToString() : .TheDepreciation.DepreciationValue = -1 : .TheDepreciation.Explanation = ""
-            .TheInspector.AssessmentID = a.AssessmentID : .TheInspector.InspectorID = Guid.NewGuid().ToString()
-            .TheOutputSummary.AssessmentID = a.AssessmentID : .TheOutputSummary.OutputSummaryID = Guid.NewGuid().ToString() : .TheOutputSummary.CostOFRepairsID = 1 : .TheOutputSummary.ValueOfBuildingID = 1
-            .TheSquareFoot.AssessmentID = a.AssessmentID : .TheSquareFoot.SquareFootID = Guid.NewGuid().ToString() : .TheSquareFoot.TotalSquareFoot = 0
-            .TheAdditionalAdjustments.AdditionalAdjustmentsID = Guid.NewGuid().ToString() : .TheAdditionalAdjustments.AssessmentID = a.AssessmentID
-        End With
-        Assessment.AddBasicAssessment(a)
-        p.ResidenceTypeID = 1 : p.QualityID = 2 : p.StructureUseID = 2 : p.StoriesID = 1 : p.YearOfConstruction = "1978" : p.Subdivision = "Oak Hills" : p.ParcelNumber = "P-" & last
-        With p.ThePropertyAddress : .FirstName = "Ann" : .LastName = last : .AddressLine1 = "12" : .AddressLine2 = last & " St" : .City = "Mobile" : .Zip = "36602" : .StateID = 1 : .CountyID = 1 : End With
-        p.NFIPInfo.CommunityName = "Mobile City" : p.NFIPInfo.CommunityNameID = "015007" : p.NFIPInfo.FirmZoneID = 7 : p.NFIPInfo.FloodWayID = 1
-        TheProperty.UpdateFullProperty(p)
-        With a
-            .DateOfAssessment = "12/01/2026" : .RepairRecon = "42.8 %" : .BaseCostPerSF = 100 : .LocalMultiplier = "1.1" : .DamageTypeID = 1 : .DateOfLastModification = Now : .IsComplete = True
-            .TheInspector.InspectorName = "Bo" : .TheDepreciation.DepreciationValueID = 1 : .TheDepreciation.DepreciationValue = 0.85
-            .TheAssessmentPreview.ValueDetermination = "Computed Actual Cash Value" : .TheAssessmentPreview.CostDetermination = "Computed Damages" : .TheAssessmentPreview.TaxValue = ""
-            .TheAssessmentPreview.ComputedValue = "$140,250.00" : .TheAssessmentPreview.ComputedDamage = "$60,000.00" : .TheAssessmentPreview.PercentDamaged = "42.8 %"
-            .TheAssessmentPreview.CauseOfDamage = "Flood" : .TheAssessmentPreview.DateOfDamage = "11/20/2026" : .TheAssessmentPreview.Duration = "2 Days" : .TheAssessmentPreview.ReplacementCost = "$167,200.00"
-        End With
+        Dim a = Assessment.GetAssessment(ReportTests.SaveAssessment("Residential", last, "42.8 %", "$60,000.00"))
+        a.RepairRecon = "42.8 %"
         Assessment.UpdateAssessment(a)
         File.WriteAllText(Path.Combine(db.Folder, last & ".jpg"), "photo")
         PhotoOperation.addPhoto(Guid.NewGuid().ToString(), "front", a.AssessmentID, True, db.Folder & "\" & last & ".jpg", True)
