@@ -164,6 +164,25 @@ Public Class ResidentialTests
     End Sub
 
     <Fact>
+    Public Sub J20_ReopenedAssessment_ShowsItsPhotoAndDocumentInTheStrip()
+        Dim a = Assessment.GetAssessment(ReportTests.SaveAssessment("Residential", "Reed", "10.0 %", "$1,000.00"))
+        Using b As New Bitmap(40, 30)
+            b.Save(IO.Path.Combine(db.Folder, "Side.jpg"), Imaging.ImageFormat.Jpeg)
+        End Using
+        IO.File.WriteAllText(IO.Path.Combine(db.Folder, "Deed.pdf"), "%PDF-1.4")
+        PhotoOperation.addPhoto(Guid.NewGuid().ToString(), "side", a.AssessmentID, True, db.Folder & "\Side.jpg", True)
+        PhotoOperation.addPhoto(Guid.NewGuid().ToString(), "deed", a.AssessmentID, False, db.Folder & "\Deed.pdf")
+        Using f As New frmNewResidential With {.PropertyID = a.PropertyID, .AssessmentID = a.AssessmentID, .MdiParent = Mdi()}
+            f.Show()
+            Dim tab = Ctl(Of TabPage)(f, "tabPhoto")
+            CType(tab.Parent, TabControl).SelectedTab = tab
+            Dim strip = Ctl(Of ucPhotoManager)(f, "UcPhotoManager1").Controls.Find("picTHMPanel", True)(0)
+            Assert.Equal(2, strip.Controls.OfType(Of PictureBox)().Count(Function(p) p.Image IsNot Nothing))
+            Dialogs(Sub() f.Close(), Function(d) "btNo")
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J18_Save_ListsEmptyRequiredFieldsThenSavesAndAsksOnCloseAnsweredBothWays()
         Dim pid, aid As String
         Using f = SavableHouse()

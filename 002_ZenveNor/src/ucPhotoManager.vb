@@ -46,6 +46,8 @@ Public Class ucPhotoManager
     ''' under the data path and ends with a backslash.
     ''' </summary>
     Public Sub PhotoControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        TMPHEIGHT = 600
+        TMPWIDTH = 600
         If AssessmentID.Length <> 0 Then
             Dim FolderPath As String = ""
             Dim bCreateFolder As String = "dir"
@@ -61,8 +63,6 @@ Public Class ucPhotoManager
                 OUTGOINGDIRECTORY = Utilities.getDataPath & "\SDEAttachments\"
             End If
         End If
-        TMPHEIGHT = 600
-        TMPWIDTH = 600
         Me.picTHMPanel.AutoScroll = True
         Me.picDetailer.SizeMode = PictureBoxSizeMode.Zoom
 
