@@ -13,6 +13,7 @@ Public Class AdditionalAdjustmentsDB
     Public Shared Sub insertAddAdjustments_Assessment(ByVal workAddAdjustments As AdditionalAdjustments)
         Dim myOleDbConnection1 As OleDbConnection = New OleDbConnection(DataAccess.ConnectionString("Local"))
         myOleDbConnection1.Open()
+        Try
 
         'Next create a command object
         Dim cmdgetClient As OleDbCommand = New OleDbCommand("qryAddAdditionalAdjustments_Assessment", myOleDbConnection1)
@@ -170,7 +171,9 @@ Public Class AdditionalAdjustmentsDB
         ' Nothing is read from the result. The reader is closed before the connection it holds.
         Dim dr As OleDbDataReader = cmdgetClient.ExecuteReader()
         dr.Close()
-        myOleDbConnection1.Close()
+        Finally
+            myOleDbConnection1.Close()
+        End Try
     End Sub
 
     ' insert a AddAdjustments  for a insert in Assessment Bucket for the user on the server as part of the new publish
@@ -179,6 +182,7 @@ Public Class AdditionalAdjustmentsDB
         ' added to one must be added to both in the same place.
         Dim myOleDbConnection1 As OleDbConnection = New OleDbConnection(DataAccess.ConnectionString("Server"))
         myOleDbConnection1.Open()
+        Try
 
         'Next create a command object
         Dim cmdgetClient As OleDbCommand = New OleDbCommand("qryAddAdditionalAdjustments_Assessment", myOleDbConnection1)
@@ -331,7 +335,9 @@ Public Class AdditionalAdjustmentsDB
 
         Dim dr As OleDbDataReader = cmdgetClient.ExecuteReader()
         dr.Close()
-        myOleDbConnection1.Close()
+        Finally
+            myOleDbConnection1.Close()
+        End Try
     End Sub
 
 
@@ -341,6 +347,7 @@ Public Class AdditionalAdjustmentsDB
         ' No Open is called here, so the ExecuteReader below relies on getLocalDatabaseConnection
         ' handing back an open connection.
         dwellingDAOConnection = TheDataBaseConnection.getLocalDatabaseConnection()
+        Try
         'Next create a command object
         Dim cmdgetAdjustments As OleDbCommand = New OleDbCommand("qryGetAdditionalAdjustments", dwellingDAOConnection)
         cmdgetAdjustments.CommandType = CommandType.StoredProcedure
@@ -412,9 +419,11 @@ Public Class AdditionalAdjustmentsDB
         End If
 
         dr.Close()
-        dwellingDAOConnection.Close()
 
         Return theAdditionalAdjustments
+        Finally
+            dwellingDAOConnection.Close()
+        End Try
     End Function
 
     ' get Additional Adjustments form server as part of the new publish to
@@ -425,6 +434,7 @@ Public Class AdditionalAdjustmentsDB
         ' queries must return the same column names.
         Dim dwellingDAOConnection As New OleDbConnection(DataAccess.ConnectionString("Server"))
         dwellingDAOConnection.Open()
+        Try
         'Next create a command object
         Dim cmdgetAdjustments As OleDbCommand = New OleDbCommand("qryGetAdditionalAdjustments", dwellingDAOConnection)
         cmdgetAdjustments.CommandType = CommandType.StoredProcedure
@@ -491,9 +501,11 @@ Public Class AdditionalAdjustmentsDB
         End If
 
         dr.Close()
-        dwellingDAOConnection.Close()
 
         Return theAdditionalAdjustments
+        Finally
+            dwellingDAOConnection.Close()
+        End Try
     End Function
 
     ' updates the addtional adjustments after the user makes any changes
@@ -503,6 +515,7 @@ Public Class AdditionalAdjustmentsDB
         ' an update cannot move the row to another assessment.
         Dim myOleDbConnection1 As OleDbConnection = New OleDbConnection(DataAccess.ConnectionString("Local"))
         myOleDbConnection1.Open()
+        Try
         'Next create a command object
         Dim myOleDbCommand1 As OleDbCommand = New OleDbCommand("qryUpdAddAdjustments", myOleDbConnection1)
         myOleDbCommand1.CommandType = CommandType.StoredProcedure
@@ -631,7 +644,9 @@ Public Class AdditionalAdjustmentsDB
         '----------------------------------------------------------------
         Dim dr As OleDbDataReader = myOleDbCommand1.ExecuteReader()
         dr.Close()
-        myOleDbConnection1.Close()
+        Finally
+            myOleDbConnection1.Close()
+        End Try
     End Sub
 
 End Class
