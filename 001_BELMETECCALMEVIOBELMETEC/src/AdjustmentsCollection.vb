@@ -29,7 +29,7 @@ Public Class AdjustmentsCollection
     ''' Appends without checking for duplicates or Nothing.
     ''' </summary>
     Public Function add(ByVal item As Adjustments) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 End Class
