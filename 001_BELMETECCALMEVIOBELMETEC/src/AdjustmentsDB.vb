@@ -87,9 +87,12 @@ Public Class AdjustmentsDB
         ' The update runs inside ExecuteReader. Nothing is read back and the affected row count is
         ' not checked, so an AdjustmentsID with no matching record passes without error. An
         ' exception here goes to the caller.
-        MyOleDBDataReader = AdjustmentsDBCommand.ExecuteReader
-        MyOleDBDataReader.Close()
-        AdjustmentsDBConnection.Close()
+        Try
+            MyOleDBDataReader = AdjustmentsDBCommand.ExecuteReader
+            MyOleDBDataReader.Close()
+        Finally
+            AdjustmentsDBConnection.Close()
+        End Try
 
     End Sub
 
@@ -170,9 +173,12 @@ Public Class AdjustmentsDB
         AdjustmentsDBCommand.Parameters.Add(AdjustmentsID)
 
         Dim MyOleDBDataReader As OleDBDataReader
-        MyOleDBDataReader = AdjustmentsDBCommand.ExecuteReader
-        MyOleDBDataReader.Close()
-        AdjustmentsDBConnection.Close()
+        Try
+            MyOleDBDataReader = AdjustmentsDBCommand.ExecuteReader
+            MyOleDBDataReader.Close()
+        Finally
+            AdjustmentsDBConnection.Close()
+        End Try
 
     End Sub
 
@@ -289,9 +295,12 @@ Public Class AdjustmentsDB
 
         Dim MyOleDBDataReader As OleDBDataReader
 
-        MyOleDBDataReader = AdjustmentsDBCommand.ExecuteReader
-        MyOleDBDataReader.Close()
-        AdjustmentsDBConnection.Close()
+        Try
+            MyOleDBDataReader = AdjustmentsDBCommand.ExecuteReader
+            MyOleDBDataReader.Close()
+        Finally
+            AdjustmentsDBConnection.Close()
+        End Try
 
     End Sub
 
@@ -398,9 +407,12 @@ Public Class AdjustmentsDB
 
         Dim MyOleDBDataReader As OleDBDataReader
 
-        MyOleDBDataReader = AdjustmentsDBCommand.ExecuteReader
-        MyOleDBDataReader.Close()
-        AdjustmentsDBConnection.Close()
+        Try
+            MyOleDBDataReader = AdjustmentsDBCommand.ExecuteReader
+            MyOleDBDataReader.Close()
+        Finally
+            AdjustmentsDBConnection.Close()
+        End Try
 
     End Sub
 
@@ -434,12 +446,15 @@ Public Class AdjustmentsDB
         Dim Adjustments As New Adjustments()
 
         ' Only the first matching row is used. Any further rows for the same property are ignored.
-        If (MyOleDBDataReader.Read()) Then
-            Dim Adjustment As New Adjustments(MyOleDBDataReader)
+        Try
+            If (MyOleDBDataReader.Read()) Then
+                Dim Adjustment As New Adjustments(MyOleDBDataReader)
 
-            Adjustments = Adjustment
-        End If
-        MyOleDBDataReader.Close()
+                Adjustments = Adjustment
+            End If
+        Finally
+            MyOleDBDataReader.Close()
+        End Try
 
 
         Return Adjustments ' Return the object to the client
@@ -471,13 +486,16 @@ Public Class AdjustmentsDB
 
         Dim Adjustments As New Adjustments()
 
-        If (MyOleDBDataReader.Read()) Then
-            Dim Adjustment As New Adjustments(MyOleDBDataReader)
+        Try
+            If (MyOleDBDataReader.Read()) Then
+                Dim Adjustment As New Adjustments(MyOleDBDataReader)
 
-            Adjustments = Adjustment
-        End If
-        MyOleDBDataReader.Close()
-        AdjustmentsDBConnection.Close()
+                Adjustments = Adjustment
+            End If
+        Finally
+            MyOleDBDataReader.Close()
+            AdjustmentsDBConnection.Close()
+        End Try
 
 
         Return Adjustments ' Return the object to the client
