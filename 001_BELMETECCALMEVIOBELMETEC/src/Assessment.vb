@@ -436,8 +436,7 @@ Public Class Assessment
     ''' </summary>
     Public Shared Sub UpdateFullAssessment(ByVal theAssessment As Assessment)
 
-        ' The first exception skips every remaining step and is discarded, so the caller cannot
-        ' tell a partial save from a full one.
+        ' The first exception skips every remaining step and is passed on to the caller.
         Try
             'Add to assessment table
             AssessmentDB.updAssessment(theAssessment.AssessmentID, theAssessment.PropertyID, theAssessment.DateOfAssessment, theAssessment.LocalMultiplier, theAssessment.CommunityUse, theAssessment.BaseCostPerSF, theAssessment.DateOfLastModification, theAssessment.DamageTypeID, theAssessment.DepthOfFloodAboveFloor, theAssessment.DepthOfFlood, theAssessment.DurationOfFlood, theAssessment.UnitMeasureOfTime, theAssessment.OtherDamage, theAssessment.DateOfDamage, theAssessment.IsComplete, theAssessment.RepairRecon, theAssessment.PreExistingImprovements)
@@ -457,6 +456,7 @@ Public Class Assessment
             'Add to Additional Adjustments table with assessment ID
             AdditionalAdjustments.insertAddAdjustments_Assessment(theAssessment.TheAdditionalAdjustments)
         Catch ex As Exception
+            Throw
 
         End Try
 
@@ -468,8 +468,8 @@ Public Class Assessment
     ''' Square-foot data is not written.
     ''' </summary>
     Public Shared Sub UpdateAssessment(ByVal theAssessment As Assessment)
-        ' As in UpdateFullAssessment, any exception ends the remaining steps silently and earlier
-        ' writes stay.
+        ' As in UpdateFullAssessment, any exception ends the remaining steps and is passed on;
+        ' earlier writes stay.
         Try
             'Add to assessment table
             AssessmentDB.updAssessment(theAssessment.AssessmentID, theAssessment.PropertyID, theAssessment.DateOfAssessment, theAssessment.LocalMultiplier, theAssessment.CommunityUse, theAssessment.BaseCostPerSF, theAssessment.DateOfLastModification, theAssessment.DamageTypeID, theAssessment.DepthOfFloodAboveFloor, theAssessment.DepthOfFlood, theAssessment.DurationOfFlood, theAssessment.UnitMeasureOfTime, theAssessment.OtherDamage, theAssessment.DateOfDamage, theAssessment.IsComplete, theAssessment.RepairRecon, theAssessment.PreExistingImprovements)
@@ -489,6 +489,7 @@ Public Class Assessment
             'Add to Additional Adjustments table with assessment ID
             AdditionalAdjustments.updAdditionalAdjustments(theAssessment.TheAdditionalAdjustments)
         Catch ex As Exception
+            Throw
 
         End Try
 
@@ -497,7 +498,7 @@ Public Class Assessment
 
     ''' <summary>
     ''' Server counterpart of UpdateFullAssessment. Neither the preview nor square-foot data is
-    ''' sent. Exceptions are discarded the same way.
+    ''' sent. Exceptions are passed on the same way.
     ''' </summary>
     Public Shared Sub UpdateFullAssessmentServer(ByVal theAssessment As Assessment)
         Try
@@ -516,6 +517,7 @@ Public Class Assessment
             'Add to Additional Adjustments table with assessment ID
             AdditionalAdjustmentsDB.insertAddAdjustments_AssessmentServer(theAssessment.TheAdditionalAdjustments)
         Catch ex As Exception
+            Throw
 
         End Try
 
