@@ -12,7 +12,7 @@ Public Class AssessmentCollection
     End Function
 
     Public Function add(ByVal item As Assessment) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 #End Region
 End Class
