@@ -26,6 +26,7 @@ Public Class AssessmentDB
     Public Shared Sub insertAssessment(ByVal theAssessment As Assessment)
         Dim theConnection As New OleDbConnection(ConnectionString("Local"))
         theConnection.Open()
+        Try
 
         Dim theCommand As New OleDbCommand("qryAddAssessment", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
@@ -56,7 +57,9 @@ Public Class AssessmentDB
         ' the connection can close.
         Dim theDataReader As OleDbDataReader = theCommand.ExecuteReader
         theDataReader.Close()
+        Finally
         theConnection.Close()
+        End Try
 
 
     End Sub
@@ -70,6 +73,7 @@ Public Class AssessmentDB
 
         Dim theConnection As New OleDbConnection(ConnectionString("Local"))
         theConnection.Open()
+        Try
 
         Dim theCommand As New OleDbCommand("qryDeleteAssessment", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
@@ -81,7 +85,9 @@ Public Class AssessmentDB
 
         Dim theDataReader As OleDbDataReader = theCommand.ExecuteReader
         theDataReader.Close()
+        Finally
         theConnection.Close()
+        End Try
 
         'Delete the pictures with the file
         For Each thePO As PhotoOperation In theAttachments
@@ -228,9 +234,12 @@ Public Class AssessmentDB
         p_AssessmentID.Value = AssessmentID
         theCommand.Parameters.Add(p_AssessmentID)
 
-        Dim theDataReader As OleDbDataReader = theCommand.ExecuteReader
-        theDataReader.Close()
-        theConnection.Close()
+        Try
+            Dim theDataReader As OleDbDataReader = theCommand.ExecuteReader
+            theDataReader.Close()
+        Finally
+            theConnection.Close()
+        End Try
 
 
     End Sub
@@ -238,6 +247,7 @@ Public Class AssessmentDB
     Public Shared Sub SetDepreciation(ByVal AssessmentID As String, ByVal Depreciation As Double)
         Dim theConnection As New OleDbConnection(ConnectionString("Local"))
         theConnection.Open()
+        Try
 
         Dim theCommand As New OleDbCommand("qrySetDepreciation", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
@@ -256,7 +266,9 @@ Public Class AssessmentDB
 
         Dim theDataReader As OleDbDataReader = theCommand.ExecuteReader
         theDataReader.Close()
+        Finally
         theConnection.Close()
+        End Try
 
     End Sub
 
@@ -267,11 +279,12 @@ Public Class AssessmentDB
     Public Shared Function getLastFive() As AssessmentCollection
         Dim theConnection As New OleDbConnection(ConnectionString("Local"))
         theConnection.Open()
+        Dim theDataReader As OleDbDataReader
+        Try
 
         Dim theCommand As New OleDbCommand("qryGetlastFiveAssessments", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
 
-        Dim theDataReader As OleDbDataReader
 
         Dim theAssessments As New AssessmentCollection
         Dim theAssessment As Assessment
@@ -298,10 +311,12 @@ Public Class AssessmentDB
             theAssessments.add(theAssessment)
         End While
 
-        theDataReader.Close()
-        theConnection.Close()
-
         Return theAssessments
+        Finally
+        If theDataReader IsNot Nothing Then theDataReader.Close()
+        theConnection.Close()
+        End Try
+
     End Function
 
     ''' <summary>
@@ -310,13 +325,16 @@ Public Class AssessmentDB
     Public Shared Sub deleteLastFive()
         Dim theConnection As New OleDbConnection(ConnectionString("Local"))
         theConnection.Open()
+        Try
 
         Dim theCommand As New OleDbCommand("qryDeletelastFiveAssessments", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
 
         Dim theDataReader As OleDbDataReader = theCommand.ExecuteReader
         theDataReader.Close()
+        Finally
         theConnection.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -328,6 +346,7 @@ Public Class AssessmentDB
 
         Dim theConnection As New OleDbConnection(ConnectionString("Local"))
         theConnection.Open()
+        Try
 
         Dim theCommand As New OleDbCommand("qryAddToLastFive", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
@@ -349,7 +368,9 @@ Public Class AssessmentDB
 
         Dim theDataReader As OleDbDataReader = theCommand.ExecuteReader
         theDataReader.Close()
+        Finally
         theConnection.Close()
+        End Try
 
     End Sub
 
@@ -367,8 +388,10 @@ Public Class AssessmentDB
         p_AssessmentID.Value = AssessmentID
         theCommand.Parameters.Add(p_AssessmentID)
 
-        Dim theDataReader As OleDbDataReader = theCommand.ExecuteReader
+        Dim theDataReader As OleDbDataReader = Nothing
         Dim theAssessment As New Assessment
+        Try
+            theDataReader = theCommand.ExecuteReader
 
         ' When no row matches, a new, empty Assessment is still returned rather than Nothing.
         ' Callers tell the two cases apart by AssessmentID being Nothing.
@@ -463,9 +486,10 @@ Public Class AssessmentDB
         If theAssessment.AssessmentID IsNot Nothing Then
             theAssessment.TheSquareFoot = SquareFoot.getSquareFootForAssessment(theAssessment.AssessmentID, "Assessment")
         End If
-
-        theDataReader.Close()
-        theConnection.Close()
+        Finally
+            If theDataReader IsNot Nothing Then theDataReader.Close()
+            theConnection.Close()
+        End Try
 
         Return theAssessment
     End Function
@@ -481,6 +505,8 @@ Public Class AssessmentDB
     Public Shared Function getAssessmentFromServer(ByVal AssessmentID As String) As Assessment
         Dim theConnection As New OleDbConnection(ConnectionString("Server"))
         theConnection.Open()
+        Dim theDataReader As OleDbDataReader
+        Try
         Dim theCommand As New OleDbCommand("qryGetAssessment", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
 
@@ -489,7 +515,7 @@ Public Class AssessmentDB
         p_AssessmentID.Value = AssessmentID
         theCommand.Parameters.Add(p_AssessmentID)
 
-        Dim theDataReader As OleDbDataReader = theCommand.ExecuteReader
+        theDataReader = theCommand.ExecuteReader
 
         Dim theAssessment As New Assessment
 
@@ -575,10 +601,12 @@ Public Class AssessmentDB
             ' connection.
             theAssessment.TheSquareFoot = SquareFoot.getSquareFootForAssessment(theAssessment.AssessmentID, "Assessment")
         End If
-        theDataReader.Close()
-        theConnection.Close()
-
         Return theAssessment
+        Finally
+        If theDataReader IsNot Nothing Then theDataReader.Close()
+        theConnection.Close()
+        End Try
+
     End Function
 
 #End Region
@@ -593,11 +621,12 @@ Public Class AssessmentDB
 
         Dim theConnection As New OleDbConnection(ConnectionString("Local"))
         theConnection.Open()
+        Dim theDataReader As OleDbDataReader
+        Try
 
         Dim theCommand As New OleDbCommand("qryGetAllAssessments", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
 
-        Dim theDataReader As OleDbDataReader
 
         Dim theAssessment As Assessment
 
@@ -684,8 +713,10 @@ Public Class AssessmentDB
             theAssessments.add(theAssessment)
         End While
 
-        theDataReader.Close()
+        Finally
+        If theDataReader IsNot Nothing Then theDataReader.Close()
         theConnection.Close()
+        End Try
 
         Return theAssessments
     End Function
@@ -699,6 +730,8 @@ Public Class AssessmentDB
 
         Dim theConnection As New OleDbConnection(ConnectionString("Local"))
         theConnection.Open()
+        Dim theDataReader As OleDbDataReader
+        Try
 
         Dim theCommand As New OleDbCommand("qryGetAllAssessmentsByStructureType", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
@@ -708,7 +741,6 @@ Public Class AssessmentDB
         p_theType.ParameterName = "theType"
         p_theType.Value = theType
         theCommand.Parameters.Add(p_theType)
-        Dim theDataReader As OleDbDataReader
 
         Dim theAssessment As Assessment
 
@@ -794,8 +826,10 @@ Public Class AssessmentDB
             theAssessments.add(theAssessment)
         End While
 
-        theDataReader.Close()
+        Finally
+        If theDataReader IsNot Nothing Then theDataReader.Close()
         theConnection.Close()
+        End Try
 
         Return theAssessments
     End Function
@@ -809,6 +843,8 @@ Public Class AssessmentDB
 
         Dim theConnection As New OleDbConnection(ConnectionString("Local"))
         theConnection.Open()
+        Dim theDataReader As OleDbDataReader
+        Try
 
         Dim theCommand As New OleDbCommand("qryGetAllAssessmentsForProperty", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
@@ -818,7 +854,6 @@ Public Class AssessmentDB
         p_PropertyID.ParameterName = "PropertyID"
         p_PropertyID.Value = PropertyID
         theCommand.Parameters.Add(p_PropertyID)
-        Dim theDataReader As OleDbDataReader
 
         Dim theAssessment As Assessment
 
@@ -854,8 +889,10 @@ Public Class AssessmentDB
             theAssessments.add(theAssessment)
         End While
 
-        theDataReader.Close()
+        Finally
+        If theDataReader IsNot Nothing Then theDataReader.Close()
         theConnection.Close()
+        End Try
 
         Return theAssessments
     End Function
@@ -863,6 +900,8 @@ Public Class AssessmentDB
     Public Shared Function CheckForAssessmentOnServer(ByVal theAssessmentID As String) As Boolean
         Dim theConnection As New OleDbConnection(ConnectionString("Server"))
         theConnection.Open()
+        Dim theDataReader As OleDbDataReader
+        Try
 
         Dim theCommand As New OleDbCommand("qryGetAssessment", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
@@ -873,16 +912,18 @@ Public Class AssessmentDB
         p_theAssessmentID.ParameterName = "theAssessmentID"
         p_theAssessmentID.Value = theAssessmentID
         theCommand.Parameters.Add(p_theAssessmentID)
-        Dim theDataReader As OleDbDataReader = theCommand.ExecuteReader
+        theDataReader = theCommand.ExecuteReader
 
         Dim Returner As Boolean
         ' True when at least one row matches. The row contents are never read.
         Returner = theDataReader.HasRows
 
-        theDataReader.Close()
-        theConnection.Close()
-
         Return Returner
+        Finally
+        If theDataReader IsNot Nothing Then theDataReader.Close()
+        theConnection.Close()
+        End Try
+
     End Function
 
 
@@ -894,6 +935,7 @@ Public Class AssessmentDB
     Public Shared Sub insertAssessmentServer(ByVal theAssessment As Assessment)
         Dim theConnection As New OleDbConnection(ConnectionString("Server"))
         theConnection.Open()
+        Try
 
         Dim theCommand As New OleDbCommand("qryAddAssessment", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
@@ -922,7 +964,9 @@ Public Class AssessmentDB
 
         Dim theDataReader As OleDbDataReader = theCommand.ExecuteReader
         theDataReader.Close()
+        Finally
         theConnection.Close()
+        End Try
 
 
     End Sub
@@ -936,6 +980,8 @@ Public Class AssessmentDB
 
         Dim theConnection As New OleDbConnection(ConnectionString("Server"))
         theConnection.Open()
+        Dim theDataReader As OleDbDataReader
+        Try
 
         Dim theCommand As New OleDbCommand("qryGetAllAssessmentsForProperty", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
@@ -945,7 +991,6 @@ Public Class AssessmentDB
         p_PropertyID.ParameterName = "PropertyID"
         p_PropertyID.Value = PropertyID
         theCommand.Parameters.Add(p_PropertyID)
-        Dim theDataReader As OleDbDataReader
 
         Dim theAssessment As Assessment
 
@@ -971,8 +1016,10 @@ Public Class AssessmentDB
             theAssessments.add(theAssessment)
         End While
 
-        theDataReader.Close()
+        Finally
+        If theDataReader IsNot Nothing Then theDataReader.Close()
         theConnection.Close()
+        End Try
 
         Return theAssessments
     End Function
@@ -987,6 +1034,7 @@ Public Class AssessmentDB
     Public Shared Sub SetIsPreview(ByVal AssessmentID As String)
         Dim theConnection As New OleDbConnection(ConnectionString("Local"))
         theConnection.Open()
+        Try
 
         Dim theCommand As New OleDbCommand("qrySetIsPreview", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
@@ -1000,7 +1048,9 @@ Public Class AssessmentDB
         theCommand.Parameters.Add(p_AssessmentID)
         Dim theDataReader As OleDbDataReader = theCommand.ExecuteReader
         theDataReader.Close()
+        Finally
         theConnection.Close()
+        End Try
     End Sub
 
 #End Region
@@ -1020,6 +1070,7 @@ Public Class AssessmentDB
 
         Dim theConnection As New OleDbConnection(ConnectionString("Server"))
         theConnection.Open()
+        Try
 
         Dim theCommand As New OleDbCommand("qryUpdAssessment", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
@@ -1136,7 +1187,9 @@ Public Class AssessmentDB
 
         Dim theDataReader As OleDbDataReader = theCommand.ExecuteReader
         theDataReader.Close()
+        Finally
         theConnection.Close()
+        End Try
 
 
     End Sub
@@ -1149,11 +1202,12 @@ Public Class AssessmentDB
     Public Shared Function getAllAssessmentsAsDataTable() As DataTable
         Dim theConnection As New OleDbConnection(ConnectionString("Local"))
         theConnection.Open()
+        Dim theDataReader As OleDbDataReader
+        Try
 
         Dim theCommand As New OleDbCommand("qryGetAllAssessments", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
 
-        Dim theDataReader As OleDbDataReader
 
         Dim theAssessmentCollection As New AssessmentCollection
         theDataReader = theCommand.ExecuteReader
@@ -1162,10 +1216,12 @@ Public Class AssessmentDB
         ' closed the reader.
         dt.Load(theDataReader)
 
-        theDataReader.Close()
-        theConnection.Close()
-
         Return dt
+        Finally
+        If theDataReader IsNot Nothing Then theDataReader.Close()
+        theConnection.Close()
+        End Try
+
     End Function
 #End Region
 
