@@ -19,6 +19,6 @@ Public Class AssessmentPreviewCollection
     ''' bypassed.
     ''' </summary>
     Public Function add(ByVal item As AssessmentPreview) As Integer
-        Me.InnerList.Add(item)
+        Return Me.InnerList.Add(item)
     End Function
 End Class
