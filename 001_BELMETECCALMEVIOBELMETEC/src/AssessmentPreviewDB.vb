@@ -144,7 +144,9 @@ Public Class AssessmentPreviewDB : Inherits DataAccess
         End If
 
         'fill DataReader with values
-        Dim dr As OleDbDataReader = cmd.ExecuteReader()
+        Dim dr As OleDbDataReader = Nothing
+        Try
+        dr = cmd.ExecuteReader()
 
         'read all values into Collection
         Dim item As AssessmentPreview
@@ -191,6 +193,10 @@ Public Class AssessmentPreviewDB : Inherits DataAccess
 
         'return the collection
         Return colAssessmentPreviews
+        Finally
+            If Not dr Is Nothing Then dr.Close()
+            cn.Close()
+        End Try
 
     End Function
 
@@ -222,7 +228,9 @@ Public Class AssessmentPreviewDB : Inherits DataAccess
         cmd.Parameters.Add(paramPropertyID)
 
         'fill DataReader with values
-        Dim dr As OleDbDataReader = cmd.ExecuteReader()
+        Dim dr As OleDbDataReader = Nothing
+        Try
+        dr = cmd.ExecuteReader()
 
         'read all values into Collection
         Dim item As AssessmentPreview
@@ -264,6 +272,10 @@ Public Class AssessmentPreviewDB : Inherits DataAccess
 
         'return the collection
         Return colAssessmentPreviews
+        Finally
+            If Not dr Is Nothing Then dr.Close()
+            cn.Close()
+        End Try
 
     End Function
 
@@ -420,11 +432,14 @@ Public Class AssessmentPreviewDB : Inherits DataAccess
         cmd.Parameters.Add(paramReplacementCost)
 
         ' execute the Command
+        Try
         Dim dr As OleDbDataReader = cmd.ExecuteReader()
         ' The insert returns no rows. The reader is closed before the connection so the command
         ' has finished first.
         dr.Close()
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
     End Sub
 
     'updates an AssessmentPreview
@@ -575,10 +590,13 @@ Public Class AssessmentPreviewDB : Inherits DataAccess
         cmd.Parameters.Add(paramAssessmentPreviewID)
 
         ' execute the Command
+        Try
         Dim dr As OleDbDataReader = cmd.ExecuteReader()
         ' Closing the reader completes the update before the connection is closed.
         dr.Close()
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -734,10 +752,13 @@ Public Class AssessmentPreviewDB : Inherits DataAccess
         cmd.Parameters.Add(paramReplacementCost)
 
         ' execute the Command
+        Try
         Dim dr As OleDbDataReader = cmd.ExecuteReader()
         ' The reader is closed before the connection, as in the local insert.
         dr.Close()
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
 
     End Sub
 
@@ -768,7 +789,9 @@ Public Class AssessmentPreviewDB : Inherits DataAccess
         cmd.Parameters.Add(paramAssessmentID)
 
         'fill DataReader with values
-        Dim dr As OleDbDataReader = cmd.ExecuteReader()
+        Dim dr As OleDbDataReader = Nothing
+        Try
+        dr = cmd.ExecuteReader()
 
         ' Returned unchanged, with every property unset, when the server has no row for this
         ' AssessmentID.
@@ -812,6 +835,10 @@ Public Class AssessmentPreviewDB : Inherits DataAccess
 
         'finally, return the item
         Return item
+        Finally
+            If Not dr Is Nothing Then dr.Close()
+            cn.Close()
+        End Try
     End Function
 
 End Class
