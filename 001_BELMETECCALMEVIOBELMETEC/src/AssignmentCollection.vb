@@ -10,6 +10,6 @@ Public Class AssignmentCollection
     End Function
 
     Public Function add(ByVal item As Assignment) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 End Class
