@@ -9,6 +9,7 @@ Public Class AssignmentDB
     Public Shared Sub AddNewAssignment(ByVal AssignmentID As String, ByVal InspectorID As String, ByVal PropertyID As String, ByVal DataBaseID As String, ByVal LocalID As String)
         Dim objConnection As New OleDbConnection(ConnectionString("Server"))
         objConnection.Open()
+        Try
 
         Dim objCommand As New OleDbCommand("qryAddNewAssignment", objConnection)
         objCommand.CommandType = CommandType.StoredProcedure
@@ -40,11 +41,14 @@ Public Class AssignmentDB
 
         Dim theReader As OleDbDataReader = objCommand.ExecuteReader()
         theReader.Close()
+        Finally
         objConnection.Close()
+        End Try
     End Sub
     Public Shared Sub AddNewAssignmentLocal(ByVal AssignmentID As String, ByVal InspectorID As String, ByVal PropertyID As String, ByVal DataBaseID As String, ByVal LocalID As String)
         Dim objConnection As New OleDbConnection(ConnectionString("Local"))
         objConnection.Open()
+        Try
 
         Dim objCommand As New OleDbCommand("qryAddNewAssignment", objConnection)
         objCommand.CommandType = CommandType.StoredProcedure
@@ -76,12 +80,15 @@ Public Class AssignmentDB
 
         Dim theReader As OleDbDataReader = objCommand.ExecuteReader()
         theReader.Close()
+        Finally
         objConnection.Close()
+        End Try
     End Sub
 
     Public Shared Sub SetAssignmentInitialStatus(ByVal AssignmentID As String)
         Dim objConnection As New OleDbConnection(ConnectionString("Server"))
         objConnection.Open()
+        Try
 
         Dim objCommand As New OleDbCommand("qrySetAssignmentInitialStatus", objConnection)
         objCommand.CommandType = CommandType.StoredProcedure
@@ -98,12 +105,15 @@ Public Class AssignmentDB
 
         Dim theReader As OleDbDataReader = objCommand.ExecuteReader()
         theReader.Close()
+        Finally
         objConnection.Close()
+        End Try
     End Sub
 
     Public Shared Sub updateAssignment(ByVal theAssignment As Assignment)
         Dim objConnection As New OleDbConnection(ConnectionString("Server"))
         objConnection.Open()
+        Try
         Dim objCommand As New OleDbCommand("qryUpdateAssignment", objConnection)
         objCommand.CommandType = CommandType.StoredProcedure
 
@@ -119,7 +129,9 @@ Public Class AssignmentDB
 
         Dim theReader As OleDbDataReader = objCommand.ExecuteReader
         theReader.Close()
+        Finally
         objConnection.Close()
+        End Try
 
     End Sub
 
@@ -127,15 +139,18 @@ Public Class AssignmentDB
         Dim theCollection As Object = New AssignmentCollection
         Dim objConnection As New OleDbConnection(ConnectionString("Local"))
         objConnection.Open()
+        Dim theReader As OleDbDataReader
+        Try
         Dim objCommand As New OleDbCommand("qryGetAllAssignments", objConnection)
 
         objCommand.CommandType = CommandType.StoredProcedure
 
-        Dim theReader As OleDbDataReader = objCommand.ExecuteReader
+        theReader = objCommand.ExecuteReader
         Dim PropertyID As String
 
         While theReader.Read
             Dim theAssignment As Object = New Assignment
+            PropertyID = ""
             With theAssignment
                 If Not IsDBNull(theReader("AssignmentID")) Then .AssignmentID = theReader("AssignmentID")
                 If Not IsDBNull(theReader("PropertyID")) Then PropertyID = theReader("PropertyID")
@@ -148,8 +163,10 @@ Public Class AssignmentDB
             theCollection.add(theAssignment)
 
         End While
-        theReader.Close()
+        Finally
+        If theReader IsNot Nothing Then theReader.Close()
         objConnection.Close()
+        End Try
         Return theCollection
     End Function
 
@@ -157,11 +174,13 @@ Public Class AssignmentDB
         Dim theCollection As Object = New AssignmentCollection
         Dim objConnection As New OleDbConnection(ConnectionString("Server"))
         objConnection.Open()
+        Dim theReader As OleDbDataReader
+        Try
         Dim objCommand As New OleDbCommand("qryGetAllAssignments", objConnection)
 
         objCommand.CommandType = CommandType.StoredProcedure
 
-        Dim theReader As OleDbDataReader = objCommand.ExecuteReader
+        theReader = objCommand.ExecuteReader
         Dim PropertyID As String
 
         While theReader.Read
@@ -179,8 +198,10 @@ Public Class AssignmentDB
             theCollection.add(theAssignment)
 
         End While
-        theReader.Close()
+        Finally
+        If theReader IsNot Nothing Then theReader.Close()
         objConnection.Close()
+        End Try
         Return theCollection
     End Function
 
@@ -189,9 +210,10 @@ Public Class AssignmentDB
         Dim theCollection As Object = New AssignmentCollection
         Dim objConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
         objConnection.Open()
+        Dim objReader As OleDbDataReader
+        Try
         Dim objCommand As OleDbCommand
 
-        Dim objReader As OleDbDataReader
 
         Dim sSQL As String = "SELECT * FROM tblAssignment " & wherePart
 
@@ -229,8 +251,10 @@ Public Class AssignmentDB
             theCollection.add(theAssignment)
         End While
 
-        objReader.Close()
+        Finally
+        If objReader IsNot Nothing Then objReader.Close()
         objConnection.Close()
+        End Try
 
         Return theCollection
 
@@ -240,9 +264,10 @@ Public Class AssignmentDB
         Dim theCollection As Object = New AssignmentCollection
         Dim objConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
         objConnection.Open()
+        Dim objReader As OleDbDataReader
+        Try
         Dim objCommand As OleDbCommand
 
-        Dim objReader As OleDbDataReader
 
         Dim sSQL As String = "SELECT * FROM tblCustomField INNER JOIN (tblAssignment INNER JOIN tblAssignment_CustomField ON tblAssignment.AssignmentID = tblAssignment_CustomField.AssignmentID) " & _
                             "ON tblCustomField.CustomFieldID = tblAssignment_CustomField.CustomFieldID " & wherePart
@@ -281,8 +306,10 @@ Public Class AssignmentDB
             theCollection.add(theAssignment)
         End While
 
-        objReader.Close()
+        Finally
+        If objReader IsNot Nothing Then objReader.Close()
         objConnection.Close()
+        End Try
 
         Return theCollection
 
@@ -292,6 +319,8 @@ Public Class AssignmentDB
 
         Dim objConnection As New OleDbConnection(ConnectionString("Local"))
         objConnection.Open()
+        Dim theReader As OleDbDataReader
+        Try
         Dim objCommand As New OleDbCommand("qryGetAssignment", objConnection)
 
         objCommand.CommandType = CommandType.StoredProcedure
@@ -303,7 +332,7 @@ Public Class AssignmentDB
 
         Dim theAssignment As New Assignment
 
-        Dim theReader As OleDbDataReader = objCommand.ExecuteReader
+        theReader = objCommand.ExecuteReader
 
         Dim PropertyID As String
         While theReader.Read
@@ -328,15 +357,19 @@ Public Class AssignmentDB
 
 
         End While
-        theReader.Close()
-        objConnection.Close()
         Return theAssignment
+        Finally
+        If theReader IsNot Nothing Then theReader.Close()
+        objConnection.Close()
+        End Try
     End Function
 
     Public Shared Function getAssignmentFromServer(ByVal AssignmentID As String) As Assignment
 
         Dim objConnection As New OleDbConnection(ConnectionString("Server"))
         objConnection.Open()
+        Dim theReader As OleDbDataReader
+        Try
         Dim objCommand As New OleDbCommand("qryGetAssignment", objConnection)
 
         objCommand.CommandType = CommandType.StoredProcedure
@@ -348,7 +381,7 @@ Public Class AssignmentDB
 
         Dim theAssignment As New Assignment
 
-        Dim theReader As OleDbDataReader = objCommand.ExecuteReader
+        theReader = objCommand.ExecuteReader
 
         Dim PropertyID As String
         While theReader.Read
@@ -377,14 +410,18 @@ Public Class AssignmentDB
 
 
         End While
-        theReader.Close()
-        objConnection.Close()
         Return theAssignment
+        Finally
+        If theReader IsNot Nothing Then theReader.Close()
+        objConnection.Close()
+        End Try
     End Function
 
     Public Shared Function getFieldInspectorID_AssignmentID(ByVal AssignmentID As String) As String
         Dim objConnection As New OleDbConnection(ConnectionString("Local"))
         objConnection.Open()
+        Dim theReader As OleDbDataReader
+        Try
         Dim objCommand As New OleDbCommand("qryGetFieldInspector_AssignmentID", objConnection)
 
         objCommand.CommandType = CommandType.StoredProcedure
@@ -396,21 +433,24 @@ Public Class AssignmentDB
 
         Dim theAssignment As Object = New Assignment
         Dim InspectorID As Integer
-        Dim theReader As OleDbDataReader = objCommand.ExecuteReader
+        theReader = objCommand.ExecuteReader
         While theReader.Read
             With theAssignment
                 If Not IsDBNull(theReader("FieldInspectorID")) Then InspectorID = theReader("FieldInspectorID")
             End With
         End While
-        theReader.Close()
-        objConnection.Close()
         Return InspectorID
+        Finally
+        If theReader IsNot Nothing Then theReader.Close()
+        objConnection.Close()
+        End Try
     End Function
 
     Public Shared Sub AssignToInspector(ByVal AssignmentID As String, ByVal FieldInspectorID As String)
 
         Dim objConnection As New OleDbConnection(ConnectionString("Local"))
         objConnection.Open()
+        Try
 
         Dim objCommand As New OleDbCommand("qryAssignToFieldInspector", objConnection)
         objCommand.CommandType = CommandType.StoredProcedure
@@ -427,7 +467,9 @@ Public Class AssignmentDB
 
         Dim theReader As OleDbDataReader = objCommand.ExecuteReader
         theReader.Close()
+        Finally
         objConnection.Close()
+        End Try
     End Sub
 
 #Region "Assignment for particular fieldinspector"
@@ -436,6 +478,8 @@ Public Class AssignmentDB
         Dim objConnection As New OleDbConnection(ConnectionString("Local"))
         Dim oParamInspectorID As OleDbParameter
         objConnection.Open()
+        Dim theReader As OleDbDataReader
+        Try
         Dim objCommand As New OleDbCommand("qryGetAllAssignments_InspectorID", objConnection)
 
         objCommand.CommandType = CommandType.StoredProcedure
@@ -445,7 +489,7 @@ Public Class AssignmentDB
         oParamInspectorID.Value = InspectorID
         objCommand.Parameters.Add(oParamInspectorID)
 
-        Dim theReader As OleDbDataReader = objCommand.ExecuteReader
+        theReader = objCommand.ExecuteReader
 
         While theReader.Read
             Dim theAssignment As Object = New Assignment
@@ -475,8 +519,10 @@ Public Class AssignmentDB
             End With
             theCollection.add(theAssignment)
         End While
-        theReader.Close()
+        Finally
+        If theReader IsNot Nothing Then theReader.Close()
         objConnection.Close()
+        End Try
         Return theCollection
     End Function
 
@@ -490,6 +536,8 @@ Public Class AssignmentDB
         Dim objConnection As New OleDbConnection(ConnectionString("Server"))
         Dim oParamInspectorID As OleDbParameter
         objConnection.Open()
+        Dim theReader As OleDbDataReader
+        Try
         Dim objCommand As New OleDbCommand("qryGetAllAssignments_InspectorID", objConnection)
 
         objCommand.CommandType = CommandType.StoredProcedure
@@ -499,7 +547,7 @@ Public Class AssignmentDB
         oParamInspectorID.Value = InspectorID
         objCommand.Parameters.Add(oParamInspectorID)
 
-        Dim theReader As OleDbDataReader = objCommand.ExecuteReader
+        theReader = objCommand.ExecuteReader
         Dim PropertyID As String
         Dim theStatus As AssignmentStatus
         While theReader.Read
@@ -519,8 +567,10 @@ Public Class AssignmentDB
                 theCollection.add(theAssignment)
             End If
         End While
-        theReader.Close()
+        Finally
+        If theReader IsNot Nothing Then theReader.Close()
         objConnection.Close()
+        End Try
         Return theCollection
     End Function
 
@@ -529,9 +579,10 @@ Public Class AssignmentDB
         Dim theCollection As Object = New AssignmentCollection
         Dim objConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
         objConnection.Open()
+        Dim objReader As OleDbDataReader
+        Try
         Dim objCommand As OleDbCommand
 
-        Dim objReader As OleDbDataReader
 
         Dim sSQL As String = "SELECT tblAssignment.* " & _
                               "FROM tblFieldInspector INNER JOIN (tblAssignment INNER JOIN tblAssignment_FieldInspector ON tblAssignment.AssignmentID = tblAssignment_FieldInspector.AssignmentID) " & _
@@ -573,8 +624,10 @@ Public Class AssignmentDB
             theCollection.add(theAssignment)
         End While
 
-        objReader.Close()
+        Finally
+        If objReader IsNot Nothing Then objReader.Close()
         objConnection.Close()
+        End Try
 
         Return theCollection
 
@@ -585,9 +638,10 @@ Public Class AssignmentDB
         Dim theCollection As Object = New AssignmentCollection
         Dim objConnection As New OleDbConnection(ConnectionString("Local"))
         objConnection.Open()
+        Dim objReader As OleDbDataReader
+        Try
         Dim objCommand As OleDbCommand
 
-        Dim objReader As OleDbDataReader
 
         Dim sSQL As String = "SELECT tblAssignment.* " & _
                               "FROM tblFieldInspector INNER JOIN ((tblCustomField INNER JOIN (tblAssignment INNER JOIN tblAssignment_CustomField ON tblAssignment.AssignmentID = tblAssignment_CustomField.AssignmentID) ON tblCustomField.CustomFieldID = tblAssignment_CustomField.CustomFieldID) INNER JOIN tblAssignment_FieldInspector ON tblAssignment.AssignmentID = tblAssignment_FieldInspector.AssignmentID) ON tblFieldInspector.FieldInspectorID = tblAssignment_FieldInspector.FieldInspectorID " & _
@@ -629,8 +683,10 @@ Public Class AssignmentDB
             theCollection.add(theAssignment)
         End While
 
-        objReader.Close()
+        Finally
+        If objReader IsNot Nothing Then objReader.Close()
         objConnection.Close()
+        End Try
 
         Return theCollection
 
@@ -651,6 +707,7 @@ Public Class AssignmentDB
                                              ByVal BFE As Double, ByVal RegFloodwayID As Integer, ByVal DataBaseID As String, ByVal FieldInspectorID As String)
         Dim objConnection As New OleDbConnection(ConnectionString("Local"))
         objConnection.Open()
+        Try
 
         Dim objCommand As New OleDbCommand("qryInsertSynAssignment", objConnection)
 
@@ -789,15 +846,19 @@ Public Class AssignmentDB
 
         Dim theReader1 As OleDbDataReader = objCommand.ExecuteReader
         theReader1.Close()
+        Finally
         objConnection.Close()
+        End Try
 
 
     End Sub
 
     Public Shared Function getAssignmentsFromServer(ByVal AssignmentID As String, ByVal theConnectionString As String) As Assignment
 
-        Dim objConnection As New OleDbConnection(theConnectionString("Local"))
+        Dim objConnection As New OleDbConnection(theConnectionString)
         objConnection.Open()
+        Dim theReader As OleDbDataReader
+        Try
         Dim objCommand As New OleDbCommand("qryGetAssignment", objConnection)
 
         objCommand.CommandType = CommandType.StoredProcedure
@@ -809,7 +870,7 @@ Public Class AssignmentDB
 
         Dim theAssignment As New Assignment
 
-        Dim theReader As OleDbDataReader = objCommand.ExecuteReader
+        theReader = objCommand.ExecuteReader
         Dim PropertyID As String
         PropertyID = ""
         While theReader.Read
@@ -826,9 +887,11 @@ Public Class AssignmentDB
             End With
             theAssignment = theModelObject
         End While
-        theReader.Close()
-        objConnection.Close()
         Return theAssignment
+        Finally
+        If theReader IsNot Nothing Then theReader.Close()
+        objConnection.Close()
+        End Try
     End Function
     'Code used to get all the assignments for a property from the server
     Public Shared Function getAllAssignmentsForProperty(ByVal PropertyID As String) As AssignmentCollection
@@ -836,6 +899,8 @@ Public Class AssignmentDB
         Dim objConnection As New OleDbConnection(ConnectionString("Server"))
 
         objConnection.Open()
+        Dim theReader As OleDbDataReader
+        Try
         Dim objCommand As New OleDbCommand("qryGetAllAssignmentsForProperty", objConnection)
 
         objCommand.CommandType = CommandType.StoredProcedure
@@ -845,7 +910,7 @@ Public Class AssignmentDB
         oParamPropertyID.Value = PropertyID
         objCommand.Parameters.Add(oParamPropertyID)
 
-        Dim theReader As OleDbDataReader = objCommand.ExecuteReader
+        theReader = objCommand.ExecuteReader
 
         While theReader.Read
             Dim theAssignment As Object = New Assignment
@@ -859,14 +924,17 @@ Public Class AssignmentDB
             theCollection.add(theAssignment)
         End While
 
-        theReader.Close()
+        Finally
+        If theReader IsNot Nothing Then theReader.Close()
         objConnection.Close()
+        End Try
         Return theCollection
     End Function
 
     Public Shared Sub DeleteAssignmentFromServer(ByVal AssignmentID As String)
         Dim objConnection As New OleDbConnection(ConnectionString("Server"))
         objConnection.Open()
+        Try
 
         Dim objCommand As New OleDbCommand("qryDeleteAssignment", objConnection)
 
@@ -879,18 +947,22 @@ Public Class AssignmentDB
 
         Dim theReader As OleDbDataReader = objCommand.ExecuteReader
         theReader.Close()
+        Finally
         objConnection.Close()
+        End Try
     End Sub
 
     Public Shared Function GetAllLocalStatusesToSendToServer() As AssignmentCollection
         Dim theCollection As Object = New AssignmentCollection
         Dim objConnection As New OleDbConnection(ConnectionString("Local"))
         objConnection.Open()
+        Dim theReader As OleDbDataReader
+        Try
         Dim objCommand As New OleDbCommand("qryGetAllLocalStatusesToSendToServer", objConnection)
 
         objCommand.CommandType = CommandType.StoredProcedure
 
-        Dim theReader As OleDbDataReader = objCommand.ExecuteReader
+        theReader = objCommand.ExecuteReader
 
         While theReader.Read
             Dim theAssignment As Object = New Assignment
@@ -905,14 +977,17 @@ Public Class AssignmentDB
             End With
             theCollection.add(theAssignment)
         End While
-        theReader.Close()
+        Finally
+        If theReader IsNot Nothing Then theReader.Close()
         objConnection.Close()
+        End Try
         Return theCollection
     End Function
 
     Public Shared Sub AddAssessmentToAssignment(ByVal theAssignment As Assignment)
         Dim objConnection As New OleDbConnection(ConnectionString("Local"))
         objConnection.Open()
+        Try
 
         Dim objCommand As New OleDbCommand("qryAddAssessmentToAssignment", objConnection)
         objCommand.CommandType = CommandType.StoredProcedure
@@ -929,13 +1004,17 @@ Public Class AssignmentDB
 
         Dim theReader As OleDbDataReader = objCommand.ExecuteReader
         theReader.Close()
+        Finally
         objConnection.Close()
+        End Try
     End Sub
 
     Public Shared Function getCurrentAssignmentForProperty(ByVal PropertyID As String, ByVal DBString As String) As Assignment
         Dim theAssignment As New Assignment
         Dim objConnection As New OleDbConnection(ConnectionString(DBString))
         objConnection.Open()
+        Dim theReader As OleDbDataReader
+        Try
 
         Dim objCommand As New OleDbCommand("qryGetCurrentAssignmentForProperty", objConnection)
 
@@ -946,7 +1025,7 @@ Public Class AssignmentDB
         oparampropertyID.Value = PropertyID
         objCommand.Parameters.Add(oparampropertyID)
 
-        Dim theReader As OleDbDataReader = objCommand.ExecuteReader
+        theReader = objCommand.ExecuteReader
 
         While theReader.Read
             Dim theModelObject As Object = New Assignment
@@ -971,8 +1050,10 @@ Public Class AssignmentDB
             theAssignment = theModelObject
         End While
 
-        theReader.Close()
+        Finally
+        If theReader IsNot Nothing Then theReader.Close()
         objConnection.Close()
+        End Try
         Return theAssignment
 
     End Function
