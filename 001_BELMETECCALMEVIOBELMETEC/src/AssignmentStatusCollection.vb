@@ -12,7 +12,7 @@ Public Class AssignmentStatusCollection
     End Function
 
     Public Function add(ByVal item As AssignmentStatus) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 End Class
