@@ -24,6 +24,7 @@ Public Class AssignmentStatusDB
         myConn = New OleDbConnection(theString)
 
         myConn.Open()
+        Try
         myCMD = New OleDbCommand("qryGetAllStatus_Assignment", myConn)
         myCMD.CommandType = CommandType.StoredProcedure
 
@@ -43,10 +44,12 @@ Public Class AssignmentStatusDB
                 theColl.add(theObj)
             End While
         End If
-        myReader.Close()
-        myConn.Close()
-
         Return theColl
+        Finally
+        If myReader IsNot Nothing Then myReader.Close()
+        myConn.Close()
+        End Try
+
     End Function
 
     ''' <summary>
@@ -61,6 +64,7 @@ Public Class AssignmentStatusDB
         Dim myReader As OleDbDataReader
 
         myConn.Open()
+        Try
         myCMD = New OleDbCommand("qryGetActiveStatus_Assignment", myConn)
         myCMD.CommandType = CommandType.StoredProcedure
 
@@ -79,8 +83,10 @@ Public Class AssignmentStatusDB
         End If
 
 
-        myReader.Close()
+        Finally
+        If myReader IsNot Nothing Then myReader.Close()
         myConn.Close()
+        End Try
 
         Return theStatus
     End Function
@@ -96,6 +102,7 @@ Public Class AssignmentStatusDB
         Dim myReader As OleDbDataReader
 
         myConn.Open()
+        Try
         myCMD = New OleDbCommand("qryGetActiveStatus_Assignment", myConn)
         myCMD.CommandType = CommandType.StoredProcedure
 
@@ -112,8 +119,10 @@ Public Class AssignmentStatusDB
         End If
 
 
-        myReader.Close()
+        Finally
+        If myReader IsNot Nothing Then myReader.Close()
         myConn.Close()
+        End Try
 
         Return theStatus
     End Function
@@ -135,6 +144,7 @@ Public Class AssignmentStatusDB
 
         myConn = New OleDbConnection(DataAccess.ConnectionString("Local"))
         myConn.Open()
+        Try
         myCMD = New OleDbCommand("qrySetStatusInactive", myConn)
         myCMD.CommandType = CommandType.StoredProcedure
 
@@ -156,7 +166,9 @@ Public Class AssignmentStatusDB
         ' back.
         myReader = myCMD.ExecuteReader
         myReader.Close()
+        Finally
         myConn.Close()
+        End Try
         AssignmentStatusDB.MakeUpdate(AssignmentID, newStatusID, oldStatusID, theDate, Active)
 
 
@@ -177,6 +189,7 @@ Public Class AssignmentStatusDB
 
         myConn = New OleDbConnection(DataAccess.ConnectionString("Local"))
         myConn.Open()
+        Try
         myCMD = New OleDbCommand("qrySetStatusActive", myConn)
         myCMD.CommandType = CommandType.StoredProcedure
 
@@ -190,16 +203,17 @@ Public Class AssignmentStatusDB
         theParameter.Value = newStatusID
         myCMD.Parameters.Add(theParameter)
 
-        ' The date sent is the current local time converted to text, so its format follows the
-        ' machine's culture settings.
+        ' The date sent is the caller's theDate, passed as a Date value rather than as text.
         theParameter = New OleDbParameter
         theParameter.ParameterName = "theDate"
-        theParameter.Value = Date.Now.ToString
+        theParameter.Value = theDate
         myCMD.Parameters.Add(theParameter)
 
         myReader = myCMD.ExecuteReader
         myReader.Close()
+        Finally
         myConn.Close()
+        End Try
     End Sub
 
 
@@ -216,6 +230,7 @@ Public Class AssignmentStatusDB
 
         myConn = New OleDbConnection(DataAccess.ConnectionString("Local"))
         myConn.Open()
+        Try
         myCMD = New OleDbCommand("qryAddHistoricStatus", myConn)
         myCMD.CommandType = CommandType.StoredProcedure
 
@@ -244,7 +259,9 @@ Public Class AssignmentStatusDB
         ' The action query runs here. The reader returns no rows and is closed at once.
         myReader = myCMD.ExecuteReader
         myReader.Close()
+        Finally
         myConn.Close()
+        End Try
 
     End Sub
 
@@ -265,6 +282,7 @@ Public Class AssignmentStatusDB
 
         myConn = New OleDbConnection(DataAccess.ConnectionString("Local"))
         myConn.Open()
+        Try
         myCMD = New OleDbCommand("qrySetStatusInactive", myConn)
         myCMD.CommandType = CommandType.StoredProcedure
 
@@ -282,14 +300,16 @@ Public Class AssignmentStatusDB
 
         myReader = myCMD.ExecuteReader
         myReader.Close()
+        Finally
         myConn.Close()
+        End Try
         AssignmentStatusDB.MakeUpdateToLocal(AssignmentID, newStatusID, oldStatusID, theDate, Active)
 
 
     End Sub
 
     ''' <summary>
-    ''' Local activation step for updateStatusToLocal. It stamps the current time as text.
+    ''' Local activation step for updateStatusToLocal. It stamps the caller's theDate.
     ''' </summary>
     Public Shared Sub MakeUpdateToLocal(ByVal AssignmentID As String, _
                                          ByVal newStatusID As Integer, _
@@ -303,6 +323,7 @@ Public Class AssignmentStatusDB
 
         myConn = New OleDbConnection(DataAccess.ConnectionString("Local"))
         myConn.Open()
+        Try
         myCMD = New OleDbCommand("qrySetStatusActive", myConn)
         myCMD.CommandType = CommandType.StoredProcedure
 
@@ -318,12 +339,14 @@ Public Class AssignmentStatusDB
 
         theParameter = New OleDbParameter
         theParameter.ParameterName = "theDate"
-        theParameter.Value = Date.Now.ToString
+        theParameter.Value = theDate
         myCMD.Parameters.Add(theParameter)
 
         myReader = myCMD.ExecuteReader
         myReader.Close()
+        Finally
         myConn.Close()
+        End Try
     End Sub
 
 
@@ -339,6 +362,7 @@ Public Class AssignmentStatusDB
         Dim myReader As OleDbDataReader
 
         myConn.Open()
+        Try
         myCMD = New OleDbCommand("qryGetAllStatus_Assignment", myConn)
         myCMD.CommandType = CommandType.StoredProcedure
 
@@ -355,10 +379,12 @@ Public Class AssignmentStatusDB
                 theColl.add(theObj)
             End While
         End If
-        myReader.Close()
-        myConn.Close()
-
         Return theColl
+        Finally
+        If myReader IsNot Nothing Then myReader.Close()
+        myConn.Close()
+        End Try
+
     End Function
 
     ''' <summary>
@@ -377,6 +403,7 @@ Public Class AssignmentStatusDB
 
         myConn = New OleDbConnection(DataAccess.ConnectionString("Server"))
         myConn.Open()
+        Try
         myCMD = New OleDbCommand("qrySetStatusInactive", myConn)
         myCMD.CommandType = CommandType.StoredProcedure
 
@@ -394,14 +421,16 @@ Public Class AssignmentStatusDB
 
         myReader = myCMD.ExecuteReader
         myReader.Close()
+        Finally
         myConn.Close()
+        End Try
         AssignmentStatusDB.MakeUpdateToMyServer(AssignmentID, newStatusID, oldStatusID, theDate, Active)
 
 
     End Sub
 
     ''' <summary>
-    ''' Server activation step. The date is this machine's current time as text.
+    ''' Server activation step. The date is the caller's theDate.
     ''' </summary>
     Public Shared Sub MakeUpdateToMyServer(ByVal AssignmentID As String, _
                                          ByVal newStatusID As Integer, _
@@ -415,6 +444,7 @@ Public Class AssignmentStatusDB
 
         myConn = New OleDbConnection(DataAccess.ConnectionString("Server"))
         myConn.Open()
+        Try
         myCMD = New OleDbCommand("qrySetStatusActive", myConn)
         myCMD.CommandType = CommandType.StoredProcedure
 
@@ -430,12 +460,14 @@ Public Class AssignmentStatusDB
 
         theParameter = New OleDbParameter
         theParameter.ParameterName = "theDate"
-        theParameter.Value = Date.Now.ToString
+        theParameter.Value = theDate
         myCMD.Parameters.Add(theParameter)
 
         myReader = myCMD.ExecuteReader
         myReader.Close()
+        Finally
         myConn.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -450,6 +482,7 @@ Public Class AssignmentStatusDB
         Dim myReader As OleDbDataReader
 
         myConn.Open()
+        Try
         myCMD = New OleDbCommand("qryGetAllLocalStatusesToSendToServer", myConn)
         myCMD.CommandType = System.Data.CommandType.StoredProcedure
         myReader = myCMD.ExecuteReader
@@ -461,9 +494,11 @@ Public Class AssignmentStatusDB
 
             End While
         End If
-        myReader.Close()
-        myConn.Close()
         Return theColl
+        Finally
+        If myReader IsNot Nothing Then myReader.Close()
+        myConn.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -477,6 +512,7 @@ Public Class AssignmentStatusDB
 
 
         myConn.Open()
+        Try
         myCMD = New OleDbCommand("qryDeleteSynStatus", myConn)
         myCMD.CommandType = CommandType.StoredProcedure
 
@@ -488,7 +524,9 @@ Public Class AssignmentStatusDB
 
         myReader = myCMD.ExecuteReader
         myReader.Close()
+        Finally
         myConn.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -502,6 +540,7 @@ Public Class AssignmentStatusDB
         Dim myReader As OleDbDataReader
 
         myConn.Open()
+        Try
         myCMD = New OleDbCommand("qryGetActiveStatus_Assignment", myConn)
         myCMD.CommandType = CommandType.StoredProcedure
 
@@ -518,8 +557,10 @@ Public Class AssignmentStatusDB
         End If
 
 
-        myReader.Close()
+        Finally
+        If myReader IsNot Nothing Then myReader.Close()
         myConn.Close()
+        End Try
 
         Return theStatus
     End Function
@@ -536,6 +577,7 @@ Public Class AssignmentStatusDB
         Dim myReader As OleDbDataReader
 
         myConn.Open()
+        Try
         myCMD = New OleDbCommand("qryGetActiveStatus_Assignment", myConn)
         myCMD.CommandType = CommandType.StoredProcedure
 
@@ -552,8 +594,10 @@ Public Class AssignmentStatusDB
         End If
 
 
-        myReader.Close()
+        Finally
+        If myReader IsNot Nothing Then myReader.Close()
         myConn.Close()
+        End Try
 
         Return theStatus
     End Function
