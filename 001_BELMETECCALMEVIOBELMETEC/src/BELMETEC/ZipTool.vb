@@ -70,7 +70,7 @@ Public Class ZipTool
             End Using
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
