@@ -212,7 +212,7 @@ Public Class CustomFieldCollection
 
   'This method has the purpose of adding a CustomField Object to the Collection
   Public Function add(ByVal item As CustomField) As Integer
-    Me.InnerList.Add(item)
+    Return Me.InnerList.Add(item)
   End Function
 
 
