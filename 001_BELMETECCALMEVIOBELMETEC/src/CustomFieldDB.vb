@@ -13,7 +13,7 @@ Public Class CustomFieldDB
     ''' </summary>
     Public Shared Function getAllCustomField() As CustomFieldCollection
         Dim m As New CustomFieldCollection
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryGetAllCustomFields", mConn)
@@ -41,6 +41,7 @@ Public Class CustomFieldDB
         End While
         r.Close()
         mConn.Close()
+        End Using
 
         Return m
     End Function
@@ -51,7 +52,7 @@ Public Class CustomFieldDB
     ''' </summary>
     Public Shared Function getAutomaticCustomFields() As CustomFieldCollection
         Dim m As New CustomFieldCollection
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryGetAutomaticCustomFields", mConn)
@@ -73,6 +74,7 @@ Public Class CustomFieldDB
         End While
         r.Close()
         mConn.Close()
+        End Using
 
         Return m
     End Function
@@ -80,7 +82,7 @@ Public Class CustomFieldDB
     Public Shared Sub DeleteCustomField(ByVal CustomFieldID As String)
         'For web side property editing
 
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryDeleteCustomField", mConn)
@@ -97,13 +99,14 @@ Public Class CustomFieldDB
         r = cmd.ExecuteReader
         r.Close()
         mConn.Close()
+        End Using
     End Sub
 
     Public Shared Function GetCustomFieldByName(ByVal CustomFieldName As String) As CustomField
         'For web side property editing
         Dim m_CustomField As New CustomField
         'populate the record from the local mdb
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryGetCustomField_Name", mConn)
@@ -131,6 +134,7 @@ Public Class CustomFieldDB
         End While
         r.Close()
         mConn.Close()
+        End Using
 
         'return the object
         Return m_CustomField
@@ -142,7 +146,7 @@ Public Class CustomFieldDB
     Public Shared Sub AddCustomField(ByVal CustomFieldID As String, ByVal CustomField As String, ByVal OriginalDatabaseID As String, ByVal IsDefault As Boolean, _
     ByVal IsUnique As Boolean)
         'For web side property editing
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryAddCustomField", mConn)
@@ -187,12 +191,13 @@ Public Class CustomFieldDB
         r = cmd.ExecuteReader
         r.Close()
         mConn.Close()
+        End Using
     End Sub
 
     Public Shared Sub updCustomField(ByVal CustomFieldID As String, ByVal CustomField As String, ByVal IsDefault As Boolean, _
     ByVal IsUnique As Boolean)
         'update from the web
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryUpdateCustomField", mConn)
@@ -233,6 +238,7 @@ Public Class CustomFieldDB
 
         r.Close()
         mConn.Close()
+        End Using
     End Sub
 
     'assessments
@@ -241,7 +247,7 @@ Public Class CustomFieldDB
         Dim returnObject As New CustomFieldCollection
 
         'populate the record from the local mdb
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryGetCustomFields_Assessment", mConn)
@@ -268,6 +274,7 @@ Public Class CustomFieldDB
         End While
         r.Close()
         mConn.Close()
+        End Using
 
         Return returnObject
     End Function
@@ -278,7 +285,7 @@ Public Class CustomFieldDB
     ''' </summary>
     Public Shared Sub AddCustomFieldForAssessment(ByVal theCustomField As CustomField, ByVal AssessmentID As String)
         'Adds a new custom field
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryAddCustomFieldForAssessment", mConn)
@@ -310,11 +317,12 @@ Public Class CustomFieldDB
         r = cmd.ExecuteReader
         r.Close()
         mConn.Close()
+        End Using
     End Sub
 
     Public Shared Sub DeleteCustomFieldForAssessment(ByVal AssessmentID As String)
 
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryDeleteCustomFieldForAssessment", mConn)
@@ -330,12 +338,13 @@ Public Class CustomFieldDB
         r = cmd.ExecuteReader
         r.Close()
         mConn.Close()
+        End Using
     End Sub
 
     'properties
     Public Shared Sub AddCustomFieldForProperty(ByVal theCustomField As CustomField, ByVal PropertyID As String)
         'Adds a new custom field
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryAddCustomFieldForProperty", mConn)
@@ -363,6 +372,7 @@ Public Class CustomFieldDB
         r = cmd.ExecuteReader
         r.Close()
         mConn.Close()
+        End Using
     End Sub
 
     Public Shared Function GetCustomFieldsForProperty(ByVal PropertyID As String) As CustomFieldCollection
@@ -370,7 +380,7 @@ Public Class CustomFieldDB
         Dim returnObject As New CustomFieldCollection
 
         'populate the record from the local mdb
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryGetCustomFields_Property", mConn)
@@ -399,6 +409,7 @@ Public Class CustomFieldDB
         End While
         r.Close()
         mConn.Close()
+        End Using
 
         Return returnObject
     End Function
@@ -409,7 +420,7 @@ Public Class CustomFieldDB
 
         ' Same saved query and column mapping as GetCustomFieldsForProperty, run against the
         ' server copy, so both sources fill CustomField the same way.
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Server"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Server"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryGetCustomFields_Property", mConn)
@@ -437,13 +448,14 @@ Public Class CustomFieldDB
         End While
         r.Close()
         mConn.Close()
+        End Using
 
         Return returnObject
     End Function
 
     Public Shared Sub updCustomFieldValues(ByVal theCustomField As CustomField, ByVal PropertyID As String)
         'update the custom fields value fro a property
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryUpdateCustomFieldValues", mConn)
@@ -471,11 +483,12 @@ Public Class CustomFieldDB
         r = cmd.ExecuteReader
         r.Close()
         mConn.Close()
+        End Using
     End Sub
 
     Public Shared Sub DeleteCustomFieldForProperty(ByVal PropertyID As String)
 
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryDeleteCustomFieldForProperty", mConn)
@@ -491,13 +504,14 @@ Public Class CustomFieldDB
         r = cmd.ExecuteReader
         r.Close()
         mConn.Close()
+        End Using
     End Sub
 
     Public Shared Function GetCustomField(ByVal CustomFieldID As String) As CustomField
         'For web side property editing
         Dim m_CustomField As New CustomField
         'populate the record from the local mdb
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryGetCustomField", mConn)
@@ -524,6 +538,7 @@ Public Class CustomFieldDB
         End While
         r.Close()
         mConn.Close()
+        End Using
 
         'return the object
         Return m_CustomField
@@ -533,7 +548,7 @@ Public Class CustomFieldDB
         'For web side property editing
         Dim m_CustomField As New CustomField
         'populate the record from the Server mdb
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Server"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Server"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryGetCustomField", mConn)
@@ -560,6 +575,7 @@ Public Class CustomFieldDB
         End While
         r.Close()
         mConn.Close()
+        End Using
 
         'return the object
         Return m_CustomField
@@ -567,7 +583,7 @@ Public Class CustomFieldDB
 
     Public Shared Sub AddCustomFieldToServer(ByVal theCustomField As CustomField)
         'For web side property editing
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Server"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Server"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryAddCustomField", mConn)
@@ -609,12 +625,13 @@ Public Class CustomFieldDB
         r = cmd.ExecuteReader
         r.Close()
         mConn.Close()
+        End Using
 
     End Sub
 
     Public Shared Sub UpdateCustomFieldOnServer(ByVal theCustomField As CustomField)
         'update from the web
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Server"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Server"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryUpdateCustomField", mConn)
@@ -653,11 +670,12 @@ Public Class CustomFieldDB
 
         r.Close()
         mConn.Close()
+        End Using
     End Sub
 
     Public Shared Sub AddCustomFieldForPropertyOnServer(ByVal theCustomField As CustomField, ByVal PropertyID As String)
         'Adds a new custom field
-        Dim mConn As New OleDbConnection(DataAccess.ConnectionString("Server"))
+        Using mConn As New OleDbConnection(DataAccess.ConnectionString("Server"))
         mConn.Open()
 
         Dim cmd As New OleDbCommand("qryAddCustomFieldForProperty", mConn)
@@ -684,5 +702,6 @@ Public Class CustomFieldDB
         r = cmd.ExecuteReader
         r.Close()
         mConn.Close()
+        End Using
     End Sub
 End Class
