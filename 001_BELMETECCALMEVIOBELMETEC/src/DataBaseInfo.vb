@@ -163,7 +163,7 @@ Public Class DataBaseTypeCollection
     '* 
     Public Function add(ByVal item As DataBaseInfo) As Int32
 
-        Me.InnerList.Add(item)
+        Return Me.InnerList.Add(item)
 
     End Function
 
@@ -184,12 +184,13 @@ Public Class DataBaseInfoDB
         Dim cnn As OleDb.OleDbConnection = New OleDb.OleDbConnection()
 
         cnn = TheDataBaseConnection.getLocalDatabaseConnection()
+        Dim readerGetDataBaseInfo As OleDb.OleDbDataReader
+        Try
 
 
         cmdGetDataBase = New OleDb.OleDbCommand("qryGetDataBaseInfo", cnn)
         cmdGetDataBase.CommandType = CommandType.StoredProcedure
 
-        Dim readerGetDataBaseInfo As OleDb.OleDbDataReader
         Dim DataBaseInfoList As DataBaseInfo = New DataBaseInfo
         readerGetDataBaseInfo = cmdGetDataBase.ExecuteReader()
 
@@ -201,9 +202,11 @@ Public Class DataBaseInfoDB
             DataBaseInfoList = DataBaseType
         End If
 
-        readerGetDataBaseInfo.Close()
-
         Return DataBaseType
+        Finally
+        If readerGetDataBaseInfo IsNot Nothing Then readerGetDataBaseInfo.Close()
+        End Try
+
     End Function
     ''' <summary>
     ''' Runs qrySetDataBaseType on the local database and returns the row as re-read by
@@ -214,6 +217,7 @@ Public Class DataBaseInfoDB
         Dim cnn As OleDb.OleDbConnection
         cnn = New OleDb.OleDbConnection(ConnectionString("Local"))
         cnn.Open()
+        Try
 
         Dim cmdSetDataBaseInfo As OleDb.OleDbCommand
 
@@ -242,9 +246,11 @@ Public Class DataBaseInfoDB
         Dim SetreaderDataBaseInfo As OleDb.OleDbDataReader = cmdSetDataBaseInfo.ExecuteReader()
 
         SetreaderDataBaseInfo.Close()
+        Finally
         ' The connection is closed before getDataBaseType reads the row back through its own
         ' local connection.
         cnn.Close()
+        End Try
         Return getDataBaseType()
     End Function
 
@@ -253,6 +259,7 @@ Public Class DataBaseInfoDB
         Dim cnn As OleDb.OleDbConnection
         cnn = New OleDb.OleDbConnection(ConnectionString("Local"))
         cnn.Open()
+        Try
 
         Dim cmdUpdateDataBaseInfo As OleDb.OleDbCommand
 
@@ -280,7 +287,9 @@ Public Class DataBaseInfoDB
         Dim updateDataBaseInfo As OleDb.OleDbDataReader = cmdUpdateDataBaseInfo.ExecuteReader()
 
         updateDataBaseInfo.Close()
+        Finally
         cnn.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Returns False only when the server database opens but gives no row or a null DataBaseID.
@@ -293,6 +302,9 @@ Public Class DataBaseInfoDB
 
         cnn = New OleDb.OleDbConnection(ConnectionString("Server"))
         cnn.Open()
+        Dim readerGetDataBaseInfo As OleDb.OleDbDataReader
+        Dim DataBaseType = New DataBaseInfo
+        Try
 
         Dim cmdGetDataBase As OleDb.OleDbCommand
 
@@ -300,12 +312,10 @@ Public Class DataBaseInfoDB
         cmdGetDataBase = New OleDb.OleDbCommand("qryGetDataBaseInfo", cnn)
         cmdGetDataBase.CommandType = CommandType.StoredProcedure
 
-        Dim readerGetDataBaseInfo As OleDb.OleDbDataReader
 
         readerGetDataBaseInfo = cmdGetDataBase.ExecuteReader()
 
         ' ServerConnectionString is not read here. Only DataBaseID decides the result.
-        Dim DataBaseType = New DataBaseInfo
         If readerGetDataBaseInfo.Read() Then
             With DataBaseType
                 If Not IsDBNull(readerGetDataBaseInfo("DataBaseID")) Then .DataBaseID = CStr(readerGetDataBaseInfo("DataBaseID"))
@@ -316,8 +326,10 @@ Public Class DataBaseInfoDB
             End With
         End If
 
-        readerGetDataBaseInfo.Close()
+        Finally
+        If readerGetDataBaseInfo IsNot Nothing Then readerGetDataBaseInfo.Close()
         cnn.Close()
+        End Try
 
         If DataBaseType.DataBaseID Is Nothing Then
             verifiyServerDB = False
@@ -334,6 +346,7 @@ Public Class DataBaseInfoDB
 
         cnnupdate = New OleDb.OleDbConnection(ConnectionString("Local"))
         cnnupdate.Open()
+        Try
 
         Dim cmdSetServerPath As OleDb.OleDbCommand
 
@@ -356,7 +369,9 @@ Public Class DataBaseInfoDB
         Dim readerSetServerPath As OleDb.OleDbDataReader = cmdSetServerPath.ExecuteReader()
 
         readerSetServerPath.Close()
+        Finally
         cnnupdate.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Opens the Jet database file at thePath directly instead of using ConnectionString. The
@@ -369,6 +384,7 @@ Public Class DataBaseInfoDB
         cnnupdate = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;" & _
                             "Data Source=" & thePath)
         cnnupdate.Open()
+        Try
 
         Dim cmdSetServerInfo As OleDb.OleDbCommand
 
@@ -390,7 +406,9 @@ Public Class DataBaseInfoDB
         Dim readerSetServerInfo As OleDb.OleDbDataReader = cmdSetServerInfo.ExecuteReader()
 
         readerSetServerInfo.Close()
+        Finally
         cnnupdate.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Runs qryDeleteServerInfo with no parameters on the Jet database file at thePath.
@@ -401,6 +419,7 @@ Public Class DataBaseInfoDB
         cnnupdate = New OleDb.OleDbConnection("Provider=Microsoft.Jet.OleDb.4.0;" & _
                "Data Source=" & thePath)
         cnnupdate.Open()
+        Try
 
         Dim cmddeleteServerInfo As OleDb.OleDbCommand
 
@@ -411,6 +430,8 @@ Public Class DataBaseInfoDB
         Dim readerdeleteServerInfo As OleDb.OleDbDataReader = cmddeleteServerInfo.ExecuteReader()
 
         readerdeleteServerInfo.Close()
+        Finally
         cnnupdate.Close()
+        End Try
     End Sub
 End Class
