@@ -387,7 +387,7 @@ Public Class DefaultValuesCollection
     '* 
     Public Function add(ByVal item As DefaultValues) As Int32
 
-        Me.InnerList.Add(item)
+        Return Me.InnerList.Add(item)
 
     End Function
 
