@@ -260,9 +260,12 @@ Public Class DefaultValuesDB
 		' qryAddDefaultValues returns no rows. The reader exists only to run the action query,
 		' and it is closed before the connection because a connection with an open reader
 		' can't be used for anything else.
-		Dim aReader As OleDb.OleDbDataReader = aCommand.ExecuteReader()
-		aReader.Close()
-		aConnection.Close()
+		Try
+			Dim aReader As OleDb.OleDbDataReader = aCommand.ExecuteReader()
+			aReader.Close()
+		Finally
+			aConnection.Close()
+		End Try
 		
 	End Sub
 	
@@ -445,9 +448,12 @@ Public Class DefaultValuesDB
 
 		' As in AddDefaultValues, the reader only executes the update and is closed before the
 		' connection.
-		Dim aReader As OleDb.OleDbDataReader = aCommand.ExecuteReader()
-		aReader.Close()
-		aConnection.Close()
+		Try
+			Dim aReader As OleDb.OleDbDataReader = aCommand.ExecuteReader()
+			aReader.Close()
+		Finally
+			aConnection.Close()
+		End Try
 		
 	End Sub
 
@@ -463,10 +469,13 @@ Public Class DefaultValuesDB
            aConnection.Open()
            aCommand = New OleDb.OleDbCommand("qryDelDefaultValues", aConnection)
            aCommand.CommandType = CommandType.StoredProcedure
-           Dim aReader As OleDb.OleDbDataReader = aCommand.ExecuteReader()
+           Try
+               Dim aReader As OleDb.OleDbDataReader = aCommand.ExecuteReader()
 
-           aReader.Close()
-           aConnection.Close()
+               aReader.Close()
+           Finally
+               aConnection.Close()
+           End Try
 
        End Sub
    End Class
