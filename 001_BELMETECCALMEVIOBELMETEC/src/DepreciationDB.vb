@@ -22,6 +22,7 @@ Public Class DepreciationDB
         Dim theCommand As OleDb.OleDbCommand
         Dim theParameter As OleDb.OleDbParameter
         theConnection.Open()
+        Try
 
         theCommand = New OleDb.OleDbCommand("qryAddDepreciation", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
@@ -71,7 +72,9 @@ Public Class DepreciationDB
         Dim theReader As OleDb.OleDbDataReader = theCommand.ExecuteReader()
         theReader.Close()
 
+        Finally
         theConnection.Close()
+        End Try
 
     End Sub
 
@@ -87,6 +90,7 @@ Public Class DepreciationDB
         Dim theCommand As OleDb.OleDbCommand
         Dim theParameter As OleDb.OleDbParameter
         theConnection.Open()
+        Try
 
         theCommand = New OleDb.OleDbCommand("qryAddDepreciation", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
@@ -134,7 +138,9 @@ Public Class DepreciationDB
         Dim theReader As OleDb.OleDbDataReader = theCommand.ExecuteReader()
         theReader.Close()
 
+        Finally
         theConnection.Close()
+        End Try
 
     End Sub
 
@@ -152,6 +158,7 @@ Public Class DepreciationDB
         Dim theParameter As OleDb.OleDbParameter
 
         theConnection.Open()
+        Try
 
         theCommand = New OleDb.OleDbCommand("qryUpdDepreciation", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
@@ -197,7 +204,9 @@ Public Class DepreciationDB
 		Dim theReader As OleDb.OleDbDataReader = theCommand.ExecuteReader()
 		theReader.Close()
 
+        Finally
         theConnection.Close()
+        End Try
 
     End Sub
 
@@ -215,6 +224,8 @@ Public Class DepreciationDB
 
         Dim theCommand As OleDb.OleDbCommand
         theConnection.Open()
+        Dim theReader As OleDb.OleDbDataReader = Nothing
+        Try
         theCommand = New OleDb.OleDbCommand("qryAllFromDepreciation", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
         Dim theParameter As New OleDb.OleDbParameter
@@ -222,11 +233,12 @@ Public Class DepreciationDB
         theParameter.Value = DepreciationID
         theCommand.Parameters.Add(theParameter)
 
-        Dim theReader As OleDb.OleDbDataReader = theCommand.ExecuteReader()
+        theReader = theCommand.ExecuteReader()
         Dim theDepreciation As New Depreciation() ' return an empty depreciation
         If theReader.Read Then
 
             With theDepreciation
+                .DepreciationID = DepreciationID
                 If Not IsDBNull(theReader("DepreciationValueID")) Then .DepreciationValueID = CInt(theReader("DepreciationValueID"))
                 If Not IsDBNull(theReader("AssessmentID")) Then .AssessmentID = CStr(theReader("AssessmentID"))
                 If Not IsDBNull(theReader("ReferenceDocument")) Then .ReferenceDocument = CStr(theReader("ReferenceDocument"))
@@ -236,10 +248,11 @@ Public Class DepreciationDB
             End With
         End If
 
-        theReader.Close()
-        theConnection.Close()
-
         getDepreciation = theDepreciation
+        Finally
+        If theReader IsNot Nothing Then theReader.Close()
+        theConnection.Close()
+        End Try
 
     End Function
 
@@ -253,6 +266,7 @@ Public Class DepreciationDB
 
         Dim theCommand As OleDb.OleDbCommand
         theConnection.Open()
+        Try
 
         theCommand = New OleDb.OleDbCommand("qryDeleteDepreciation", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
@@ -265,7 +279,9 @@ Public Class DepreciationDB
         Dim theReader As OleDb.OleDbDataReader = theCommand.ExecuteReader()
 
         theReader.Close()
+        Finally
         theConnection.Close()
+        End Try
 
     End Sub
 
@@ -282,6 +298,8 @@ Public Class DepreciationDB
 		Dim theConnection As OleDb.OleDbConnection
 		theConnection = New OleDb.OleDbConnection
         theConnection = TheDataBaseConnection.getLocalDatabaseConnection
+        Dim theReader As OleDb.OleDbDataReader
+        Try
 
         Dim theCommand As OleDb.OleDbCommand
 
@@ -294,7 +312,7 @@ Public Class DepreciationDB
         theParameter.Value = AssessmentID
 		theCommand.Parameters.Add(theParameter)
 
-        Dim theReader As OleDb.OleDbDataReader = theCommand.ExecuteReader()
+        theReader = theCommand.ExecuteReader()
         Dim theDepreciation As New Depreciation() ' return an empty depreciation
         If theReader.Read Then
 
@@ -312,10 +330,12 @@ Public Class DepreciationDB
             End With
         End If
 
-        theReader.Close()
-        theConnection.Close()
-
         getDepreciation_AssessmentID = theDepreciation
+        Finally
+        If theReader IsNot Nothing Then theReader.Close()
+        theConnection.Close()
+        End Try
+
 
     End Function
 	
@@ -329,6 +349,8 @@ Public Class DepreciationDB
 		
 		Dim theCommand As OleDb.OleDbCommand
 		theConnection.Open()
+		Dim theReader As OleDb.OleDbDataReader
+		Try
 		
 		theCommand = New OleDb.OleDbCommand("qryGetDepreciation_AssessmentID", theConnection)
 		theCommand.CommandType = CommandType.StoredProcedure
@@ -339,7 +361,7 @@ Public Class DepreciationDB
         theParameter.Value = AssessmentID
 		theCommand.Parameters.Add(theParameter)
 
-        Dim theReader As OleDb.OleDbDataReader = theCommand.ExecuteReader()
+        theReader = theCommand.ExecuteReader()
         Dim theDepreciation As New Depreciation() ' return an empty depreciation
 		If theReader.Read Then
 			
@@ -357,10 +379,12 @@ Public Class DepreciationDB
             End With
         End If
 
-		theReader.Close()
-		theConnection.Close()
-
         getDepreciation_AssessmentIDFromServer = theDepreciation
+		Finally
+		If theReader IsNot Nothing Then theReader.Close()
+		theConnection.Close()
+		End Try
+
 
 
     End Function
