@@ -13,7 +13,7 @@ Public Class ExteriorFinishDB
         '==========================================================================================
         'Setup conn connection
         '==========================================================================================
-        Dim conn As New OleDbConnection(ConnectionString("Local"))
+        Using conn As New OleDbConnection(ConnectionString("Local"))
         conn.Open()
 
         '==========================================================================================
@@ -27,7 +27,7 @@ Public Class ExteriorFinishDB
         '==========================================================================================
         'Execute Reader
         '==========================================================================================
-        Dim dr As OleDbDataReader = cmd.ExecuteReader()
+        Using dr As OleDbDataReader = cmd.ExecuteReader()
 
         '==========================================================================================
         'fill the list with all Exterior Finishes in the Database
@@ -47,7 +47,9 @@ Public Class ExteriorFinishDB
         End While
 
         dr.Close()
+        End Using
         conn.Close()
+        End Using
         Return allExteriorFinishsArr
     End Function
 
@@ -62,7 +64,7 @@ Public Class ExteriorFinishDB
         '==========================================================================================
         'Setup conn connection
         '==========================================================================================
-        Dim conn As New OleDbConnection(ConnectionString("Local"))
+        Using conn As New OleDbConnection(ConnectionString("Local"))
         conn.Open()
 
         '==========================================================================================
@@ -80,7 +82,7 @@ Public Class ExteriorFinishDB
         '==========================================================================================
         'Execute Reader and fill anExteriorFinish
         '==========================================================================================
-        Dim dr As OleDbDataReader = cmd.ExecuteReader()
+        Using dr As OleDbDataReader = cmd.ExecuteReader()
         ' With several rows the last one wins. With none, the result has ID 0 and type Nothing.
         While dr.Read()
             With anExteriorFinish
@@ -90,7 +92,9 @@ Public Class ExteriorFinishDB
         End While
 
         dr.Close()
+        End Using
         conn.Close()
+        End Using
         Return anExteriorFinish
     End Function
 
