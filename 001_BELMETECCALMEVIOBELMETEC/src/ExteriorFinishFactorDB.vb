@@ -16,7 +16,7 @@ Public Class ExteriorFinishFactorDB
         '==========================================================================================
         'Setup conn connection
         '==========================================================================================
-        Dim conn As New OleDbConnection(ConnectionString("Local"))
+        Using conn As New OleDbConnection(ConnectionString("Local"))
         conn.Open()
 
         '==========================================================================================
@@ -36,7 +36,7 @@ Public Class ExteriorFinishFactorDB
         pparamselectedResType2.ParameterName = "selectedResType"
         pparamselectedResType2.Value = selectedResType
         cmd.Parameters.Add(pparamselectedResType2)
-        Dim dr As OleDbDataReader = cmd.ExecuteReader()
+        Using dr As OleDbDataReader = cmd.ExecuteReader()
         While dr.Read()
             ' A new object per row, so each collection entry is distinct.
             Dim anExteriorFinishFactor As New ExteriorFinishFactor
@@ -52,7 +52,9 @@ Public Class ExteriorFinishFactorDB
         End While
 
         dr.Close()
+        End Using
         conn.Close()
+        End Using
         Return allExteriorFinishFactorsCol
 
 
