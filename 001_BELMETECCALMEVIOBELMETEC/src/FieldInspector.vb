@@ -247,6 +247,7 @@ Public Class FieldInspectorDB
         Dim inspector As New FieldInspector
         Dim MyConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
         MyConnection.Open()
+        Try
 
         ' OLE DB binds parameters by position, not by name. The parameter names below are only
         ' labels, and the order of the Add calls must match the order the saved query declares
@@ -266,15 +267,17 @@ Public Class FieldInspectorDB
         ' Nothing instead of Nothing.
         Dim fieldInspectorTmp As New FieldInspector
         Dim returnedFieldInspector As New FieldInspector
-        Dim MyReader As OleDbDataReader = MyCommand.ExecuteReader()
+        Using MyReader As OleDbDataReader = MyCommand.ExecuteReader()
         ' Only the first matching row is read. Any further rows are ignored.
         If MyReader.Read() = True Then
             returnedFieldInspector = New FieldInspector(MyReader)
             fieldInspectorTmp = returnedFieldInspector
         End If
-        MyReader.Close()
-        MyConnection.Close()
+        End Using
         Return fieldInspectorTmp
+        Finally
+            MyConnection.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Same as getFieldInspector except that it reads the server database.
@@ -283,6 +286,7 @@ Public Class FieldInspectorDB
         Dim inspector As New FieldInspector
         Dim MyConnection As New OleDbConnection(DataAccess.ConnectionString("Server"))
         MyConnection.Open()
+        Try
 
         Dim MyCommand As New OleDbCommand("qryGetFieldInspector", MyConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
@@ -303,14 +307,17 @@ Public Class FieldInspectorDB
             fieldInspectorTmp = returnedFieldInspector
         End If
         MyReader.Close()
-        MyConnection.Close()
         Return fieldInspectorTmp
+        Finally
+            MyConnection.Close()
+        End Try
     End Function
 
     Public Shared Function getAllInspectors() As FieldInspectorCollection
         Dim inspectors As New FieldInspectorCollection
         Dim MyConnection As New OleDbConnection(DataAccess.ConnectionString("Server"))
         MyConnection.Open()
+        Try
 
         Dim MyCommand As New OleDbCommand("qryGetAllFieldInspectors", MyConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
@@ -326,13 +333,16 @@ Public Class FieldInspectorDB
             End While
         End If
         returnedInspector.Close()
-        MyConnection.Close()
         Return tmpInspectorCollection
+        Finally
+            MyConnection.Close()
+        End Try
     End Function
     Public Shared Function getAllInspectorsLocal() As FieldInspectorCollection
         Dim inspectors As New FieldInspectorCollection
         Dim MyConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
         MyConnection.Open()
+        Try
 
         ' Active-only query, despite the broader method name.
         Dim MyCommand As New OleDbCommand("qryGetAllActiveFieldInspectors", MyConnection)
@@ -348,13 +358,16 @@ Public Class FieldInspectorDB
             End While
         End If
         returnedInspector.Close()
-        MyConnection.Close()
         Return tmpInspectorCollection
+        Finally
+            MyConnection.Close()
+        End Try
     End Function
     Public Shared Function getAllInspectorsFromMyServer() As FieldInspectorCollection
         Dim inspectors As New FieldInspectorCollection
         Dim MyConnection As New OleDbConnection(DataAccess.ConnectionString("Server"))
         MyConnection.Open()
+        Try
 
         Dim MyCommand As New OleDbCommand("qryGetAllFieldInspectors", MyConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
@@ -369,8 +382,10 @@ Public Class FieldInspectorDB
             End While
         End If
         returnedInspector.Close()
-        MyConnection.Close()
         Return tmpInspectorCollection
+        Finally
+            MyConnection.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Inserts into the server database. Parameters are bound in this order: InspectorID,
@@ -379,6 +394,7 @@ Public Class FieldInspectorDB
     Public Shared Sub addInspector(ByVal InspectorID As String, ByVal InspectorName As String, ByVal Active As Boolean, ByVal PhoneNumber As String, ByVal DataBaseID As String, ByVal Password As String)
         Dim MyConnection As New OleDbConnection(DataAccess.ConnectionString("Server"))
         MyConnection.Open()
+        Try
 
         Dim MyCommand As New OleDbCommand("qryAddFieldInspector", MyConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
@@ -429,7 +445,9 @@ Public Class FieldInspectorDB
         ' read.
         Dim tmp As OleDbDataReader = MyCommand.ExecuteReader()
         tmp.Close()
-        MyConnection.Close()
+        Finally
+            MyConnection.Close()
+        End Try
 
     End Sub
     ''' <summary>
@@ -438,6 +456,7 @@ Public Class FieldInspectorDB
     Public Shared Sub addInspectorLocal(ByVal InspectorID As String, ByVal InspectorName As String, ByVal Active As Boolean, ByVal PhoneNumber As String, ByVal DataBaseID As String, ByVal Password As String)
         Dim MyConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
         MyConnection.Open()
+        Try
 
         Dim MyCommand As New OleDbCommand("qryAddFieldInspector", MyConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
@@ -482,7 +501,9 @@ Public Class FieldInspectorDB
 
         Dim tmp As OleDbDataReader = MyCommand.ExecuteReader()
         tmp.Close()
-        MyConnection.Close()
+        Finally
+            MyConnection.Close()
+        End Try
 
     End Sub
     ''' <summary>
@@ -492,6 +513,7 @@ Public Class FieldInspectorDB
     Public Shared Sub updateInspector(ByVal InspectorID As String, ByVal InspectorName As String, ByVal Active As Boolean, ByVal PhoneNumber As String, ByVal DataBaseID As String, ByVal Password As String)
         Dim MyConnection As New OleDbConnection(DataAccess.ConnectionString("Server"))
         MyConnection.Open()
+        Try
 
         Dim MyCommand As New OleDbCommand("qryUpdateFieldInspector", MyConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
@@ -538,7 +560,9 @@ Public Class FieldInspectorDB
 
         Dim tmp As OleDbDataReader = MyCommand.ExecuteReader()
         tmp.Close()
-        MyConnection.Close()
+        Finally
+            MyConnection.Close()
+        End Try
 
     End Sub
     ''' <summary>
@@ -548,6 +572,7 @@ Public Class FieldInspectorDB
     Public Shared Sub updateInspectorLocal(ByVal InspectorID As String, ByVal InspectorName As String, ByVal Active As Boolean, ByVal PhoneNumber As String, ByVal DataBaseID As String, ByVal Password As String)
         Dim MyConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
         MyConnection.Open()
+        Try
 
         Dim MyCommand As New OleDbCommand("qryUpdateFieldInspector", MyConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
@@ -591,7 +616,9 @@ Public Class FieldInspectorDB
 
         Dim tmp As OleDbDataReader = MyCommand.ExecuteReader()
         tmp.Close()
-        MyConnection.Close()
+        Finally
+            MyConnection.Close()
+        End Try
 
     End Sub
 
@@ -602,6 +629,7 @@ Public Class FieldInspectorDB
         Dim cnnStr As String = "Provider=Microsoft.Jet.OleDb.4.0;Data Source=" & thePath
         Dim cn As New OleDbConnection(cnnStr)
         cn.Open()
+        Try
 
         Dim cmd As New OleDbCommand("qryGetFieldInspector", cn)
         cmd.CommandType = CommandType.StoredProcedure
@@ -637,8 +665,10 @@ Public Class FieldInspectorDB
 
         End While
         rdr.Close()
-        cn.Close()
         Return CType(fieldInspectorTmp, FieldInspector)
+        Finally
+            cn.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -648,6 +678,7 @@ Public Class FieldInspectorDB
     Public Shared Sub updateInspectorToServerDataBase(ByVal InspectorID As String, ByVal InspectorName As String, ByVal Active As Boolean, ByVal PhoneNumber As String, ByVal Password As String)
         Dim MyConnection As New OleDbConnection(DataAccess.ConnectionString("Server"))
         MyConnection.Open()
+        Try
 
         Dim MyCommand As New OleDbCommand("qryUpdateFieldInspector", MyConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
@@ -691,7 +722,9 @@ Public Class FieldInspectorDB
 
         Dim tmp As OleDbDataReader = MyCommand.ExecuteReader()
         tmp.Close()
-        MyConnection.Close()
+        Finally
+            MyConnection.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -700,6 +733,7 @@ Public Class FieldInspectorDB
     Public Shared Sub RemoveInspector(ByVal InspectorID As String)
         Dim MyConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
         MyConnection.Open()
+        Try
 
         Dim MyCommand As New OleDbCommand("qryRemoveInspector", MyConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
@@ -714,12 +748,15 @@ Public Class FieldInspectorDB
 
         Dim tmp As OleDbDataReader = MyCommand.ExecuteReader()
         tmp.Close()
-        MyConnection.Close()
+        Finally
+            MyConnection.Close()
+        End Try
     End Sub
     Public Shared Function getAllInspectorsFromServerDataBase() As FieldInspectorCollection
         Dim inspectors As New FieldInspectorCollection
         Dim MyConnection As New OleDbConnection(DataAccess.ConnectionString("Server"))
         MyConnection.Open()
+        Try
 
         Dim MyCommand As New OleDbCommand("qryGetAllFieldInspectors", MyConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
@@ -734,8 +771,10 @@ Public Class FieldInspectorDB
             End While
         End If
         returnedInspector.Close()
-        MyConnection.Close()
         Return tmpInspectorCollection
+        Finally
+            MyConnection.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Runs the same server query as getAllInspectors and getAllInspectorsFromServerDataBase.
@@ -744,6 +783,7 @@ Public Class FieldInspectorDB
         Dim inspectors As New FieldInspectorCollection
         Dim MyConnection As New OleDbConnection(DataAccess.ConnectionString("Server"))
         MyConnection.Open()
+        Try
 
         Dim MyCommand As New OleDbCommand("qryGetAllFieldInspectors", MyConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
@@ -758,14 +798,17 @@ Public Class FieldInspectorDB
             End While
         End If
         returnedInspector.Close()
-        MyConnection.Close()
         Return tmpInspectorCollection
+        Finally
+            MyConnection.Close()
+        End Try
     End Function
 
     Public Shared Function getAllActiveInspectors() As FieldInspectorCollection
         Dim inspectors As New FieldInspectorCollection
         Dim MyConnection As New OleDbConnection(DataAccess.ConnectionString("Server"))
         MyConnection.Open()
+        Try
 
         ' The server side of the active-only listing. getAllInspectorsLocal runs the same query
         ' against the local database.
@@ -782,8 +825,10 @@ Public Class FieldInspectorDB
             End While
         End If
         returnedInspector.Close()
-        MyConnection.Close()
         Return tmpInspectorCollection
+        Finally
+            MyConnection.Close()
+        End Try
     End Function
 #End Region 'functions
 
