@@ -90,6 +90,8 @@ Public Class FirmZoneDB
     Public Shared Function getAllFirmZones() As ArrayList
         Dim zones As New ArrayList
         Dim MyConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Dim MyReader As OleDbDataReader = Nothing
+        Try
         MyConnection.Open()
 
         Dim MyCommand As New OleDbCommand("qryGetAllFirmZones", MyConnection)
@@ -97,7 +99,7 @@ Public Class FirmZoneDB
         ' column is returned.
         MyCommand.CommandType = CommandType.TableDirect
 
-        Dim MyReader As OleDbDataReader = MyCommand.ExecuteReader
+        MyReader = MyCommand.ExecuteReader
         Dim zone As New FirmZone
         While MyReader.Read() = True
             zone = New FirmZone
@@ -107,8 +109,10 @@ Public Class FirmZoneDB
             End With
             zones.Add(zone)
         End While
-        MyReader.Close()
-        MyConnection.Close()
+        Finally
+            If MyReader IsNot Nothing Then MyReader.Close()
+            MyConnection.Close()
+        End Try
         Return zones
     End Function
 
@@ -119,6 +123,9 @@ Public Class FirmZoneDB
     Public Shared Function getFirmZone(ByVal FirmZoneID As Integer) As FirmZone
         Dim zone As New FirmZone
         Dim MyConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Dim MyReader As OleDbDataReader = Nothing
+        Dim FirmZoneTmp As New FirmZone
+        Try
         MyConnection.Open()
 
         Dim MyCommand As New OleDbCommand("qryGetFirmZone", MyConnection)
@@ -132,9 +139,8 @@ Public Class FirmZoneDB
         parameter.Value = FirmZoneID
         MyCommand.Parameters.Add(parameter)
 
-        Dim MyReader As OleDbDataReader = MyCommand.ExecuteReader()
+        MyReader = MyCommand.ExecuteReader()
 
-        Dim FirmZoneTmp As New FirmZone
         While MyReader.Read()
             FirmZoneTmp = New FirmZone
             With FirmZoneTmp
@@ -142,8 +148,10 @@ Public Class FirmZoneDB
                 If Not IsDBNull(MyReader("FirmZone")) Then .FirmZone = MyReader("FirmZone")
             End With
         End While
-        MyReader.Close()
-        MyConnection.Close()
+        Finally
+            If MyReader IsNot Nothing Then MyReader.Close()
+            MyConnection.Close()
+        End Try
         Return FirmZoneTmp
     End Function
 #End Region 'functions
