@@ -22,7 +22,8 @@ Public Class FloodWayTypeDB
         cmd = New OleDbCommand("qryGetAllFloodWayTypes", conn)
         cmd.CommandType = CommandType.TableDirect
 
-        Dim reader As OleDbDataReader
+        Dim reader As OleDbDataReader = Nothing
+        Try
         reader = cmd.ExecuteReader()
 
         ' This first instance is never listed. Each row gets a fresh object, so list entries never
@@ -39,8 +40,10 @@ Public Class FloodWayTypeDB
 
             FloodWayTypesList.Add(FloodWayType)
         End While
-        reader.Close()
-        conn.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            conn.Close()
+        End Try
 
         Return FloodWayTypesList
     End Function
@@ -67,7 +70,8 @@ Public Class FloodWayTypeDB
         param.Value = FloodWayTypeID
         cmd.Parameters.Add(param)
 
-        Dim reader As OleDbDataReader
+        Dim reader As OleDbDataReader = Nothing
+        Try
         reader = cmd.ExecuteReader()
         Dim FloodWayTypes As New FloodWayType()
 
@@ -78,8 +82,10 @@ Public Class FloodWayTypeDB
                 If Not IsDbNull(reader("FloodWay")) Then .FloodWay = CType(reader("FloodWay"), String)
             End With
         End While
-        reader.Close()
-        conn.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            conn.Close()
+        End Try
         Return FloodWayType
 
     End Function
