@@ -14,15 +14,14 @@ Public Class FoundationDB
     ''' </summary>
     Public Shared Function getAllFoundations() As ArrayList
         Dim FoundationsList As New ArrayList()
-        Dim conn As New OleDbConnection(ConnectionString("Local"))
+        Using conn As New OleDbConnection(ConnectionString("Local"))
         Dim cmd As OleDbCommand
 
         conn.Open()
         cmd = New OleDbCommand("qryGetAllFoundations", conn)
         cmd.CommandType = CommandType.TableDirect
 
-        Dim reader As OleDbDataReader
-        reader = cmd.ExecuteReader()
+        Using reader As OleDbDataReader = cmd.ExecuteReader()
 
         Dim Foundation As New Foundation()
 
@@ -38,6 +37,8 @@ Public Class FoundationDB
         End While
         reader.Close()
         conn.Close()
+        End Using
+        End Using
 
         Return FoundationsList
     End Function
@@ -47,7 +48,7 @@ Public Class FoundationDB
         ' Zero, the Integer default for an unset selection, is looked up as ID 1.
         If FoundationID = 0 Then FoundationID = 1
         Dim Foundation As New Foundation
-        Dim conn As New OleDbConnection(ConnectionString("Local"))
+        Using conn As New OleDbConnection(ConnectionString("Local"))
         Dim cmd As OleDbCommand
 
         conn.Open()
@@ -63,8 +64,7 @@ Public Class FoundationDB
         param.Value = FoundationID
         cmd.Parameters.Add(param)
 
-        Dim reader As OleDbDataReader
-        reader = cmd.ExecuteReader()
+        Using reader As OleDbDataReader = cmd.ExecuteReader()
 
 
         While reader.Read()
@@ -80,6 +80,8 @@ Public Class FoundationDB
         End While
         reader.Close()
         conn.Close()
+        End Using
+        End Using
 
         Return Foundation
     End Function
