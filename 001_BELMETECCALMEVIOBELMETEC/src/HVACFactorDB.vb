@@ -17,6 +17,7 @@ Public Class HVACFactorDB
         Dim cmd As OleDbCommand
 
         conn.Open()
+        Try
         cmd = New OleDbCommand("qryGetHVACFactors", conn)
         cmd.CommandType = CommandType.StoredProcedure
 
@@ -36,6 +37,7 @@ Public Class HVACFactorDB
 
         Dim reader As OleDbDataReader
         reader = cmd.ExecuteReader()
+        Try
 
 
         While reader.Read()
@@ -50,8 +52,12 @@ Public Class HVACFactorDB
             End With
             HVACFactorsList.add(HVACFactor)
         End While
-        reader.Close()
-        conn.Close()
+        Finally
+            reader.Close()
+        End Try
+        Finally
+            conn.Close()
+        End Try
 
         Return HVACFactorsList
 
