@@ -13,6 +13,7 @@ Public Class ImportUtility
         connection.Open()
         cmd = New OleDbCommand(str, connection)
         Dim dr As OleDbDataReader
+        Try
         dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         dr.Close()
         connection.Close()
@@ -23,8 +24,10 @@ Public Class ImportUtility
         If (dr.Read) Then
             ID = CInt(dr.Item(0))
         End If
-        connection.Close()
-        dr.Close()
+        Finally
+            connection.Close()
+            If dr IsNot Nothing Then dr.Close()
+        End Try
         Return ID
     End Function
 
@@ -37,6 +40,7 @@ Public Class ImportUtility
         connection.Open()
         cmd = New OleDbCommand(str, connection)
         Dim dr As OleDbDataReader
+        Try
         dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         dr.Close()
         connection.Close()
@@ -47,8 +51,10 @@ Public Class ImportUtility
         If (dr.Read) Then
             ID = CInt(dr.Item(0))
         End If
-        connection.Close()
-        dr.Close()
+        Finally
+            connection.Close()
+            If dr IsNot Nothing Then dr.Close()
+        End Try
         Return ID
 
     End Function
@@ -61,6 +67,7 @@ Public Class ImportUtility
         connection.Open()
         cmd = New OleDbCommand(str, connection)
         Dim dr As OleDbDataReader
+        Try
         dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         dr.Close()
         connection.Close()
@@ -71,8 +78,10 @@ Public Class ImportUtility
         If (dr.Read) Then
             ID = CInt(dr.Item(0))
         End If
-        connection.Close()
-        dr.Close()
+        Finally
+            connection.Close()
+            If dr IsNot Nothing Then dr.Close()
+        End Try
         Return ID
     End Function
 
@@ -84,6 +93,7 @@ Public Class ImportUtility
         connection.Open()
         cmd = New OleDbCommand(str, connection)
         Dim dr As OleDbDataReader
+        Try
         dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         dr.Close()
         connection.Close()
@@ -94,8 +104,10 @@ Public Class ImportUtility
         If (dr.Read) Then
             ID = CInt(dr.Item(0))
         End If
-        connection.Close()
-        dr.Close()
+        Finally
+            connection.Close()
+            If dr IsNot Nothing Then dr.Close()
+        End Try
         Return ID
     End Function
 
@@ -107,6 +119,7 @@ Public Class ImportUtility
         connection.Open()
         cmd = New OleDbCommand(str, connection)
         Dim dr As OleDbDataReader
+        Try
         dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         dr.Close()
         connection.Close()
@@ -117,8 +130,10 @@ Public Class ImportUtility
         If (dr.Read) Then
             ID = CInt(dr.Item(0))
         End If
-        connection.Close()
-        dr.Close()
+        Finally
+            connection.Close()
+            If dr IsNot Nothing Then dr.Close()
+        End Try
         Return ID
     End Function
 
@@ -130,6 +145,7 @@ Public Class ImportUtility
         connection.Open()
         cmd = New OleDbCommand(str, connection)
         Dim dr As OleDbDataReader
+        Try
         dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         dr.Close()
         connection.Close()
@@ -140,8 +156,10 @@ Public Class ImportUtility
         If (dr.Read) Then
             ID = CInt(dr.Item(0))
         End If
-        connection.Close()
-        dr.Close()
+        Finally
+            connection.Close()
+            If dr IsNot Nothing Then dr.Close()
+        End Try
         Return ID
     End Function
 
@@ -154,6 +172,7 @@ Public Class ImportUtility
         connection.Open()
         cmd = New OleDbCommand(str, connection)
         Dim dr As OleDbDataReader
+        Try
         dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         dr.Close()
         connection.Close()
@@ -164,8 +183,10 @@ Public Class ImportUtility
         If (dr.Read) Then
             ID = CInt(dr.Item(0))
         End If
-        connection.Close()
-        dr.Close()
+        Finally
+            connection.Close()
+            If dr IsNot Nothing Then dr.Close()
+        End Try
         Return ID
     End Function
 
@@ -177,6 +198,7 @@ Public Class ImportUtility
         connection.Open()
         cmd = New OleDbCommand(str, connection)
         Dim dr As OleDbDataReader
+        Try
         dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         dr.Close()
         connection.Close()
@@ -187,8 +209,10 @@ Public Class ImportUtility
         If (dr.Read) Then
             ID = CInt(dr.Item(0))
         End If
-        connection.Close()
-        dr.Close()
+        Finally
+            connection.Close()
+            If dr IsNot Nothing Then dr.Close()
+        End Try
         Return ID
     End Function
 
@@ -196,6 +220,7 @@ Public Class ImportUtility
         Dim cmd As OleDbCommand
         Dim connection As New OleDbConnection(ConnectionString("Local"))
         connection.Open()
+        Try
         Dim str As String = "select recordID from tblRecord where guidnumber = ? and Active=True;"
         Dim ID As Int32 = 0
         Console.WriteLine(str)
@@ -209,28 +234,36 @@ Public Class ImportUtility
             ID = 0
         End If
         dr.Close()
-        connection.Close()
         Return ID
+        Finally
+            connection.Close()
+        End Try
     End Function
     Public Shared Function updRecord(ByVal str As String) As Int32
         Dim cmd As OleDbCommand
         Dim connection As New OleDbConnection(ConnectionString("Local"))
         connection.Open()
+        Try
         cmd = New OleDbCommand(str, connection)
         Dim dr As OleDbDataReader
         dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         dr.Close()
-        connection.Close()
+        Finally
+            connection.Close()
+        End Try
     End Function
     Public Shared Function setRecordinOthers(ByVal str As String) As Int32
         Dim cmd As OleDbCommand
         Dim connection As New OleDbConnection(ConnectionString("Local"))
         connection.Open()
+        Try
         cmd = New OleDbCommand(str, connection)
         Dim dr As OleDbDataReader
         dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         dr.Close()
-        connection.Close()
+        Finally
+            connection.Close()
+        End Try
     End Function
     Public Shared Function updActive(ByVal recID As Integer, _
             ByVal guidstr As String, ByVal active As Boolean) As Int32
@@ -241,11 +274,14 @@ Public Class ImportUtility
 
         connection = New OleDbConnection(ConnectionString("Local"))
         connection.Open()
+        Try
         cmd = New OleDbCommand(str, connection)
         cmd.Parameters.AddWithValue("@guidstr", If(guidstr, String.Empty))
         dr = cmd.ExecuteReader(CommandBehavior.CloseConnection)
         dr.Close()
-        connection.Close()
+        Finally
+            connection.Close()
+        End Try
     End Function
     Public Shared Function getRecsForImportExisting(ByVal path As String, ByVal strWhere As ArrayList, _
             ByVal tblname As String) As DataTable
@@ -351,11 +387,12 @@ Public Class ImportUtility
 
 
             Dim cmd As New OleDbCommand(strSQL, connection)
-            cmd.CommandType = CommandType.TableDirect
+            cmd.CommandType = CommandType.Text
             If connection.State = ConnectionState.Closed Then
                 connection.Open()
             End If
-            Dim dr As OleDbDataReader
+            Dim dr As OleDbDataReader = Nothing
+            Try
             dr = cmd.ExecuteReader
             If (dr.Read) Then
                 newRow = tblImp.NewRow()
@@ -373,8 +410,10 @@ Public Class ImportUtility
                 newRow("Community Name") = dr.Item("CommunityName")
                 tblImp.Rows.Add(newRow)
             End If
-            dr.Close()
-            connection.Close()
+            Finally
+                If dr IsNot Nothing Then dr.Close()
+                connection.Close()
+            End Try
 
         Next
         Return tblImp
@@ -467,7 +506,8 @@ Public Class ImportUtility
             Try
                 fstream = New FileStream(fileName, FileMode.Open)
             Catch exp As Exception
-
+                fstream = Nothing
+                Continue For
             End Try
             Try
                 Dim ds As New DataSet()
@@ -523,13 +563,16 @@ Public Class ImportUtility
         Dim selDtr As OleDbDataReader
         Dim county As String = ""
         conn.Open()
+        Try
         selCmd = New OleDbCommand(selstr, conn)
         selDtr = selCmd.ExecuteReader(CommandBehavior.CloseConnection)
         If (selDtr.Read) Then
             county = CStr(selDtr.Item("county"))
         End If
         selDtr.Close()
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
         Return county
     End Function
     Public Shared Function getState(ByVal c As Integer) As String
@@ -539,13 +582,16 @@ Public Class ImportUtility
         Dim selDtr As OleDbDataReader
         Dim state As String = ""
         conn.Open()
+        Try
         selCmd = New OleDbCommand(selstr, conn)
         selDtr = selCmd.ExecuteReader(CommandBehavior.CloseConnection)
         If (selDtr.Read) Then
             state = CStr(selDtr.Item("state"))
         End If
         selDtr.Close()
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
         Return state
     End Function
     Public Shared Function getDmgType(ByVal c As Integer) As String
@@ -555,13 +601,16 @@ Public Class ImportUtility
         Dim selDtr As OleDbDataReader
         Dim type As String = ""
         conn.Open()
+        Try
         selCmd = New OleDbCommand(selstr, conn)
         selDtr = selCmd.ExecuteReader(CommandBehavior.CloseConnection)
         If (selDtr.Read) Then
             type = CStr(selDtr.Item("damagetype"))
         End If
         selDtr.Close()
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
         Return type
     End Function
     Public Shared Function getStSuffix(ByVal c As Integer) As String
@@ -571,13 +620,16 @@ Public Class ImportUtility
         Dim selDtr As OleDbDataReader
         Dim stSuffix As String = ""
         conn.Open()
+        Try
         selCmd = New OleDbCommand(selstr, conn)
         selDtr = selCmd.ExecuteReader(CommandBehavior.CloseConnection)
         If (selDtr.Read) Then
             stSuffix = CStr(selDtr.Item("StreetSuffix"))
         End If
         selDtr.Close()
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
         Return stSuffix
     End Function
 
