@@ -11,6 +11,6 @@ Public Class InspectorCollection
    End Function
 
    Public Function add(ByVal item As Inspector) As Integer
-       Me.InnerList.Add(item)
+       Return Me.InnerList.Add(item)
    End Function
 End Class
