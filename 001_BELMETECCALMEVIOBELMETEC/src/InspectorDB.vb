@@ -13,6 +13,7 @@ Public Class InspectorDB
         Dim conn As OleDb.OleDbConnection
         conn = New OleDb.OleDbConnection(ConnectionString("Local"))
         conn.Open()
+        Try
 
         Dim cmd As New OleDb.OleDbCommand("qryAddInspector", conn)
         cmd.CommandType = CommandType.StoredProcedure
@@ -53,7 +54,9 @@ Public Class InspectorDB
         Dim reader As OleDb.OleDbDataReader = cmd.ExecuteReader
         reader.Close()
 
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
 
     End Sub
 
@@ -65,6 +68,7 @@ Public Class InspectorDB
         Dim conn As OleDb.OleDbConnection
         conn = New OleDb.OleDbConnection(ConnectionString("Server"))
         conn.Open()
+        Try
 
         Dim cmd As New OleDb.OleDbCommand("qryAddInspector", conn)
         cmd.CommandType = CommandType.StoredProcedure
@@ -99,7 +103,9 @@ Public Class InspectorDB
         Dim reader As OleDb.OleDbDataReader = cmd.ExecuteReader
         reader.Close()
 
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
     End Sub
 
 #End Region
@@ -124,7 +130,8 @@ Public Class InspectorDB
         annid.Value = AssessmentID
         cmd.Parameters.Add(annid)
 
-        Dim reader As OleDb.OleDbDataReader
+        Dim reader As OleDb.OleDbDataReader = Nothing
+        Try
         reader = cmd.ExecuteReader
 
         Dim theInspector As New Inspector
@@ -149,10 +156,11 @@ Public Class InspectorDB
             End With
         End If
 
-        reader.Close()
-        conn.Close()
-
         Return theInspector
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            conn.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -172,7 +180,8 @@ Public Class InspectorDB
         annid.Value = AssessmentID
         cmd.Parameters.Add(annid)
 
-        Dim reader As OleDb.OleDbDataReader
+        Dim reader As OleDb.OleDbDataReader = Nothing
+        Try
         reader = cmd.ExecuteReader
 
         Dim theInspector As New Inspector
@@ -195,10 +204,11 @@ Public Class InspectorDB
             End With
         End If
 
-        reader.Close()
-        conn.Close()
-
         Return theInspector
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            conn.Close()
+        End Try
     End Function
 
 
@@ -214,6 +224,7 @@ Public Class InspectorDB
         Dim conn As OleDb.OleDbConnection
         conn = New OleDb.OleDbConnection(ConnectionString("Local"))
         conn.Open()
+        Try
 
         Dim cmd As New OleDb.OleDbCommand("qryUpdInspector", conn)
         cmd.CommandType = CommandType.StoredProcedure
@@ -245,9 +256,11 @@ Public Class InspectorDB
         Dim newInspector As New Inspector
 
         reader.Close()
-        conn.Close()
 
         Return newInspector
+        Finally
+            conn.Close()
+        End Try
 
     End Function
 
