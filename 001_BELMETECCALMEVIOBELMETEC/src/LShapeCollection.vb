@@ -10,7 +10,7 @@ Public Class LShapeCollection
     End Function
 
     Public Function add(ByVal item As LShape) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 End Class
