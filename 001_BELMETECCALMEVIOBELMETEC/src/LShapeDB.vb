@@ -16,6 +16,7 @@ Public Class LShapeDB
         Dim ThisLShape As New LShape
         Dim DataConnection1 As New OleDbConnection(ConnectionString("Local"))
         DataConnection1.Open()
+        Try
         Dim DataCommand1 As New OleDbCommand
         ' The comparison is exact and case-sensitive. Any other value, including Nothing or
         ' "property", selects the Assessment query. This rule is the same in every method of this
@@ -59,7 +60,9 @@ Public Class LShapeDB
         End If
 
         DataReader1.Close()
+        Finally
         DataConnection1.Close()
+        End Try
 
         Return ThisLShape
     End Function
@@ -72,6 +75,7 @@ Public Class LShapeDB
 
         Dim DataConnection1 As New OleDbConnection(ConnectionString("Local"))
         DataConnection1.Open()
+        Try
         Dim DataCommand1 As New OleDbCommand
         If TheType = "Property" Then
             DataCommand1.CommandText = "qryAddLShape_Property"
@@ -147,7 +151,9 @@ Public Class LShapeDB
         Dim DataReader1 As OleDbDataReader = DataCommand1.ExecuteReader()
 
         DataReader1.Close()
+        Finally
         DataConnection1.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -160,6 +166,7 @@ Public Class LShapeDB
         ByVal TheType As String)
         Dim DataConnection1 As New OleDbConnection(ConnectionString("Local"))
         DataConnection1.Open()
+        Try
         Dim DataCommand1 As New OleDbCommand
         If TheType = "Property" Then
             DataCommand1.CommandText = "qryUpdLShape_Property"
@@ -232,7 +239,9 @@ Public Class LShapeDB
         Dim DataReader1 As OleDbDataReader = DataCommand1.ExecuteReader()
 
         DataReader1.Close()
+        Finally
         DataConnection1.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -241,6 +250,7 @@ Public Class LShapeDB
     Public Shared Sub delLShape(ByVal LShapeID As String, ByVal TheType As String)
         Dim DataConnection1 As New OleDbConnection(ConnectionString("Local"))
         DataConnection1.Open()
+        Try
         Dim DataCommand1 As New OleDbCommand
         If TheType = "Property" Then
             DataCommand1.CommandText = "qryDelLShape_Property"
@@ -257,8 +267,10 @@ Public Class LShapeDB
         DataCommand1.Parameters.Add(DataParameter2)
 
         Dim DataReader1 As OleDbDataReader = DataCommand1.ExecuteReader()
-        DataConnection1.Close()
         DataReader1.Close()
+        Finally
+        DataConnection1.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -325,6 +337,7 @@ Public Class LShapeDB
 
         Dim DataConnection1 As New OleDbConnection(ConnectionString("Server"))
         DataConnection1.Open()
+        Try
 
         Dim DataCommand1 As New OleDbCommand
         If TheType = "Property" Then
@@ -363,7 +376,9 @@ Public Class LShapeDB
             Items.add(ThisLShape)
         End While
         DataReader1.Close()
+        Finally
         DataConnection1.Close()
+        End Try
 
         Return Items
     End Function
@@ -376,6 +391,7 @@ Public Class LShapeDB
 
         Dim DataConnection1 As New OleDbConnection(ConnectionString("Server"))
         DataConnection1.Open()
+        Try
         Dim DataCommand1 As New OleDbCommand
 
         DataCommand1.CommandText = "qryAddLShape_Property"
@@ -448,7 +464,9 @@ Public Class LShapeDB
         Dim DataReader1 As OleDbDataReader = DataCommand1.ExecuteReader()
 
         DataReader1.Close()
+        Finally
         DataConnection1.Close()
+        End Try
     End Sub
 
 End Class
