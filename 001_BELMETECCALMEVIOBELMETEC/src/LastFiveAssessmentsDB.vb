@@ -141,11 +141,13 @@ Public Class LastFiveAssessmentsDB
         Dim conn As New OleDb.OleDbConnection(ConnectionString("Local"))
 
         conn.Open()
+        Dim reader As OleDb.OleDbDataReader
+        Try
 
         Dim cmd As New OleDb.OleDbCommand("qryGetLastFiveAssessments", conn)
         cmd.CommandType = CommandType.StoredProcedure
 
-        Dim reader As OleDb.OleDbDataReader = cmd.ExecuteReader
+        reader = cmd.ExecuteReader
         While reader.Read
             ' Declared As Object, so the property assignments below are resolved late. Each reader
             ' value is converted to the property type at run time.
@@ -159,8 +161,10 @@ Public Class LastFiveAssessmentsDB
             End With
             theCollection.add(anAssessment)
         End While
-        reader.Close()
+        Finally
+        If reader IsNot Nothing Then reader.Close()
         conn.Close()
+        End Try
 
         Return theCollection
 
@@ -174,6 +178,7 @@ Public Class LastFiveAssessmentsDB
 
         Dim conn As New OleDb.OleDbConnection(ConnectionString("Local"))
         conn.Open()
+        Try
 
         Dim cmd As New OleDb.OleDbCommand("qryDeleteLastFiveAssessments", conn)
         cmd.CommandType = CommandType.StoredProcedure
@@ -183,42 +188,45 @@ Public Class LastFiveAssessmentsDB
 
         reader.Close()
 
+        Finally
         conn.Close()
+        End Try
 
     End Sub
 
     ''' <summary>
     ''' Positional parameters, in the order AssessmentID, PropertyID, StreetAddress, StructureType,
-    ''' ZOrder. Unlike the inspector inserts, string properties that are Nothing are not replaced
-    ''' with an empty string.
+    ''' ZOrder. Unlike the inspector inserts, string properties that are Nothing are sent as Null,
+    ''' not as an empty string.
     ''' </summary>
     Public Shared Sub AddAssessment(ByVal item As LastFiveAssessments)
 
         Dim conn As OleDb.OleDbConnection
         conn = New OleDb.OleDbConnection(ConnectionString("Local"))
         conn.Open()
+        Try
 
         Dim cmd As New OleDb.OleDbCommand("qryAddLastFiveAssessments", conn)
         cmd.CommandType = CommandType.StoredProcedure
 
         Dim AssessmentID As New OleDb.OleDbParameter            'SAVE
         AssessmentID.ParameterName = "AssessmentID"
-        AssessmentID.Value = item.AssessmentID
+        If item.AssessmentID Is Nothing Then AssessmentID.Value = DBNull.Value Else AssessmentID.Value = item.AssessmentID
         cmd.Parameters.Add(AssessmentID)
 
         Dim PropertyID As New OleDb.OleDbParameter            'SAVE
         PropertyID.ParameterName = "PropertyID"
-        PropertyID.Value = item.PropertyID
+        If item.PropertyID Is Nothing Then PropertyID.Value = DBNull.Value Else PropertyID.Value = item.PropertyID
         cmd.Parameters.Add(PropertyID)
 
         Dim StreetAddress As New OleDb.OleDbParameter            'SAVE
         StreetAddress.ParameterName = "StreetAddress"
-        StreetAddress.Value = item.StreetAddress
+        If item.StreetAddress Is Nothing Then StreetAddress.Value = DBNull.Value Else StreetAddress.Value = item.StreetAddress
         cmd.Parameters.Add(StreetAddress)
 
         Dim StructureType As New OleDb.OleDbParameter            'SAVE
         StructureType.ParameterName = "StructureType"
-        StructureType.Value = item.StructureType
+        If item.StructureType Is Nothing Then StructureType.Value = DBNull.Value Else StructureType.Value = item.StructureType
         cmd.Parameters.Add(StructureType)
 
         Dim ZOrder As New OleDb.OleDbParameter            'SAVE
@@ -228,7 +236,9 @@ Public Class LastFiveAssessmentsDB
 
         Dim reader As OleDb.OleDbDataReader = cmd.ExecuteReader
         reader.Close()
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
 
     End Sub
 
@@ -239,6 +249,7 @@ Public Class LastFiveAssessmentsDB
     Public Shared Sub RemoveFromLAstFIve(ByVal AssessmentID As String)
         Dim conn As New OleDb.OleDbConnection(ConnectionString("Local"))
         conn.Open()
+        Try
 
         Dim cmd As New OleDb.OleDbCommand("qryDeleteFromLastFiveAssessments", conn)
         cmd.CommandType = CommandType.StoredProcedure
@@ -251,7 +262,9 @@ Public Class LastFiveAssessmentsDB
         Dim reader As OleDb.OleDbDataReader = cmd.ExecuteReader
 
         reader.Close()
+        Finally
         conn.Close()
+        End Try
 
     End Sub
 End Class
