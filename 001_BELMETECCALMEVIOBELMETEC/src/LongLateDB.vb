@@ -10,7 +10,7 @@ Public Class LongLatCollection
     End Function
 
     Public Function add(ByVal item As LongLat) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 End Class
@@ -27,6 +27,8 @@ Public Class LongLatDB
     Public Shared Function getLongLats(ByVal StateID As Integer) As LongLat
 
         Dim conn As New OleDb.OleDbConnection(ConnectionString("Local"))
+        Dim reader As OleDb.OleDbDataReader = Nothing
+        Try
         conn.Open()
 
         Dim cmd As New OleDb.OleDbCommand("qryGetLongLats", conn)
@@ -39,7 +41,7 @@ Public Class LongLatDB
 
 
         cmd.Parameters.Add(State_ID)
-        Dim reader As OleDb.OleDbDataReader = cmd.ExecuteReader
+        reader = cmd.ExecuteReader
         Dim LongLat As New LongLat
         If reader.Read Then
             With LongLat
@@ -49,9 +51,11 @@ Public Class LongLatDB
                 If Not IsDBNull(reader.Item("LatMin")) Then .LatMin = reader.Item("LatMin")
             End With
         End If
-        reader.Close()
-        conn.Close()
         Return LongLat
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            conn.Close()
+        End Try
 
     End Function
 
