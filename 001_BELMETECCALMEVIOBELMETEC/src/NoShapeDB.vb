@@ -21,6 +21,7 @@ Public Class NoShapeDB : Inherits DataAccess
         '*** connect to the db ***
         cn = New OleDbConnection(ConnectionString("Local"))
         cn.Open()
+        Try
 
         cm = New OleDbCommand()
         If TheType = "Property" Then
@@ -52,7 +53,9 @@ Public Class NoShapeDB : Inherits DataAccess
             End With
         End If
         dr.Close()
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
 
         Return info
     End Function
@@ -69,6 +72,7 @@ Public Class NoShapeDB : Inherits DataAccess
         '*** connect to the db ***
         cn = New OleDbConnection(ConnectionString("Local"))
         cn.Open()
+        Try
         cm = New OleDbCommand()
         If TheType = "Property" Then
             cm.CommandText = "qryAddNoShape_Property"
@@ -102,7 +106,9 @@ Public Class NoShapeDB : Inherits DataAccess
         cm.Parameters.Add(pr)
         dr = cm.ExecuteReader()
         dr.Close()
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
 
     End Sub
 
@@ -125,6 +131,7 @@ Public Class NoShapeDB : Inherits DataAccess
         '*** connect to the db ***
         cn = New OleDbConnection(ConnectionString("Local"))
         cn.Open()
+        Try
 
         '*** set the stored procedure ***
         cm = New OleDbCommand()
@@ -161,7 +168,9 @@ Public Class NoShapeDB : Inherits DataAccess
         '*** execute the query ***
         dr = cm.ExecuteReader()
         dr.Close()
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
 
     End Sub
 
@@ -178,6 +187,7 @@ Public Class NoShapeDB : Inherits DataAccess
         '*** connect to the db ***
         cn = New OleDbConnection(ConnectionString("Local"))
         cn.Open()
+        Try
 
         cm = New OleDbCommand()
         If TheType = "Property" Then
@@ -195,7 +205,9 @@ Public Class NoShapeDB : Inherits DataAccess
 
         '*** execute the query ***
         dr = cm.ExecuteReader()
+        Finally
         cn.Close()
+        End Try
         dr.Close()
     End Sub
 
@@ -216,6 +228,7 @@ Public Class NoShapeDB : Inherits DataAccess
         ' here, so getLocalDatabaseConnection must return it already open for ExecuteReader to
         ' succeed. Only the reader is closed below.
         cn = TheDataBaseConnection.getLocalDatabaseConnection()
+        Try
 
         cm = New OleDbCommand()
         If TheType = "Property" Then
@@ -244,7 +257,9 @@ Public Class NoShapeDB : Inherits DataAccess
             End With
             list.add(item)
         End While
-        dr.Close()
+        Finally
+        If dr IsNot Nothing Then dr.Close()
+        End Try
 
 
         Return list
@@ -266,6 +281,7 @@ Public Class NoShapeDB : Inherits DataAccess
         '*** connect to the db ***
         cn = New OleDbConnection(ConnectionString("Server"))
         cn.Open()
+        Try
 
 
         cm = New OleDbCommand()
@@ -295,8 +311,10 @@ Public Class NoShapeDB : Inherits DataAccess
             End With
             list.add(item)
         End While
-        dr.Close()
+        Finally
+        If dr IsNot Nothing Then dr.Close()
         cn.Close()
+        End Try
 
         Return list
     End Function
@@ -313,6 +331,7 @@ Public Class NoShapeDB : Inherits DataAccess
         '*** connect to the db ***
         cn = New OleDbConnection(ConnectionString("Server"))
         cn.Open()
+        Try
         cm = New OleDbCommand()
 
         cm.CommandText = "qryAddNoShape_Property"
@@ -341,7 +360,9 @@ Public Class NoShapeDB : Inherits DataAccess
         cm.Parameters.Add(pr)
         dr = cm.ExecuteReader()
         dr.Close()
+        Finally
         cn.Close()
+        End Try
 
     End Sub
 #End Region
