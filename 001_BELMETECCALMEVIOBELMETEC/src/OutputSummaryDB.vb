@@ -18,6 +18,7 @@ Public Class OutputSummaryDB
         Dim dbCommand As OleDbCommand
         Dim DBConnection As New OleDbConnection(ConnectionString("Local"))
         DBConnection.Open()
+        Try
 
         dbCommand = New OleDbCommand("qryAddOutputSummary", DBConnection)
 
@@ -105,7 +106,9 @@ Public Class OutputSummaryDB
         Dim testAdmin As OleDbDataReader = dbCommand.ExecuteReader()
         testAdmin.Close()
 
+        Finally
         DBConnection.Close()
+        End Try
 
     End Sub
 
@@ -120,6 +123,7 @@ Public Class OutputSummaryDB
         Dim dbCommand As OleDbCommand
         Dim DBConnection As New OleDbConnection(ConnectionString("Server"))
         DBConnection.Open()
+        Try
 
         dbCommand = New OleDbCommand("qryAddOutputSummary", DBConnection)
 
@@ -206,7 +210,9 @@ Public Class OutputSummaryDB
         Dim testAdmin As OleDbDataReader = dbCommand.ExecuteReader()
         testAdmin.Close()
 
+        Finally
         DBConnection.Close()
+        End Try
 
     End Sub
 
@@ -221,6 +227,7 @@ Public Class OutputSummaryDB
         ' get the connection and open it
         MyConnection = New OleDbConnection(ConnectionString("Local"))
         MyConnection.Open()
+        Try
 
         ' Every value column is sent from the object. A caller should load the full record
         ' first, for example with getOutputSummary, or any property it never set is written
@@ -305,8 +312,10 @@ Public Class OutputSummaryDB
         Dim testAdmin As OleDbDataReader = dbCommand.ExecuteReader()
         testAdmin.Close()
 
+        Finally
         ' Close the connection
         MyConnection.Close()
+        End Try
 
     End Sub
 
@@ -323,6 +332,8 @@ Public Class OutputSummaryDB
         'Open the connection
         dbConnection = New OleDbConnection(ConnectionString("Local"))
         dbConnection.Open()
+        Dim dbReader As OleDbDataReader = Nothing
+        Try
 
         dbCommand = New OleDbCommand("qryAllFromOutputSummary", dbConnection)
 
@@ -337,7 +348,7 @@ Public Class OutputSummaryDB
         myOutputSummaryIDParam.Value = OutputSummaryID
         dbCommand.Parameters.Add(myOutputSummaryIDParam)
 
-        Dim dbReader As OleDbDataReader = dbCommand.ExecuteReader()
+        dbReader = dbCommand.ExecuteReader()
 
         ' When no row matches, this returns a new OutputSummary rather than Nothing. Callers
         ' cannot detect a missing record by testing for Nothing and must look at the fields
@@ -370,14 +381,15 @@ Public Class OutputSummaryDB
                 If Not IsDBNull(dbReader("ReplacementCost")) Then .ReplacementCost = CType(dbReader("ReplacementCost"), Double)
             End With
         End If
-        dbReader.Close()
-
-        'Close the connection
-        dbConnection.Close()
-
         ' The returned object is a new instance filled from the row. Changing it does not
         ' touch the database until it is passed to updOutputSummary.
         getOutputSummary = OutputSummary
+
+        Finally
+        If dbReader IsNot Nothing Then dbReader.Close()
+        'Close the connection
+        dbConnection.Close()
+        End Try
 
     End Function
 
@@ -392,6 +404,7 @@ Public Class OutputSummaryDB
         ' get the connection and open it
         MyConnection = New OleDbConnection(ConnectionString("Local"))
         MyConnection.Open()
+        Try
 
         dbCommand = New OleDbCommand("qryDeleteOutputSummary", MyConnection)
 
@@ -409,8 +422,10 @@ Public Class OutputSummaryDB
         Dim testAdmin As OleDbDataReader = dbCommand.ExecuteReader()
         testAdmin.Close()
 
+        Finally
         ' Close the connection
         MyConnection.Close()
+        End Try
 
     End Sub
 
@@ -424,6 +439,9 @@ Public Class OutputSummaryDB
         ' back an open connection. ExecuteReader throws InvalidOperationException on a closed
         ' one. The connection is closed at the end of this method.
         dbConnection = TheDataBaseConnection.getLocalDatabaseConnection  ' gets the Proper Connection
+        Dim dbReader As OleDbDataReader
+        Dim OutputSummary As New OutputSummary
+        Try
 
         dbCommand = New OleDbCommand("qryGetOutputSummary_AssessmentID", dbConnection)
         dbCommand.CommandType = CommandType.StoredProcedure
@@ -433,9 +451,8 @@ Public Class OutputSummaryDB
         myAssessmentID.Value = AssessmentID
         dbCommand.Parameters.Add(myAssessmentID)
 
-        Dim dbReader As OleDbDataReader = dbCommand.ExecuteReader()
+        dbReader = dbCommand.ExecuteReader()
 
-        Dim OutputSummary As New OutputSummary
         ' If several summaries share this AssessmentID, only the first row the query returns
         ' is used.
         If dbReader.Read() Then
@@ -456,9 +473,11 @@ Public Class OutputSummaryDB
                 If Not IsDBNull(dbReader("ReplacementCost")) Then .ReplacementCost = CType(dbReader("ReplacementCost"), Double)
             End With
         End If
-        dbReader.Close()
+        Finally
+        If dbReader IsNot Nothing Then dbReader.Close()
 
         dbConnection.Close()
+        End Try
 
         ' The connection is closed before returning. Later reads get a connection again from
         ' getLocalDatabaseConnection.
@@ -476,6 +495,9 @@ Public Class OutputSummaryDB
 
         dbConnection = New OleDbConnection(ConnectionString("Server"))
         dbConnection.Open()
+        Dim dbReader As OleDbDataReader
+        Dim OutputSummary As New OutputSummary
+        Try
 
         ' The server must define qryGetOutputSummary_AssessmentID with the same single
         ' AssessmentID parameter and the same column names as the local database. The reader
@@ -488,9 +510,8 @@ Public Class OutputSummaryDB
         myAssessmentID.Value = AssessmentID
         dbCommand.Parameters.Add(myAssessmentID)
 
-        Dim dbReader As OleDbDataReader = dbCommand.ExecuteReader()
+        dbReader = dbCommand.ExecuteReader()
 
-        Dim OutputSummary As New OutputSummary
         ' As with the local lookup, a missing record yields a new OutputSummary rather than
         ' Nothing, and only the first matching row is used.
         If dbReader.Read() Then
@@ -511,9 +532,11 @@ Public Class OutputSummaryDB
                 If Not IsDBNull(dbReader("ReplacementCost")) Then .ReplacementCost = CType(dbReader("ReplacementCost"), Double)
             End With
         End If
-        dbReader.Close()
+        Finally
+        If dbReader IsNot Nothing Then dbReader.Close()
 
         dbConnection.Close()
+        End Try
 
         getOutputSummary_AssessmentIDFromServer = OutputSummary
 
