@@ -15,7 +15,7 @@ Public Class OwnerAddressCollection
     End Property
 
     Public Function add(ByVal item As OwnerAddress) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 End Class
