@@ -18,6 +18,7 @@ Public Class OwnerAddressDB
     Public Shared Sub AddOwnerAddress(ByVal theAddress As OwnerAddress)
 
         Dim conDB As New OleDbConnection(ConnectionString("Local"))
+        Try
         Dim commDB As OleDbCommand
         conDB.Open()
 
@@ -97,6 +98,12 @@ Public Class OwnerAddressDB
         paramSameChecked.Value = theAddress.SameChecked
         commDB.Parameters.Add(paramSameChecked)
 
+        For Each paramText As OleDbParameter In commDB.Parameters
+            If paramText.Value Is Nothing Then
+                paramText.Value = ""
+            End If
+        Next
+
         Dim readerDB As OleDbDataReader
 
         ' The insert is run through ExecuteReader, which yields no rows. The reader is closed
@@ -105,7 +112,9 @@ Public Class OwnerAddressDB
 
         readerDB.Close()
 
-        conDB.Close()
+        Finally
+            conDB.Close()
+        End Try
 
     End Sub
 
@@ -116,6 +125,7 @@ Public Class OwnerAddressDB
     Public Shared Sub AddOwnerAddressServer(ByVal theAddress As OwnerAddress)
 
         Dim conDB As New OleDbConnection(ConnectionString("Server"))
+        Try
         Dim commDB As OleDbCommand
         conDB.Open()
 
@@ -192,13 +202,21 @@ Public Class OwnerAddressDB
         paramSameChecked.Value = theAddress.SameChecked
         commDB.Parameters.Add(paramSameChecked)
 
+        For Each paramText As OleDbParameter In commDB.Parameters
+            If paramText.Value Is Nothing Then
+                paramText.Value = ""
+            End If
+        Next
+
         Dim readerDB As OleDbDataReader
 
         readerDB = commDB.ExecuteReader
 
         readerDB.Close()
 
-        conDB.Close()
+        Finally
+            conDB.Close()
+        End Try
 
     End Sub
     ''' <summary>
@@ -207,6 +225,7 @@ Public Class OwnerAddressDB
     ''' </summary>
     Public Shared Sub AddBasicOwnerAddress(ByVal theAddress As OwnerAddress)
         Dim conDB As New OleDbConnection(ConnectionString("Local"))
+        Try
         Dim commDB As OleDbCommand
         conDB.Open()
 
@@ -300,7 +319,9 @@ Public Class OwnerAddressDB
 
         readerDB.Close()
 
-        conDB.Close()
+        Finally
+            conDB.Close()
+        End Try
 
     End Sub
 
@@ -312,6 +333,7 @@ Public Class OwnerAddressDB
     ''' </summary>
     Public Shared Sub UpdateOwnerAddress(ByVal theAddress As OwnerAddress)
         Dim conDB As New OleDbConnection(ConnectionString("Local"))
+        Try
 
         Dim commDB As OleDbCommand
 
@@ -434,7 +456,9 @@ Public Class OwnerAddressDB
 
         readerDB.Close()
 
-        conDB.Close()
+        Finally
+            conDB.Close()
+        End Try
 
     End Sub
 
@@ -444,6 +468,7 @@ Public Class OwnerAddressDB
     ''' </summary>
     Public Shared Sub UpdateOwnerAddressServer(ByVal theAddress As OwnerAddress)
         Dim conDB As New OleDbConnection(ConnectionString("Server"))
+        Try
 
         Dim commDB As OleDbCommand
 
@@ -558,7 +583,9 @@ Public Class OwnerAddressDB
 
         readerDB.Close()
 
-        conDB.Close()
+        Finally
+            conDB.Close()
+        End Try
 
     End Sub
 
@@ -611,6 +638,7 @@ Public Class OwnerAddressDB
         Dim readerDB As OleDbDataReader
         Dim Response As New OwnerAddress
         conDB.Open()
+        Try
 
 
         commDB = New OleDb.OleDbCommand("qryGetOwnerAddress_PropertyID", conDB)
@@ -630,8 +658,10 @@ Public Class OwnerAddressDB
         End If
 
         readerDB.Close()
-        conDB.Close()
         Return Response
+        Finally
+            conDB.Close()
+        End Try
 
     End Function
 
