@@ -15,7 +15,7 @@ Public Class PhotoOperationCollection
     End Property
 
     Public Function add(ByVal item As PhotoOperation) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
 
     End Function
 
