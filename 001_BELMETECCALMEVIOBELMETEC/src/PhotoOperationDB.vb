@@ -18,6 +18,7 @@ Public Class PhotoOperationDB
 
         conAssessment = New OleDbConnection(ConnectionString("Local"))
         conAssessment.Open()
+        Try
         cmdAssessment = New OleDbCommand("qryGetDefaultAttachment", conAssessment)
         cmdAssessment.CommandType = CommandType.StoredProcedure
 
@@ -58,8 +59,10 @@ Public Class PhotoOperationDB
         End If
 
         drAssessment.Close()
-        conAssessment.Close()
         Return newPhoto
+        Finally
+        conAssessment.Close()
+        End Try
 
     End Function
 
@@ -79,6 +82,7 @@ Public Class PhotoOperationDB
 
         conAssessment = New OleDbConnection(ConnectionString("Local"))
         conAssessment.Open()
+        Try
         cmdAssessment = New OleDbCommand("qryGetAllAttachmentsForAssessment", conAssessment)
         cmdAssessment.CommandType = CommandType.StoredProcedure
 
@@ -120,7 +124,9 @@ Public Class PhotoOperationDB
         Loop
 
         drAssessment.Close()
+        Finally
         conAssessment.Close()
+        End Try
         Return AssessmentCollection
 
     End Function
@@ -142,6 +148,7 @@ Public Class PhotoOperationDB
 
         conAssessment = New OleDbConnection(ConnectionString("Local"))
         conAssessment.Open()
+        Try
         cmdAssessment = New OleDbCommand("qryAddAttachment", conAssessment)
         cmdAssessment.CommandType = CommandType.StoredProcedure
 
@@ -185,7 +192,9 @@ Public Class PhotoOperationDB
         drAssessment = cmdAssessment.ExecuteReader
 
         drAssessment.Close()
+        Finally
         conAssessment.Close()
+        End Try
 
     End Sub
 
@@ -201,6 +210,7 @@ Public Class PhotoOperationDB
 
         conAssessment = New OleDbConnection(ConnectionString("Local"))
         conAssessment.Open()
+        Try
         cmdAssessment = New OleDbCommand("qryGetPhotoByAssessmentID", conAssessment)
         cmdAssessment.CommandType = CommandType.StoredProcedure
 
@@ -235,8 +245,10 @@ Public Class PhotoOperationDB
         End If
 
         drAssessment.Close()
-        conAssessment.Close()
         Return newPhoto
+        Finally
+        conAssessment.Close()
+        End Try
 
     End Function
 
@@ -254,6 +266,7 @@ Public Class PhotoOperationDB
 
         conAssessment = New OleDbConnection(ConnectionString("Local"))
         conAssessment.Open()
+        Try
         cmdAssessment = New OleDbCommand("qryGetPhotoByPath", conAssessment)
         cmdAssessment.CommandType = CommandType.StoredProcedure
 
@@ -295,8 +308,10 @@ Public Class PhotoOperationDB
         End If
 
         drAssessment.Close()
-        conAssessment.Close()
         Return newPhoto
+        Finally
+        conAssessment.Close()
+        End Try
 
     End Function
 
@@ -313,6 +328,7 @@ Public Class PhotoOperationDB
 
         conAssessment = New OleDbConnection(ConnectionString("Local"))
         conAssessment.Open()
+        Try
         ' The parameters are added as Description, Path, AssessmentID, and the saved query must
         ' expect that order.
         cmdAssessment = New OleDbCommand("qryUpdatePhotoDescription", conAssessment)
@@ -337,7 +353,9 @@ Public Class PhotoOperationDB
         drAssessment = cmdAssessment.ExecuteReader
 
         drAssessment.Close()
+        Finally
         conAssessment.Close()
+        End Try
 
     End Sub
 
@@ -354,6 +372,7 @@ Public Class PhotoOperationDB
 
         conAssessment = New OleDbConnection(ConnectionString("Local"))
         conAssessment.Open()
+        Try
         cmdAssessment = New OleDbCommand("qryDeletePhotoByPath", conAssessment)
         cmdAssessment.CommandType = CommandType.StoredProcedure
 
@@ -370,7 +389,9 @@ Public Class PhotoOperationDB
         drAssessment = cmdAssessment.ExecuteReader
 
         drAssessment.Close()
+        Finally
         conAssessment.Close()
+        End Try
 
     End Sub
 
@@ -386,6 +407,7 @@ Public Class PhotoOperationDB
 
         conAssessment = New OleDbConnection(ConnectionString("Local"))
         conAssessment.Open()
+        Try
         cmdAssessment = New OleDbCommand("qryRemoveDefault", conAssessment)
         cmdAssessment.CommandType = CommandType.StoredProcedure
 
@@ -398,7 +420,9 @@ Public Class PhotoOperationDB
 
 
         drAssessment.Close()
+        Finally
         conAssessment.Close()
+        End Try
 
     End Sub
 
@@ -414,6 +438,7 @@ Public Class PhotoOperationDB
 
         conAssessment = New OleDbConnection(ConnectionString("Local"))
         conAssessment.Open()
+        Try
         cmdAssessment = New OleDbCommand("qrySetDefault", conAssessment)
         cmdAssessment.CommandType = CommandType.StoredProcedure
 
@@ -426,7 +451,9 @@ Public Class PhotoOperationDB
 
 
         drAssessment.Close()
+        Finally
         conAssessment.Close()
+        End Try
 
     End Sub
 
@@ -444,6 +471,7 @@ Public Class PhotoOperationDB
 
         conAssessment = New OleDbConnection(ConnectionString("Local"))
         conAssessment.Open()
+        Try
         ' The SQL is a fixed string with no values joined in, so it needs no parameters.
         Dim strQuery As String = "Select * from tblAttachment Order By AssessmentID"
         cmdAssessment = New OleDbCommand(strQuery, conAssessment)
@@ -478,7 +506,9 @@ Public Class PhotoOperationDB
         Loop
 
         drAssessment.Close()
+        Finally
         conAssessment.Close()
+        End Try
         Return AssessmentCollection
 
     End Function
@@ -494,6 +524,7 @@ Public Class PhotoOperationDB
 
         conAssessment = New OleDbConnection(ConnectionString("Local"))
         conAssessment.Open()
+        Try
         Dim strQuery As String = "Select * from tblAttachment Order By AssessmentID"
         cmdAssessment = New OleDbCommand(strQuery, conAssessment)
         cmdAssessment.CommandType = CommandType.Text
@@ -505,8 +536,10 @@ Public Class PhotoOperationDB
         ' DataTable stays usable offline.
         dt.Load(drAssessment)
         drAssessment.Close()
-        conAssessment.Close()
         Return dt
+        Finally
+        conAssessment.Close()
+        End Try
 
     End Function
 
