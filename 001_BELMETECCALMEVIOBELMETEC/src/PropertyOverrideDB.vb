@@ -16,6 +16,7 @@ Public Class PropertyOverrideDB
         Dim reader As OleDbDataReader
 
         theconnection.Open()
+        Try
         ' OLE DB passes parameters to a saved Access query by position, not by name. The Add calls
         ' below must stay in the order the query declares its parameters.
         Dim command As New OleDbCommand("qryAddPropertyOverride", theconnection)
@@ -60,7 +61,9 @@ Public Class PropertyOverrideDB
         reader = command.ExecuteReader()
 
         reader.Close()
-        theconnection.Close()
+        Finally
+            theconnection.Close()
+        End Try
 
 
         Return
@@ -75,6 +78,7 @@ Public Class PropertyOverrideDB
         Dim reader As OleDbDataReader
 
         theconnection.Open()
+        Try
         Dim command As New OleDbCommand("qryUpdatePropertyOverride", theconnection)
         command.CommandType = CommandType.StoredProcedure
 
@@ -118,7 +122,9 @@ Public Class PropertyOverrideDB
         reader = command.ExecuteReader()
 
         reader.Close()
-        theconnection.Close()
+        Finally
+            theconnection.Close()
+        End Try
 
 
         Return
@@ -135,6 +141,7 @@ Public Class PropertyOverrideDB
         Dim override As New PropertyOverride
 
         theconnection.Open()
+        Try
 
         Dim command As New OleDbCommand("qryGetPropertyOverrideForPropertyAndField", theconnection)
         command.CommandType = CommandType.StoredProcedure
@@ -170,7 +177,9 @@ Public Class PropertyOverrideDB
         End While
 
         reader.Close()
-        theconnection.Close()
+        Finally
+            theconnection.Close()
+        End Try
 
         Return override
 
@@ -186,6 +195,7 @@ Public Class PropertyOverrideDB
         Dim reader As OleDbDataReader
 
         theconnection.Open()
+        Try
 
         Dim command As New OleDbCommand("qryGetPropertyOverrideForProperty", theconnection)
         command.CommandType = CommandType.StoredProcedure
@@ -221,7 +231,9 @@ Public Class PropertyOverrideDB
         End While
 
         reader.Close()
-        theconnection.Close()
+        Finally
+            theconnection.Close()
+        End Try
 
         Return [overrides]
 
