@@ -10,10 +10,11 @@ Public Class QualityDB
         ' creates and returns a quality object
 
         Dim tempQuality As New Quality
-        Dim reader As OleDbDataReader
+        Dim reader As OleDbDataReader = Nothing
         Dim theconnection As New OleDbConnection(ConnectionString("Local"))
         Dim command As OleDbCommand
 
+        Try
         theconnection.Open()
         command = New OleDbCommand("qryGetQuality", theconnection)
         command.CommandType = CommandType.StoredProcedure
@@ -43,11 +44,12 @@ Public Class QualityDB
 
         End While
 
-        reader.Close()
-        theconnection.Close()
-
         ' all done
         Return q
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            theconnection.Close()
+        End Try
 
     End Function
     ''' <summary>
@@ -56,11 +58,12 @@ Public Class QualityDB
     Public Shared Function getAllQualities() As ArrayList
 
         Dim JurisdictionCols As New ArrayList()
-        Dim reader As OleDbDataReader
+        Dim reader As OleDbDataReader = Nothing
         Dim theconnection As New OleDbConnection(ConnectionString("Local"))
         Dim command As OleDbCommand
 
 
+        Try
         theconnection.Open()
         command = New OleDbCommand("qryGetAllQualities", theconnection)
         ' TableDirect opens qryGetAllQualities by name and sends no parameters.
@@ -84,8 +87,10 @@ Public Class QualityDB
             JurisdictionCols.Add(q)
         End While
 
-        reader.Close()
-        theconnection.Close()
+        Finally
+            If reader IsNot Nothing Then reader.Close()
+            theconnection.Close()
+        End Try
 
         ' all done
         ' now this proc should return a ArrayList object
