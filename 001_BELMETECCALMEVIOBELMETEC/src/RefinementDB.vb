@@ -13,6 +13,7 @@ Public Class RefinementDB
         Dim returnValue As New RefinementCollection
         Dim conn As OleDbConnection = New OleDbConnection(ConnectionString("Local"))
         conn.Open()
+        Try
         ' The TypeID value is bound by position, so it must be the query's first parameter.
         Dim myCommand As OleDbCommand = New OleDbCommand("qryAllGetRefinements", conn)
         myCommand.CommandType = CommandType.StoredProcedure
@@ -33,7 +34,9 @@ Public Class RefinementDB
             returnValue.add(newRefinement)
         End While
         myReader.Close()
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
         Return returnValue
     End Function
 
@@ -41,6 +44,7 @@ Public Class RefinementDB
         Dim returnValue As Integer = 0
         Dim conn As OleDbConnection = New OleDbConnection(ConnectionString("Local"))
         conn.Open()
+        Try
         Dim myCommand As OleDbCommand = New OleDbCommand("qryGetRefinementID", conn)
         myCommand.CommandType = CommandType.StoredProcedure
         Dim parameter2 As OleDbParameter = New OleDbParameter()
@@ -54,13 +58,16 @@ Public Class RefinementDB
             If Not IsDBNull(myReader("TheRefinementID")) Then returnValue = CInt(myReader("TheRefinementID"))
         End While
         myReader.Close()
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
         Return returnValue
     End Function
 
     Public Shared Sub updAssessment_Refinement(ByVal AssessmentID As String, ByVal RefinementID As Integer, ByVal Quantity As Double, ByVal Cost As Double)
         Dim conn As OleDbConnection = New OleDbConnection(ConnectionString("Local"))
         conn.Open()
+        Try
         Dim myCommand As OleDbCommand = New OleDbCommand("qryAddAssessment_Refinement", conn)
         myCommand.CommandType = CommandType.StoredProcedure
             
@@ -91,13 +98,16 @@ Public Class RefinementDB
         ' straight away.
         Dim myReader As OleDbDataReader = myCommand.ExecuteReader()
         myReader.Close()
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
     End Sub
 
     Public Shared Function getRefinementID_RefinementName(ByVal RefinementName As String) As Integer
         Dim returnValue As Integer = 0
         Dim conn As OleDbConnection = New OleDbConnection(ConnectionString("Local"))
         conn.Open()
+        Try
         Dim myCommand As OleDbCommand = New OleDbCommand("qryGetRefinementID_RefinementName", conn)
         myCommand.CommandType = CommandType.StoredProcedure
 
@@ -111,13 +121,16 @@ Public Class RefinementDB
             If Not IsDBNull(myReader("TheRefinementID")) Then returnValue = CInt(myReader("TheRefinementID"))
         End While
         myReader.Close()
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
         Return returnValue
     End Function
 
     Public Shared Function getRefinement(ByVal RecordID As Integer, ByVal RefinementID As Integer) As Refinement
         Dim conn As OleDbConnection = New OleDbConnection(ConnectionString("Local"))
         conn.Open()
+        Try
         Dim myCommand As OleDbCommand = New OleDbCommand("qryGetRefinementValues", conn)
         myCommand.CommandType = CommandType.StoredProcedure
 
@@ -143,13 +156,16 @@ Public Class RefinementDB
             End With
         End If
         myReader.Close()
-        conn.Close()
         Return returnValue
+        Finally
+            conn.Close()
+        End Try
     End Function
 
     Public Shared Sub deleteAessment_Refinement(ByVal AssessmentID As String)
         Dim conn As OleDbConnection = New OleDbConnection(ConnectionString("Local"))
         conn.Open()
+        Try
         Dim myCommand As OleDbCommand = New OleDbCommand("qryDelAssessment_Refinement", conn)
         myCommand.CommandType = CommandType.StoredProcedure
         Dim parameter2 As OleDbParameter = New OleDbParameter()
@@ -160,7 +176,9 @@ Public Class RefinementDB
         ' not by refinement.
         Dim myReader As OleDbDataReader = myCommand.ExecuteReader()
         myReader.Close()
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
     End Sub
 
     Public Shared Function getRefinementsByGroupID(ByVal GroupID As Integer) As RefinementCollection
@@ -168,6 +186,7 @@ Public Class RefinementDB
 
         Dim conn As OleDbConnection = New OleDbConnection(ConnectionString("Local"))
         conn.Open()
+        Try
         Dim myCommand As OleDbCommand = New OleDbCommand("qryGetRefinementsByGroupID", conn)
         myCommand.CommandType = CommandType.StoredProcedure
 
@@ -187,7 +206,9 @@ Public Class RefinementDB
             returnValue.add(newRefinement)
         End While
         myReader.Close()
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
 
         Return returnValue
     End Function
@@ -196,6 +217,7 @@ Public Class RefinementDB
         Dim returnValue As New Refinement
         Dim conn As OleDbConnection = New OleDbConnection(ConnectionString("Local"))
         conn.Open()
+        Try
         Dim myCommand As OleDbCommand = New OleDbCommand("qryGetRefinementID_RefinementName", conn)
         myCommand.CommandType = CommandType.StoredProcedure
 
@@ -212,15 +234,16 @@ Public Class RefinementDB
                 If Not IsDBNull(myReader("Refinement")) Then .Refinement = myReader("Refinement")
                 If Not IsDBNull(myReader("Units")) Then .Units = myReader("Units")
             End With
-            ' The first row wins. The reader and connection are closed here because Return leaves
-            ' the loop and skips the closes below.
+            ' The first row wins. The reader is closed here because Return leaves the loop and
+            ' skips the close below.
             myReader.Close()
-            conn.Close()
             Return newRefinement
         End While
 
         myReader.Close()
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
 
 
         ' When no row matches, the caller gets an empty Refinement, never Nothing.
@@ -236,6 +259,7 @@ Public Class RefinementDB
 
         Dim conn As OleDbConnection = New OleDbConnection(ConnectionString("Local"))
         conn.Open()
+        Try
         Dim myCommand As OleDbCommand = New OleDbCommand("qryGetRefinements_AssessmentID", conn)
         myCommand.CommandType = CommandType.StoredProcedure
 
@@ -259,7 +283,9 @@ Public Class RefinementDB
             returnValue.Add(newRefinement)
         End While
         myReader.Close()
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
 
 
         Return returnValue
@@ -273,6 +299,7 @@ Public Class RefinementDB
         ' version, so both stores must define it with the same columns.
         Dim conn As OleDbConnection = New OleDbConnection(ConnectionString("Server"))
         conn.Open()
+        Try
         Dim myCommand As OleDbCommand = New OleDbCommand("qryGetRefinements_AssessmentID", conn)
         myCommand.CommandType = CommandType.StoredProcedure
 
@@ -294,7 +321,9 @@ Public Class RefinementDB
             returnValue.add(newRefinement)
         End While
         myReader.Close()
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
 
         Return returnValue
     End Function
@@ -304,6 +333,7 @@ Public Class RefinementDB
         ByVal AssessmentID As String)
         Dim conn As OleDbConnection = New OleDbConnection(ConnectionString("Server"))
         conn.Open()
+        Try
         ' This uses the same stored query and parameter order as updAssessment_Refinement, but
         ' runs against the server connection.
         Dim myCommand As OleDbCommand = New OleDbCommand("qryAddAssessment_Refinement", conn)
@@ -333,6 +363,8 @@ Public Class RefinementDB
 
         Dim myReader As OleDbDataReader = myCommand.ExecuteReader()
         myReader.Close()
-        conn.Close()
+        Finally
+            conn.Close()
+        End Try
     End Sub
 End Class
