@@ -323,7 +323,7 @@ Partial Public Class ReportUtility
 
             ' Stays "0.00" when CostDetermination matches none of the three methods.
             temper = "0.00"
-            If thisAssessmentPreview.PercentDamaged = "Data Entry Incomplete" Then
+            If thisAssessmentPreview.PercentDamaged = "Data Entry Incomplete" OrElse thisAssessmentPreview.PercentDamaged = "" OrElse thisAssessmentPreview.PercentDamaged = "No Physical Damage" Then
                 row.Item(53) = 0
             Else
                 ' Numeric copy of the percent, so "45.5%" gives 45.5. "Data Entry Incomplete" is
