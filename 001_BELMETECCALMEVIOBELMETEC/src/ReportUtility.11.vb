@@ -666,25 +666,25 @@ Partial Public Class ReportUtility
         ' Override IDs replace the stored adjustment IDs so that handleAdjustments works from
         ' the same choices shown in the exterior section. They must all be set before that
         ' call.
-        If overrideHash(36) <> 0 Then  'foundation
+        If overrideHash(36) & "" <> "" AndAlso overrideHash(36) <> 0 Then  'foundation
             currentProperty.TheAdjustments.FoundationID = CInt(overrideHash(36))
         End If
-        If overrideHash(37) <> 0 Then   'roof structure
+        If overrideHash(37) & "" <> "" AndAlso overrideHash(37) <> 0 Then   'roof structure
             currentProperty.TheAdjustments.RoofingID = CInt(overrideHash(37))
         End If
-        If overrideHash(38) <> 0 Then   'superstructure
+        If overrideHash(38) & "" <> "" AndAlso overrideHash(38) <> 0 Then   'superstructure
             currentProperty.TheAdjustments.SuperstructureID = CInt(overrideHash(38))
         End If
-        If overrideHash(39) <> 0 Then   'HVAC
+        If overrideHash(39) & "" <> "" AndAlso overrideHash(39) <> 0 Then   'HVAC
             currentProperty.TheAdjustments.HVACID = CInt(overrideHash(39))
         End If
-        If overrideHash(42) <> 0 Then   'ExteriorFinish
+        If overrideHash(42) & "" <> "" AndAlso overrideHash(42) <> 0 Then   'ExteriorFinish
             currentProperty.TheAdjustments.ExteriorFinishID = CInt(overrideHash(42))
         End If
-        If overrideHash(43) <> 0 Then   'storyid
+        If overrideHash(43) & "" <> "" AndAlso overrideHash(43) <> 0 Then   'storyid
             currentProperty.TheAdjustments.StoryID = CInt(overrideHash(43))
         End If
-        If overrideHash(1) <> 0 Then    'ResidenceTypeID
+        If overrideHash(1) & "" <> "" AndAlso overrideHash(1) <> 0 Then    'ResidenceTypeID
             currentProperty.ResidenceTypeID = CInt(overrideHash(1))
         End If
 
@@ -764,7 +764,7 @@ Partial Public Class ReportUtility
         ' difference (items too high, e.g. 176,000.03 against 176,000.00 gives 0.03) is taken
         ' off the largest item. A negative one (e.g. -0.02) is subtracted from the smallest
         ' item, which raises it. Ties go to the first such item.
-        If difference <> 0 Then
+        If difference <> 0 AndAlso workingDamageItems.Count > 0 Then
             If difference > 0 Then
 
                 For Each damageEntry As DamageItem In workingDamageItems
@@ -907,7 +907,7 @@ Partial Public Class ReportUtility
                 Select Case scount
 
                     Case 0
-                        Select Case cfc.Count
+                        Select Case recordCount
 
                             Case 1
                                 newrow("CF2Name") = cf.CustomField
@@ -922,7 +922,7 @@ Partial Public Class ReportUtility
 
 
                     Case 1
-                        Select Case cfc.Count
+                        Select Case recordCount
 
                             Case 2
                                 newrow("CF3Name") = cf.CustomField
