@@ -45,7 +45,7 @@ Partial Public Class ReportUtility
                 Dim diValue As Double = 0.0
                 Dim dItem2 As DamageItem = New DamageItem
                 dItem2 = DamageItem.getDamageID(flo.Damage)
-                Dim arrayID As Integer
+                Dim arrayID As Integer = -1
 
                 ' If the category appears more than once in the list, the last occurrence gets the
                 ' points, because later matches overwrite arrayID and LastIndexOf returns the
@@ -55,6 +55,7 @@ Partial Public Class ReportUtility
                         arrayID = workingDamageItems.LastIndexOf(dItem)
                     End If
                 Next
+                If (arrayID < 0) Then Continue For
                 tempDI = workingDamageItems(arrayID)
                 Dim storeIt As Double = tempDI.PercentMultiplier
                 diValue = storeIt + flo.Percentage
@@ -78,13 +79,14 @@ Partial Public Class ReportUtility
                 Dim diValue As Double = 0.0
                 Dim dItem2 As DamageItem = New DamageItem
                 dItem2 = DamageItem.getDamageID(sup.Damage)
-                Dim arrayID As Integer
+                Dim arrayID As Integer = -1
 
                 For Each dItem In workingDamageItems
                     If (dItem.Damage = dItem2.Damage) Then
                         arrayID = workingDamageItems.LastIndexOf(dItem)
                     End If
                 Next
+                If (arrayID < 0) Then Continue For
                 tempDI = workingDamageItems(arrayID)
                 Dim storeIt As Double = tempDI.PercentMultiplier
                 diValue = storeIt + sup.Percentage
@@ -105,13 +107,14 @@ Partial Public Class ReportUtility
                 Dim diValue As Double = 0.0
                 Dim dItem2 As DamageItem = New DamageItem
                 dItem2 = DamageItem.getDamageID(roof.Damage)
-                Dim arrayID As Integer 'To keep track of the array's position.
+                Dim arrayID As Integer = -1 'To keep track of the array's position.
 
                 For Each dItem In workingDamageItems
                     If (dItem.Damage = dItem2.Damage) Then
                         arrayID = workingDamageItems.LastIndexOf(dItem)
                     End If
                 Next
+                If (arrayID < 0) Then Continue For
                 tempDI = workingDamageItems(arrayID)
                 Dim storeIt As Double = tempDI.PercentMultiplier
                 diValue = storeIt + roof.Percentage
@@ -131,13 +134,14 @@ Partial Public Class ReportUtility
                 Dim diValue As Double = 0.0
                 Dim dItem2 As DamageItem = New DamageItem
                 dItem2 = DamageItem.getDamageID(finish.Damage)
-                Dim arrayID As Integer
+                Dim arrayID As Integer = -1
 
                 For Each dItem In workingDamageItems
                     If (dItem.Damage = dItem2.Damage) Then
                         arrayID = workingDamageItems.LastIndexOf(dItem)
                     End If
                 Next
+                If (arrayID < 0) Then Continue For
                 tempDI = workingDamageItems(arrayID)
                 Dim storeIt As Double = tempDI.PercentMultiplier
                 diValue = storeIt + finish.Percentage
@@ -156,13 +160,14 @@ Partial Public Class ReportUtility
                 Dim diValue As Double = 0.0
                 Dim dItem2 As DamageItem = New DamageItem
                 dItem2 = DamageItem.getDamageID(hvac.Damage)
-                Dim arrayID As Integer
+                Dim arrayID As Integer = -1
 
                 For Each dItem In workingDamageItems
                     If (dItem.Damage = dItem2.Damage) Then
                         arrayID = workingDamageItems.LastIndexOf(dItem)
                     End If
                 Next
+                If (arrayID < 0) Then Continue For
                 tempDI = workingDamageItems(arrayID)
                 Dim storeIt As Double = tempDI.PercentMultiplier
                 diValue = storeIt + hvac.Percentage
