@@ -732,7 +732,7 @@ Partial Public Class ReportUtility
                 Select Case r
                     Case 0
 
-                        Select Case CFCollection.Count
+                        Select Case customCount
                             Case 1
                                 adjRow("CF2Name") = cf.CustomField
                                 adjRow("CF2Value") = cf.theValue
@@ -748,7 +748,7 @@ Partial Public Class ReportUtility
                         End Select
 
                     Case 1
-                        Select Case CFCollection.Count
+                        Select Case customCount
                             Case 2
                                 adjRow("CF3Name") = cf.CustomField
                                 adjRow("CF3Value") = cf.theValue
