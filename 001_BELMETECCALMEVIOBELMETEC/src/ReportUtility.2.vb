@@ -284,7 +284,7 @@ Partial Public Class ReportUtility
                     reportTable.Rows.Add(newRow)
 
                 Else
-                    If (myRow("PercentDamaged") <> "Data Entry Incomplete") Then
+                    If (myRow("PercentDamaged") <> "Data Entry Incomplete") And myRow("PercentDamaged") <> "" Then
                         ' Both bounds are inclusive, and the text left after removing "%" is
                         ' compared as a number. With min 10 and max 50, "50%" is kept and "50.5%"
                         ' is dropped.
@@ -437,14 +437,16 @@ Partial Public Class ReportUtility
             ' Any failure while building rows discards the whole table rather than returning part
             ' of it.
             reportTable = Nothing
+            Throw
 
+        Finally
+            ' Progress state is reset whether or not row building succeeded.
+            incrementProgress = 0
+            onePercentValue = 0
+            maxProgressValue = 0
+            inProgress = False
+            incrementProgressValue = False
         End Try
-        ' Progress state is reset whether or not row building succeeded.
-        incrementProgress = 0
-        onePercentValue = 0
-        maxProgressValue = 0
-        inProgress = False
-        incrementProgressValue = False
 
         Dim myView As New DataView(reportTable, filterByNFIPInfoForPropertyTable, "", DataViewRowState.CurrentRows)
         reportTable = myView.ToTable
@@ -502,14 +504,18 @@ Partial Public Class ReportUtility
         Dim connection As OleDbConnection
         connection = New OleDbConnection(ConnectionString("Local"))
         connection.Open()
-        Dim communitySql As String = "Select Distinct CommunityID AS NFIPID FROM tblNFIPInfo ORDER BY tblNFIPInfo.CommunityID"
-        Dim communityDA As OleDbCommand = New OleDbCommand(communitySql, connection)
-        communityDA.CommandType = CommandType.TableDirect
-        Dim reader As OleDbDataReader = communityDA.ExecuteReader
-        nfipIdTable.Load(reader)
-        reader.Close()
-        communityDA.Connection.Close()
-        connection.Close()
+        Try
+            Dim communitySql As String = "Select Distinct CommunityID AS NFIPID FROM tblNFIPInfo ORDER BY tblNFIPInfo.CommunityID"
+            Dim communityDA As OleDbCommand = New OleDbCommand(communitySql, connection)
+            communityDA.CommandType = CommandType.Text
+            Using reader As OleDbDataReader = communityDA.ExecuteReader
+                nfipIdTable.Load(reader)
+                reader.Close()
+            End Using
+            communityDA.Connection.Close()
+        Finally
+            connection.Close()
+        End Try
 
 
         For Each nfipIdRow As DataRow In nfipIdTable.Rows
