@@ -42,15 +42,16 @@ Partial Public Class ReportUtility
             compareCount = 1
             For Each dtrow As DataRow In theDataTable.Rows
                 Try
-                    ' The last row has no following row, so this index throws and the empty Catch
-                    ' swallows it. Hashtable.Add also throws on a key already present, and that is
-                    ' swallowed the same way, so only the first count stored for a name is kept.
-                    If dtrow(0).ToString = theDataTable.Rows(compareCount)(0).ToString Then
+                    ' The last row has no following row, so it always closes the current run.
+                    ' Hashtable.Add throws on a key already present, and the empty Catch swallows
+                    ' it, so only the first count stored for a name is kept.
+                    If compareCount < theDataTable.Rows.Count AndAlso dtrow(0).ToString = theDataTable.Rows(compareCount)(0).ToString Then
                         currentCount = currentCount + 1
                         compareCount = compareCount + 1
                         Continue For
                     Else
                         counted.Add(dtrow(0), currentCount)
+                        currentCount = 1
                         compareCount = compareCount + 1
                     End If
                 Catch ex As Exception
