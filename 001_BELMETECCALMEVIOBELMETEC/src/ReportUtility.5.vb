@@ -441,7 +441,7 @@ Partial Public Class ReportUtility
                     ' Column 53 is the numeric copy of PercentDamaged used by the range
                     ' filter. "25%" becomes 25. Any other non-numeric text throws here, and
                     ' the outer Catch discards the whole table.
-                    If dr.Item("PercentDamaged") = "Data Entry Incomplete" Then
+                    If dr.Item("PercentDamaged") = "Data Entry Incomplete" Or dr.Item("PercentDamaged") = "No Physical Damage" Then
                         drrow.Item(53) = 0
                     Else
                         drrow.Item(53) = CDbl(Replace(dr.Item("PercentDamaged"), "%", ""))
@@ -501,7 +501,7 @@ Partial Public Class ReportUtility
                         If CDbl(drrow.Item(36).ToString.Replace("%", "")) >= 50 Then
                             drrow.Item(38) = "Substantially Damaged"
                         ElseIf dr.Item("DepreciationValue") = 1.0 And dr.Item("Explanation") = "No physical damage for this structure." Then
-                            drrow.Item(38) = "No Pyhsical Damage"
+                            drrow.Item(38) = "No Physical Damage"
                         ElseIf CDbl(drrow.Item(36).ToString.Replace("%", "")) > 0 And CDbl(drrow.Item(36).ToString.Replace("%", "")) < 50 Then
                             drrow.Item(38) = "Not Substantially Damaged"
                         Else
@@ -595,6 +595,12 @@ AfterSub:
         Catch Ex As Exception
             ' Any failure while building rows returns no table rather than a partial one.
             ResidentialSummaryDataTable = Nothing
+            incrementProgress = 0
+            onePercentValue = 0
+            maxProgressValue = 0
+            inProgress = False
+            incrementProgressValue = False
+            Throw
         End Try
 
         ' The filters run one after another, so their effect is an AND. An empty filter string
