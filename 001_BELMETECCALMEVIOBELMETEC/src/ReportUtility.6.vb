@@ -24,6 +24,7 @@ Partial Public Class ReportUtility
         noMaxValue = False
 
         inProgress = True
+        Try
 
         If MinPercentDamaged = "" Then
             min = 0
@@ -158,12 +159,14 @@ Partial Public Class ReportUtility
         Dim propertyInfoFilter As New DataView(NonResidentialSummaryDataTable, filterByPropertyInfo, "", DataViewRowState.CurrentRows)
         NonResidentialSummaryDataTable = propertyInfoFilter.ToTable()
 
-        ' Progress state is cleared once all assessments are loaded and filtered.
+        Finally
+        ' Progress state is cleared once loading and filtering end, whether or not they succeed.
         incrementProgress = 0
         onePercentValue = 0
         maxProgressValue = 0
         inProgress = False
         incrementProgressValue = False
+        End Try
 
         ' The final order is by NFIPID, then StreetAddress.
         Dim sort As New DataView(NonResidentialSummaryDataTable, "", "NFIPID, StreetAddress", DataViewRowState.CurrentRows)
