@@ -435,11 +435,11 @@ Partial Public Class ReportUtility
                     '  J2988 - Row 37 used for filter logic only
                     overrideString = "0.00"
                     ' placholder for row number 37 - doesn't get sent to report
-                    If insData.Item("PercentDamaged") = "Data Entry Incomplete" Then
+                    If insData.Item("PercentDamaged").ToString = "Data Entry Incomplete" OrElse insData.Item("PercentDamaged").ToString.Trim = "" OrElse insData.Item("PercentDamaged").ToString = "No Physical Damage" Then
                         ' Column 53 holds the damage as a number for the range filter only. Apart
-                        ' from the "Data Entry Incomplete" marker, PercentDamaged must be numeric
-                        ' once "%" is removed, or CDbl throws and the outer Catch sets the whole
-                        ' table to Nothing.
+                        ' from the "Data Entry Incomplete" and "No Physical Damage" markers and a
+                        ' blank value, PercentDamaged must be numeric once "%" is removed, or CDbl
+                        ' throws and the outer Catch sets the whole table to Nothing.
                         row.Item(53) = 0
                     Else
                         row.Item(53) = CDbl(Replace(CStr(insData.Item("PercentDamaged")), "%", ""))
@@ -554,10 +554,10 @@ Partial Public Class ReportUtility
 
                     If noMinValue = True And noMaxValue = True Then
                         NonResidentialSummaryDataTable.Rows.Add(row)
-                    ElseIf (row.Item(36).ToString = "Data Entry Incomplete") = False Or (row.Item(36).ToString = "") = False Then
+                    ElseIf (row.Item(36).ToString = "Data Entry Incomplete") = False And (row.Item(36).ToString.Trim = "") = False Then
                         ' Both bounds are inclusive. A blank bound defaults to 0 or 100, so with
-                        ' min blank and max "50%" rows from 0 to 50 are kept. Rows mapped to 0
-                        ' above pass whenever min is 0.
+                        ' min blank and max "50%" rows from 0 to 50 are kept. Rows with no
+                        ' physical damage, mapped to 0 above, pass whenever min is 0.
                         If row.Item(53) >= min And row.Item(53) <= max Then
                             NonResidentialSummaryDataTable.Rows.Add(row)
                         End If
@@ -586,6 +586,12 @@ Partial Public Class ReportUtility
         Catch ex As Exception
             ' Any failure while building rows discards every row built so far.
             NonResidentialSummaryDataTable = Nothing
+            incrementProgress = 0
+            onePercentValue = 0
+            maxProgressValue = 0
+            inProgress = False
+            incrementProgressValue = False
+            Throw
         End Try
 
         ' Filters run one after another, each on the previous result, and an empty filter keeps
