@@ -356,7 +356,7 @@ Partial Public Class ReportUtility
             vd = "0.00"
             ' Column 53 holds the numeric percent, e.g. "62.5%" becomes 62.5. Any other
             ' non-numeric text makes CDbl throw, which ends the fill through the outer Catch.
-            If assessmentPreview.PercentDamaged = "Data Entry Incomplete" Then
+            If assessmentPreview.PercentDamaged = "Data Entry Incomplete" Or assessmentPreview.PercentDamaged = "No Physical Damage" Then
                 row(53) = 0
             Else
 
@@ -413,7 +413,7 @@ Partial Public Class ReportUtility
                     If damagepercent >= 50.0 Then
                         row(38) = "Substantially Damaged"
                     ElseIf (depreciation.DepreciationValue = 1) And (depreciation.Explanation = "No physical damage for this structure.") Then
-                        row(38) = "No Pyhsical Damage"
+                        row(38) = "No Physical Damage"
 
                     ElseIf (damagepercent > 0.0) And (damagepercent < 50.0) Then
                         row(38) = "Not Substantially Damaged"
