@@ -154,6 +154,7 @@ Partial Public Class ReportUtility
 
         Dim DV As DataView
         Dim VisiblePropertyStr As String = String.Empty
+        Dim reportError As Exception = Nothing
 
         Try
             NFIPDT = createNFIPTable()
@@ -212,7 +213,10 @@ Partial Public Class ReportUtility
 
                     NFIPRow.ItemArray = relatedPropertyRows(0).ItemArray
                     relatedNFIPRowExists = True
-                    VisiblePropertyStr = " NFIPIDProperty LIKE '%" & EscapeFilterValue(NFIPID) & "%'"
+                    If VisiblePropertyStr <> String.Empty Then
+                        VisiblePropertyStr = VisiblePropertyStr & " OR"
+                    End If
+                    VisiblePropertyStr = VisiblePropertyStr & " NFIPIDProperty LIKE '%" & EscapeFilterValue(NFIPID) & "%'"
                 End If
 
                 For Each ParentRow As DataRow In FinalDS.Tables(0).Rows 'Add the parent row once
@@ -280,6 +284,7 @@ Partial Public Class ReportUtility
 
         Catch ex As Exception
             FinalDS = Nothing
+            reportError = ex
         End Try
 
 
@@ -338,6 +343,9 @@ Partial Public Class ReportUtility
 
         Catch ex As Exception
             residentialTable = Nothing
+            If reportError Is Nothing Then
+                reportError = ex
+            End If
         End Try
 
         ' The progress state is cleared and inProgress set to False, so anything reading these
@@ -348,6 +356,10 @@ Partial Public Class ReportUtility
         maxProgressValue = 0
         inProgress = False
         incrementProgressValue = False
+
+        If reportError IsNot Nothing Then
+            Throw New InvalidOperationException("The community report could not be built.", reportError)
+        End If
 
         ' The sort uses the NFIPID and PropertyAddress columns, which must exist in the table from
         ' formatCommunityReportTable.
