@@ -19,6 +19,7 @@ Public Class RoofingDB
 
         theConnection = New OleDbConnection(DataAccess.ConnectionString("Local"))
         theConnection.Open()
+        Try
         theCommand = New OleDbCommand("qryGetAllRoofings", theConnection)
         theCommand.CommandType = CommandType.TableDirect
         theReader = theCommand.ExecuteReader()
@@ -39,8 +40,10 @@ Public Class RoofingDB
 
         Loop
 
-        theReader.Close()
-        theConnection.Close()
+        Finally
+            If Not theReader Is Nothing Then theReader.Close()
+            theConnection.Close()
+        End Try
         Return theArrayList
 
     End Function
@@ -61,6 +64,7 @@ Public Class RoofingDB
 
         theConnection = New OleDbConnection(DataAccess.ConnectionString("Local"))
         theConnection.Open()
+        Try
         theCommand = New OleDbCommand("qryGetRoofingType", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
         theParameter = New OleDbParameter
@@ -84,8 +88,10 @@ Public Class RoofingDB
             End With
         Loop
 
-        theReader.Close()
-        theConnection.Close()
+        Finally
+            If Not theReader Is Nothing Then theReader.Close()
+            theConnection.Close()
+        End Try
         Return (theRoofing)
 
     End Function
