@@ -13,9 +13,10 @@ Public Class RoofingFactorDB
         Dim theConnection As OleDbConnection
         Dim theCommand As OleDbCommand
         Dim theParameter, theResTypeParameter As OleDbParameter
-        Dim theReader As OleDbDataReader
+        Dim theReader As OleDbDataReader = Nothing
         theConnection = New OleDbConnection(DataAccess.ConnectionString("Local"))
         theConnection.Open()
+        Try
         theCommand = New OleDbCommand("qryGetRoofingFactors", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
         theParameter = New OleDbParameter
@@ -48,8 +49,10 @@ Public Class RoofingFactorDB
             End With
             roofingFactors.add(theRoofingFactor)
         Loop
-        theReader.Close()
-        theConnection.Close()
+        Finally
+            If theReader IsNot Nothing Then theReader.Close()
+            theConnection.Close()
+        End Try
         Return roofingFactors
     End Function
 
