@@ -12,12 +12,12 @@ Public Class SearchItemsDB
 
         Dim itemList As New ArrayList()
 
-        Dim conn As New OleDbConnection(ConnectionString("Local"))
+        Using conn As New OleDbConnection(ConnectionString("Local"))
         conn.Open()
         Dim cmd As New OleDbCommand("qryGetSearchItems", conn)
         cmd.CommandType = CommandType.TableDirect
 
-        Dim reader As OleDbDataReader = cmd.ExecuteReader()
+        Using reader As OleDbDataReader = cmd.ExecuteReader()
         Dim item As New SearchItems()
 
         While reader.Read()
@@ -35,8 +35,8 @@ Public Class SearchItemsDB
             End With
             itemList.Add(item)
         End While
-        reader.Close()
-        conn.Close()
+        End Using
+        End Using
 
         Return itemList
     End Function
@@ -48,7 +48,7 @@ Public Class SearchItemsDB
     Public Shared Function getWherePart(ByVal searchID As Integer) As String
         Dim wherePart As String
 
-        Dim conn As New OleDbConnection(ConnectionString("Local"))
+        Using conn As New OleDbConnection(ConnectionString("Local"))
         conn.Open()
         Dim cmd As New OleDbCommand("qryGetWherePart", conn)
         cmd.CommandType = CommandType.StoredProcedure
@@ -60,21 +60,21 @@ Public Class SearchItemsDB
         param.Value = searchID
         cmd.Parameters.Add(param)
 
-        Dim reader As OleDbDataReader = cmd.ExecuteReader()
+        Using reader As OleDbDataReader = cmd.ExecuteReader()
 
         While reader.Read()
 
             If Not IsDBNull(reader("DataMember")) Then wherePart = CType(reader("DataMember"), String)
         End While
-        reader.Close()
-        conn.Close()
+        End Using
+        End Using
 
         Return wherePart
     End Function
 
     Public Shared Function getSearchItem_Name(ByVal Name As String) As SearchItems
         Dim searchType As New SearchItems()
-        Dim conn As New OleDbConnection(ConnectionString("Local"))
+        Using conn As New OleDbConnection(ConnectionString("Local"))
         conn.Open()
         Dim cmd As New OleDbCommand("qryGetSearchItem_Name", conn)
         cmd.CommandType = CommandType.StoredProcedure
@@ -84,7 +84,7 @@ Public Class SearchItemsDB
         param.Value = Name
         cmd.Parameters.Add(param)
 
-        Dim reader As OleDbDataReader = cmd.ExecuteReader()
+        Using reader As OleDbDataReader = cmd.ExecuteReader()
         Dim item As New SearchItems()
 
         While reader.Read()
@@ -106,8 +106,8 @@ Public Class SearchItemsDB
             ' returned. With none, the empty item created above is returned.
             searchType = item
         End While
-        reader.Close()
-        conn.Close()
+        End Using
+        End Using
 
         Return searchType
     End Function
