@@ -10,12 +10,12 @@ Public Class SprinklerDB
     Public Shared Function getSprinklers() As ArrayList
         Dim itemList As New ArrayList()
 
-        Dim conn As New OleDbConnection(ConnectionString("Local"))
+        Using conn As New OleDbConnection(ConnectionString("Local"))
         conn.Open()
         Dim cmd As New OleDbCommand("qryGetAllSprinklers", conn)
         cmd.CommandType = CommandType.TableDirect
 
-        Dim reader As OleDbDataReader = cmd.ExecuteReader()
+        Using reader As OleDbDataReader = cmd.ExecuteReader()
         Dim item As New Sprinkler()
 
         While reader.Read()
@@ -31,8 +31,8 @@ Public Class SprinklerDB
             itemList.Add(item)
         End While
 
-        reader.Close()
-        conn.Close()
+        End Using
+        End Using
 
         Return itemList
     End Function
@@ -43,7 +43,7 @@ Public Class SprinklerDB
     Public Shared Function getSprinkler(ByVal SprinklerID As Integer) As Sprinkler
         Dim tmp As New Sprinkler()
 
-        Dim conn As New OleDbConnection(ConnectionString("Local"))
+        Using conn As New OleDbConnection(ConnectionString("Local"))
         conn.Open()
         Dim cmd As New OleDbCommand("qryGetSprinkler", conn)
         cmd.CommandType = CommandType.StoredProcedure
@@ -53,7 +53,7 @@ Public Class SprinklerDB
         param.Value = SprinklerID
         cmd.Parameters.Add(param)
 
-        Dim reader As OleDbDataReader = cmd.ExecuteReader()
+        Using reader As OleDbDataReader = cmd.ExecuteReader()
         ' All rows write into the same object and null columns are skipped, so a later row can
         ' keep values from an earlier one.
         While reader.Read()
@@ -65,8 +65,8 @@ Public Class SprinklerDB
             End With
         End While
 
-        reader.Close()
-        conn.Close()
+        End Using
+        End Using
 
         Return tmp
     End Function
