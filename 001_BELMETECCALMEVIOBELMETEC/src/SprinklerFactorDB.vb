@@ -6,7 +6,7 @@ Public Class SprinklerFactorDB
     Public Shared Function getSprinklerFactors(ByVal SprinklerID As Integer, ByVal StyleID As Integer) As SprinklerFactorCollection
         Dim itemList As New SprinklerFactorCollection()
 
-        Dim conn As New OleDbConnection(ConnectionString("Local"))
+        Using conn As New OleDbConnection(ConnectionString("Local"))
         conn.Open()
         Dim cmd As New OleDbCommand("qryGetSprinklerFactors", conn)
         cmd.CommandType = CommandType.StoredProcedure
@@ -23,7 +23,7 @@ Public Class SprinklerFactorDB
         cmd.Parameters.Add(param2)
 
 
-        Dim reader As OleDbDataReader = cmd.ExecuteReader()
+        Using reader As OleDbDataReader = cmd.ExecuteReader()
         While reader.Read()
             ' Typed as Object, so these property sets are late bound and each reader value is
             ' converted at run time. A value that can't convert throws there.
@@ -38,7 +38,9 @@ Public Class SprinklerFactorDB
             itemList.add(item)
         End While
         reader.Close()
+        End Using
         conn.Close()
+        End Using
 
         Return itemList
     End Function
