@@ -173,7 +173,7 @@ Public Class SquareFoot
     'Square Foot For Assessment
     Public Shared Sub AddSquareFootForAssessment(ByVal Item As SquareFoot, ByVal AssessmentID As String, ByVal TheType As String)
 
-        ' Any exception stops the remaining saves and is not passed to the caller. Rows already
+        ' Any exception stops the remaining saves and is passed on to the caller. Rows already
         ' written stay written, so a partial save is possible.
         Try
             'Save Square Foot
@@ -209,7 +209,7 @@ Public Class SquareFoot
             Next
 
         Catch ex As Exception
-
+            Throw
         End Try
 
     End Sub
