@@ -12,6 +12,7 @@ Public Class SquareFootDB
         Dim connection As OleDbConnection = New OleDbConnection(DataAccess.ConnectionString("Local"))
         connection.Open()
 
+        Try
         Dim command As OleDbCommand = New OleDbCommand()
         If TheType = "Property" Then
             command.CommandText = "qryAddSquareFoot_Property"
@@ -51,7 +52,9 @@ Public Class SquareFootDB
         Dim dbReader As OleDbDataReader = command.ExecuteReader
         dbReader.Close()
 
-        connection.Close()
+        Finally
+            connection.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -61,6 +64,7 @@ Public Class SquareFootDB
         Dim connection As OleDbConnection = New OleDbConnection(DataAccess.ConnectionString("Server"))
         connection.Open()
 
+        Try
         Dim command As OleDbCommand = New OleDbCommand()
         command.CommandText = "qryAddSquareFoot_Property"
         command.Connection = connection
@@ -84,7 +88,9 @@ Public Class SquareFootDB
         Dim dbReader As OleDbDataReader = command.ExecuteReader
         dbReader.Close()
 
-        connection.Close()
+        Finally
+            connection.Close()
+        End Try
     End Sub
 
     Public Shared Function getSquareFoot(ByVal SquareFootID As String, ByVal TheType As String) As SquareFoot
@@ -92,6 +98,8 @@ Public Class SquareFootDB
         Dim connection As OleDbConnection = New OleDbConnection(DataAccess.ConnectionString("Local"))
         connection.Open()
 
+        Dim theSquareFoot_ As New SquareFoot
+        Try
         Dim command As OleDbCommand = New OleDbCommand()
         If TheType = "Property" Then
             command.CommandText = "qryGetSquareFoot_Property"
@@ -109,7 +117,6 @@ Public Class SquareFootDB
 
         Dim dbReader As OleDbDataReader = command.ExecuteReader
 
-        Dim theSquareFoot_ As New SquareFoot
         ' Each row overwrites the previous one, so if several rows match, the last one wins. A
         ' column that is DBNull leaves that property at its prior value. If no row matches, the
         ' object keeps the values New SquareFoot gave it.
@@ -119,6 +126,10 @@ Public Class SquareFootDB
                 If (IsDBNull(dbReader.Item("TotalSquareFoot")) = False) Then .TotalSquareFoot = dbReader.Item("TotalSquareFoot")
             End With
         End While
+        dbReader.Close()
+        Finally
+            connection.Close()
+        End Try
 
         ' The shape loaders receive the filled record, so they must run after the read loop. They
         ' run even when no row matched.
@@ -138,6 +149,7 @@ Public Class SquareFootDB
         Dim connection As OleDbConnection = New OleDbConnection(DataAccess.ConnectionString("Local"))
         connection.Open()
 
+        Try
         Dim command As OleDbCommand = New OleDbCommand()
         If TheType = "Property" Then
             command.CommandText = "qryDeleteSquareFoot_Property"
@@ -156,7 +168,9 @@ Public Class SquareFootDB
         Dim dbReader As OleDbDataReader = command.ExecuteReader
         dbReader.Close()
 
-        connection.Close()
+        Finally
+            connection.Close()
+        End Try
     End Sub
 
     Public Shared Function getSquareFootForAssessment(ByVal AssessmentID As String, ByVal TheType As String) As SquareFoot
@@ -174,12 +188,16 @@ Public Class SquareFootDB
         command.Parameters.Add(AssessmentID_)
         Dim dbReader As OleDbDataReader = command.ExecuteReader
         Dim theSquareFoot_ As New SquareFoot
+        Try
         While (dbReader.Read)
             With theSquareFoot_
                 If (IsDBNull(dbReader.Item("SquareFootID")) = False) Then .SquareFootID = dbReader.Item("SquareFootID")
                 If (IsDBNull(dbReader.Item("TotalSquareFoot")) = False) Then .TotalSquareFoot = dbReader.Item("TotalSquareFoot")
             End With
         End While
+        Finally
+            dbReader.Close()
+        End Try
 
 
         ' Shapes load only when a row supplied SquareFootID. With no match, the shape collections
@@ -198,6 +216,8 @@ Public Class SquareFootDB
     Public Shared Function getSquareFootForAssessmentFromServer(ByVal AssessmentID As String, ByVal TheType As String) As SquareFoot
         Dim connection As OleDbConnection = New OleDbConnection(DataAccess.ConnectionString("Server"))
         connection.Open()
+        Dim theSquareFoot_ As New SquareFoot
+        Try
         Dim command As New OleDbCommand("qryGetSquareFoot_AssessmentID", connection)
         command.CommandType = CommandType.StoredProcedure
 
@@ -206,13 +226,16 @@ Public Class SquareFootDB
         AssessmentID_.Value = AssessmentID
         command.Parameters.Add(AssessmentID_)
         Dim dbReader As OleDbDataReader = command.ExecuteReader
-        Dim theSquareFoot_ As New SquareFoot
         While (dbReader.Read)
             With theSquareFoot_
                 If (IsDBNull(dbReader.Item("SquareFootID")) = False) Then .SquareFootID = dbReader.Item("SquareFootID")
                 If (IsDBNull(dbReader.Item("TotalSquareFoot")) = False) Then .TotalSquareFoot = dbReader.Item("TotalSquareFoot")
             End With
         End While
+        dbReader.Close()
+        Finally
+            connection.Close()
+        End Try
 
         If (theSquareFoot_.SquareFootID IsNot Nothing) Then
             theSquareFoot_.SquareShapes = SquareShape.getAllSquareShapes(theSquareFoot_, TheType)
@@ -229,6 +252,7 @@ Public Class SquareFootDB
         Dim connection As OleDbConnection = New OleDbConnection(DataAccess.ConnectionString("Local"))
         connection.Open()
 
+        Try
         Dim command As OleDbCommand = New OleDbCommand()
         If TheType = "Property" Then
             command.CommandText = "qryUpdateSquareFoot_Property"
@@ -256,7 +280,9 @@ Public Class SquareFootDB
         Dim dbReader As OleDbDataReader = command.ExecuteReader
         dbReader.Close()
 
-        connection.Close()
+        Finally
+            connection.Close()
+        End Try
     End Sub
 
     Public Shared Function getSquareFootForProperty(ByVal PropertyID As String, ByVal TheType As String) As SquareFoot
@@ -272,6 +298,7 @@ Public Class SquareFootDB
         command.Parameters.Add(PropertyID_)
         Dim dbReader As OleDbDataReader = command.ExecuteReader
         Dim theSquareFoot_ As New SquareFoot
+        Try
         While (dbReader.Read)
             With theSquareFoot_
                 If (IsDBNull(dbReader.Item("SquareFootID")) = False) Then .SquareFootID = dbReader.Item("SquareFootID")
@@ -287,7 +314,9 @@ Public Class SquareFootDB
         theSquareFoot_.UShapes = UShape.getAllUShapes(theSquareFoot_, TheType)
         theSquareFoot_.NoShapes = NoShape.getAllNoShapes(theSquareFoot_, TheType)
 
-        dbReader.Close()
+        Finally
+            dbReader.Close()
+        End Try
 
         Return theSquareFoot_
     End Function
@@ -296,6 +325,7 @@ Public Class SquareFootDB
         Dim theSquareFoot As New SquareFoot
         Dim connection As New OleDbConnection(DataAccess.ConnectionString("Server"))
         connection.Open()
+        Try
         Dim command As New OleDbCommand("qryGetSquareFoot_PropertyID", connection)
         command.CommandType = CommandType.StoredProcedure
 
@@ -323,8 +353,10 @@ Public Class SquareFootDB
         ' The reader stays open until every shape collection has been loaded, and only then is the
         ' connection closed.
         dbReader.Close()
-        connection.Close()
         Return theSquareFoot_
+        Finally
+            connection.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -335,6 +367,7 @@ Public Class SquareFootDB
         Dim connection As OleDbConnection = New OleDbConnection(DataAccess.ConnectionString("Server"))
         connection.Open()
 
+        Try
         Dim command As OleDbCommand = New OleDbCommand()
         command.CommandText = "qryAddSquareFoot_Property"
         command.Connection = connection
@@ -358,7 +391,9 @@ Public Class SquareFootDB
         Dim dbReader As OleDbDataReader = command.ExecuteReader
         dbReader.Close()
 
-        connection.Close()
+        Finally
+            connection.Close()
+        End Try
     End Sub
 
 End Class
