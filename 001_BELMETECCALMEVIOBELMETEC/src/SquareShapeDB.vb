@@ -20,6 +20,7 @@ Public Class SquareShapeDB
 		Dim P_ID As OleDbParameter
 		Dim TheSquareShape As New SquareShape
 		Conn.Open()
+		Try
 
 		Cmd = New OleDbCommand
 		' The test is exact and case sensitive, so "property", an empty string or Nothing all go
@@ -53,7 +54,9 @@ Public Class SquareShapeDB
 		End If
 
 		Read.Close()
-		Conn.Close()
+		Finally
+			Conn.Close()
+		End Try
 		getSquareShape = TheSquareShape
 	End Function
 #End Region
@@ -74,6 +77,7 @@ Public Class SquareShapeDB
 		Dim P_Description As OleDbParameter
 
 		Conn.Open()
+		Try
 
 		Cmd = New OleDbCommand
 		If TheType = "Property" Then
@@ -120,7 +124,9 @@ Public Class SquareShapeDB
 		'Execute the reader and exit the sub
 		Dim Read As OleDbDataReader = Cmd.ExecuteReader
 		Read.Close()
-		Conn.Close()
+		Finally
+			Conn.Close()
+		End Try
 		Exit Sub
 	End Sub
 #End Region
@@ -140,6 +146,7 @@ Public Class SquareShapeDB
 		Dim P_ID As OleDbParameter
 
 		Conn.Open()
+		Try
 
 		Cmd = New OleDbCommand
 		If TheType = "Property" Then
@@ -181,7 +188,9 @@ Public Class SquareShapeDB
 		'Execute the reader and exit the sub
 		Dim Read As OleDbDataReader = Cmd.ExecuteReader
 		Read.Close()
-		Conn.Close()
+		Finally
+			Conn.Close()
+		End Try
 		Exit Sub
 	End Sub
 #End Region
@@ -194,6 +203,8 @@ Public Class SquareShapeDB
 		Dim P_ID As OleDbParameter
 		Dim Conn As New OleDbConnection(ConnectionString("Local"))
 		Conn.Open()
+		Dim Read As OleDbDataReader
+		Try
 		Dim Cmd = New OleDbCommand
 
 		If TheType = "Property" Then
@@ -208,9 +219,11 @@ Public Class SquareShapeDB
 		P_ID.ParameterName = "SquareShapeID"
 		P_ID.Value = SquareShapeID
 		Cmd.Parameters.Add(P_ID)
-		Dim Read As OleDbDataReader = Cmd.ExecuteReader
-		Conn.Close()
-		Read.Close()
+		Read = Cmd.ExecuteReader
+		Finally
+			Conn.Close()
+			If Read IsNot Nothing Then Read.Close()
+		End Try
 	End Sub
 #End Region
 
@@ -248,6 +261,7 @@ Public Class SquareShapeDB
 		Cmd.Parameters.Add(P_SquareFootID)
 
 		Read = Cmd.ExecuteReader
+		Try
 		While Read.Read
 			TheSquareShape = New SquareShape
 			With TheSquareShape
@@ -260,7 +274,9 @@ Public Class SquareShapeDB
 			End With
 			TheSquareShapes.add(TheSquareShape)
 		End While
-		Read.Close()
+		Finally
+			Read.Close()
+		End Try
 		Return TheSquareShapes
 	End Function
 #End Region
@@ -280,6 +296,7 @@ Public Class SquareShapeDB
 		Dim Read As OleDbDataReader
 
 		Conn.Open()
+		Try
 
 		Cmd = New OleDbCommand
 		If TheType = "Property" Then
@@ -310,7 +327,9 @@ Public Class SquareShapeDB
 			TheSquareShapes.add(TheSquareShape)
 		End While
 		Read.Close()
-		Conn.Close()
+		Finally
+			Conn.Close()
+		End Try
 		Return TheSquareShapes
 	End Function
 #End Region
@@ -329,6 +348,7 @@ Public Class SquareShapeDB
 		Dim P_Stories As OleDbParameter
 		Dim P_Description As OleDbParameter
 		Conn.Open()
+		Try
 
 		Cmd = New OleDbCommand
 		Cmd.CommandText = "qryAddSquareShape_Property"
@@ -368,7 +388,9 @@ Public Class SquareShapeDB
 		'Execute the reader and exit the sub
 		Dim Read As OleDbDataReader = Cmd.ExecuteReader
 		Read.Close()
-		Conn.Close()
+		Finally
+			Conn.Close()
+		End Try
 		Exit Sub
 	End Sub
 
