@@ -8,11 +8,11 @@ Public Class StoriesDB
 	''' </summary>
 	Public Shared Function getStories() As ArrayList
 		Dim storiess As New ArrayList
-		Dim Conn As New OleDbConnection(ConnectionString("Local"))
+		Using Conn As New OleDbConnection(ConnectionString("Local"))
 		Conn.Open()
 		Dim Cmd As New OleDbCommand("qryGetAllStories", Conn)
 		Cmd.CommandType = CommandType.TableDirect
-		Dim Read As OleDbDataReader = Cmd.ExecuteReader
+		Using Read As OleDbDataReader = Cmd.ExecuteReader
 		Dim Stories As New Stories
 		While Read.Read
 			Stories = New Stories
@@ -23,7 +23,9 @@ Public Class StoriesDB
 			storiess.add(Stories)
 		End While
 		Read.Close()
+		End Using
 		Conn.Close()
+		End Using
 		Return storiess
 	End Function
 #End Region
@@ -35,7 +37,7 @@ Public Class StoriesDB
 	''' </summary>
 	Public Shared Function getStories(ByVal StoriesID As Integer) As Stories
 		Dim Stories As New Stories
-		Dim Conn As New OleDbConnection(ConnectionString("Local"))
+		Using Conn As New OleDbConnection(ConnectionString("Local"))
 		Conn.Open()
 		Dim Cmd As New OleDbCommand("qryGetStories", Conn)
 		Cmd.CommandType = CommandType.StoredProcedure
@@ -52,6 +54,7 @@ Public Class StoriesDB
 		End While
 		Read.Close()
 		Conn.Close()
+		End Using
 		Return Stories
 	End Function
 #End Region
@@ -61,7 +64,7 @@ Public Class StoriesDB
 	''' Only the first matching row is used.
 	''' </summary>
 	Public Shared Function getStories_Name(ByVal Stories As String) As Integer
-		Dim Conn As New OleDbConnection(ConnectionString("Local"))
+		Using Conn As New OleDbConnection(ConnectionString("Local"))
 		Conn.Open()
 		Dim Cmd As New OleDbCommand("qryGetStories_Name", Conn)
 		Cmd.CommandType = CommandType.StoredProcedure
@@ -83,6 +86,7 @@ Public Class StoriesDB
 		' No match leaves 0, which returns 6. For example, 2 stays 2 and 4 gives 6.
 		If StoriesID < 1 Or StoriesID > 3 Then StoriesID = 6
 		Return StoriesID
+		End Using
 	End Function
 #End Region
 
