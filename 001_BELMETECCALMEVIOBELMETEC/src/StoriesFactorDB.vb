@@ -31,7 +31,7 @@ Public Class StoryFactorDB
     Public Shared Function getStoryFactors(ByVal StoryID As Integer, ByVal selectedResType As Integer) As StoryFactorCollection
 
         Dim MyReturnStoryFactoring As New StoryFactorCollection
-        Dim MyDBConnection As New OleDbConnection(ConnectionString("Local"))
+        Using MyDBConnection As New OleDbConnection(ConnectionString("Local"))
         MyDBConnection.Open()
         Dim MyCommand As New OleDbCommand("qryGetStoryFactors", MyDBConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
@@ -46,7 +46,7 @@ Public Class StoryFactorDB
         paramSelectedResType.Value = selectedResType
         MyCommand.Parameters.Add(paramSelectedResType)
 
-        Dim dr As OleDbDataReader = MyCommand.ExecuteReader()
+        Using dr As OleDbDataReader = MyCommand.ExecuteReader()
         Do While dr.Read()
             Dim MyStoryFactor As New StoryFactor
             With MyStoryFactor
@@ -60,7 +60,9 @@ Public Class StoryFactorDB
             MyReturnStoryFactoring.add(MyStoryFactor)
         Loop
         dr.Close()
+        End Using
         MyDBConnection.Close()
+        End Using
         Return MyReturnStoryFactoring
     End Function
 End Class
