@@ -12,6 +12,7 @@ Public Class StoryDB
         Dim MyCommand As OleDbCommand
         Dim MyDBConnection As New OleDbConnection(ConnectionString("Local"))
         MyDBConnection.Open()
+        Try
 
         ' The command text is the saved query's name. TableDirect sends no parameters, so
         ' every storey type comes back.
@@ -31,7 +32,9 @@ Public Class StoryDB
             MyReturnArrayList.Add(mystorytype)
         Loop
         dr.Close()
+        Finally
         MyDBConnection.Close()
+        End Try
         Return MyReturnArrayList
     End Function
 
@@ -44,6 +47,7 @@ Public Class StoryDB
         Dim MyStory As New Story
         Dim MyDBConnection As New OleDbConnection(ConnectionString("Local"))
         MyDBConnection.Open()
+        Try
         Dim MyCommand As New OleDbCommand("qryGetStoryType", MyDBConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
         Dim MyStoryID As New OleDbParameter
@@ -60,7 +64,9 @@ Public Class StoryDB
             End With
         Loop
         dr.Close()
-        MyDBConnection.Close()
+        Finally
+            MyDBConnection.Close()
+        End Try
         Return MyStory
     End Function
 End Class
