@@ -11,13 +11,15 @@ Public Class StreetSuffixAbbDB
     Public Shared Function getStreetSuffixAbb(ByVal StreetSuffixAbbID As Integer) As StreetSuffixAbb
         Dim MyDBConnection As New OleDbConnection(ConnectionString("Local"))
         MyDBConnection.Open()
+        Dim dr As OleDbDataReader = Nothing
+        Try
         Dim MyCommand As New OleDbCommand("qryGetStreetSuffixAbb", MyDBConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
         Dim MyStreetSuffixID As New OleDbParameter
         MyStreetSuffixID.ParameterName = "StreetSuffixAbbID"
         MyStreetSuffixID.Value = StreetSuffixAbbID
         MyCommand.Parameters.Add(MyStreetSuffixID)
-        Dim dr As OleDbDataReader = MyCommand.ExecuteReader()
+        dr = MyCommand.ExecuteReader()
         Dim MyStreetSuffixAbb As New StreetSuffixAbb
         ' Only the first matching row is read. With none, both IDs stay at 0 and the
         ' abbreviation is Nothing.
@@ -28,9 +30,11 @@ Public Class StreetSuffixAbbDB
                 If Not IsDBNull(dr("StreetSuffixID")) Then .StreetSuffixID = dr("StreetSuffixID")
             End With
         End If
-        dr.Close()
-        MyDBConnection.Close()
         Return MyStreetSuffixAbb
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            MyDBConnection.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -39,13 +43,15 @@ Public Class StreetSuffixAbbDB
     Public Shared Function getStreetSuffixAbbByAdd(ByVal TheName As String) As StreetSuffixAbb
         Dim MyDBConnection As New OleDbConnection(ConnectionString("Local"))
         MyDBConnection.Open()
+        Dim dr As OleDbDataReader = Nothing
+        Try
         Dim MyCommand As New OleDbCommand("qryGetStreetSuffixAbbByAbb", MyDBConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
         Dim MyStreetSuffixID As New OleDbParameter
         MyStreetSuffixID.ParameterName = "TheAbb"
         MyStreetSuffixID.Value = TheName
         MyCommand.Parameters.Add(MyStreetSuffixID)
-        Dim dr As OleDbDataReader = MyCommand.ExecuteReader()
+        dr = MyCommand.ExecuteReader()
         Dim MyStreetSuffixAbb As New StreetSuffixAbb
         ' A miss returns an empty record with both IDs at 0, not a default entry as
         ' getStreetSuffix_Name does.
@@ -56,9 +62,11 @@ Public Class StreetSuffixAbbDB
                 If Not IsDBNull(dr("StreetSuffixID")) Then .StreetSuffixID = dr("StreetSuffixID")
             End With
         End If
-        dr.Close()
-        MyDBConnection.Close()
         Return MyStreetSuffixAbb
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            MyDBConnection.Close()
+        End Try
     End Function
 
     Public Shared Function getStreetSuffixesAbb() As ArrayList
@@ -66,12 +74,14 @@ Public Class StreetSuffixAbbDB
         Dim MyCommand As OleDbCommand
         Dim MyDBConnection As New OleDbConnection(ConnectionString("Local"))
         MyDBConnection.Open()
+        Dim dr As OleDbDataReader = Nothing
+        Try
 
         ' TableDirect on the saved query name sends no parameters, so every abbreviation comes
         ' back.
         MyCommand = New OleDbCommand("qryGetAllStreetSuffixAbb", MyDBConnection)
         MyCommand.CommandType = CommandType.TableDirect
-        Dim dr As OleDbDataReader = MyCommand.ExecuteReader()
+        dr = MyCommand.ExecuteReader()
 
         Dim MyStreetSuffixAbb As New StreetSuffixAbb
         Do While dr.Read()
@@ -84,8 +94,10 @@ Public Class StreetSuffixAbbDB
             End With
             MyReturnArrayList.Add(MyStreetSuffixAbb)
         Loop
-        dr.Close()
-        MyDBConnection.Close()
         Return MyReturnArrayList
+        Finally
+            If dr IsNot Nothing Then dr.Close()
+            MyDBConnection.Close()
+        End Try
     End Function
 End Class
