@@ -9,7 +9,7 @@ Public Class StreetSuffixDB
 
 
     Public Shared Function getStreetSuffix(ByVal StreetSuffixID As Integer) As StreetSuffix
-        Dim MyDBConnection As New OleDbConnection(ConnectionString("Local"))
+        Using MyDBConnection As New OleDbConnection(ConnectionString("Local"))
         MyDBConnection.Open()
         Dim MyCommand As New OleDbCommand("qryGetStreetSuffix", MyDBConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
@@ -30,12 +30,13 @@ Public Class StreetSuffixDB
         dr.Close()
         MyDBConnection.Close()
         Return MyStreetSuffix
+        End Using
     End Function
 
     Public Shared Function getStreetSuffixes() As ArrayList
         Dim MyReturnArrayList As New ArrayList
         Dim MyCommand As OleDbCommand
-        Dim MyDBConnection As New OleDbConnection(ConnectionString("Local"))
+        Using MyDBConnection As New OleDbConnection(ConnectionString("Local"))
         MyDBConnection.Open()
 
         ' The command text is the saved query's name. TableDirect sends no parameters, so
@@ -58,9 +59,10 @@ Public Class StreetSuffixDB
         dr.Close()
         MyDBConnection.Close()
         Return MyReturnArrayList
+        End Using
     End Function
     Public Shared Function getStreetSuffix_Name(ByVal StreetSuffix As String) As StreetSuffix
-        Dim MyDBConnection As New OleDbConnection(ConnectionString("Local"))
+        Using MyDBConnection As New OleDbConnection(ConnectionString("Local"))
         MyDBConnection.Open()
         Dim MyCommand As New OleDbCommand("qryGetStreetSuffix_Name", MyDBConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
@@ -85,6 +87,7 @@ Public Class StreetSuffixDB
         dr.Close()
         MyDBConnection.Close()
         Return MyStreetSuffix
+        End Using
     End Function
 
 End Class
