@@ -8,6 +8,7 @@ Public Class TheGroupDB
         Dim oCmd As OleDb.OleDbCommand
         Dim oDBConnection As New OleDb.OleDbConnection(ConnectionString("Local"))
         oDBConnection.Open()
+        Try
         oCmd = New OleDb.OleDbCommand("qryGetGroupByStoriesIDAndUseID", oDBConnection)
         oCmd.CommandType = CommandType.StoredProcedure
 
@@ -44,7 +45,9 @@ Public Class TheGroupDB
         End While
 
         oDataReader.Close()
+        Finally
         oDBConnection.Close()
+        End Try
 
         Return oGroups
 
