@@ -15,7 +15,7 @@ Public Class TheOutputSummaryCollection : Inherits System.Collections.Collection
 
     Public Function add(ByVal item As OutputSummary) As Integer
 
-        Me.InnerList.Add(item)
+        Return Me.InnerList.Add(item)
 
     End Function
 
