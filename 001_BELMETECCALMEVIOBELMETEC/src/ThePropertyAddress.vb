@@ -264,7 +264,7 @@ Public Class BldgAddressCollection
 
     Public Function add(ByVal item As ThePropertyAddress) As Integer
         ' Nothing and duplicate items are accepted without any check.
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 
