@@ -16,6 +16,7 @@ Public Class ThePropertyAddressDB
     Public Shared Sub AddPropertyAddress(ByVal theAddress As ThePropertyAddress)
         Dim connection As New OleDbConnection(ConnectionString("Local"))
         connection.Open()
+        Try
         Dim cmd As New OleDbCommand("qryAddPropertyAddress", connection)
         cmd.CommandType = CommandType.StoredProcedure
 
@@ -97,7 +98,9 @@ Public Class ThePropertyAddressDB
         ' closed before the connection. An exception from the query reaches the caller.
         Dim reader As OleDbDataReader = cmd.ExecuteReader()
         reader.Close()
-        connection.Close()
+        Finally
+            connection.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Same insert as AddPropertyAddress, run against the server connection string. It has the same
@@ -106,6 +109,7 @@ Public Class ThePropertyAddressDB
     Public Shared Sub AddPropertyAddressServer(ByVal theAddress As ThePropertyAddress)
         Dim connection As New OleDbConnection(ConnectionString("Server"))
         connection.Open()
+        Try
         Dim cmd As New OleDbCommand("qryAddPropertyAddress", connection)
         cmd.CommandType = CommandType.StoredProcedure
 
@@ -181,7 +185,9 @@ Public Class ThePropertyAddressDB
 
         Dim reader As OleDbDataReader = cmd.ExecuteReader()
         reader.Close()
-        connection.Close()
+        Finally
+            connection.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -193,6 +199,7 @@ Public Class ThePropertyAddressDB
     Public Shared Sub AddBasicPropertyAddress(ByVal theAddress As ThePropertyAddress)
         Dim connection As New OleDbConnection(ConnectionString("Local"))
         connection.Open()
+        Try
         Dim cmd As New OleDbCommand("qryAddPropertyAddress", connection)
         cmd.CommandType = CommandType.StoredProcedure
 
@@ -269,7 +276,9 @@ Public Class ThePropertyAddressDB
 
         Dim reader As OleDbDataReader = cmd.ExecuteReader()
         reader.Close()
+        Finally
         connection.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Updates an address in the local database. Unlike the insert, values are not trimmed. Each
@@ -279,6 +288,7 @@ Public Class ThePropertyAddressDB
     Public Shared Sub UpdatePropertyAddress(ByVal theAddress As ThePropertyAddress)
         Dim connection As New OleDbConnection(ConnectionString("Local"))
         connection.Open()
+        Try
         Dim cmd As New OleDbCommand("qryUpdatePropertyAddress", connection)
         cmd.CommandType = CommandType.StoredProcedure
 
@@ -383,7 +393,9 @@ Public Class ThePropertyAddressDB
 
         Dim reader As OleDbDataReader = cmd.ExecuteReader()
         reader.Close()
-        connection.Close()
+        Finally
+            connection.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Reads the address for a property ID from the local database. The connection comes from
@@ -405,12 +417,15 @@ Public Class ThePropertyAddressDB
         ' Only the first row is used; any further rows for the same property are ignored.
         Dim reader As OleDbDataReader = cmd.ExecuteReader()
         Dim thePropertyAddress As New ThePropertyAddress
+        Try
         If reader.Read Then
             Dim theAddress As New ThePropertyAddress(reader)
             thePropertyAddress = theAddress
         End If
 
+        Finally
         reader.Close()
+        End Try
         Return thePropertyAddress
     End Function
     ''' <summary>
@@ -420,6 +435,7 @@ Public Class ThePropertyAddressDB
     Public Shared Function getAddress(ByVal ThePropertyAddressID As Integer) As ThePropertyAddress
         Dim connection As New OleDbConnection(ConnectionString("Local"))
         connection.Open()
+        Try
         Dim cmd As New OleDbCommand("qryGetBldgAddress", connection)
         cmd.CommandType = CommandType.StoredProcedure
 
@@ -436,8 +452,10 @@ Public Class ThePropertyAddressDB
         End If
 
         reader.Close()
-        connection.Close()
         Return theAddress
+        Finally
+            connection.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Server version of getPropertyAddress_PropertyID. This one opens and closes its own
@@ -447,6 +465,7 @@ Public Class ThePropertyAddressDB
     Public Shared Function getPropertyAddress_PropertyIDFromServer(ByVal ThePropertyID As String) As ThePropertyAddress
         Dim connection As New OleDbConnection(ConnectionString("Server"))
         connection.Open()
+        Try
         Dim cmd As New OleDbCommand("qryGetPropertyAddress_PropertyID", connection)
         cmd.CommandType = CommandType.StoredProcedure
 
@@ -463,8 +482,10 @@ Public Class ThePropertyAddressDB
         End If
 
         reader.Close()
-        connection.Close()
         Return thePropertyAddress
+        Finally
+        connection.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Server version of UpdatePropertyAddress, with the same parameter order and the same fallback
@@ -473,6 +494,7 @@ Public Class ThePropertyAddressDB
     Public Shared Sub UpdatePropertyAddressServer(ByVal theAddress As ThePropertyAddress)
         Dim connection As New OleDbConnection(ConnectionString("Server"))
         connection.Open()
+        Try
         Dim cmd As New OleDbCommand("qryUpdatePropertyAddress", connection)
         cmd.CommandType = CommandType.StoredProcedure
 
@@ -571,6 +593,8 @@ Public Class ThePropertyAddressDB
 
         Dim reader As OleDbDataReader = cmd.ExecuteReader()
         reader.Close()
-        connection.Close()
+        Finally
+            connection.Close()
+        End Try
     End Sub
 End Class
