@@ -30,6 +30,7 @@ Public Class ThePropertyDB
         Dim dataReader As OleDbDataReader
         dataReader = cmd.ExecuteReader
         Dim ThePropertyColl As New ThePropertyCollection
+        Try
         ' Read would return False on an empty result anyway, so this check only skips the loop.
         If dataReader.HasRows Then
             Do While dataReader.Read
@@ -39,10 +40,12 @@ Public Class ThePropertyDB
                 ThePropertyColl.add(theDBProperty)
             Loop
         End If
+        Finally
         ' The reader is closed before its connection; the connection is closed here rather than by
         ' the helper that supplied it.
         dataReader.Close()
         DBConnection.Close()
+        End Try
         Return ThePropertyColl
     End Function
 
@@ -62,10 +65,13 @@ Public Class ThePropertyDB
         Dim dataReader As OleDbDataReader
         dataReader = cmd.ExecuteReader
         Dim dtProperty As New DataTable
+        Try
         ' Load takes its schema from the query's result columns and consumes every row.
         dtProperty.Load(dataReader)
+        Finally
         dataReader.Close()
         DBConnection.Close()
+        End Try
         Return dtProperty
     End Function
     ''' <summary>
@@ -83,6 +89,7 @@ Public Class ThePropertyDB
         Dim IsOverwriteableParam As OleDb.OleDbParameter
         Dim DateOfLastModificationParam As OleDb.OleDbParameter
 
+        Try
         ' OLE DB binds these parameters by position, not by name, so the Add order below must
         ' match qryAddProperty's parameter order.
         cmd = New OleDb.OleDbCommand("qryAddProperty", DBConnection)
@@ -124,7 +131,9 @@ Public Class ThePropertyDB
         dataReader = cmd.ExecuteReader
 
         dataReader.Close()
+        Finally
         DBConnection.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -134,6 +143,7 @@ Public Class ThePropertyDB
     Public Shared Sub AddPropertyServer(ByVal saveProperty As TheProperty)
         Dim DBConnection As New OleDb.OleDbConnection(ConnectionString("Server"))
         DBConnection.Open()
+        Try
 
         Dim cmd As OleDb.OleDbCommand
         Dim ThePropertyIDParam As OleDb.OleDbParameter
@@ -175,7 +185,9 @@ Public Class ThePropertyDB
         dataReader = cmd.ExecuteReader
 
         dataReader.Close()
+        Finally
         DBConnection.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -185,6 +197,7 @@ Public Class ThePropertyDB
     Public Shared Sub updProperty(ByVal saveProperty As TheProperty)
         Dim DBConnection As New OleDb.OleDbConnection(ConnectionString("Local"))
         DBConnection.Open()
+        Try
 
         Dim cmd As OleDb.OleDbCommand
         Dim ThePropertyIDParam As OleDb.OleDbParameter
@@ -318,7 +331,9 @@ Public Class ThePropertyDB
         dataReader = cmd.ExecuteReader
 
         dataReader.Close()
+        Finally
         DBConnection.Close()
+        End Try
     End Sub
 
 
@@ -329,6 +344,7 @@ Public Class ThePropertyDB
     Public Shared Sub updPropertyServer(ByVal saveProperty As TheProperty)
         Dim DBConnection As New OleDb.OleDbConnection(ConnectionString("Server"))
         DBConnection.Open()
+        Try
 
         Dim cmd As OleDb.OleDbCommand
         Dim ThePropertyIDParam As OleDb.OleDbParameter
@@ -451,7 +467,9 @@ Public Class ThePropertyDB
         dataReader = cmd.ExecuteReader
 
         dataReader.Close()
+        Finally
         DBConnection.Close()
+        End Try
     End Sub
 
 
@@ -462,6 +480,7 @@ Public Class ThePropertyDB
     Public Shared Function getTheProperty(ByVal ThePropertyID As String) As TheProperty
         Dim DBConnection As New OleDb.OleDbConnection(ConnectionString("Local"))
         DBConnection.Open()
+        Try
 
         Dim cmd As OleDb.OleDbCommand
         Dim ThePropertyIDParam As OleDb.OleDbParameter
@@ -487,8 +506,10 @@ Public Class ThePropertyDB
             resultProperty = theDBProperty
         End If
         dataReader.Close()
-        DBConnection.Close()
         Return resultProperty
+        Finally
+        DBConnection.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -498,6 +519,7 @@ Public Class ThePropertyDB
     Public Shared Function getThePropertyFromServer(ByVal ThePropertyID As String) As TheProperty
         Dim DBConnection As New OleDb.OleDbConnection(ConnectionString("Server"))
         DBConnection.Open()
+        Try
 
         Dim cmd As OleDb.OleDbCommand
         Dim ThePropertyIDParam As OleDb.OleDbParameter
@@ -523,8 +545,10 @@ Public Class ThePropertyDB
         End If
 
         dataReader.Close()
-        DBConnection.Close()
         Return resultProperty
+        Finally
+        DBConnection.Close()
+        End Try
 
     End Function
     ''' <summary>
@@ -534,6 +558,7 @@ Public Class ThePropertyDB
     Public Shared Sub deleteProperty(ByVal PropertyID As String)
         Dim DBConnection As New OleDb.OleDbConnection(ConnectionString("Local"))
         DBConnection.Open()
+        Try
 
         Dim cmd As OleDb.OleDbCommand
         Dim ThePropertyIDParam As OleDb.OleDbParameter
@@ -552,7 +577,9 @@ Public Class ThePropertyDB
         dataReader = cmd.ExecuteReader
 
         dataReader.Close()
+        Finally
         DBConnection.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Despite the name, this always writes False to the import flag of the given local property.
@@ -560,6 +587,7 @@ Public Class ThePropertyDB
     Public Shared Sub setIsImport(ByVal savePropertyID As String)
         Dim DBConnection As New OleDb.OleDbConnection(ConnectionString("Local"))
         DBConnection.Open()
+        Try
 
         Dim cmd As OleDb.OleDbCommand
         Dim ThePropertyIDParam As OleDb.OleDbParameter
@@ -586,7 +614,9 @@ Public Class ThePropertyDB
         dataReader = cmd.ExecuteReader
 
         dataReader.Close()
+        Finally
         DBConnection.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -596,6 +626,7 @@ Public Class ThePropertyDB
     Public Shared Function getFullPropertyInfo(ByVal ThePropertyID As String) As TheProperty
         Dim DBConnection As New OleDb.OleDbConnection(ConnectionString("Local"))
         DBConnection.Open()
+        Try
 
         Dim cmd As OleDb.OleDbCommand
         Dim ThePropertyIDParam As OleDb.OleDbParameter
@@ -617,8 +648,10 @@ Public Class ThePropertyDB
             theEstimate = theDBEstimate
         End If
         dataReader.Close()
-        DBConnection.Close()
         Return theEstimate
+        Finally
+        DBConnection.Close()
+        End Try
     End Function
 
 
@@ -628,6 +661,7 @@ Public Class ThePropertyDB
     Public Shared Sub updateLatLong(ByVal thePropertyID As String, ByVal Latitude As String, ByVal Longitude As String)
         Dim DBConnection As New OleDb.OleDbConnection(ConnectionString("Local"))
         DBConnection.Open()
+        Try
 
         Dim cmd As OleDb.OleDbCommand
         Dim ThePropertyIDParam As OleDb.OleDbParameter
@@ -658,7 +692,9 @@ Public Class ThePropertyDB
         dataReader = cmd.ExecuteReader
 
         dataReader.Close()
+        Finally
         DBConnection.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -668,6 +704,7 @@ Public Class ThePropertyDB
 
         Dim DBConnection As New OleDb.OleDbConnection(ConnectionString("Local"))
         DBConnection.Open()
+        Try
 
         Dim cmd As OleDb.OleDbCommand
         Dim ThePropertyIDParam As OleDb.OleDbParameter
@@ -693,7 +730,9 @@ Public Class ThePropertyDB
         dataReader = cmd.ExecuteReader
 
         dataReader.Close()
+        Finally
         DBConnection.Close()
+        End Try
 
 
     End Sub
@@ -707,6 +746,7 @@ Public Class ThePropertyDB
 
         Dim DBConnection As New OleDb.OleDbConnection(ConnectionString("Server"))
         DBConnection.Open()
+        Try
 
         Dim cmd As OleDb.OleDbCommand
         Dim ThePropertyIDParam As OleDb.OleDbParameter
@@ -725,7 +765,9 @@ Public Class ThePropertyDB
         dataReader = cmd.ExecuteReader
 
         dataReader.Close()
+        Finally
         DBConnection.Close()
+        End Try
 
     End Sub
 End Class
