@@ -205,6 +205,6 @@ Public Class UShapeCollection
         Return CType(InnerList(index), UShape)
     End Function
     Public Function add(ByVal item As UShape) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 End Class
