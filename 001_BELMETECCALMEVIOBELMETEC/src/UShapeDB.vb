@@ -37,8 +37,9 @@ Public Class UShapeDB
         UShapeID_LocalParam.Value = UShapeID
         cmdGetUShapeFromLocal.Parameters.Add(UShapeID_LocalParam)
 
-        Dim drUShape As OleDbDataReader = _
-            cmdGetUShapeFromLocal.ExecuteReader
+        Dim drUShape As OleDbDataReader = Nothing
+        Try
+            drUShape = cmdGetUShapeFromLocal.ExecuteReader
 
         Dim NewUShape As New UShape
 
@@ -71,13 +72,13 @@ Public Class UShapeDB
             End With
         End If
 
-        ' The reader is closed before the connection, which is the order ADO.NET expects for a
-        ' reader bound to that connection.
-        drUShape.Close()
-
-        conLuther.Close()
-
-        Return NewUShape
+            Return NewUShape
+        Finally
+            ' The reader is closed before the connection, which is the order ADO.NET expects for a
+            ' reader bound to that connection.
+            If Not drUShape Is Nothing Then drUShape.Close()
+            conLuther.Close()
+        End Try
     End Function
 
     ''' <summary>
@@ -90,6 +91,7 @@ Public Class UShapeDB
 
         Dim conLuther As New OleDbConnection(ConnectionString("Local"))
         conLuther.Open()
+        Try
 
         Dim cmdAddUShape As New OleDbCommand
         If TheType = "Property" Then
@@ -203,7 +205,9 @@ Public Class UShapeDB
 
         drAddUShapeToLocal.Close()
 
+        Finally
         conLuther.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -221,6 +225,7 @@ Public Class UShapeDB
 
         Dim conLuther As New OleDbConnection(ConnectionString("Local"))
         conLuther.Open()
+        Try
 
         Dim cmdUpdUShapeOnLocal As New OleDbCommand
         If TheType = "Property" Then
@@ -320,7 +325,9 @@ Public Class UShapeDB
 
         drUpdUShapeToLocal.Close()
 
+        Finally
         conLuther.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -331,7 +338,9 @@ Public Class UShapeDB
         ByVal TheType As String)
 
         Dim conLuther As New OleDbConnection(ConnectionString("Local"))
+        Dim drDelUShapeFromLocal As OleDbDataReader
         conLuther.Open()
+        Try
 
         Dim cmdDelUShapeFromLocal As New OleDbCommand
         If TheType = "Property" Then
@@ -350,10 +359,12 @@ Public Class UShapeDB
         UShapeID_LocalParam.Value = UShapeID
         cmdDelUShapeFromLocal.Parameters.Add(UShapeID_LocalParam)
 
-        Dim drDelUShapeFromLocal As OleDbDataReader = _
+        drDelUShapeFromLocal = _
             cmdDelUShapeFromLocal.ExecuteReader
 
+        Finally
         conLuther.Close()
+        End Try
         drDelUShapeFromLocal.Close()
     End Sub
 
@@ -393,6 +404,7 @@ Public Class UShapeDB
 
         Dim drAllUShapes As OleDbDataReader = _
             cmdGetAllUShapesFromLocal.ExecuteReader
+        Try
 
         Dim NewUShape As New UShape
 
@@ -426,7 +438,9 @@ Public Class UShapeDB
             colUShapes.add(NewUShape)
         End While
 
+        Finally
         drAllUShapes.Close()
+        End Try
         Return colUShapes
     End Function
 
@@ -459,8 +473,9 @@ Public Class UShapeDB
         SquareFootID_ServerParam.Value = SquareFoot.SquareFootID
         cmdGetAllUShapesFromServer.Parameters.Add(SquareFootID_ServerParam)
 
-        Dim drAllUShapes As OleDbDataReader = _
-            cmdGetAllUShapesFromServer.ExecuteReader
+        Dim drAllUShapes As OleDbDataReader = Nothing
+        Try
+            drAllUShapes = cmdGetAllUShapesFromServer.ExecuteReader
 
         Dim NewUShape As New UShape
 
@@ -492,9 +507,11 @@ Public Class UShapeDB
             colUShapes.add(NewUShape)
         End While
 
-        ' Here both the reader and this method's own connection are closed, in that order.
-        drAllUShapes.Close()
-        conBigWilly.Close()
+        Finally
+            ' Here both the reader and this method's own connection are closed, in that order.
+            If Not drAllUShapes Is Nothing Then drAllUShapes.Close()
+            conBigWilly.Close()
+        End Try
 
         Return colUShapes
     End Function
@@ -506,6 +523,7 @@ Public Class UShapeDB
     Public Shared Sub AddUShapeToAssignmentServer(ByVal Item As UShape)
         Dim conBigWilly As New OleDbConnection(ConnectionString("Server"))
         conBigWilly.Open()
+        Try
 
         Dim cmdAddUShape As New OleDbCommand
         cmdAddUShape.CommandText = "qryAddUShape_Property"
@@ -607,6 +625,8 @@ Public Class UShapeDB
             cmdAddUShape.ExecuteReader
 
         drAddUShapeToServer.Close()
+        Finally
         conBigWilly.Close()
+        End Try
     End Sub
 End Class
