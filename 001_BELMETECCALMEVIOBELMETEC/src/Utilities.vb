@@ -183,7 +183,7 @@ Public Class Utilities
             cmd.CommandType = CommandType.Text
             cmd.Parameters.AddWithValue("?", If(StructureType, ""))
         Else
-            cmd.CommandType = CommandType.TableDirect
+            cmd.CommandType = CommandType.Text
         End If
         reader = cmd.ExecuteReader()
 
@@ -289,7 +289,7 @@ Public Class Utilities
 
         strsql = "SELECT COUNT(*) FROM tblProperty"
         cmd = New OleDbCommand(strsql, cnn)
-        cmd.CommandType = CommandType.TableDirect
+        cmd.CommandType = CommandType.Text
         reader = cmd.ExecuteReader()
         While reader.Read
             totalProps = reader(0).ToString
@@ -385,6 +385,7 @@ Public Class Utilities
 
                     transaction.Rollback()
                     cmdConn.Close()
+                    Return False
 
                 Finally
 
@@ -436,6 +437,7 @@ Public Class Utilities
 
                     transaction.Rollback()
                     cmdConn.Close()
+                    Throw
 
                 Finally
 
@@ -486,6 +488,7 @@ Public Class Utilities
 
                     transaction.Rollback()
                     cmdConn.Close()
+                    Throw
 
                 Finally
 
@@ -544,6 +547,7 @@ Public Class Utilities
                 Catch ex As OleDbException
                     transaction.Rollback()
                     cmdConn.Close()
+                    Throw
 
                 Finally
                     If Not (transaction Is Nothing) Then
@@ -954,7 +958,9 @@ Public Class Utilities
                                     dtAssessment.Rows.Add(newrow)
                                 Else
                                     'if property with out an assessment meeting this criteria changes this propertyid
-                                    runningListOfPropIDsToFilterOut(headerRowProperty("PropertyID").ToString())
+                                    If Not hasAssessmentInRange(apc, minPerc, maxPerc) Then
+                                        runningListOfPropIDsToFilterOut(headerRowProperty("PropertyID").ToString())
+                                    End If
                                 End If
 
                             Else
@@ -995,7 +1001,7 @@ Public Class Utilities
                 ds.Relations.Add(relation)
 
             Catch ex As OleDbException
-
+                Throw
             End Try
         ElseIf maxPerc = 100 Then
 
@@ -1138,6 +1144,17 @@ Public Class Utilities
         End If
     End Sub
 
+
+    Private Shared Function hasAssessmentInRange(ByVal apc As AssessmentPreviewCollection, ByVal minPerc As Double, ByVal maxPerc As Double) As Boolean
+        For Each ap As AssessmentPreview In apc
+            If (ap.PercentDamaged <> "Data Entry Incomplete") Then
+                If (minPerc <= CDbl(Replace(ap.PercentDamaged, "%", "")) And maxPerc >= CDbl(Replace(ap.PercentDamaged, "%", ""))) Then
+                    Return True
+                End If
+            End If
+        Next
+        Return False
+    End Function
 
     Public Shared Function getSearchByCustomField(ByVal CustomFieldID As String, ByVal CustomFieldString As String, ByVal tblName As String) As DataSet
 
@@ -1322,7 +1339,7 @@ Public Class Utilities
                              "ON tblProperty.PropertyID = tblAssessment.PropertyID"
 
         cmdSearchTable = New OleDbCommand(strsqlSearchTable, cnnSearchTable)
-        cmdSearchTable.CommandType = CommandType.TableDirect
+        cmdSearchTable.CommandType = CommandType.Text
         readerSearchTable = cmdSearchTable.ExecuteReader()
 
         Dim dtSearchTableTemp As DataTable = New DataTable("tblTempCustom")
@@ -1334,12 +1351,12 @@ Public Class Utilities
         readerSearchTable.Close()
 
         Dim szFilter As String
-        szFilter = "CustomFieldID='" & theCustomFieldID & "' AND TheValue LIKE '%" & searchCriteria & "%'"
+        szFilter = "CustomFieldID='" & theCustomFieldID & "' AND TheValue LIKE '%" & sQuote(searchCriteria) & "%'"
         Dim theCustomView As New DataView(dtGetCustoms, szFilter, "theValue", DataViewRowState.CurrentRows)
 
         dtSearchTableTemp = theCustomView.ToTable()
 
-        Return dtSearchTable
+        Return dtSearchTableTemp
 
     End Function
 
