@@ -15,7 +15,7 @@ Public Class ZipCodeInfoCollection
     End Function
 
     Function add(ByVal item As ZipCodeInfo) As Integer
-        MyBase.InnerList.Add(item)
+        Return MyBase.InnerList.Add(item)
     End Function
 
 End Class
