@@ -15,9 +15,10 @@ Public Class ZipCodeInfoDB
         Dim myParam As OleDbParameter
         Dim datacomm As OleDbCommand
         Dim dataconn As New OleDbConnection(DataAccess.ConnectionString("Local"))
-        Dim datareader As OleDbDataReader
+        Dim datareader As OleDbDataReader = Nothing
         Dim mZipCodeInfo As ZipCodeInfo
 
+        Try
         dataconn.Open()
 
         datacomm = New OleDbCommand("qryGetZipCodeInfo", dataconn)
@@ -48,6 +49,10 @@ Public Class ZipCodeInfoDB
         Loop
 
         Return mZipCodeInfo
+        Finally
+            If datareader IsNot Nothing Then datareader.Close()
+            dataconn.Dispose()
+        End Try
     End Function
 
 End Class
