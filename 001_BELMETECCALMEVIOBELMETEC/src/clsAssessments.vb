@@ -260,7 +260,7 @@ Public Class AdditionalAdjustmentsCollection
 
     End Function
     Public Function add(ByVal item As AdditionalAdjustments) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
 
     End Function
 
