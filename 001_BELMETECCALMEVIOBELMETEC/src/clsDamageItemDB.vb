@@ -159,6 +159,7 @@ Public Class DamageItemDB
 
         Dim myConnection As New OleDbConnection(ConnectionString("Local"))
         myConnection.Open()
+        Try
         Dim myCommand As New OleDbCommand("qryGetDamageItemsByTypeID", myConnection)
         myCommand.CommandType = CommandType.StoredProcedure
         Dim p_DamageTypeID As New OleDbParameter
@@ -183,7 +184,9 @@ Public Class DamageItemDB
             getDamageItemByTypeID.add(DamageItem)
         Loop
         reader.Close()
+        Finally
         myConnection.Close()
+        End Try
 
     End Function
 
@@ -196,6 +199,7 @@ Public Class DamageItemDB
 
         Dim myConnection As New OleDbConnection(ConnectionString("Local"))
         myConnection.Open()
+        Try
         Dim myCommand As New OleDbCommand("qryGetDamageID_DamageName", myConnection)
         myCommand.CommandType = CommandType.StoredProcedure
         Dim p_DamageName As New OleDbParameter
@@ -212,9 +216,11 @@ Public Class DamageItemDB
             End With
         Loop
         reader.Close()
-        myConnection.Close()
-
         getDamageID_DamageName = DamageItem
+        Finally
+        myConnection.Close()
+        End Try
+
 
     End Function
 
@@ -226,6 +232,7 @@ Public Class DamageItemDB
 
         Dim myConnection As New OleDbConnection(ConnectionString("Local"))
         myConnection.Open()
+        Try
         Dim myCommand As New OleDbCommand("qryAddAssessment_Damage", myConnection)
         myCommand.CommandType = CommandType.StoredProcedure
         ' OleDb binds parameters by position, not by ParameterName. These three Adds must stay in
@@ -250,7 +257,9 @@ Public Class DamageItemDB
 
         Dim DamageItem As New Refinement
         reader.Close()
+        Finally
         myConnection.Close()
+        End Try
 
     End Sub
 
@@ -263,6 +272,7 @@ Public Class DamageItemDB
 
         Dim myConnection As New OleDbConnection(ConnectionString("Local"))
         myConnection.Open()
+        Try
         Dim myCommand As New OleDbCommand("qryGetDamageID_DamageName", myConnection)
         myCommand.CommandType = CommandType.StoredProcedure
         Dim p_DamageName As New OleDbParameter
@@ -279,9 +289,11 @@ Public Class DamageItemDB
             End With
         End If
         reader.Close()
-        myConnection.Close()
-
         getDamageID = DamageItem
+        Finally
+        myConnection.Close()
+        End Try
+
 
     End Function
     ''' <summary>
@@ -292,6 +304,7 @@ Public Class DamageItemDB
         getDamagePercent = New DamageItem
         Dim myConnection As New OleDbConnection(ConnectionString("Local"))
         myConnection.Open()
+        Try
         Dim myCommand As New OleDbCommand("qryGetDamagePercent", myConnection)
         myCommand.CommandType = CommandType.StoredProcedure
         Dim p_RecordID As New OleDbParameter
@@ -311,9 +324,11 @@ Public Class DamageItemDB
             End With
         Loop
         reader.Close()
-        myConnection.Close()
-
         getDamagePercent = DamageItem
+        Finally
+        myConnection.Close()
+        End Try
+
     End Function
 
     ''' <summary>
@@ -324,6 +339,7 @@ Public Class DamageItemDB
 
         Dim myConnection As New OleDbConnection(ConnectionString("Local"))
         myConnection.Open()
+        Try
         Dim myCommand As New OleDbCommand("qryDelAssessment_Damage", myConnection)
         myCommand.CommandType = CommandType.StoredProcedure
         Dim p_AssessmentID As New OleDbParameter
@@ -333,7 +349,9 @@ Public Class DamageItemDB
         Dim reader As OleDbDataReader = myCommand.ExecuteReader()
 
         reader.Close()
+        Finally
         myConnection.Close()
+        End Try
 
     End Sub
 
@@ -345,6 +363,7 @@ Public Class DamageItemDB
 
         Dim myConnection As New OleDbConnection(ConnectionString("Local"))
         myConnection.Open()
+        Try
         Dim myCommand As New OleDbCommand("qryGetDamageItemByGroupID", myConnection)
         myCommand.CommandType = CommandType.StoredProcedure
         Dim p_DamageGroupID As New OleDbParameter
@@ -363,7 +382,9 @@ Public Class DamageItemDB
             getDamageItemByGroupID.add(DamageItem)
         Loop
         reader.Close()
+        Finally
         myConnection.Close()
+        End Try
 
     End Function
 
@@ -376,6 +397,7 @@ Public Class DamageItemDB
 
         Dim myConnection As New OleDbConnection(ConnectionString("Local"))
         myConnection.Open()
+        Try
         Dim myCommand As New OleDbCommand("qryGetDamageItem_AssessmentID", myConnection)
         myCommand.CommandType = CommandType.StoredProcedure
         Dim p_AssessmentID As New OleDbParameter
@@ -394,7 +416,9 @@ Public Class DamageItemDB
             getDamageItems_AssessmentID.Add(DamageItem)
         Loop
         reader.Close()
+        Finally
         myConnection.Close()
+        End Try
 
     End Function
 
@@ -407,6 +431,7 @@ Public Class DamageItemDB
         ByVal AssessmentID As String)
         Dim cn As New OleDbConnection(ConnectionString("Server"))
         cn.Open()
+        Try
         Dim cmd As New OleDbCommand("qryAddAssessment_Damage", cn)
         cmd.CommandType = CommandType.StoredProcedure
         Dim p_AssessmentID As New OleDbParameter
@@ -423,7 +448,9 @@ Public Class DamageItemDB
         cmd.Parameters.Add(p_PercentDamage)
         Dim rdr As OleDbDataReader = cmd.ExecuteReader()
         rdr.Close()
+        Finally
         cn.Close()
+        End Try
 
     End Sub
 
@@ -437,6 +464,7 @@ Public Class DamageItemDB
 
         Dim myConnection As New OleDbConnection(ConnectionString("Server"))
         myConnection.Open()
+        Try
         Dim myCommand As New OleDbCommand("qryGetDamageItem_AssessmentID", myConnection)
         myCommand.CommandType = CommandType.StoredProcedure
         Dim p_AssessmentID As New OleDbParameter
@@ -455,7 +483,9 @@ Public Class DamageItemDB
             getDamageItems_AssessmentIDFromServer.add(DamageItem)
         Loop
         reader.Close()
+        Finally
         myConnection.Close()
+        End Try
 
     End Function
 
