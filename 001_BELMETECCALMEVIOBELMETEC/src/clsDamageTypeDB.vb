@@ -107,6 +107,8 @@ Public Class DamageTypeDB
     ''' </summary>
     Public Shared Function getDamageType(ByVal DamageID As Integer) As DamageType
         Dim myConnection As New OleDbConnection(ConnectionString("Local"))
+        Dim reader As OleDbDataReader = Nothing
+        Try
         myConnection.Open()
         Dim myCommand As New OleDbCommand("qryGetDamageType", myConnection)
         myCommand.CommandType = CommandType.StoredProcedure
@@ -115,7 +117,7 @@ Public Class DamageTypeDB
         p_DamageTypeID.Value = DamageID
         myCommand.Parameters.Add(p_DamageTypeID)
 
-        Dim reader As OleDbDataReader = myCommand.ExecuteReader()
+        reader = myCommand.ExecuteReader()
         Dim DamageTypeItRead As New DamageType
         If reader.Read() Then
             With DamageTypeItRead
@@ -123,16 +125,19 @@ Public Class DamageTypeDB
                 If Not IsDBNull(reader.Item("DamageType")) Then .DamageType = reader.Item("DamageType")
             End With
         End If
-        reader.Close()
-        myConnection.Close()
 
         getDamageType = DamageTypeItRead
+        Finally
+            If Not reader Is Nothing Then reader.Close()
+            myConnection.Close()
+        End Try
 
     End Function
     Public Shared Function getAllDamageTypes() As ArrayList
         getAllDamageTypes = New ArrayList
         Dim myConnection As New OleDbConnection(ConnectionString("Local"))
         myConnection.Open()
+        Try
         Dim myCommand As New OleDbCommand("qryGetAllDamageTypes", myConnection)
         ' TableDirect opens the named object directly as a table, so no parameters are passed.
         myCommand.CommandType = CommandType.TableDirect
@@ -150,6 +155,8 @@ Public Class DamageTypeDB
             getAllDamageTypes.Add(DamageTypeItRead)
         Loop
         reader.Close()
+        Finally
         myConnection.Close()
+        End Try
     End Function
 End Class
