@@ -35,8 +35,9 @@ Namespace My
             ' Centres a 300-pixel box on the main window's screen position, e.g. left edge 100 and
             ' width 1000 give 100 + 500 - 150 = 450.
             SubPoint = New Point(CInt(frmMDIParent.PointToScreen(New System.Drawing.Point(0, 0)).X + (frmMDIParent.Width / 2) - (300 / 2)), CInt(frmMDIParent.PointToScreen(New System.Drawing.Point(0, 0)).Y + (frmMDIParent.Height / 2) - (300 / 2)))
-            MessageForm.ShowDialog()
+            MessageForm.StartPosition = System.Windows.Forms.FormStartPosition.Manual
             MessageForm.Location = SubPoint
+            MessageForm.ShowDialog()
 
             Dim publishProperties As New System.Collections.Specialized.NameValueCollection
             publishProperties.Add("Form Name", "Application Error Handler")
