@@ -17,11 +17,12 @@ Partial Public Class ValidationRules
         Try
             ' Makes sure all of the error provider icons are gone (if all of the required fields are filled).
             theForm.ErrorProvider1.SetError(theForm.cbDateOfInspection, "")
-            ' Like the line above, these clears run on every call, whatever ControlName is.
-            ' Validating one unrelated field therefore removes these date icons until their own
-            ' blocks run again.
-            theForm.ErrorProvider2.SetError(theForm.cbDateOfDamage, "")
-            theForm.ErrorProvider2.SetError(theForm.cbDateOfConstruction, "")
+            ' Unlike the line above, these clears run only in a full pass, where the blocks for
+            ' these dates set their icons again.
+            If ControlName = "" Then
+                theForm.ErrorProvider2.SetError(theForm.cbDateOfDamage, "")
+                theForm.ErrorProvider2.SetError(theForm.cbDateOfConstruction, "")
+            End If
 
 
             ' The ID must be exactly six characters after trimming and numeric. For example,
@@ -203,7 +204,7 @@ Partial Public Class ValidationRules
 
             ' As for longitude, the extra conditions apply only to the full pass; a call naming
             ' this key always runs the state check.
-            If ControlName = "tbLatitudeVState" Or ControlName = "" And (theForm.tbLongitude.Text <> "" And theForm.CheckLatLong = True) Then
+            If ControlName = "tbLatitudeVState" Or ControlName = "" And (theForm.tbLatitude.Text <> "" And theForm.CheckLatLong = True) Then
                 Dim errLatitude As String = ""
 
                 Dim LongOK As Boolean
@@ -483,8 +484,8 @@ Partial Public Class ValidationRules
             End If
 
             If ControlName = "cbSuffix" Or ControlName = "" Then
-                Dim tempVariable As String = theForm.cbSuffix.SelectedText
-                If tempVariable.Length > 1 Then
+                Dim tempVariable As String = theForm.cbSuffix.Text
+                If tempVariable.Length < 1 Then
                     theForm.ErrorProvider2.SetError(theForm.cbSuffix, "Please choose a suffix.")
                 Else
                     theForm.ErrorProvider2.SetError(theForm.cbSuffix, "")
@@ -614,7 +615,7 @@ Partial Public Class ValidationRules
                 If tempVariable = "Select One..." And theForm.cbDepreciationRating.Visible = True Then
                     theForm.ErrorProvider2.SetError(theForm.cbDepreciation, "Please choose the depreciation rating.")
                 Else
-                    If theForm.cbNoPyhsicalDamage.Checked = False Then
+                    If theForm.cbNoPyhsicalDamage.Checked = False And Not (theForm.cbDepreciation.Text = "Select One..." And theForm.cbDepreciation.Visible = True) Then
                         theForm.ErrorProvider2.SetError(theForm.cbDepreciation, "")
                     End If
                 End If
@@ -952,13 +953,11 @@ Partial Public Class ValidationRules
                 ThisAssessment.TheAdditionalAdjustments.AddRefine3Name = theForm.tbAddRefine3Name.Text
             End If
 
-            ' Callers select this block with "rtbLumpSumRefine1Name", though the value comes from
-            ' tbLumpSumRefine1Name.
-            If ControlName = "rtbLumpSumRefine1Name" Or ControlName = "" Then
+            If ControlName = "tbLumpSumRefine1Name" Or ControlName = "" Then
                 ThisAssessment.TheAdditionalAdjustments.LumpSumRefine1Name = theForm.tbLumpSumRefine1Name.Text
             End If
 
-            If ControlName = "rtbCommunityUse" Or ControlName = "" Then
+            If ControlName = "tbLumpSumRefine2Name" Or ControlName = "" Then
                 ThisAssessment.TheAdditionalAdjustments.LumpSumRefine2Name = theForm.tbLumpSumRefine2Name.Text
             End If
 
