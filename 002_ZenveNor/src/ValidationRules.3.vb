@@ -106,7 +106,7 @@ Partial Public Class ValidationRules
             End If
 
             'Check to make sure Latitude is in the correct state
-            If ControlName = "tbLatitudeVState" Or ControlName = "" And Not (theForm.tbLongitude.Text = "") Then
+            If ControlName = "tbLatitudeVState" Or ControlName = "" And Not (theForm.tbLatitude.Text = "") Then
                 validationErrorText = ""
                 If theForm.tbLatitude.Text = "" Then theForm.tbLatitude.Text = "0"
                 Dim Valid As Boolean
