@@ -24,8 +24,9 @@ Partial Public Class ValidationRules
         ''''For general info form
         If ControlName = "tbdvCity" Or ControlName = "" Then
             sTmp = theForm.tbdvCity.Text.Trim()
-            If (sTmp.Length <> 0) And sTmp.Length < 1 Then
+            If sTmp.Length < 1 Then
                 theForm.ErrorProvider2.SetError(theForm.tbdvCity, "Please enter the city for the property.")
+                bFlag = True
             Else
                 theForm.ErrorProvider2.SetError(theForm.tbdvCity, "")
             End If
@@ -41,6 +42,7 @@ Partial Public Class ValidationRules
             Dim regexPhone As New Regex("^[01]?[- .]?(\([2-9]\d{2}\)|[2-9]\d{2})[- .]?\d{3}[- .]?\d{4}$")
             If Not regexPhone.IsMatch(sTmp) Then
                 theForm.ErrorProvider2.SetError(theForm.tbdvInspectorPhoneNumber, "Please enter a valid phone number (with area code) for the building address.")
+                bFlag = True
             Else
                 theForm.ErrorProvider2.SetError(theForm.tbdvInspectorPhoneNumber, "")
             End If
@@ -52,6 +54,7 @@ Partial Public Class ValidationRules
             sTmp = theForm.cbdvState.SelectedIndex
             If (sTmp = 0 Or sTmp < 1) Then
                 theForm.ErrorProvider2.SetError(theForm.cbdvState, "Please enter the state for the property.")
+                bFlag = True
             Else
                 theForm.ErrorProvider2.SetError(theForm.cbdvState, "")
             End If
@@ -62,6 +65,7 @@ Partial Public Class ValidationRules
             sTmp = theForm.cbdvCounty.SelectedIndex
             If (sTmp = 0 Or sTmp < 1) Then
                 theForm.ErrorProvider2.SetError(theForm.cbdvCounty, "Please enter the county for the property.")
+                bFlag = True
             Else
                 theForm.ErrorProvider2.SetError(theForm.cbdvCounty, "")
             End If
@@ -75,6 +79,7 @@ Partial Public Class ValidationRules
             If Not regexZip.IsMatch(sTmp) And sTmp.Length <> 0 Then
                 theForm.ErrorProvider2.SetError(theForm.tbdvZip, "Please enter a valid zip code for the property" & ControlChars.CrLf & _
                 "(Either 'XXXXX', 'XXXXX-XXXX' or 'XXXXXXXXX').")
+                bFlag = True
             Else
                 theForm.ErrorProvider2.SetError(theForm.tbdvZip, "")
             End If
@@ -106,6 +111,7 @@ Partial Public Class ValidationRules
                     yearOfConstructionErrorMessage = "Please enter a valid Year"
                 End Try
                 theForm.ErrorProvider2.SetError(theForm.tbdvYearOfConstruction, yearOfConstructionErrorMessage)
+                If yearOfConstructionErrorMessage <> "" Then bFlag = True
             End If
         End If
 
@@ -118,6 +124,7 @@ Partial Public Class ValidationRules
                 theForm.ErrorProvider2.SetError(theForm.tbdvNFIPCommunityID, "")
             Else
                 theForm.ErrorProvider2.SetError(theForm.tbdvNFIPCommunityID, "Please enter a valid NFIP Community Name ID, this is a 6-digit number.")
+                bFlag = True
             End If
         End If
 
@@ -143,6 +150,7 @@ Partial Public Class ValidationRules
                 End If
                 If Not bfeFlag Then
                     theForm.ErrorProvider2.SetError(theForm.tbdvBFE, "BFE must have at least one decimal place and/or have a place holder if entering a decimal, and be greater than -10.0.")
+                    bFlag = True
                 Else
                     theForm.ErrorProvider2.SetError(theForm.tbdvBFE, "")
                 End If
@@ -152,10 +160,11 @@ Partial Public Class ValidationRules
 
         If ControlName = "cbdvFirmZone" Or ControlName = "" Then
             sTmp = theForm.cbdvFirmZone.SelectedIndex
-            If (sTmp = 0) Or (sTmp.Length > 0) Then
+            If (sTmp = 0) Or (sTmp > 0) Then
                 theForm.ErrorProvider2.SetError(theForm.cbdvFirmZone, "")
             Else
                 theForm.ErrorProvider2.SetError(theForm.cbdvFirmZone, "Please choose a FIRM Zone.")
+                bFlag = True
             End If
         End If
 
@@ -171,9 +180,11 @@ Partial Public Class ValidationRules
                         theForm.ErrorProvider2.SetError(theForm.cbdvDateOfFirmPanel, "")
                     Else
                         theForm.ErrorProvider2.SetError(theForm.cbdvDateOfFirmPanel, "Please enter the date of firm panel - must be before today.")
+                        bFlag = True
                     End If
                 Catch ex As Exception
                     theForm.ErrorProvider2.SetError(theForm.cbdvDateOfFirmPanel, "Please enter the date of FIRM panel - must be before today.")
+                    bFlag = True
                     Exit Try
                 End Try
             End If
@@ -181,10 +192,11 @@ Partial Public Class ValidationRules
 
         If ControlName = "cbdvFW" Or ControlName = "" Then
             sTmp = theForm.cbdvFW.SelectedIndex
-            If (sTmp = 0 Or sTmp.Length > 0) Then
+            If (sTmp = 0 Or sTmp > 0) Then
                 theForm.ErrorProvider2.SetError(theForm.cbdvFW, "")
             Else
                 theForm.ErrorProvider2.SetError(theForm.cbdvFW, "Please choose a floodway type.")
+                bFlag = True
             End If
         End If
 
@@ -198,6 +210,7 @@ Partial Public Class ValidationRules
                     theForm.ErrorProvider2.SetError(theForm.tbdvDurationOfFlood, "")
                 Else
                     theForm.ErrorProvider2.SetError(theForm.tbdvDurationOfFlood, "Please enter a numeric value.")
+                    bFlag = True
                 End If
             Else
                 theForm.ErrorProvider2.SetError(theForm.tbdvDurationOfFlood, "")
@@ -213,6 +226,7 @@ Partial Public Class ValidationRules
                 sTmp = theForm.cbdvUnitOfMeasureTime.SelectedIndex
                 If sTmp < 1 Then
                     theForm.ErrorProvider2.SetError(theForm.cbdvUnitOfMeasureTime, "Please enter the measure of time.")
+                    bFlag = True
                 Else
                     theForm.ErrorProvider2.SetError(theForm.cbdvUnitOfMeasureTime, "")
                 End If
