@@ -204,9 +204,9 @@ Partial Public Class ValidationRules
                   errorMessage = "Please enter numeric values in decimal format with at least 5 decimal places."
                Else
                   ' The pattern is not anchored. It passes if some part of the text has a whole
-                  ' part of 1 to 90 followed by a point and five digits. So "-97.12345" passes on
+                  ' part of 1 to 180 followed by a point and five digits. So "-97.12345" passes on
                   ' "97.12345", and a sixth decimal is allowed, while "-97.1234" fails.
-                  Dim sPattern As String = "([1-8]?[1-9]|[1-9]0)\.{1}\d{5}"
+                  Dim sPattern As String = "(1[0-7][0-9]|180|[1-8]?[1-9]|[1-9]0)\.{1}\d{5}"
 
                   'Create regular expression object for long
                   Dim regLong As Regex = New Regex(sPattern)
@@ -244,17 +244,17 @@ Partial Public Class ValidationRules
          ' then check that the Longitude is within the state selected
          If ControlName = "tbLongitudeVState" Or (ControlName = "" And _
                                     theForm.tbLongitude.Text <> "" _
-                                    And theForm.CheckLatLong) Then
+                                    And theForm.CheckLatLong And IsNumeric(theForm.tbLongitude.Text)) Then
 
             'Validation Rules
             Dim errorMessage As String = ""
             ' Runs when named as "tbLongitudeVState", or in a full pass when the longitude box has
-            ' text and CheckLatLong is set.
+            ' numeric text and CheckLatLong is set.
             Dim bCorrectLong As Boolean = False
 
             ' The position of the selected state in cbState is passed, not SelectedValue, so
             ' checkLongitude depends on the list order. Text that CDbl cannot read throws here,
-            ' and the outer Catch then stops the whole pass.
+            ' and the outer Catch then ends the call.
             bCorrectLong = Utilities.checkLongitude(CDbl(theForm.tbLongitude.Text), _
                theForm.cbState.SelectedIndex)
 
@@ -266,9 +266,11 @@ Partial Public Class ValidationRules
                ThisProperty.Longitude = theForm.tbLongitude.Text.Trim
             End If
             ' In a full pass this runs after the format check above and writes to the same
-            ' tbLongitude slot on ErrorProvider2, so its result replaces the earlier message. An
-            ' empty message here clears a format error set a few lines before.
-            theForm.ErrorProvider2.SetError(theForm.tbLongitude, errorMessage)
+            ' tbLongitude slot on ErrorProvider2, so there only an out-of-state message is
+            ' written, leaving the format check's result in place otherwise.
+            If errorMessage.Length > 0 Or ControlName = "tbLongitudeVState" Then
+               theForm.ErrorProvider2.SetError(theForm.tbLongitude, errorMessage)
+            End If
 
             'set state error provider if there is an error with the latitude
             If errorMessage.Length > 0 Then
@@ -276,6 +278,8 @@ Partial Public Class ValidationRules
                ' uses ErrorProvider3. Each provider keeps its own message per control, so clearing
                ' one leaves the other in place.
                theForm.ErrorProvider2.SetError(theForm.cbState, "The Latitude / Longitude you entered is not within the state you selected.")
+            ElseIf theForm.ErrorProvider2.GetError(theForm.tbLatitude) <> "The Latitude you entered is not within the state you selected." Then
+               theForm.ErrorProvider2.SetError(theForm.cbState, "")
             End If
 
          End If
@@ -326,7 +330,7 @@ Partial Public Class ValidationRules
          ' then check that the Latitude is within the state selected
          If ControlName = "tbLatitudeVState" Or (ControlName = "" And _
                         theForm.tbLatitude.Text <> "" _
-                        And theForm.CheckLatLong) Then
+                        And theForm.CheckLatLong And IsNumeric(theForm.tbLatitude.Text)) Then
 
             'Validation Rules
             Dim errorMessage As String = ""
@@ -344,13 +348,17 @@ Partial Public Class ValidationRules
             If errorMessage.Length = 0 Then
                ThisProperty.Latitude = theForm.tbLatitude.Text.Trim
             End If
-            ' As with longitude, this replaces the message the format check put on tbLatitude, so
-            ' an in-state result clears an earlier format error.
-            theForm.ErrorProvider2.SetError(theForm.tbLatitude, errorMessage)
+            ' As with longitude, in a full pass only an out-of-state message replaces the result
+            ' the format check put on tbLatitude.
+            If errorMessage.Length > 0 Or ControlName = "tbLatitudeVState" Then
+               theForm.ErrorProvider2.SetError(theForm.tbLatitude, errorMessage)
+            End If
 
             'set state error provider if there is an error with the latitude
             If errorMessage.Length > 0 Then
                theForm.ErrorProvider2.SetError(theForm.cbState, "The Latitude / Longitude you entered is not within the state you selected.")
+            ElseIf theForm.ErrorProvider2.GetError(theForm.tbLongitude) <> "The Longitude you entered is not within the state you selected." Then
+               theForm.ErrorProvider2.SetError(theForm.cbState, "")
             End If
 
          End If
@@ -1016,8 +1024,8 @@ Partial Public Class ValidationRules
             tbValue = theForm.cbDepreciationRating.Text
 
             ' The rating check writes to the cbDepreciation slot, the same one the depreciation
-            ' check above uses. In a full pass this block runs last, so its result stands for
-            ' both.
+            ' check above uses. It clears that slot only when the depreciation itself is chosen
+            ' or hidden.
             If tbValue = "Select One..." And theForm.cbDepreciationRating.Visible Then
 
                'set the error provider to show input is bad
@@ -1025,7 +1033,7 @@ Partial Public Class ValidationRules
 
             Else
 
-               If Not theForm.cbNoPyhsicalDamage.Checked Then
+               If Not theForm.cbNoPyhsicalDamage.Checked And Not (theForm.cbDepreciation.Text = "Select One..." And theForm.cbDepreciation.Visible) Then
                   'set the error provider to show input is good
                   theForm.ErrorProvider2.SetError(theForm.cbDepreciation, "")
                End If
@@ -1780,14 +1788,14 @@ Partial Public Class ValidationRules
          End If
 
          'If the Additional Refinement LumpSumRefine2Name2 textbox is empty....
-         If ControlName = "rtbCommunityUse" Or ControlName = "" Then
+         If ControlName = "rtbLumpSumRefine2Name" Or ControlName = "tbLumpSumRefine2Name" Or ControlName = "" Then
 
             ThisAssessment.TheAdditionalAdjustments.LumpSumRefine2Name = theForm.tbLumpSumRefine2Name.Text
 
          End If
 
          'If the Reference Document is empty....
-         If ControlName = "tbReferemceDocument" Or ControlName = "" Then
+         If ControlName = "tbReferenceDocument" Or ControlName = "tbReferemceDocument" Or ControlName = "" Then
 
             ' Reference Document
             ThisAssessment.TheDepreciation.ReferenceDocument = theForm.tbReferenceDocument.Text
