@@ -48,6 +48,10 @@ Public Class frmAssignmentDetails
         LoadFirmZone()
         ' This replaces theAssignment, and every step after it reads theAssignment.wProperty.
         loadAssignmentData()
+        If theAssignment Is Nothing Then
+            Me.Close()
+            Return
+        End If
         ' The automatic custom fields fill the panel first. LoadCustomFieldPanelWithData below
         ' overwrites it with the property's own fields. When the property has none, no Case
         ' matches there and the automatic fields stay on screen.
@@ -674,6 +678,9 @@ Public Class frmAssignmentDetails
             End If
 
         End If
+        If theAssignment IsNot Nothing AndAlso CType(cbRegFloodway.SelectedValue, Integer) <> theAssignment.wProperty.NFIPInfo.FloodWayID Then
+            cbRegFloodway.SelectedIndex = -1
+        End If
     End Sub
     ''' <summary>
     ''' The DataSource is cleared before Items.Clear because a bound ComboBox does not allow its
@@ -871,7 +878,8 @@ Public Class frmAssignmentDetails
             theAssignment.wProperty.ThePropertyAddress.StreetSuffixID = CType(cbStreetSuffix.SelectedValue, Integer)
             theAssignment.wProperty.ThePropertyAddress.City = tbCity.Text.Trim
             ' An empty selection gives Nothing, which CType converts to 0, so a disabled county
-            ' list saves CountyID 0. The same applies to the other combo IDs.
+            ' list saves CountyID 0. The same applies to the other combo IDs, except the floodway,
+            ' which keeps its stored value when nothing is selected.
             theAssignment.wProperty.ThePropertyAddress.CountyID = CType(cbCounty.SelectedValue, Integer)
             theAssignment.wProperty.ThePropertyAddress.StateID = CType(cbState.SelectedValue, Integer)
             theAssignment.wProperty.ThePropertyAddress.Zip = tbZipCode.Text.Trim
@@ -890,7 +898,9 @@ Public Class frmAssignmentDetails
 
             theAssignment.wProperty.NFIPInfo.FirmZoneID = CType(cbFirmZone.SelectedValue, Integer)
             theAssignment.wProperty.NFIPInfo.FirmPanelDate = cbDateOfFirmPanelNon.Value
-            theAssignment.wProperty.NFIPInfo.FloodWayID = CType(cbRegFloodway.SelectedValue, Integer)
+            If cbRegFloodway.SelectedIndex >= 0 Then
+                theAssignment.wProperty.NFIPInfo.FloodWayID = CType(cbRegFloodway.SelectedValue, Integer)
+            End If
             Dim resultMessage As String = "Your changes have been saved."
             ' A failed update is published with the form name and stack trace, and the user is
             ' asked to check the changes. theAssignment keeps the edited values.
@@ -919,8 +929,9 @@ Public Class frmAssignmentDetails
 
             theMessage.BannerText = "Assignment Details"
             theMessage.theMessage = resultMessage
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = loc
+            theMessage.ShowDialog()
         End If
 
         MyClass.Close()
