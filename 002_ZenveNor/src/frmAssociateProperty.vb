@@ -69,8 +69,9 @@ Public Class frmAssociateProperty
                 theMessage = New frmMessage
                 theMessage.BannerText = "Pick a Property"
                 theMessage.theMessage = "Please select a property - check a check box on the corresponding row."
-                theMessage.ShowDialog()
+                theMessage.StartPosition = FormStartPosition.Manual
                 theMessage.Location = tl
+                theMessage.ShowDialog()
             Else
                 Me.Close()
             End If
@@ -83,8 +84,9 @@ Public Class frmAssociateProperty
             theMessage = New frmMessage
             theMessage.BannerText = "Pick a Property"
             theMessage.theMessage = "Please select a property - check a check box on the corresponding row."
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = tmp
+            theMessage.ShowDialog()
         End Try
     End Sub
 
@@ -111,9 +113,11 @@ Public Class frmAssociateProperty
             For Each row In UltraGrid1.Rows
                 If e.Cell.Row.Index <> row.Index Then
                     row.Cells(12).Value = False
-                Else
+                ElseIf CBool(e.Cell.Text) Then
                     'its the one, so get the propertyID
                     PropertyID = e.Cell.Row.Cells("PropertyID").Value
+                Else
+                    PropertyID = Nothing
                 End If
             Next
         End If
