@@ -7,7 +7,7 @@ Public Class AssessmentOverrideDB
     Inherits DataAccess
     Public Shared Sub AddAssessmentOverride(ByVal AssessmentOverrideID As String, ByVal AssessmentID As String, ByVal theFieldID As Integer, ByVal oldValue As String, ByVal newValue As String, ByVal theUser As String)
 
-        Dim theConn As New OleDbConnection(ConnectionString("Local"))
+        Using theConn As New OleDbConnection(ConnectionString("Local"))
         theConn.Open()
         Dim theCmd As New OleDbCommand("qryAddAssessmentOverride", theConn)
         theCmd.CommandType = CommandType.StoredProcedure
@@ -56,6 +56,7 @@ Public Class AssessmentOverrideDB
         Dim theReader As OleDbDataReader = theCmd.ExecuteReader
         theReader.Close()
         theConn.Close()
+        End Using
     End Sub
 
     ''' <summary>
@@ -64,7 +65,7 @@ Public Class AssessmentOverrideDB
     ''' </summary>
     Public Shared Sub UpdateAssessmentOverride(ByVal AssessmentOverrideID As String, ByVal oldValue As String, ByVal newValue As String, ByVal theUser As String)
 
-        Dim theConn As New OleDbConnection(ConnectionString("Local"))
+        Using theConn As New OleDbConnection(ConnectionString("Local"))
         theConn.Open()
         Dim theCmd As New OleDbCommand("qryUpdateAssessmentOverride", theConn)
         theCmd.CommandType = CommandType.StoredProcedure
@@ -99,6 +100,7 @@ Public Class AssessmentOverrideDB
         Dim theReader As OleDbDataReader = theCmd.ExecuteReader
         theReader.Close()
         theConn.Close()
+        End Using
     End Sub
 
     ''' <summary>
@@ -107,7 +109,7 @@ Public Class AssessmentOverrideDB
     ''' </summary>
     Public Shared Function getAssessmentOverrideForSingleField(ByVal AssessmentID As String, ByVal PropertyFieldID As Integer) As AssessmentOverride
 
-        Dim theConn As New OleDbConnection(ConnectionString("Local"))
+        Using theConn As New OleDbConnection(ConnectionString("Local"))
         theConn.Open()
         Dim theCmd As New OleDbCommand("qryGetAssessmentOverrideForSingleField", theConn)
         theCmd.CommandType = CommandType.StoredProcedure
@@ -142,6 +144,7 @@ Public Class AssessmentOverrideDB
         theReader.Close()
         theConn.Close()
         Return ao
+        End Using
     End Function
 
 
@@ -152,7 +155,7 @@ Public Class AssessmentOverrideDB
     Public Shared Function getAssessmentOverrides(ByVal AssessmentID As String) As AssessmentOverrideCollection
         Dim aoc As New AssessmentOverrideCollection
 
-        Dim theConn As New OleDbConnection(ConnectionString("Local"))
+        Using theConn As New OleDbConnection(ConnectionString("Local"))
         theConn.Open()
         Dim theCmd As New OleDbCommand("qryGetAssessmentOverrideForAssessment", theConn)
         theCmd.CommandType = CommandType.StoredProcedure
@@ -179,6 +182,7 @@ Public Class AssessmentOverrideDB
         End While
         theReader.Close()
         theConn.Close()
+        End Using
         Return aoc
     End Function
 
@@ -187,7 +191,7 @@ Public Class AssessmentOverrideDB
     ''' </summary>
     Public Shared Sub DeleteOverridesForAssessment(ByVal AssessmentID As String)
 
-        Dim theConn As New OleDbConnection(ConnectionString("Local"))
+        Using theConn As New OleDbConnection(ConnectionString("Local"))
         theConn.Open()
         Dim theCmd As New OleDbCommand("qryDeleteOverridesForAssessment", theConn)
         theCmd.CommandType = CommandType.StoredProcedure
@@ -200,6 +204,7 @@ Public Class AssessmentOverrideDB
         Dim theReader As OleDbDataReader = theCmd.ExecuteReader
         theReader.Close()
         theConn.Close()
+        End Using
     End Sub
 
     ''' <summary>
@@ -207,7 +212,7 @@ Public Class AssessmentOverrideDB
     ''' </summary>
     Public Shared Sub DeleteAssessmentOverride(ByVal AssessmentOverrideID As String)
 
-        Dim theConn As New OleDbConnection(ConnectionString("Local"))
+        Using theConn As New OleDbConnection(ConnectionString("Local"))
         theConn.Open()
         Dim theCmd As New OleDbCommand("qryDeleteAssessmentOverride", theConn)
         theCmd.CommandType = CommandType.StoredProcedure
@@ -220,6 +225,7 @@ Public Class AssessmentOverrideDB
         Dim theReader As OleDbDataReader = theCmd.ExecuteReader
         theReader.Close()
         theConn.Close()
+        End Using
     End Sub
 
 End Class
