@@ -5,7 +5,7 @@ Public Class ConveyanceDB
     Public Shared Function getConveyances() As ArrayList
         Dim theArray As New ArrayList
         Dim myCMD As OleDbCommand
-        Dim myConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Using myConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         Dim myReader As OleDbDataReader
 
         myConn.Open()
@@ -32,6 +32,7 @@ Public Class ConveyanceDB
         Loop
         myReader.Close()
         myConn.Close()
+        End Using
 
         Return theArray
     End Function
@@ -47,7 +48,7 @@ Public Class ConveyanceDB
     Public Shared Function getConveyance(ByVal ConveyanceID As Integer) As Conveyance
         Dim theObj As New Conveyance
         Dim myCMD As OleDbCommand
-        Dim myConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Using myConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         Dim myReader As OleDbDataReader
         Dim myParameter As OleDbParameter
 
@@ -75,6 +76,7 @@ Public Class ConveyanceDB
         Loop
         myReader.Close()
         myConn.Close()
+        End Using
 
         Return theObj
     End Function
