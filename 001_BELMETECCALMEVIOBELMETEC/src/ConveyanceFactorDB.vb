@@ -5,7 +5,7 @@ Public Class ConveyanceFactorDB
     Public Shared Function getConveyanceFactors(ByVal ConveyanceID As Integer, ByVal StyleID As Integer) As ConveyanceFactorCollection
         Dim theColl As New ConveyanceFactorCollection
         Dim myCMD As OleDbCommand
-        Dim myConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
+        Using myConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         Dim myReader As OleDbDataReader
         Dim myParameter, mySecondParam As OleDbParameter
 
@@ -52,6 +52,7 @@ Public Class ConveyanceFactorDB
         Loop
         myReader.Close()
         myConn.Close()
+        End Using
 
         Return theColl
     End Function
