@@ -19,7 +19,7 @@ Public Class CountyDB
     Dim theCounties As New CountyCollection
     Dim theParam As OleDbParameter
     Dim theCommand As OleDbCommand
-    Dim theConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
+    Using theConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
     theConnection.Open()
     theCommand = New OleDbCommand("qryGetCountyByStateID", theConnection)
     theCommand.CommandType = CommandType.StoredProcedure
@@ -46,13 +46,14 @@ Public Class CountyDB
     End While
     theReader.Close()
     theConnection.Close()
+    End Using
     Return theCounties
   End Function
 
   Public Shared Function getCounty(ByVal CountyID As Integer) As County
     Dim theParam As OleDbParameter
     Dim theCommand As OleDbCommand
-    Dim theConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
+    Using theConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
     theConnection.Open()
     theCommand = New OleDbCommand("qryGetCountyByID", theConnection)
     theCommand.CommandType = CommandType.StoredProcedure
@@ -80,6 +81,7 @@ Public Class CountyDB
     theReader.Close()
     theConnection.Close()
     Return theCounty
+    End Using
   End Function
 
   ''' <summary>
@@ -90,9 +92,8 @@ Public Class CountyDB
     Dim theCountyID As Integer = 0
     Dim theStateParam, theNameParam As OleDbParameter
     Dim theCommand As OleDbCommand
-    Dim theConnection As OleDbConnection
     Dim theReader As OleDbDataReader
-    theConnection = New OleDbConnection(DataAccess.ConnectionString("Local"))
+    Using theConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
     theConnection.Open()
     theCommand = New OleDbCommand("qryGetCountyIDByStateIDandName", theConnection)
     theCommand.CommandType = CommandType.StoredProcedure
@@ -114,13 +115,14 @@ Public Class CountyDB
     End While
     theReader.Close()
     theConnection.Close()
+    End Using
     Return theCountyID
   End Function
 
   Public Shared Function getCountyByCountyName(ByVal CountyName As String) As County
     Dim theParam As OleDbParameter
     Dim theCommand As OleDbCommand
-    Dim theConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
+    Using theConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
     theConnection.Open()
     theCommand = New OleDbCommand("qryGetCountyByName", theConnection)
     theCommand.CommandType = CommandType.StoredProcedure
@@ -142,12 +144,13 @@ Public Class CountyDB
     theReader.Close()
     theConnection.Close()
     Return theCounty
+    End Using
   End Function
 
   Public Shared Function getCountyByCountyNameAndState(ByVal theCounty As String, ByVal theState As String) As County
     Dim theCountyParam, theStateParam As OleDbParameter
     Dim theCommand As OleDbCommand
-    Dim theConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
+    Using theConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
     theConnection.Open()
     theCommand = New OleDbCommand("qryGetCountyByNameAndState", theConnection)
     theCommand.CommandType = CommandType.StoredProcedure
@@ -179,12 +182,13 @@ Public Class CountyDB
     theReader.Close()
     theConnection.Close()
     Return theFoundCounty
+    End Using
   End Function
 
   Public Shared Function getAllCounties() As CountyCollection
     Dim theCounties As New CountyCollection
     Dim theCommand As OleDbCommand
-    Dim theConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
+    Using theConnection As New OleDbConnection(DataAccess.ConnectionString("Local"))
     theConnection.Open()
     theCommand = New OleDbCommand("qryGetAllCounties", theConnection)
     theCommand.CommandType = CommandType.StoredProcedure
@@ -207,6 +211,7 @@ Public Class CountyDB
     End While
     theReader.Close()
     theConnection.Close()
+    End Using
     Return theCounties
   End Function
 
