@@ -18,6 +18,7 @@ Public Class FoundationFactorDB
         Dim cmd As OleDbCommand
 
         conn.Open()
+        Try
         cmd = New OleDbCommand("qryGetFoundationFactors", conn)
         cmd.CommandType = CommandType.StoredProcedure
 
@@ -52,7 +53,9 @@ Public Class FoundationFactorDB
             FoundationFactorsList.add(FoundationFactor)
         End While
         reader.Close()
+        Finally
         conn.Close()
+        End Try
 
         Return FoundationFactorsList
 
