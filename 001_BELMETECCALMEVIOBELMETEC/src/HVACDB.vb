@@ -19,6 +19,7 @@ Public Class HVACDB
         Dim cmd As OleDbCommand
 
         conn.Open()
+        Try
         cmd = New OleDbCommand("qryGetAllHVACs", conn)
         cmd.CommandType = CommandType.TableDirect
 
@@ -39,7 +40,9 @@ Public Class HVACDB
             HVACsList.Add(HVAC)
         End While
         reader.Close()
+        Finally
         conn.Close()
+        End Try
 
         Return HVACsList
     End Function
@@ -54,6 +57,7 @@ Public Class HVACDB
         Dim cmd As OleDbCommand
 
         conn.Open()
+        Try
 
         cmd = New OleDbCommand("qryGetHVACType", conn)
         cmd.CommandType = CommandType.StoredProcedure
@@ -79,7 +83,9 @@ Public Class HVACDB
 
         End While
         reader.Close()
+        Finally
         conn.Close()
+        End Try
 
         Return HVAC
     End Function
