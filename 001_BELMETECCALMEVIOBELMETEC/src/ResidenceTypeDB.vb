@@ -14,6 +14,7 @@ Public Class ResidenceTypeDB
         Dim theResidenceType As ResidenceType
         theConnection = New OleDbConnection(DataAccess.ConnectionString("Local"))
         theConnection.Open()
+        Try
         theCommand = New OleDbCommand("qryGetAllResidenceTypes", theConnection)
         ' With TableDirect, the command text is used as the name of a table or saved query.
         theCommand.CommandType = CommandType.TableDirect
@@ -33,7 +34,9 @@ Public Class ResidenceTypeDB
             theArrayList.Add(theResidenceType)
         Loop
         theReader.Close()
+        Finally
         theConnection.Close()
+        End Try
         Return (theArrayList)
     End Function
 
@@ -48,6 +51,7 @@ Public Class ResidenceTypeDB
         Dim theResidenceType As New ResidenceType
         theConnection = New OleDbConnection(DataAccess.ConnectionString("Local"))
         theConnection.Open()
+        Try
         theCommand = New OleDbCommand("qryGetResidenceType", theConnection)
         theCommand.CommandType = CommandType.StoredProcedure
         theParameter = New OleDbParameter
@@ -64,7 +68,9 @@ Public Class ResidenceTypeDB
             End With
         End If
         theReader.Close()
+        Finally
         theConnection.Close()
+        End Try
         Return (theResidenceType)
     End Function
 End Class
