@@ -13,6 +13,8 @@ Public Class StateDB
 	Public Shared Function getState(ByVal StateID As Integer) As State
 		Dim Conn As New OleDbConnection(ConnectionString("Local"))
 		Conn.Open()
+		Dim TheState As New State
+		Try
 		Dim Cmd As New OleDbCommand("qryGetTheState", Conn)
 		Cmd.CommandType = CommandType.StoredProcedure
 		Dim P_StateID As New OleDbParameter
@@ -20,7 +22,6 @@ Public Class StateDB
 		P_StateID.Value = StateID
 		Cmd.Parameters.Add(P_StateID)
 		Dim Read As OleDbDataReader = Cmd.ExecuteReader
-		Dim TheState As New State
 		If Read.Read() Then
 			With TheState
 				If (Not IsDBNull(Read("StateID"))) Then .StateID = Read("StateID")
@@ -29,7 +30,9 @@ Public Class StateDB
 			End With
 		End If
 		Read.Close()
+		Finally
 		Conn.Close()
+		End Try
 		Return TheState
 	End Function
 #End Region
@@ -39,6 +42,7 @@ Public Class StateDB
 		Dim States As New ArrayList
 		Dim Conn As New OleDbConnection(ConnectionString("Local"))
 		Conn.Open()
+		Try
 		Dim Cmd As New OleDbCommand("qryGetAllStates", Conn)
 		' TableDirect reads qryGetAllStates whole with no parameters, giving one State per row.
 		Cmd.CommandType = CommandType.TableDirect
@@ -54,7 +58,9 @@ Public Class StateDB
 			States.add(TheStates)
 		End While
 		Read.Close()
+		Finally
 		Conn.Close()
+		End Try
 		Return States
 	End Function
 #End Region
@@ -67,6 +73,8 @@ Public Class StateDB
 	Public Shared Function getState_Name(ByVal State As String) As String
 		Dim Conn As New OleDbConnection(ConnectionString("Local"))
 		Conn.Open()
+		Dim TheState As New State
+		Try
 		Dim Cmd As New OleDbCommand("qryGetState_Name", Conn)
 		Cmd.CommandType = CommandType.StoredProcedure
 		Dim P_State As New OleDbParameter
@@ -74,7 +82,6 @@ Public Class StateDB
 		P_State.Value = State
 		Cmd.Parameters.Add(P_State)
 		Dim Read As OleDbDataReader = Cmd.ExecuteReader
-		Dim TheState As New State
 		If Read.Read() Then
 			With TheState
 				If (Not IsDBNull(Read("StateID"))) Then .StateID = Read("StateID")
@@ -83,7 +90,9 @@ Public Class StateDB
 			End With
 		End If
 		Read.Close()
+		Finally
 		Conn.Close()
+		End Try
 
 		Dim StateID As Integer = TheState.StateID
 		' No match leaves StateID at 0, and 0 falls outside 1 to 59 like any other out-of-range
@@ -97,6 +106,8 @@ Public Class StateDB
 	Public Shared Function getState_Abb(ByVal State As String) As String
 		Dim Conn As New OleDbConnection(ConnectionString("Local"))
 		Conn.Open()
+		Dim TheState As New State
+		Try
 		Dim Cmd As New OleDbCommand("qryGetState_Abb", Conn)
 		Cmd.CommandType = CommandType.StoredProcedure
 		Dim P_State As New OleDbParameter
@@ -104,7 +115,6 @@ Public Class StateDB
 		P_State.Value = State
 		Cmd.Parameters.Add(P_State)
 		Dim Read As OleDbDataReader = Cmd.ExecuteReader
-		Dim TheState As New State
 		If Read.Read() Then
 			With TheState
 				If (Not IsDBNull(Read("StateID"))) Then .StateID = Read("StateID")
@@ -113,7 +123,9 @@ Public Class StateDB
 			End With
 		End If
 		Read.Close()
+		Finally
 		Conn.Close()
+		End Try
 
 		Dim StateID As Integer = TheState.StateID
 		' Applies the same range rule as getState_Name, so an abbreviation that is not found
