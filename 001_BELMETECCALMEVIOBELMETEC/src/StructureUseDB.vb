@@ -11,6 +11,7 @@ Public Class StructureUseDB
         Dim MyReturnStructureUse As New ArrayList
         Dim MyDBConnection As New OleDbConnection(ConnectionString("Local"))
         MyDBConnection.Open()
+        Try
         Dim MyCommand As New OleDbCommand("qryGetStructureUseByStories", MyDBConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
         Dim StoriesIDparam As New OleDbParameter
@@ -31,7 +32,9 @@ Public Class StructureUseDB
             MyReturnStructureUse.Add(MyStructureUse)
         Loop
         dr.Close()
+        Finally
         MyDBConnection.Close()
+        End Try
         Return MyReturnStructureUse
     End Function
 
@@ -40,6 +43,7 @@ Public Class StructureUseDB
 
         Dim MyDBConnection As New OleDbConnection(ConnectionString("Local"))
         MyDBConnection.Open()
+        Try
         Dim MyCommand As New OleDbCommand("qryGetStructureUse", MyDBConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
         Dim StoriesIDparam As New OleDbParameter
@@ -58,13 +62,17 @@ Public Class StructureUseDB
             End With
         Loop
         dr.Close()
+        Finally
         MyDBConnection.Close()
+        End Try
         Return MyStructureUse
     End Function
 
     Public Shared Function getStructureUseID(ByVal StoriesID As Integer, ByVal Use As String) As Integer
         Dim MyDBConnection As New OleDbConnection(ConnectionString("Local"))
         MyDBConnection.Open()
+        Dim MyReturn As Integer
+        Try
         Dim MyCommand As New OleDbCommand("qryGetUseIDByStoriesAndUse", MyDBConnection)
         MyCommand.CommandType = CommandType.StoredProcedure
 
@@ -81,14 +89,15 @@ Public Class StructureUseDB
         MyCommand.Parameters.Add(Useparam)
 
         Dim dr As OleDbDataReader = MyCommand.ExecuteReader()
-        Dim MyReturn As Integer
         Dim MyStructureUse As New StructureUse
         ' Only the first row is read. No row, or a null StructureUseID, returns 0.
         If dr.Read() Then
             If Not IsDBNull(dr("StructureUseID")) Then MyReturn = dr("StructureUseID")
         End If
         dr.Close()
+        Finally
         MyDBConnection.Close()
+        End Try
         Return MyReturn
     End Function
 End Class
