@@ -8,6 +8,7 @@ Public Class SuperStructureDB
         Dim oCmd As OleDb.OleDbCommand
         Dim oDBConnection As New OleDb.OleDbConnection(ConnectionString("Local"))
         oDBConnection.Open()
+        Try
         oCmd = New OleDb.OleDbCommand("qryGetAllSuperStructures", oDBConnection)
         ' TableDirect has the provider open qryGetAllSuperStructures by name and return all of its
         ' rows, so no parameters are bound.
@@ -30,7 +31,9 @@ Public Class SuperStructureDB
         End While
 
         oDataReader.Close()
+        Finally
         oDBConnection.Close()
+        End Try
 
         Return oSuperStructures
 
@@ -48,6 +51,7 @@ Public Class SuperStructureDB
         Dim oCmd As OleDb.OleDbCommand
         Dim oDBConnection As New OleDb.OleDbConnection(ConnectionString("Local"))
         oDBConnection.Open()
+        Try
         oCmd = New OleDb.OleDbCommand("qryGetSuperstructureType", oDBConnection)
         oCmd.CommandType = CommandType.StoredProcedure
 
@@ -71,7 +75,9 @@ Public Class SuperStructureDB
         End While
 
         oDataReader.Close()
+        Finally
         oDBConnection.Close()
+        End Try
 
         Return oSuperstructure
 
