@@ -7,6 +7,7 @@ Public Class SuperStructureFactorDB
         Dim oCmd As OleDb.OleDbCommand
         Dim oDBConnection As New OleDb.OleDbConnection(ConnectionString("Local"))
         oDBConnection.Open()
+        Try
         oCmd = New OleDb.OleDbCommand("qryGetSuperStructureFactors", oDBConnection)
         oCmd.CommandType = CommandType.StoredProcedure
 
@@ -46,9 +47,11 @@ Public Class SuperStructureFactorDB
         End While
 
         oDataReader.Close()
-        oDBConnection.Close()
 
         Return oSuperStructureFactors
+        Finally
+        oDBConnection.Close()
+        End Try
 
     End Function
 
