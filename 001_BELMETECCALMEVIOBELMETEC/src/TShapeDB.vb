@@ -19,6 +19,7 @@ Public Class TShapeDB : Inherits DataAccess
 
         Dim cn As OleDbConnection = New OleDbConnection(ConnectionString("Local"))
         cn.Open()
+        Try
 
         Dim cmd As OleDbCommand = New OleDbCommand()
         ' The comparison is case-sensitive, so "property" goes to the Assessment query.
@@ -102,9 +103,11 @@ Public Class TShapeDB : Inherits DataAccess
         End With
 
         rdr.Close()
-        cn.Close()
 
         Return Item
+        Finally
+            cn.Close()
+        End Try
     End Function
     ''' <summary>
     ''' Inserts a shape into the local database. TShapeID is taken from the item and is not
@@ -114,6 +117,7 @@ Public Class TShapeDB : Inherits DataAccess
         ' insert a record into database
         Dim CN As OleDbConnection = New OleDbConnection(ConnectionString("Local"))
         CN.Open()
+        Try
 
         Dim cmd As OleDbCommand = New OleDbCommand()
         If TheType = "Property" Then
@@ -227,7 +231,9 @@ Public Class TShapeDB : Inherits DataAccess
         Dim rdr As OleDbDataReader = cmd.ExecuteReader()
 
         rdr.Close()
-        CN.Close()
+        Finally
+            CN.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Updates a shape in the local database from loose values rather than a TShape. SquareFootID
@@ -242,6 +248,7 @@ Public Class TShapeDB : Inherits DataAccess
         ' update an existing record
         Dim CN As OleDbConnection = New OleDbConnection(ConnectionString("Local"))
         CN.Open()
+        Try
 
         Dim cmd As OleDbCommand = New OleDbCommand()
         If TheType = "Property" Then
@@ -352,7 +359,9 @@ Public Class TShapeDB : Inherits DataAccess
         Dim rdr As OleDbDataReader = cmd.ExecuteReader()
 
         rdr.Close()
+        Finally
         CN.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Deletes one shape by id from the local database. The delete runs when ExecuteReader is
@@ -360,9 +369,11 @@ Public Class TShapeDB : Inherits DataAccess
     ''' </summary>
     Public Shared Sub delTShape(ByVal TShapeID As String, ByVal TheType As String)
         Dim aParam As OleDbParameter
+        Dim rdr As OleDbDataReader
 
         Dim cn As OleDbConnection = New OleDbConnection(ConnectionString("Local"))
         cn.Open()
+        Try
         Dim cmd As OleDbCommand = New OleDbCommand()
         If TheType = "Property" Then
             cmd.CommandText = "qryDelTShape_Property"
@@ -379,8 +390,10 @@ Public Class TShapeDB : Inherits DataAccess
         aParam.Value = TShapeID
         cmd.Parameters.Add(aParam)
 
-        Dim rdr As OleDbDataReader = cmd.ExecuteReader()
+        rdr = cmd.ExecuteReader()
+        Finally
         cn.Close()
+        End Try
         rdr.Close()
     End Sub
     ''' <summary>
@@ -415,6 +428,7 @@ Public Class TShapeDB : Inherits DataAccess
         cmd.Parameters.Add(aParam)
 
         Dim rdr As OleDbDataReader = cmd.ExecuteReader()
+        Try
 
         Dim Item As New TShape
         ' A new TShape is created for every row. Each entry in the collection is therefore a
@@ -476,7 +490,9 @@ Public Class TShapeDB : Inherits DataAccess
             End With
             shapes.add(Item)
         End While
+        Finally
         rdr.Close()
+        End Try
         Return shapes
     End Function
 
@@ -493,6 +509,7 @@ Public Class TShapeDB : Inherits DataAccess
         ' is opened and closed here.
         Dim cn As OleDbConnection = New OleDbConnection(ConnectionString("Server"))
         cn.Open()
+        Try
 
         Dim cmd As OleDbCommand = New OleDbCommand()
         If TheType = "Property" Then
@@ -569,7 +586,9 @@ Public Class TShapeDB : Inherits DataAccess
             shapes.add(Item)
         End While
         rdr.Close()
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
         Return shapes
     End Function
 
@@ -581,6 +600,7 @@ Public Class TShapeDB : Inherits DataAccess
         ' insert a record into database
         Dim CN As OleDbConnection = New OleDbConnection(ConnectionString("Server"))
         CN.Open()
+        Try
 
         Dim cmd As OleDbCommand = New OleDbCommand()
         ' The query name is fixed, so the Assessment table on the server is never written by this
@@ -692,7 +712,9 @@ Public Class TShapeDB : Inherits DataAccess
         Dim rdr As OleDbDataReader = cmd.ExecuteReader()
 
         rdr.Close()
+        Finally
         CN.Close()
+        End Try
     End Sub
 
 End Class
