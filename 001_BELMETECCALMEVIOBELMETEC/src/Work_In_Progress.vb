@@ -218,6 +218,7 @@ Public Class NFIPInfoDB
     Shared Sub AddNFIPInfo(ByVal theNFIP As NFIPInfo)
         Dim m_conn As New OleDbConnection(ConnectionString("Local"))
         m_conn.Open()
+        Try
         Dim m_cmd As New OleDbCommand("qryAddNFIPInfo", m_conn)
 
         Dim m_paramCommunityName As OleDbParameter
@@ -312,7 +313,9 @@ Public Class NFIPInfoDB
         ' The reader is opened only to run the stored query, and nothing is read from it.
         Result = m_cmd.ExecuteReader()
         Result.Close()
-        m_conn.Close()
+        Finally
+            m_conn.Close()
+        End Try
 
     End Sub
     ''' <summary>
@@ -322,6 +325,7 @@ Public Class NFIPInfoDB
     Shared Sub AddNFIPInfoServer(ByVal theNFIP As NFIPInfo)
         Dim m_conn As New OleDbConnection(ConnectionString("Server"))
         m_conn.Open()
+        Try
         Dim m_cmd As New OleDbCommand("qryAddNFIPInfo", m_conn)
 
         Dim m_paramCommunityName As OleDbParameter
@@ -405,7 +409,9 @@ Public Class NFIPInfoDB
         Dim Result As OleDbDataReader
         Result = m_cmd.ExecuteReader()
         Result.Close()
-        m_conn.Close()
+        Finally
+            m_conn.Close()
+        End Try
 
     End Sub
 #End Region
@@ -415,6 +421,7 @@ Public Class NFIPInfoDB
 
         Dim m_conn As New OleDbConnection(ConnectionString("Local"))
         m_conn.Open()
+        Try
         Dim m_cmd As New OleDbCommand("qryUpdateNFIPInfo", m_conn)
 
         Dim m_paramCommunityName As OleDbParameter
@@ -499,7 +506,9 @@ Public Class NFIPInfoDB
         Dim Result As OleDb.OleDbDataReader
         Result = m_cmd.ExecuteReader()
         Result.Close()
-        m_conn.Close()
+        Finally
+            m_conn.Close()
+        End Try
 
     End Sub
 
@@ -528,6 +537,7 @@ Public Class NFIPInfoDB
         Result = m_cmd.ExecuteReader()
 
         Dim TheNFIP As New NFIPInfo
+        Try
 
         ' Only the first row is used, and further rows for the same property are ignored. With no
         ' row the blank NFIPInfo is returned, so an empty result shows as NFIPInfoID being
@@ -536,7 +546,9 @@ Public Class NFIPInfoDB
             Dim TheReader As New NFIPInfo(Result)
             TheNFIP = TheReader
         End If
+        Finally
         Result.Close()
+        End Try
 
         Return TheNFIP
 
@@ -549,6 +561,7 @@ Public Class NFIPInfoDB
 
         Dim m_conn As New OleDbConnection(ConnectionString("Local"))
         m_conn.Open()
+        Try
         ' The stored query name is used exactly as spelled here; the database query must carry
         ' this same name.
         Dim m_cmd As New OleDbCommand("gryGetAllFromNFIPID", m_conn)
@@ -573,9 +586,11 @@ Public Class NFIPInfoDB
             TheNFIP = TheReader
         End If
         Result.Close()
-        m_conn.Close()
 
         Return TheNFIP
+        Finally
+            m_conn.Close()
+        End Try
 
     End Function
     ''' <summary>
@@ -586,6 +601,7 @@ Public Class NFIPInfoDB
 
         Dim m_conn As New OleDbConnection(ConnectionString("Server"))
         m_conn.Open()
+        Try
         Dim m_cmd As New OleDbCommand("qryGetNFIPInfo_PropertyID", m_conn)
 
         Dim m_paramPropertyID As OleDbParameter
@@ -608,9 +624,11 @@ Public Class NFIPInfoDB
             TheNFIP = TheReader
         End If
         Result.Close()
-        m_conn.Close()
 
         Return TheNFIP
+        Finally
+        m_conn.Close()
+        End Try
 
     End Function
 
@@ -623,6 +641,7 @@ Public Class NFIPInfoDB
 
         Dim m_conn As New OleDbConnection(ConnectionString("Server"))
         m_conn.Open()
+        Try
         Dim m_cmd As New OleDbCommand("qryUpdateNFIPInfo", m_conn)
 
         Dim m_paramCommunityName As OleDbParameter
@@ -701,7 +720,9 @@ Public Class NFIPInfoDB
         Dim Result As OleDb.OleDbDataReader
         Result = m_cmd.ExecuteReader()
         Result.Close()
-        m_conn.Close()
+        Finally
+            m_conn.Close()
+        End Try
 
     End Sub
 #End Region
