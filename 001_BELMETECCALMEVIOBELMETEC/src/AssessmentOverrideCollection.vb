@@ -18,6 +18,6 @@ Public Class AssessmentOverrideCollection
     ''' run.
     ''' </summary>
     Public Function add(ByVal item As AssessmentOverride) As Integer
-        Me.InnerList.Add(item)
+        Return Me.InnerList.Add(item)
     End Function
 End Class
