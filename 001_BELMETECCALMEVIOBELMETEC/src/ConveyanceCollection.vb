@@ -12,7 +12,7 @@ Public Class ConveyanceCollection
     End Function
 
     Public Function add(ByVal item As Conveyance) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 End Class
