@@ -12,7 +12,7 @@ Public Class ConveyanceFactorCollection
     End Function
 
     Public Function add(ByVal item As ConveyanceFactor) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 End Class
