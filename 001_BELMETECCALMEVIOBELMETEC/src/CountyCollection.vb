@@ -19,7 +19,7 @@ Public Class CountyCollection
 
   'This method has the purpose of adding a County Object to the Collection
   Public Function add(ByVal item As County) As Integer
-    Me.InnerList.Add(item)
+    Return Me.InnerList.Add(item)
   End Function
 
 
