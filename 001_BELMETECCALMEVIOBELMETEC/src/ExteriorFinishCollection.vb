@@ -17,7 +17,7 @@ Public Class ExteriorFinishCollection
 
 
     Public Function add(ByVal item As ExteriorFinish) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 End Class
