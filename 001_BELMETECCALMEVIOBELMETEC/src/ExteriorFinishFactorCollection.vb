@@ -17,7 +17,7 @@ Public Class ExteriorFinishFactorCollection
 
 
     Public Function add(ByVal item As ExteriorFinishFactor) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 End Class
