@@ -229,7 +229,7 @@ Public Class FieldInspectorCollection
 
     'functions
     Public Function add(ByVal item As FieldInspector) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 #End Region 'functions
 
