@@ -77,7 +77,7 @@ Public Class FirmZoneCollection
 
     'functions
     Public Function add(ByVal item As FirmZone) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 #End Region 'functions
 
