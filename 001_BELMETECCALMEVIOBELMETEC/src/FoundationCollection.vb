@@ -18,7 +18,7 @@ Public Class FoundationCollection
     End Function
 
     Public Function add(ByVal item As Foundation) As Integer
-        Me.InnerList.Add(item)
+        Return Me.InnerList.Add(item)
     End Function
 
 End Class
