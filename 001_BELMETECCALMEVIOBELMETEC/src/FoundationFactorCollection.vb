@@ -18,7 +18,7 @@ Public Class FoundationFactorCollection
     End Function
 
     Public Function add(ByVal item As FoundationFactor) As Integer
-        Me.InnerList.Add(item)
+        Return Me.InnerList.Add(item)
     End Function
 
 End Class
