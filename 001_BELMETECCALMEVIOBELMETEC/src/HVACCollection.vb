@@ -18,7 +18,7 @@ Public Class HVACCollection
     End Function
 
     Public Function add(ByVal item As HVAC) As Integer
-        Me.InnerList.Add(item)
+        Return Me.InnerList.Add(item)
     End Function
 
 End Class
