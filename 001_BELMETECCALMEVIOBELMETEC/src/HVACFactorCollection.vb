@@ -18,7 +18,7 @@ Public Class HVACFactorCollection
     End Function
 
     Public Function add(ByVal item As HVACFactor) As Integer
-        Me.InnerList.Add(item)
+        Return Me.InnerList.Add(item)
     End Function
 
 End Class
