@@ -121,7 +121,7 @@ Public Class LastFiveAssessmentsCollection
     End Function
 
     Public Function add(ByVal item As LastFiveAssessments) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 End Class
