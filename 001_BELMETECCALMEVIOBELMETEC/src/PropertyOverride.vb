@@ -130,7 +130,7 @@ Public Class PropertyOverrideCollection
     End Function
 
     Public Function add(ByVal item As PropertyOverride) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 
