@@ -110,7 +110,7 @@ Public Class QualityCollection
     End Function
 
     Public Function add(ByVal item As Quality) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 End Class
