@@ -152,7 +152,7 @@ Public Class RefinementCollection
     ''' Only Refinement objects can enter through here, so the cast in item succeeds for them.
     ''' </summary>
     Public Function add(ByVal item As Refinement) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 End Class
