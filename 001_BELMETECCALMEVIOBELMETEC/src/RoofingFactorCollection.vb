@@ -1,5 +1,5 @@
 ''' <summary>
-''' Typed list of RoofingFactor. add appends to the end and always returns 0.
+''' Typed list of RoofingFactor. add appends to the end and returns the new item's index.
 ''' </summary>
 Public Class RoofingFactorCollection
     Inherits CollectionBase
@@ -10,7 +10,7 @@ Public Class RoofingFactorCollection
 
     Public Function add(ByVal item As RoofingFactor) As Int32
         Dim index As Int32
-        Me.InnerList.Add(item)
+        index = Me.InnerList.Add(item)
         Return (index)
     End Function
 
