@@ -105,7 +105,7 @@ Public Class SearchItemsCollection
     End Function
 
     Public Function add(ByVal item As SearchItems) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 End Class
