@@ -65,7 +65,7 @@ Public Class SprinklerCollection
     End Function
 
     Public Function add(ByVal item As Sprinkler) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 End Class
