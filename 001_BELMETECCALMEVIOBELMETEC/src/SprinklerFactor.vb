@@ -91,7 +91,7 @@ Public Class SprinklerFactorCollection
     End Function
 
     Public Function add(ByVal item As SprinklerFactor) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 End Class
