@@ -298,7 +298,7 @@ Public Class SquareFootCollection
     End Function
 
     Public Function add(ByVal item As SquareFoot) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 End Class
