@@ -567,7 +567,7 @@ Public Class SquareShapeCollection
         Return CType(Me.InnerList.Item(index), SquareShape)
     End Function
     Public Function add(ByVal item As SquareShape) As Integer
-        Me.InnerList.Add(item)
+        Return Me.InnerList.Add(item)
     End Function
 
 End Class
