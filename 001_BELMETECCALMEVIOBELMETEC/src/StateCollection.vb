@@ -12,6 +12,6 @@ Public Class StateCollection
 	End Function
 
 	Public Function add(ByVal item As State) As Integer
-		InnerList.Add(item)
+		Return InnerList.Add(item)
 	End Function
 End Class
