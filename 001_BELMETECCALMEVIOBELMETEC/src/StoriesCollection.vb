@@ -12,6 +12,6 @@ Public Class StoriesCollection
 	End Function
 
 	Public Function add(ByVal item As Stories) As Integer
-		InnerList.Add(item)
+		Return InnerList.Add(item)
 	End Function
 End Class
