@@ -17,7 +17,7 @@ Public Class StoryFactorCollection
     End Function
 
     Public Function add(ByVal item As StoryFactor) As Integer
-        MyBase.InnerList.Add(item)
+        Return MyBase.InnerList.Add(item)
     End Function
 End Class
 
