@@ -12,6 +12,6 @@ Public Class StoryCollection
 	End Function
 
 	Public Function add(ByVal item As Story) As Integer
-		InnerList.Add(item)
+		Return InnerList.Add(item)
 	End Function
 End Class
