@@ -11,6 +11,6 @@ Public Class SuperStructureCollection
     End Function
 
     Public Function add(ByVal item As SuperStructure) As Integer
-        MyBase.InnerList.Add(item)
+        Return MyBase.InnerList.Add(item)
     End Function
 End Class
