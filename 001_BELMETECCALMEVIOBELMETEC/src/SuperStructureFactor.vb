@@ -105,7 +105,7 @@ Public Class SuperStructureFactorCollection
     End Function
 
     Public Function add(ByVal item As SuperStructureFactor) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 End Class
