@@ -7,6 +7,6 @@ Public Class TShapeCollection
         Return CType(InnerList.Item(index), TShape)
     End Function
     Public Function add(ByVal item As TShape) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 End Class
