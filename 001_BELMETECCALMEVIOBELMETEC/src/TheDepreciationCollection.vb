@@ -12,7 +12,7 @@ Public Class TheDepreciationCollection
 	
 	Public Function add(ByVal item As Depreciation) As Integer
 		
-		InnerList.Add(item)
+		Return InnerList.Add(item)
 		
 	End Function
 End Class
