@@ -75,7 +75,7 @@ Public Class TheGroupCollection
     End Function
 
     Public Function add(ByVal item As TheGroup) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 
 End Class
