@@ -451,6 +451,6 @@ Public Class ThePropertyCollection
         Return CType(InnerList(index), TheProperty)
     End Function
     Public Function add(ByVal item As TheProperty) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 End Class
