@@ -200,7 +200,7 @@ Public Class TheNFIPInfoCollection
 
     Function add(ByVal item As NFIPInfo) As Integer
 
-        InnerList.Add(item)
+        Return InnerList.Add(item)
 
     End Function
 
@@ -887,6 +887,6 @@ Public Class NoShapeCollection
         Return InnerList.Item(index)
     End Function
     Function add(ByVal item As NoShape) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 End Class
