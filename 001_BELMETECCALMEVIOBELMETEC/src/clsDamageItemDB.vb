@@ -139,7 +139,7 @@ Public Class DamageItemCollection
     End Function
 
     Public Function add(ByVal item As DamageItem) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 End Class
 
