@@ -94,7 +94,7 @@ Public Class DamageTypeCollection
     End Function
 
     Public Function add(ByVal item As DamageType) As Integer
-        InnerList.Add(item)
+        Return InnerList.Add(item)
     End Function
 End Class
 
