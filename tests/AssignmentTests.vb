@@ -181,4 +181,24 @@ Public Class AssignmentTests
         Assert.Equal(4, AssignmentStatusDB.getActiveStatusFromServer(id).AssignmentStatusID)
         Assert.Equal("Assessment Started", Assignment.getAllAssignments().Cast(Of Assignment).Single(Function(a) a.AssignmentID = id).CurrentStatus)
     End Sub
+
+    <Fact>
+    Public Sub StatusUpdates_KeepTheDateGiven()
+        Dim id = Assign("Gil"), day As New Date(2026, 3, 4, 10, 30, 0)
+        AssignmentStatus.updateStatus(id, 3, 2, day, True)
+        AssignmentStatusDB.updateStatusToLocal(id, 4, 3, day.AddDays(1), True)
+        AssignmentStatusDB.updateStatusToMyServer(id, 4, 3, day.AddDays(2), True)
+        Assert.Equal(day, AssignmentStatusDB.getAllStatuses_Assignment(id, "Client").Cast(Of AssignmentStatus).Single(Function(s) s.AssignmentStatusID = 3).StatusDate)
+        Assert.Equal(day.AddDays(1), AssignmentStatusDB.getActiveStatus(id).StatusDate)
+        Assert.Equal(day.AddDays(2), AssignmentStatusDB.getActiveStatusFromServer(id).StatusDate)
+    End Sub
+
+    <Fact>
+    Public Sub AllAssignments_OneWithoutAProperty_GetsNoOtherProperty()
+        Dim p = NewProperty("Hal"), id = Guid.NewGuid().ToString()
+        TheProperty.AddBasePropertyInfo(p)
+        AssignmentDB.AddNewAssignmentLocal(Guid.NewGuid().ToString(), "ivy", p.ThePropertyID, "srv", "")
+        AssignmentDB.AddNewAssignmentLocal(id, "ivy", Nothing, "srv", "")
+        Assert.True(String.IsNullOrEmpty(Assignment.getAllAssignments().Cast(Of Assignment).Single(Function(a) a.AssignmentID = id).wProperty.ThePropertyID))
+    End Sub
 End Class
