@@ -314,7 +314,7 @@ Public Class Utilities
 
         strsql = "SELECT COUNT(*) FROM tblAssessment"
         cmd = New OleDbCommand(strsql, cnn)
-        cmd.CommandType = CommandType.TableDirect
+        cmd.CommandType = CommandType.Text
         reader = cmd.ExecuteReader()
         While reader.Read
             totalAssess = reader(0).ToString
@@ -339,7 +339,7 @@ Public Class Utilities
 
         strsql = "SELECT DataBaseName FROM tblDatabaseInfo"
         cmd = New OleDbCommand(strsql, cnn)
-        cmd.CommandType = CommandType.TableDirect
+        cmd.CommandType = CommandType.Text
         reader = cmd.ExecuteReader()
         While reader.Read
             dbname = reader(0).ToString
@@ -1064,7 +1064,9 @@ Public Class Utilities
                                     dtAssessment.Rows.Add(newrow)
                                 Else
                                     'if property with out an assessment meeting this criteria changes this propertyid
-                                    runningListOfPropIDsToFilterOut(headerRowProperty("PropertyID").ToString())
+                                    If Not hasAssessmentInRange(apc, minPerc, maxPerc) Then
+                                        runningListOfPropIDsToFilterOut(headerRowProperty("PropertyID").ToString())
+                                    End If
                                 End If
 
                             Else
@@ -1575,7 +1577,7 @@ Public Class Utilities
         End If
 
         cmd = New OleDbCommand(strsql, cnn)
-        cmd.CommandType = CommandType.TableDirect
+        cmd.CommandType = CommandType.Text
         reader = cmd.ExecuteReader()
 
 
