@@ -201,4 +201,18 @@ Public Class AssignmentTests
         AssignmentDB.AddNewAssignmentLocal(id, "ivy", Nothing, "srv", "")
         Assert.True(String.IsNullOrEmpty(Assignment.getAllAssignments().Cast(Of Assignment).Single(Function(a) a.AssignmentID = id).wProperty.ThePropertyID))
     End Sub
+
+    <Fact>
+    Public Sub AssignmentDetails_SaveKeepsAFloodwayTheListDoesNotOffer()
+        Become(db, "Client")
+        Dim id = Assign("Gus")
+        TestDatabase.Run(db.DataFile, "UPDATE tblNFIPInfo SET FloodWayID = 5 WHERE PropertyID IN (SELECT PropertyID FROM tblPropertyAddress WHERE FirstName = 'Gus')")
+        Using f As New frmAssignmentDetails With {.AssignmentID = id}
+            f.Show()
+            Ctl(Of TextBox)(f, "tbCity").Text = "Floodtown"
+            Assert.Equal({"Your changes have been saved."}, Click(f, "btSaveClose"))
+        End Using
+        Dim row = TestDatabase.Run(db.DataFile, "SELECT a.City, n.FloodWayID FROM tblPropertyAddress a INNER JOIN tblNFIPInfo n ON n.PropertyID = a.PropertyID WHERE a.FirstName = 'Gus'").Rows(0)
+        Assert.Equal({"Floodtown", "5"}, row.ItemArray.Select(Function(v) v.ToString()))
+    End Sub
 End Class

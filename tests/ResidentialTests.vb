@@ -267,4 +267,27 @@ Public Class ResidentialTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub J17_AssociateProperty_TickedThenUntickedRow_IsNotChosen()
+        Dim id = PropertyJobsTests.AddProperty(db.DataFile, "Untick", "Mobile", 1)
+        Using f As New frmAssociateProperty With {.StructureType = "Residential"}
+            f.Show()
+            Dim view = Ctl(Of UltraGrid)(f, "UltraGrid1").Controls.OfType(Of DataGridView)().Single()
+            Dim col = Function() view.Columns.Cast(Of DataGridViewColumn)().FirstOrDefault(Function(c) c.HeaderText = "Select a Property")
+            Pump(Function() col() IsNot Nothing)
+            Dim tick = Sub()
+                           Dim row = view.Rows.Cast(Of DataGridViewRow)().Single(Function(r) id.Equals(CType(r.Tag, UltraGridRow).Cells("PropertyID").Value)).Index
+                           GetType(DataGridView).GetMethod("OnCellMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(view, {New DataGridViewCellMouseEventArgs(col().Index, row, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
+                           Application.DoEvents()
+                       End Sub
+            tick()
+            Assert.Equal(id, f.PropertyID)
+            ' the user unticks it again and presses Select
+            tick()
+            Assert.Equal({"Please select a property - check a check box on the corresponding row."}, Click(f, "btSelected"))
+            f.Close()
+            Assert.Equal("CancThis", f.PropertyID)
+        End Using
+    End Sub
+
 End Class
