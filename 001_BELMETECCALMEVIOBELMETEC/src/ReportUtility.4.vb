@@ -23,6 +23,8 @@ Partial Public Class ReportUtility
         noMaxValue = False
 
         inProgress = True
+        Dim DLV As DataView
+        Try
 
         ' An empty bound falls back to 0 or 100 and is flagged, so that only a call with both
         ' bounds empty keeps incomplete assessments. The "%" is stripped first, so "25%" becomes
@@ -148,8 +150,6 @@ Partial Public Class ReportUtility
             k = k + 1
         Next
 
-        Dim DLV As DataView
-
         ' An empty filter string keeps every row. Each ToTable call replaces the table with the
         ' filtered copy.
         Dim aNFIPView As New DataView(ResidentialSummaryDataTable, filterByAssessmentDate, "", DataViewRowState.CurrentRows)
@@ -162,11 +162,13 @@ Partial Public Class ReportUtility
         Dim aPropertyInfoView As New DataView(ResidentialSummaryDataTable, filterByPropertyInfo, "", DataViewRowState.CurrentRows)
         ResidentialSummaryDataTable = aPropertyInfoView.ToTable()
 
+        Finally
         incrementProgress = 0
         onePercentValue = 0
         maxProgressValue = 0
         inProgress = False
         incrementProgressValue = False
+        End Try
         DLV = New DataView(ResidentialSummaryDataTable, "", "NFIPID, StreetAddress", DataViewRowState.CurrentRows)
         Return DLV.ToTable
 
