@@ -44,13 +44,14 @@ Partial Public Class ReportUtility
                 Dim totalPercent As Double = Nothing
                 Dim tempDam As New DamageItem
                 tempDam = DamageItem.getDamageID(sprinklerFactor.Damage)
-                ' Keeps the position of the last match. If nothing matches, theIndex keeps its
-                ' previous value (0 on the first factor), so the percentage goes to that item.
+                ' Keeps the position of the last match. If nothing matches, the factor is skipped.
+                theIndex = -1
                 For Each damItem In workingDamageItems
                     If damItem.Damage = tempDam.Damage Then
                         theIndex = workingDamageItems.LastIndexOf(damItem)
                     End If
                 Next
+                If theIndex < 0 Then Continue For
                 damItem = DirectCast(workingDamageItems.Item(theIndex), DamageItem)
                 dPercentMult = damItem.PercentMultiplier
                 totalPercent = dPercentMult + sprinklerFactor.Percentage
@@ -70,11 +71,13 @@ Partial Public Class ReportUtility
                 Dim totalPercent As Double = Nothing
                 Dim tempDam As New DamageItem
                 tempDam = DamageItem.getDamageID(conveyanceFactor.Damage)
+                theConveyanceIndex = -1
                 For Each damItem In workingDamageItems
                     If damItem.Damage = tempDam.Damage Then
                         theConveyanceIndex = workingDamageItems.LastIndexOf(damItem)
                     End If
                 Next
+                If theConveyanceIndex < 0 Then Continue For
                 damItem = DirectCast(workingDamageItems.Item(theConveyanceIndex), DamageItem)
                 dPercentMult = damItem.PercentMultiplier
                 totalPercent = dPercentMult + conveyanceFactor.Percentage
