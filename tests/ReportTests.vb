@@ -12,8 +12,8 @@ Public Class ReportTests
         Me.db = db
     End Sub
 
-    ''' <summary>A saved assessment as frmNewResidential/frmNewCommercial write it: placeholders on open, then the full save.</summary>
-    Friend Shared Function SaveAssessment(ByVal structureType As String, ByVal last As String, ByVal percent As String, ByVal damage As String) As String
+    ''' <summary>A saved assessment as frmNewResidential/frmNewCommercial write it: placeholders on open, then the full save (left out when not finished).</summary>
+    Friend Shared Function SaveAssessment(ByVal structureType As String, ByVal last As String, ByVal percent As String, ByVal damage As String, Optional ByVal finished As Boolean = True) As String
         Dim p As New TheProperty() With {.ThePropertyID = Guid.NewGuid().ToString(), .StructureType = structureType, .OriginalDataBaseID = "test", .IsOverwritable = True}
         p.TheAdjustments = New Adjustments() With {.AdjustmentsID = Guid.NewGuid().ToString(), .PropertyID = p.ThePropertyID, .ConveyanceID = 1, .ExteriorFinishID = 1, .FoundationID = 1, .HVACID = 1, .RoofingID = 1, .SprinklerID = 1, .StoryID = 1, .SuperstructureID = 1}
         p.TheSquareFoot.SquareFootID = Guid.NewGuid().ToString() : p.TheSquareFoot.PropertyID = p.ThePropertyID : p.TheSquareFoot.TotalSquareFoot = 0
@@ -31,6 +31,7 @@ Public Class ReportTests
             .TheAdditionalAdjustments.AdditionalAdjustmentsID = Guid.NewGuid().ToString() : .TheAdditionalAdjustments.AssessmentID = a.AssessmentID
         End With
         Assessment.AddBasicAssessment(a)
+        If Not finished Then Return a.AssessmentID
         ' the save
         p.ResidenceTypeID = 1 : p.QualityID = 2 : p.StructureUseID = 2 : p.StoriesID = 1 : p.YearOfConstruction = "1978" : p.Subdivision = "Oak Hills" : p.ParcelNumber = "P-" & last
         With p.ThePropertyAddress : .FirstName = "Ann" : .LastName = last : .AddressLine1 = "12" : .AddressLine2 = last & " St" : .City = "Mobile" : .Zip = "36602" : .StateID = 1 : .CountyID = 1 : End With
@@ -128,6 +129,54 @@ Public Class ReportTests
             Assert.Equal(CLng(TestDatabase.Run(db.DataFile, "SELECT COUNT(*) FROM tblAssessment").Rows(0)(0)), CLng(counts.Select("Table = 'tblAssessment'")(0)("Rows")))
             Assert.Empty(counts.Select("Table = 'MSysQueries' OR Table LIKE 'qry*'"))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub J38_SummaryReport_ShowsNoPhysicalDamageAssessments()
+        ' the forms save 0 % with the no-damage explanation; the report also reads the status text as a percent
+        Dim calm = SaveAssessment("Residential", "Calm", "0 %", "$0.00")
+        TestDatabase.Run(db.DataFile, "UPDATE tblDepreciation SET DepreciationValue = 1, Explanation = 'No physical damage for this structure.' WHERE AssessmentID = ?", calm)
+        Dim still = SaveAssessment("Residential", "Still", "No Physical Damage", "$0.00")
+        Dim quiet = SaveAssessment("NonResidential", "Quiet", "No Physical Damage", "$0.00")
+        Try
+            Dim summary = frmReport.GetReportData("Summary Report", "All")
+            Assert.Equal("No Physical Damage", summary.Tables(0).Select("Parcel = 'P-Calm'")(0)("DamageMessage"))
+            Assert.Equal("No Physical Damage", summary.Tables(0).Select("Parcel = 'P-Still'")(0)("DamageMessage"))
+            Assert.Single(summary.Tables(1).Select("Parcel = 'P-Quiet'"))
+            Assert.Equal("$167,200.00", frmReport.GetReportData("All Residences (Summary Report)", still).Tables(0).Rows(0)("ReplacementCost"))
+        Finally
+            TestDatabase.Run(db.DataFile, "DELETE FROM tblAssessment WHERE AssessmentID IN (?, ?)", still, quiet)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J38_CommunityReport_LeavesOutAnUnfinishedAssessment()
+        Dim done = SaveAssessment("Residential", "Done", "62.8 %", "$60,000.00")
+        Dim open = SaveAssessment("Residential", "Open", "", "", False)
+        Try
+            Dim substantial = frmReport.GetReportData("Community Report (Substantially Damaged Residential)", "All").Tables(0)
+            Assert.Single(substantial.Select("AssessmentID = '" & done & "'"))
+            Assert.Empty(substantial.Select("AssessmentID = '" & open & "'"))
+        Finally
+            TestDatabase.Run(db.DataFile, "DELETE FROM tblAssessment WHERE AssessmentID = ?", open)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J39_DetailedReports_ShowTheFirstThreeOfFourCustomFields()
+        Dim r = SaveAssessment("Residential", "Lee", "42.8 %", "$60,000.00")
+        Dim n = SaveAssessment("NonResidential", "Shop", "12.5 %", "$17,500.00")
+        For Each name In {"Permit", "Lot", "Gauge", "Claim"}
+            Dim cf As New CustomField With {.CustomFieldID = Guid.NewGuid().ToString(), .theValue = name & " 1"}
+            CustomField.AddCustomField(cf.CustomFieldID, name, "test", False, False)
+            CustomField.AddCustomFieldForAssessment(cf, r)
+            CustomField.AddCustomFieldForAssessment(cf, n)
+        Next
+        ' fields come in name order: Claim, Gauge, Lot, Permit
+        For Each detail In {frmReport.GetReportData("All Residences (Detailed Report)", r).Tables(0).Rows(0), frmReport.GetReportData("All Non-Residential (Detailed Report)", n).Tables(0).Rows(0)}
+            Assert.Equal({"Claim", "Gauge", "Lot"}, {detail("CF1Name"), detail("CF2Name"), detail("CF3Name")})
+            Assert.Equal("Gauge 1", detail("CF2Value"))
+        Next
     End Sub
 
 End Class
