@@ -121,7 +121,7 @@ Partial Public Class ValidationRules
                         ' The pattern is not anchored and needs at least five digits after a
                         ' point. For example, "-77.03650" and "-77.036501" pass, while "-77.0365"
                         ' fails. The numeric range is checked only after the format passes.
-                        Dim re As New System.Text.RegularExpressions.Regex("([1-8]?[1-9]|[1-9]0)\.{1}\d{5}")
+                        Dim re As New System.Text.RegularExpressions.Regex("(1[0-7][0-9]|180|[1-8]?[1-9]|[1-9]0)\.{1}\d{5}")
                         If (re.IsMatch(theForm.tbLongitude.Text) = False) Then
                             errLongitude = "Please enter numeric values in decimal format with at least 5 decimal places."
                         End If
@@ -148,7 +148,7 @@ Partial Public Class ValidationRules
             ' And binds tighter than Or, so this reads as ControlName = "tbLongitudeVState" Or
             ' (ControlName = "" And ...). The text and CheckLatLong conditions gate only the full
             ' pass; a call naming this key always runs the state check.
-            If ControlName = "tbLongitudeVState" Or ControlName = "" And (theForm.tbLongitude.Text <> "" And theForm.CheckLatLong = True) Then
+            If ControlName = "tbLongitudeVState" Or ControlName = "" And (IsNumeric(theForm.tbLongitude.Text) And theForm.CheckLatLong = True) Then
                 Dim errLongitude As String = ""
 
                 Dim LongOK As Boolean
@@ -163,9 +163,13 @@ Partial Public Class ValidationRules
                     ThisProperty.Longitude = theForm.tbLongitude.Text.Trim
                 End If
 
-                theForm.ErrorProvider2.SetError(theForm.tbLongitude, errLongitude)
+                If errLongitude.Length > 0 Or ControlName = "tbLongitudeVState" Then
+                    theForm.ErrorProvider2.SetError(theForm.tbLongitude, errLongitude)
+                End If
                 If (Not errLongitude.Length = 0) Then
                     theForm.ErrorProvider2.SetError(theForm.cbState, "The Latitude / Longitude you entered is not within the state you selected.")
+                ElseIf theForm.ErrorProvider2.GetError(theForm.tbLatitude) <> "The Latitude you entered is not within the state you selected." Then
+                    theForm.ErrorProvider2.SetError(theForm.cbState, "")
                 End If
             End If
 
@@ -204,7 +208,7 @@ Partial Public Class ValidationRules
 
             ' As for longitude, the extra conditions apply only to the full pass; a call naming
             ' this key always runs the state check.
-            If ControlName = "tbLatitudeVState" Or ControlName = "" And (theForm.tbLatitude.Text <> "" And theForm.CheckLatLong = True) Then
+            If ControlName = "tbLatitudeVState" Or ControlName = "" And (IsNumeric(theForm.tbLatitude.Text) And theForm.CheckLatLong = True) Then
                 Dim errLatitude As String = ""
 
                 Dim LongOK As Boolean
@@ -218,10 +222,14 @@ Partial Public Class ValidationRules
                     ThisProperty.Latitude = theForm.tbLatitude.Text.Trim
                 End If
 
-                theForm.ErrorProvider2.SetError(theForm.tbLatitude, errLatitude)
+                If errLatitude.Length > 0 Or ControlName = "tbLatitudeVState" Then
+                    theForm.ErrorProvider2.SetError(theForm.tbLatitude, errLatitude)
+                End If
 
                 If (Not errLatitude.Length = 0) Then
                     theForm.ErrorProvider2.SetError(theForm.cbState, "The Latitude / Longitude you entered is not within the state you selected.")
+                ElseIf theForm.ErrorProvider2.GetError(theForm.tbLongitude) <> "The Longitude you entered is not within the state you selected." Then
+                    theForm.ErrorProvider2.SetError(theForm.cbState, "")
                 End If
             End If
 
@@ -1119,9 +1127,7 @@ Partial Public Class ValidationRules
 
             End If
 
-            ' The key keeps the spelling "tbReferemceDocument", and callers must pass it as
-            ' written.
-            If ControlName = "tbReferemceDocument" Or ControlName = "" Then
+            If ControlName = "tbReferenceDocument" Or ControlName = "" Then
                 ThisAssessment.TheDepreciation.ReferenceDocument = theForm.tbReferenceDocument.Text
             End If
 
