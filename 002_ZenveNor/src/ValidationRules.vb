@@ -39,10 +39,10 @@ Partial Public Class ValidationRules
 
          'Clear error provider
          theForm.ErrorProvider2.SetError(theForm.cbDateOfInspection, "")
-         ' These clears run on every call, whatever control is named. Each ErrorProvider holds its
-         ' own message per control, so a clear here removes only what was set through the same
-         ' provider.
-         theForm.ErrorProvider2.SetError(theForm.cbDateOfDamage, "")
+         ' Each ErrorProvider holds its own message per control, so a clear here removes only what
+         ' was set through the same provider. The damage date is cleared only in a full pass, where
+         ' its block sets its icon again.
+         If ControlName = "" Then theForm.ErrorProvider2.SetError(theForm.cbDateOfDamage, "")
          theForm.ErrorProvider1.SetError(theForm.cbDateOfConstruction, "")
 
          'If the Community Name ID textbox is empty...
@@ -784,9 +784,9 @@ Partial Public Class ValidationRules
          'If the Suffix is not selected....
          If ControlName = "cbSuffix" Or ControlName = "" Then
 
-            tbValue = theForm.cbSuffix.SelectedText
+            tbValue = theForm.cbSuffix.Text
 
-            If tbValue.Length > 1 Then
+            If tbValue.Length < 1 Then
 
                'set the error provider to show input is bad
                theForm.ErrorProvider2.SetError(theForm.cbSuffix, "Please choose a suffix.")
