@@ -94,7 +94,7 @@ Partial Public Class ValidationRules
         If theForm.CheckLatLong Then
             ' These checks come after the cbState block, so a lat/long mismatch replaces the
             ' message that block just set or cleared on cbState.
-            If ControlName = "tbLongitudeVState" Or ControlName = "" And Not (theForm.tbLongitude.Text = "") Then
+            If ControlName = "tbLongitudeVState" Or ControlName = "" And IsNumeric(theForm.tbLongitude.Text) Then
                 validationErrorText = ""
                 ' Empty text is written back into the box as "0" so that CDbl does not throw.
                 If theForm.tbLongitude.Text = "" Then theForm.tbLongitude.Text = "0"
@@ -106,7 +106,7 @@ Partial Public Class ValidationRules
             End If
 
             'Check to make sure Latitude is in the correct state
-            If ControlName = "tbLatitudeVState" Or ControlName = "" And Not (theForm.tbLatitude.Text = "") Then
+            If ControlName = "tbLatitudeVState" Or ControlName = "" And IsNumeric(theForm.tbLatitude.Text) Then
                 validationErrorText = ""
                 If theForm.tbLatitude.Text = "" Then theForm.tbLatitude.Text = "0"
                 Dim Valid As Boolean
@@ -247,7 +247,7 @@ Partial Public Class ValidationRules
                     validationErrorText = "Please enter numeric values in decimal format with at least 5 decimal places."
                 Else
                     ' Longitude is in the range -180 to 180
-                    Dim LatRegex As New Regex("([1-8]?[1-9]|[1-9]0)\.{1}\d{5}")
+                    Dim LatRegex As New Regex("(1[0-7][0-9]|180|[1-8]?[1-9]|[1-9]0)\.{1}\d{5}")
                     ' The pattern is not anchored: one of the listed whole parts, a dot and five
                     ' digits must appear. So "-97.12345" and "-97.123456" pass, but "-97.1234"
                     ' fails.
