@@ -90,4 +90,25 @@ Public Class CustomFieldTests
         Assert.Equal("Ann Lee", all.item(0).InspectedBy)
     End Sub
 
+    <Fact>
+    Public Sub J55_DefaultValues_MissingCityIsSuggestedYetSaved()
+        DefaultValues.deleteDefaultValues()
+        Using f As New frmDefaultValues
+            f.Show()
+            Ctl(Of ComboBox)(f, "cbdvState").SelectedIndex = 1
+            Ctl(Of ComboBox)(f, "cbdvCounty").SelectedIndex = 1
+            Ctl(Of TextBox)(f, "tbdvInspectedBy").Text = "Joe Smith"
+            ' the result tells whether something was marked
+            Assert.True(ValidationRules.validationCheckDefaultValues(f, ""))
+            Assert.Equal("Please enter the city for the property.", f.ErrorProvider2.GetError(Ctl(Of TextBox)(f, "tbdvCity")))
+            Ctl(Of TextBox)(f, "tbdvCity").Text = "Mobile"
+            Assert.False(ValidationRules.validationCheckDefaultValues(f, "tbdvCity"))
+            Assert.Equal("", f.ErrorProvider2.GetError(Ctl(Of TextBox)(f, "tbdvCity")))
+            ' the city stays optional: a blank one is only suggested, and Save saves past it
+            Ctl(Of TextBox)(f, "tbdvCity").Text = ""
+            Assert.Equal({"frmConfirmString", "frmMessage"}, Dialogs(Sub() Ctl(Of Button)(f, "btndvSave").PerformClick()))
+        End Using
+        Assert.Equal("Joe Smith", DefaultValues.getAllDefaultValues().item(0).InspectedBy)
+    End Sub
+
 End Class

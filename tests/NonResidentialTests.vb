@@ -93,4 +93,25 @@ Public Class NonResidentialTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Validation_AcceptsLongitude100West_AndStoresReferenceDocumentAndLumpSumNamesOnLeave()
+        Using f = RetailStore()
+            Dim leave = Sub(box As String) GetType(frmNewCommercial).GetMethod(box & "_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
+            For Each lon In {"-100.12345", "-97.12345"}
+                Ctl(Of TextBox)(f, "tbLongitude").Text = lon
+                leave("tbLongitude")
+                Assert.Equal("", f.ErrorProvider2.GetError(Ctl(Of TextBox)(f, "tbLongitude")))
+            Next
+            Dim a = CType(GetType(frmNewCommercial).GetField("ThisAssessment", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Assessment)
+            Ctl(Of TextBox)(f, "tbReferenceDocument").Text = "Marshall & Swift 2026"
+            leave("tbReferenceDocument")
+            For Each box In {"tbLumpSumRefine1Name", "tbLumpSumRefine2Name"}
+                Ctl(Of TextBox)(f, box).Text = box
+                leave(box)
+            Next
+            Assert.Equal({"Marshall & Swift 2026", "tbLumpSumRefine1Name", "tbLumpSumRefine2Name"}, {a.TheDepreciation.ReferenceDocument, a.TheAdditionalAdjustments.LumpSumRefine1Name, a.TheAdditionalAdjustments.LumpSumRefine2Name})
+            CustomFieldTests.Dialogs(Sub() f.Close())
+        End Using
+    End Sub
+
 End Class

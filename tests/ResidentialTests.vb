@@ -290,4 +290,30 @@ Public Class ResidentialTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Validation_AcceptsLongitude100West_AndStoresReferenceDocumentAndLumpSumNamesOnLeave()
+        Using f = House()
+            ' -100.xxxxx is a valid longitude in the central US; five decimals are still required
+            For Each lon In {"-100.12345", "-97.12345", "-179.12345"}
+                Ctl(Of TextBox)(f, "tbLongitude").Text = lon
+                Leave(f, "tbLongitude")
+                Assert.Equal("", f.ErrorProvider2.GetError(Ctl(Of TextBox)(f, "tbLongitude")))
+            Next
+            Ctl(Of TextBox)(f, "tbLongitude").Text = "-100.1234"
+            Leave(f, "tbLongitude")
+            Assert.NotEqual("", f.ErrorProvider2.GetError(Ctl(Of TextBox)(f, "tbLongitude")))
+            ' the boxes' own validation stores them in the assessment
+            Dim a = CType(GetType(frmNewResidential).GetField("ThisAssessment", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Assessment)
+            Ctl(Of TextBox)(f, "tbReferenceDocument").Text = "Marshall & Swift 2026"
+            Leave(f, "tbReferenceDocument")
+            Assert.Equal("Marshall & Swift 2026", a.TheDepreciation.ReferenceDocument)
+            For Each box In {"tbLumpSumRefine1Name", "tbLumpSumRefine2Name"}
+                Ctl(Of TextBox)(f, box).Text = box
+                Leave(f, box)
+            Next
+            Assert.Equal({"tbLumpSumRefine1Name", "tbLumpSumRefine2Name"}, {a.TheAdditionalAdjustments.LumpSumRefine1Name, a.TheAdditionalAdjustments.LumpSumRefine2Name})
+            Dialogs(Sub() f.Close(), Function(d) "btNo")
+        End Using
+    End Sub
+
 End Class
