@@ -67,7 +67,7 @@ Partial Public Class frmNewResidential
         tbLumpSumRefine1Name.SelectAll()
     End Sub
     Private Sub tbLumpSumRefine1Name_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbLumpSumRefine1Name.Leave
-        ValidationRules.validationCheck(Me, "tbAddRefine1Name", Nothing, ThisAssessment)
+        ValidationRules.validationCheck(Me, "rtbLumpSumRefine1Name", Nothing, ThisAssessment)
     End Sub
 
     Private Sub tbLumpSumRefine1Value_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbLumpSumRefine1Value.Click
@@ -98,7 +98,7 @@ Partial Public Class frmNewResidential
         tbLumpSumRefine2Name.SelectAll()
     End Sub
     Private Sub tbLumpSumRefine2Name_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbLumpSumRefine2Name.Leave
-        ValidationRules.validationCheck(Me, "tbAddRefine1Name", Nothing, ThisAssessment)
+        ValidationRules.validationCheck(Me, "tbLumpSumRefine2Name", Nothing, ThisAssessment)
     End Sub
 
     Private Sub tbLumpSumRefine2Value_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbLumpSumRefine2Value.Click
