@@ -91,6 +91,15 @@ Public Class frmBatchAssignments
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bcgWorker1.RunWorkerCompleted
 
+        If e.Error IsNot Nothing Then
+            popup.Close()
+            theMessage = New frmMessage
+            theMessage.BannerText = "Assignments"
+            theMessage.theMessage = "Unable to connect to the Server database. Error Message : " & e.Error.Message
+            theMessage.ShowDialog()
+            Exit Sub
+        End If
+
         UltraGrid1.DataSource = theData
         UltraGrid1.DataBind()
         UltraGrid1.Rows.ExpandAll(True)
@@ -544,15 +553,19 @@ Public Class frmBatchAssignments
             theConfirm.theQuestion = "Are you sure you want to delete this Assignment?"
             theConfirm.bt1Text = "Yes"
             theConfirm.bt2Text = "No"
-            theConfirm.ShowDialog()
+            theConfirm.StartPosition = FormStartPosition.Manual
             theConfirm.Location = theLocation
+            theConfirm.ShowDialog()
 
             If theConfirm.theResult = True Then
 
                 Try
                     AssignmentDB.DeleteAssignmentFromServer(CStr(e.Cell.Row.Cells(0).Value))
                 Catch ex As Exception
-
+                    theMessage = New frmMessage
+                    theMessage.BannerText = "Assignments"
+                    theMessage.theMessage = "Unable to delete the Assignment. Error Message : " & ex.Message
+                    theMessage.ShowDialog()
                 End Try
 
                 ' A full reload runs whether or not the delete succeeded. Because isLoading is set
@@ -751,6 +764,8 @@ Public Class frmBatchAssignments
             theParams.Add("batchInspector", Me.cbInspectors.SelectedValue)
             theParams.Add("databaseID", frmMDIParent.theDataBase.DataBaseID)
 
+            ' The worker reads the grid, so the form stays disabled until it completes.
+            Me.Enabled = False
             Me.bcgWorker2.RunWorkerAsync(theParams)
 
 
@@ -961,6 +976,8 @@ Public Class frmBatchAssignments
 
         theResults.Add("Failed", 0)
 
+        theResults.Add("FailedDeletes", 0)
+
         ' Keys are the running failure count and values are PropertyIDs. Deletes are never counted
         ' in Attempts or Failed.
         Dim theBadAssignments As New Hashtable
@@ -981,7 +998,7 @@ Public Class frmBatchAssignments
                         Try
                             deleteAssignment(theRow.Cells("AssignmentID").Value.ToString)
                         Catch ex As Exception
-
+                            theResults("FailedDeletes") = theResults("FailedDeletes") + 1
                         End Try
 
                     ElseIf theRow.Cells("Select Inspector").Value.ToString <> "Unassigned" Then
@@ -1019,7 +1036,7 @@ Public Class frmBatchAssignments
                             Try
                                 deleteAssignment(theRow.Cells("AssignmentID").Value.ToString)
                             Catch ex As Exception
-
+                                theResults("FailedDeletes") = theResults("FailedDeletes") + 1
                             End Try
 
                         ElseIf theRow.Cells("Batch Inspector").Value = False And theRow.Cells("Select Inspector").Value.ToString = "Unassigned" Then
@@ -1065,7 +1082,7 @@ Public Class frmBatchAssignments
                             Try
                                 deleteAssignment(theRow.Cells("AssignmentID").Value.ToString)
                             Catch ex As Exception
-
+                                theResults("FailedDeletes") = theResults("FailedDeletes") + 1
                             End Try
 
                         ElseIf theRow.Cells("Batch Inspector").Value = False And theRow.Cells("Select Inspector").Value.ToString = "Unassigned" Then
@@ -1110,7 +1127,7 @@ Public Class frmBatchAssignments
                             Try
                                 deleteAssignment(theRow.Cells("AssignmentID").Value.ToString)
                             Catch ex As Exception
-
+                                theResults("FailedDeletes") = theResults("FailedDeletes") + 1
                             End Try
 
                         ElseIf theRow.Cells("Batch Inspector").Value = True Then
@@ -1136,7 +1153,15 @@ Public Class frmBatchAssignments
     Private Sub bcgWorker2_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bcgWorker2.RunWorkerCompleted
 
         popup.Close()
+        Me.Enabled = True
 
+        If e.Error IsNot Nothing Then
+            theMessage = New frmMessage
+            theMessage.BannerText = "Assignments"
+            theMessage.theMessage = "Unable to save the assignments. Error Message : " & e.Error.Message
+            theMessage.ShowDialog()
+            Exit Sub
+        End If
 
         Dim TotalAttempts As Integer = e.Result("Attempts")
         Dim Failed As Integer = e.Result("Failed")
@@ -1178,9 +1203,14 @@ Public Class frmBatchAssignments
 
         End If
 
+        If e.Result("FailedDeletes") > 0 Then
+            theMessage1 = theMessage1 & vbCrLf & e.Result("FailedDeletes") & " assignment deletions failed." & vbCrLf
+        End If
+
         theMessage.theMessage = theMessage1
-        theMessage.ShowDialog()
+        theMessage.StartPosition = FormStartPosition.Manual
         theMessage.Location = theLocation
+        theMessage.ShowDialog()
 
 
     End Sub
