@@ -145,8 +145,9 @@ Public Class frmCreateLatLong
         theMessage.BannerText = "Full SDE Data Export"
 
         theMessage.theMessage = "The data has been save here : " & fileToWriteTo & filePath
-        theMessage.ShowDialog()
+        theMessage.StartPosition = FormStartPosition.Manual
         theMessage.Location = theMessageLocation
+        theMessage.ShowDialog()
 
         Me.Cursor = Cursors.Default
 
