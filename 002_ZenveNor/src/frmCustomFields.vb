@@ -174,7 +174,7 @@ Public Class frmCustomFields
 
         ' Only one field may be unique per property, so the unique option is locked unless this
         ' field already holds it.
-        If Not cbModifiyUnique.Checked And UniqueDefined Then
+        If (Not cbModifiyUnique.Checked And UniqueDefined) Or Not cbModifyAuto.Checked Then
             cbModifiyUnique.Enabled = False
         End If
 
@@ -182,6 +182,7 @@ Public Class frmCustomFields
         ' automatically.
         If NumberOfAutomatic = 3 Then
             cbDisplay.Enabled = False
+            cbIsUnique.Enabled = False
             cbModifyAuto.Enabled = False
         End If
 
@@ -219,7 +220,7 @@ Public Class frmCustomFields
         Try
 
             ' Index 0 is the "Select One..." placeholder, so the modify controls are blanked.
-            If cbCustomFields.SelectedIndex = 0 Then
+            If cbCustomFields.SelectedIndex <= 0 Then
 
                 tbModifiyCFName.Text = ""
                 cbModifyAuto.Checked = False
@@ -317,8 +318,9 @@ Public Class frmCustomFields
             confirmForm.theQuestion = "Are you sure you want to delete this custom field from the database and all assessments?"
             confirmForm.bt1Text = "Yes"
             confirmForm.bt2Text = "No"
-            confirmForm.ShowDialog()
+            confirmForm.StartPosition = FormStartPosition.Manual
             confirmForm.Location = msgPoint
+            confirmForm.ShowDialog()
             ' The result is read after ShowDialog returns and before Dispose.
             theResult = confirmForm.theResult
 
@@ -346,8 +348,9 @@ Public Class frmCustomFields
             theMessage = New frmMessage
             theMessage.BannerText = "Custom Fields"
             theMessage.theMessage = "The custom field has been removed from the database."
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = msgPoint
+            theMessage.ShowDialog()
             theMessage.Close()
             theMessage.Dispose()
 
@@ -373,8 +376,9 @@ Public Class frmCustomFields
             theMessage = New frmMessage
             theMessage.BannerText = "Custom Fields"
             theMessage.theMessage = "There was an error, please try again."
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = msgPoint
+            theMessage.ShowDialog()
             theMessage.Close()
             theMessage.Dispose()
 
@@ -399,8 +403,9 @@ Public Class frmCustomFields
             theMessage = New frmMessage
             theMessage.BannerText = "Custom Fields"
             theMessage.theMessage = "Please enter the name of the Custom Field."
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = msgPoint
+            theMessage.ShowDialog()
             theMessage.Close()
             theMessage.Dispose()
 
@@ -424,8 +429,9 @@ Public Class frmCustomFields
             theMessage = New frmMessage
             theMessage.BannerText = "Custom Fields"
             theMessage.theMessage = "This Custom Field is stored in the database, please choose another name."
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = msgPoint
+            theMessage.ShowDialog()
             theMessage.Close()
             theMessage.Dispose()
 
@@ -469,8 +475,9 @@ Public Class frmCustomFields
             theMessage = New frmMessage
             theMessage.BannerText = "Custom Fields"
             theMessage.theMessage = tbNewName.Text.Trim & " was added to the database"
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = msgPoint
+            theMessage.ShowDialog()
             theMessage.Close()
             theMessage.Dispose()
 
@@ -494,8 +501,9 @@ Public Class frmCustomFields
             theMessage = New frmMessage
             theMessage.BannerText = "Custom Fields"
             theMessage.theMessage = "There was an error, please try again."
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = msgPoint
+            theMessage.ShowDialog()
             theMessage.Close()
             theMessage.Dispose()
 
@@ -513,6 +521,11 @@ Public Class frmCustomFields
 
     Private Sub btUpdateCustomField_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btUpdateCustomField.Click
 
+        ' Index 0 is the placeholder, so updating only runs for a real field.
+        If cbCustomFields.SelectedIndex < 1 Then
+            Exit Sub
+        End If
+
         Try
             CALMEVIO.BELMETEC.CustomField.updCustomField(cbCustomFields.SelectedValue, tbModifiyCFName.Text.Trim, cbModifyAuto.Checked, cbModifiyUnique.Checked)
 
@@ -525,8 +538,9 @@ Public Class frmCustomFields
             theMessage = New frmMessage
             theMessage.BannerText = "Custom Fields"
             theMessage.theMessage = tbModifiyCFName.Text.Trim & " has been updated."
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = msgPoint
+            theMessage.ShowDialog()
             theMessage.Close()
             theMessage.Dispose()
 
@@ -551,8 +565,9 @@ Public Class frmCustomFields
             theMessage = New frmMessage
             theMessage.BannerText = "Custom Fields"
             theMessage.theMessage = "There was an error, please try again."
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = msgPoint
+            theMessage.ShowDialog()
             theMessage.Close()
             theMessage.Dispose()
 
@@ -605,8 +620,9 @@ Public Class frmCustomFields
             theMessage = New frmMessage
             theMessage.BannerText = "Custom Fields"
             theMessage.theMessage = "Your changes have been saved."
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = msgPoint
+            theMessage.ShowDialog()
             theMessage.Close()
             theMessage.Dispose()
 
@@ -631,8 +647,9 @@ Public Class frmCustomFields
             theMessage = New frmMessage
             theMessage.BannerText = "Custom Fields"
             theMessage.theMessage = "There was an error, plaese try again."
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = msgPoint
+            theMessage.ShowDialog()
             theMessage.Close()
             theMessage.Dispose()
 
