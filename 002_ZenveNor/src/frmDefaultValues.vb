@@ -321,8 +321,8 @@ Public Class frmDefaultValues
         CType(m, HandledMouseEventArgs).Handled = True
     End Sub
     Private Sub cbdvCounty_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbdvCounty.SelectedIndexChanged
-        ' Index 0 and index 3252 skip validation. Index 3252 is the one cbdvCounty_Leave assigns
-        ' after an unrecognised county name.
+        ' Index 0, index 3252 and no selection skip validation. No selection (-1) is what
+        ' cbdvCounty_Leave assigns after an unrecognised county name.
         If cbdvCounty.SelectedIndex <> 3252 And cbdvCounty.SelectedIndex > 0 Then
             ValidationRules.validationCheckDefaultValues(Me, "cbdvCounty")
         End If
@@ -461,7 +461,7 @@ Public Class frmDefaultValues
                 aForm.BannerText = "Default Values"
                 aForm.theMessage = "'" & Me.cbdvCounty.Text & "' is not a correct county name. Please select a correct county name from the list."
                 aForm.ShowDialog()
-                Me.cbdvCounty.SelectedIndex = 3252
+                Me.cbdvCounty.SelectedIndex = -1
                 Exit Sub
             End If
         Catch tBug As Exception
@@ -731,6 +731,7 @@ Public Class frmDefaultValues
                 theMessage.theMessage = "The default values can't be saved until the errors marked with a red pushpin are addressed."
                 theMessage.ShowDialog()
                 noErrors2 = False
+                Exit Sub
             ElseIf Me.ErrorProvider2.HasErrors Then
                 theConfirm = New frmConfirmString()
                 theConfirm.BannerText = "New Default Values"
