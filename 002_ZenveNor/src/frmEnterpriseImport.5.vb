@@ -510,15 +510,15 @@ Partial Public Class frmEnterpriseImport
 
             If cbStreetSuffix.SelectedIndex > 0 Then
                 If cbAddressLine1Parse.SelectedIndex = 2 Or cbAddressLine1Parse.SelectedIndex = 4 Then
-                    cbStreetSuffix.SelectedIndex = cbStreetSuffix.SelectedIndex
-                    tbStreetSuffix.Text = cbStreetSuffix.Text
+                    cbAddressLine1.SelectedIndex = cbStreetSuffix.SelectedIndex
+                    tbAddressLine1.Text = cbStreetSuffix.Text
                 End If
                 If cbAddressLine2Parse.SelectedIndex = 1 Or cbAddressLine2Parse.SelectedIndex = 3 Or cbAddressLine2Parse.SelectedIndex = 5 Then
                     cbAddressLine2.SelectedIndex = cbStreetSuffix.SelectedIndex
                     tbAddressLine2.Text = cbStreetSuffix.Text
                 End If
             End If
-            htSavedFields.Item("AddressLine1") = cbAddressLine1.Text
+            htSavedFields.Item("StreetSuffix") = cbStreetSuffix.Text
 
             tbRow4.Focus()
         End If
