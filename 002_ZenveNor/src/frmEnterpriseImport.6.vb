@@ -285,7 +285,7 @@ Partial Public Class frmEnterpriseImport
     ''' </summary>
     Private Sub btAddField_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btAddField.Click
         Dim WhatPanel As Integer
-        If cbCustomeFields.Text <> "Add a custom field" Then
+        If cbCustomeFields.Text <> "Select One..." Then
             ' Compares case-insensitively against both slot labels, so "Elevation" and "ELEVATION"
             ' count as the same field.
             If cbCustomeFields.Text.ToUpper = lbCustom1.Text.ToUpper Or cbCustomeFields.Text.ToUpper = lbCustom2.Text.ToUpper Then
@@ -409,6 +409,11 @@ Partial Public Class frmEnterpriseImport
     ''' dialog), and only then is the background import started.
     ''' </summary>
     Private Sub btAttemptImport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btAttemptImport.Click
+        ' A running import still reads theMappings and importDataTable, so leave them alone.
+        If bcgWorker1.IsBusy Then
+            MsgBox("Please try again ...", MsgBoxStyle.Information, "Property Preview")
+            Exit Sub
+        End If
         ' loadMappings only adds entries, so clearing first gives each attempt a fresh set of
         ' keys.
         theMappings.Clear()
@@ -542,7 +547,7 @@ Partial Public Class frmEnterpriseImport
         End If
 
         If cbOFN.SelectedIndex > 0 Then
-            theMappings.Add("OFN", tbOLNText.Text)
+            theMappings.Add("OFN", tbOFNText.Text)
         Else
             theMappings.Add("OFN", "")
         End If
@@ -556,7 +561,7 @@ Partial Public Class frmEnterpriseImport
         End If
 
         If cbOLN.SelectedIndex > 0 Then
-            theMappings.Add("OLN", tbOFNText.Text)
+            theMappings.Add("OLN", tbOLNText.Text)
         Else
             theMappings.Add("OLN", "")
         End If
