@@ -527,9 +527,9 @@ Partial Public Class frmEnterpriseImport
 
 
                 'get unit 
-                If theMappings.Item("Unit") <> "" AndAlso dr.Item(theMappings.Item("Unit")).ToString.Trim.Length > 0 Then
+                If theMappings.Item("Unit") <> "" Then
                     Try
-                        row("AddressLine1") = row.Item("AddressLine1") & " Apt/Unit " & dr.Item(theMappings.Item("Unit"))
+                        If dr.Item(theMappings.Item("Unit")).ToString.Trim.Length > 0 Then row("AddressLine1") = row.Item("AddressLine1") & " Apt/Unit " & dr.Item(theMappings.Item("Unit"))
                     Catch ex As Exception
                         row("Unit") = ""
                     End Try
@@ -576,7 +576,6 @@ Partial Public Class frmEnterpriseImport
                 End If
 
                 '<------------------------------total sqfootage processing-------------------------------------->
-                wksBELMETEC.Rows.Add(row)
                 If CInt(theMappings.Item("Custom1Index")) > 0 And CBool(theMappings.Item("Custom1Visible")) Then
                     row("customColumn1") = dr.Item(theMappings.Item("Custom1Text"))
                 Else
@@ -587,6 +586,7 @@ Partial Public Class frmEnterpriseImport
                 Else
                     'dont create the column
                 End If
+                wksBELMETEC.Rows.Add(row)
                 '<------------------------------import all the values into the data table-------------------------------------->
             Catch ex As Exception
                 badRowIndex.Add(i)
@@ -605,9 +605,9 @@ Partial Public Class frmEnterpriseImport
             x += vbCrLf & "The record in row " & val + 1 & " failed to import"
         Next
 
-        ' The count written is the source rows minus the rows that failed mapping. For example, 10
-        ' rows with 2 failures gives "Wrote 8".
-        x += vbCrLf & "Wrote " & recCount - badRowIndex.Count & " records into the database."
+        ' The count written is the source rows minus the rows that failed mapping and the rows that
+        ' failed to save. For example, 10 rows with 2 failures gives "Wrote 8".
+        x += vbCrLf & "Wrote " & recCount - badRowIndex.Count - failedSaves.Count & " records into the database."
         ' Failed-save lines are added only when FailedSavesCount is above zero. Each entry of
         ' failedSaves is written as text.
         If FailedSavesCount > 0 Then
