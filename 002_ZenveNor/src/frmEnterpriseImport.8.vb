@@ -6,12 +6,17 @@ Partial Public Class frmEnterpriseImport
 
 #Region "Background Worker Events"
     ''' <summary>
-    ''' Reading e.Result rethrows the worker's exception if the background work failed.
+    ''' A failed background import shows its error message instead of the summary.
     ''' </summary>
     Private Sub bcgWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bcgWorker1.RunWorkerCompleted
         ' The progress popup is closed before the modal summary opens.
         thePopup.close()
-        Dim theResults As String = e.Result
+        Dim theResults As String
+        If e.Error IsNot Nothing Then
+            theResults = e.Error.Message
+        Else
+            theResults = e.Result
+        End If
 
         theMessage = New frmMessage()
         theMessage.BannerText = "Enterprise Import"
@@ -76,7 +81,11 @@ Partial Public Class frmEnterpriseImport
                 Dim theHouseNumber As String = ""
                 Dim theStreetName As String = ""
                 Dim theSuffix As Integer = 203
-                Dim workingHouseNumberAddress As String = theRow.Item(theMappings("AddressLine1")).ToString
+                Dim theHouseNumberColumn As String = "AddressLine1"
+                If theMappings("AddressLine2Parse") = "Street Number Street Name (without suffix)" Then
+                    theHouseNumberColumn = "AddressLine2"
+                End If
+                Dim workingHouseNumberAddress As String = theRow.Item(theMappings(theHouseNumberColumn)).ToString
                 ' Splits on single spaces: the first token is the house number and the rest is the
                 ' street name. Each token is prefixed with a space, so "12 Oak Hill" gives house
                 ' "12" and street " Oak Hill".
