@@ -30,9 +30,9 @@ Partial Public Class frmEnterpriseImport
                 End If
             Case 1
                 'Set first name completely
-                theName(1) = row(theMappings("OFN")).trim
+                theName(0) = row(theMappings("OFN")).trim
                 If CInt(theMappings("OLNParse")) > 0 Then
-                    theName(0) = row(theMappings("OLN")).trim
+                    theName(1) = row(theMappings("OLN")).trim
                 End If
             Case 2
                 If row(theMappings("OFN")).ToString.Contains(",") Then
@@ -150,9 +150,9 @@ Partial Public Class frmEnterpriseImport
                 Else
                     Return 1
                 End If
-                ' The two digits are added, not read as one number, so "A12" tests 1+2=3 and
-                ' returns 7. A sum outside 2..98 also falls through and returns 0.
-                If theNumber + theSecondNumber > 1 And theNumber + theSecondNumber < 100 Then
+                ' The two digits are read as one number, so "A12" tests 12 and returns 7.
+                ' "A00" falls through and returns 0.
+                If theNumber * 10 + theSecondNumber > 0 And theNumber * 10 + theSecondNumber < 100 Then
                     Return 7
                 End If
 
@@ -218,7 +218,7 @@ Partial Public Class frmEnterpriseImport
         If btFormatCSV.Text.Contains("CSV") Then
             Dim theName As String = tbColumnHeaders.Text.Trim
             Dim theRawHeaders As String()
-            If theName.Length > 0 Or Not (theName.Contains("|")) Then
+            If theName.Length > 0 Then
                 theRawHeaders = theName.Split("|")
                 ' Headers are pipe-separated, and their count must equal the column spinner. For
                 ' example, "Owner|Address|Zone" needs 3.
@@ -263,7 +263,7 @@ Partial Public Class frmEnterpriseImport
         ElseIf btFormatCSV.Text.ToUpper.Contains("EXCEL") Then
             Dim theName As String = tbColumnHeaders.Text.Trim
             Dim theRawHeaders As String()
-            If theName.Length > 0 Or Not (theName.Contains("|")) Then
+            If theName.Length > 0 Then
                 theRawHeaders = theName.Split("|")
                 If theRawHeaders.Length <> nupNumberOfColumns.Value Then
                     theMessage = New frmMessage
