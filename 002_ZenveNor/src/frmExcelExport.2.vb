@@ -58,7 +58,12 @@ Partial Public Class frmExcelExport
             LoadDefaultValuesForSearch()
 
         Catch ex As Exception
-
+            Dim info As New System.Collections.Specialized.NameValueCollection()
+            info.Add("Form Name", Me.Name)
+            info.Add("Date / Time", Now)
+            info.Add("Stack Trace", ex.StackTrace)
+            info.Add("The Source", ex.Source)
+            ErrorWriter.Publish(ex, info)
         End Try
 
     End Sub
@@ -132,7 +137,7 @@ Partial Public Class frmExcelExport
             Me.theMessage.theMessage = "Please try again ..."
             Me.theMessage.BannerText = "Export Data to Excel"
             Me.theMessage.Show()
-            Me.thePopup1.Location = popupPoint
+            Me.theMessage.Location = popupPoint
 
         Else
             Dim location As System.Drawing.Point = Me.PointToScreen(New Point(0, 0))
@@ -148,6 +153,7 @@ Partial Public Class frmExcelExport
             'items being processed and populate the Progress Bar for the popup
             bcgWorker1 = New System.ComponentModel.BackgroundWorker
             bcgWorker1.WorkerReportsProgress = True
+            bcgWorker1.WorkerSupportsCancellation = True
             theProgressPopup = New ZenveNor.frmShowProgress
             theProgressPopup.BannerText = "Creating Data Set to Export..."
             theProgressPopup.Show()
