@@ -132,15 +132,19 @@ Partial Public Class frmExcelExport
                     Dim tempAss As Assessment = New Assessment
                     tempAss = BELMETEC.CALMEVIO.BELMETEC.Assessment.GetAssessment(assess.AssessmentID)
                     Dim newPropertyRow As DataRow = theData.Tables(0).NewRow
-                    ' If loading fails, the row is still added, holding only its default values.
+                    ' If loading fails, the error is logged and no row is added.
                     Try
                         newPropertyRow.ItemArray = loadPropertyAndAssessment(prop, tempAss).ItemArray
+                        theData.Tables(0).Rows.Add(newPropertyRow)
                     Catch ex As Exception
-
+                        Dim info As New System.Collections.Specialized.NameValueCollection()
+                        info.Add("Form Name", Me.Name)
+                        info.Add("Date / Time", Now)
+                        info.Add("Stack Trace", ex.StackTrace)
+                        info.Add("The Source", ex.Source)
+                        info.Add("Assessment ID", assess.AssessmentID)
+                        ErrorWriter.Publish(ex, info)
                     End Try
-
-
-                    theData.Tables(0).Rows.Add(newPropertyRow)
 
 
                 Next
@@ -278,6 +282,16 @@ Partial Public Class frmExcelExport
     End Sub
 
     Private Sub bcgWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bcgWorker1.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            theProgressPopup.Close()
+            Dim theErrorMessage As Object
+            theErrorMessage = New frmMessage
+            theErrorMessage.BannerText = "Export Files to Excel"
+            theErrorMessage.theMessage = "The export could not be completed: " & e.Error.Message
+            theErrorMessage.ShowDialog()
+            UltraPanel2.Enabled = True
+            Exit Sub
+        End If
         If (PropertyTableNotEmpty = True) Then
             Me.UltraPanel1.Visible = True
             UltraPanel1.Enabled = True
