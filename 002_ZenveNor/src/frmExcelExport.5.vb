@@ -676,7 +676,7 @@ Partial Public Class frmExcelExport
                     str = "Not Provided"
                 End Try
             Else
-                str = BELMETEC.CALMEVIO.BELMETEC.RoofingDB.GetRoofingType(wProperty.TheAdjustments.RoofingID).RoofingType
+                str = BELMETEC.CALMEVIO.BELMETEC.RoofingDB.GetRoofingType(CInt(str)).RoofingType
             End If
 
             theRow("RoofCovering") = str
@@ -696,7 +696,7 @@ Partial Public Class frmExcelExport
                     str = "Not Provided"
                 End Try
             Else
-                str = BELMETEC.CALMEVIO.BELMETEC.SuperStructureDB.GetSuperstructureType(wProperty.TheAdjustments.SuperstructureID).SuperStructureType
+                str = BELMETEC.CALMEVIO.BELMETEC.SuperStructureDB.GetSuperstructureType(CInt(str)).SuperStructureType
             End If
 
             theRow("Superstructure") = str
@@ -716,7 +716,7 @@ Partial Public Class frmExcelExport
                     str = "Not Provided"
                 End Try
             Else
-                str = BELMETEC.CALMEVIO.BELMETEC.ExteriorFinishDB.GetExteriorFinishType(wProperty.TheAdjustments.ExteriorFinishID).ExteriorFinishType
+                str = BELMETEC.CALMEVIO.BELMETEC.ExteriorFinishDB.GetExteriorFinishType(CInt(str)).ExteriorFinishType
             End If
 
             theRow("ExteriorFinish") = str
@@ -735,7 +735,7 @@ Partial Public Class frmExcelExport
                     str = "Not Provided"
                 End Try
             Else
-                str = BELMETEC.CALMEVIO.BELMETEC.HVACDB.GetHVACType(wProperty.TheAdjustments.HVACID).HVACType
+                str = BELMETEC.CALMEVIO.BELMETEC.HVACDB.GetHVACType(CInt(str)).HVACType
             End If
 
             theRow("HVAC") = str
@@ -755,7 +755,7 @@ Partial Public Class frmExcelExport
                     str = "Not Provided"
                 End Try
             Else
-                str = BELMETEC.CALMEVIO.BELMETEC.StoryDB.GetStoryType(wProperty.TheAdjustments.StoryID).StoryType
+                str = BELMETEC.CALMEVIO.BELMETEC.StoryDB.GetStoryType(CInt(str)).StoryType
             End If
 
             theRow("Story") = str
@@ -775,7 +775,7 @@ Partial Public Class frmExcelExport
                     str = "Not Provided"
                 End Try
             Else
-                str = BELMETEC.CALMEVIO.BELMETEC.StoriesDB.getStories(wProperty.StoriesID).StoriesType
+                str = BELMETEC.CALMEVIO.BELMETEC.StoriesDB.getStories(CInt(str)).StoriesType
             End If
 
             theRow("Stories") = str
@@ -794,7 +794,7 @@ Partial Public Class frmExcelExport
                     str = "Not Provided"
                 End Try
             Else
-                str = BELMETEC.CALMEVIO.BELMETEC.StructureUse.getStructureUseByID(wProperty.StructureUseID).StructureUseType
+                str = BELMETEC.CALMEVIO.BELMETEC.StructureUse.getStructureUseByID(CInt(str)).StructureUseType
             End If
 
             theRow("StructureUse") = str
@@ -814,7 +814,7 @@ Partial Public Class frmExcelExport
                     str = "Not Provided"
                 End Try
             Else
-                str = BELMETEC.CALMEVIO.BELMETEC.SprinklerDB.getSprinkler(wProperty.TheAdjustments.SprinklerID).SprinklerType
+                str = BELMETEC.CALMEVIO.BELMETEC.SprinklerDB.getSprinkler(CInt(str)).SprinklerType
             End If
 
             theRow("Sprinkler") = str
@@ -839,7 +839,7 @@ Partial Public Class frmExcelExport
                     str = "Not Provided"
                 End Try
             Else
-                str = BELMETEC.CALMEVIO.BELMETEC.ConveyanceDB.getConveyance(wProperty.TheAdjustments.ConveyanceID).ConveyanceType
+                str = BELMETEC.CALMEVIO.BELMETEC.ConveyanceDB.getConveyance(CInt(str)).ConveyanceType
             End If
 
             theRow("Conveyance") = str
@@ -1257,8 +1257,8 @@ Partial Public Class frmExcelExport
             counter3 = counter3 + 1
         Next
 
-        theRow("AssessmentID") = wProperty.ThePropertyID
-        theRow("PropertyID") = theAssessment.AssessmentID
+        theRow("AssessmentID") = theAssessment.AssessmentID
+        theRow("PropertyID") = wProperty.ThePropertyID
         ' RepairReconstruction must convert to a number once "%" is removed. Otherwise the
         ' exception leaves the method.
         theRow("percentageForFilter") = CDbl(theRow("RepairReconstruction").replace("%", ""))
