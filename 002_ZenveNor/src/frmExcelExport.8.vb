@@ -43,8 +43,9 @@ Partial Public Class frmExcelExport
       MessagePnt.Y = theMDIy
       frmMessage.BannerText = "Full SDE Data Export"
       frmMessage.theMessage = "The data has been save here : " & folderPath & FileName
-      frmMessage.ShowDialog()
+      frmMessage.StartPosition = FormStartPosition.Manual
       frmMessage.Location = MessagePnt
+      frmMessage.ShowDialog()
       Cursor = System.Windows.Forms.Cursors.Default
       ugRecords.UseAppStyling = True
 
