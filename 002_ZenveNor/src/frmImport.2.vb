@@ -283,7 +283,16 @@ Partial Public Class frmImport
             Next
 
         Catch ex As Exception
-
+            Dim additionalInfo As New Specialized.NameValueCollection
+            additionalInfo.Add("Form Name", Me.Name)
+            additionalInfo.Add("Date / Time", CStr(Now()))
+            additionalInfo.Add("Stack Trace", ex.StackTrace)
+            additionalInfo.Add("The Source", ex.Source)
+            ErrorWriter.Publish(ex, additionalInfo)
+            theMessage = New frmMessage()
+            theMessage.BannerText = "Import SDE Data"
+            theMessage.theMessage = "Some records could not be displayed."
+            theMessage.ShowDialog()
         End Try
 
     End Sub
@@ -356,7 +365,7 @@ Partial Public Class frmImport
 
 
             ' Import wins over overwrite, so a row flagged for both is created only as a new
-            ' assessment. Failures creating new assessments are swallowed so the loop goes on to
+            ' assessment. CreateAssessment logs and shows its own failures, so the loop goes on to
             ' the next row.
             If row.Item("Import Assessment") = True Then
                 Try
@@ -368,9 +377,8 @@ Partial Public Class frmImport
                 ' Only the overwrite branch updates the overwrite flag and count.
                 importedOverwrites = True
                 numOfAssessOverwrites += 1
-                CreateAssessment(row, "Overwrite")
                 Try
-
+                    CreateAssessment(row, "Overwrite")
                 Catch ex As Exception
 
                 End Try
