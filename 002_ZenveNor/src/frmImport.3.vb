@@ -10,8 +10,6 @@ Partial Public Class frmImport
     Public Sub CreateAssessment(ByVal row As DataRow, ByVal Method As String)
 
         Try
-            ' This stays True unless the file contains tblSDEVersions.
-            Dim isold As Boolean = True
             Dim version As String = "1.x"
             'Guid Assessment FromFile
             Dim VersionID As String = Guid.NewGuid.ToString
@@ -54,11 +52,6 @@ Partial Public Class frmImport
             'begin of finding modules getting value from file
 
             'writing begin
-            If Method <> "New" Then
-                ' This runs before any table of the file is read, so the delete happens even if
-                ' reading a later table fails.
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentDB.DeleteAssessment(AssessmentID)
-            End If
             Dim dt As Data.DataTable
             ' Tables come in file order. Single-record tables use only Rows(0), so an empty table
             ' throws IndexOutOfRangeException. A missing column throws ArgumentException. Either
@@ -92,9 +85,8 @@ Partial Public Class frmImport
                             propertyId = dt.Rows(0)("PropertyID")
 
                         End With
-                        ' The assessment is inserted as soon as its table is read. It is written
-                        ' again with the same fields by updAssessment after the loop.
-                        BELMETEC.CALMEVIO.BELMETEC.AssessmentDB.insertAssessment(theAssessment)
+                        ' The assessment is inserted after the loop. It is written again with the
+                        ' same fields by updAssessment.
 
                     Case "tblAssessmentPreview"
                         With thePreview
@@ -350,7 +342,7 @@ Partial Public Class frmImport
                             ' from different assessments do not collide in SDEAttachments. GUID
                             ' names are kept, so importing the same attachment again targets the
                             ' same file.
-                            If BELMETEC.CALMEVIO.BELMETEC.Utilities.isGUID(fi.Name.Replace(fi.Extension, "")) = False Then
+                            If BELMETEC.CALMEVIO.BELMETEC.Utilities.isGUID(IO.Path.GetFileNameWithoutExtension(fi.Name)) = False Then
                                 filen = Guid.NewGuid.ToString + fi.Extension
                             Else
                                 filen = fi.Name
@@ -386,30 +378,30 @@ Partial Public Class frmImport
 
 
                     ' A file's own version table replaces the generated VersionID and the "1.x"
-                    ' default. Its record is written here, during the loop, before the child
-                    ' records are saved.
+                    ' default. Its record is written after the loop, before the child records
+                    ' are saved.
                     Case "tblSDEVersions"
 
                         VersionID = dt.Rows(0)("VersionID")
                         propertyId = dt.Rows(0)("PropertyID")
                         version = dt.Rows(0)("SDEVersion")
-                        BELMETEC.CALMEVIO.BELMETEC.Utilities.addAssessmentToSDEVersionTable(VersionID, propertyId, AssessmentID, version)
-                        ' Clearing the flag stops a second version record from being added after
-                        ' the loop.
-                        isold = False
                 End Select
             Next
-            'add the latest version id into assessment
-            If isold = True Then
-                ' Files without tblSDEVersions are recorded as version "1.x", with a fresh GUID.
-                BELMETEC.CALMEVIO.BELMETEC.Utilities.addAssessmentToSDEVersionTable(VersionID, propertyId, AssessmentID, version)
+            ' This runs only after every table of the file has been read.
+            If Method <> "New" Then
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentDB.DeleteAssessment(AssessmentID)
             End If
+            If dsXml.Tables.Contains("tblAssessment") Then
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentDB.insertAssessment(theAssessment)
+            End If
+            'add the latest version id into assessment
+            ' Files without tblSDEVersions are recorded as version "1.x", with a fresh GUID.
+            BELMETEC.CALMEVIO.BELMETEC.Utilities.addAssessmentToSDEVersionTable(VersionID, propertyId, AssessmentID, version)
 
             'add Assessment
             BELMETEC.CALMEVIO.BELMETEC.Assessment.updAssessment(theAssessment.AssessmentID, theAssessment.PropertyID, theAssessment.DateOfAssessment, theAssessment.LocalMultiplier, theAssessment.CommunityUse, theAssessment.BaseCostPerSF, theAssessment.DateOfLastModification, theAssessment.DamageTypeID, theAssessment.DepthOfFloodAboveFloor, theAssessment.DepthOfFlood, theAssessment.DurationOfFlood, theAssessment.UnitMeasureOfTime, theAssessment.OtherDamage, theAssessment.DateOfDamage, theAssessment.IsComplete, theAssessment.RepairRecon, theAssessment.PreExistingImprovements)
             ' All child records below are written only after every table has been read. A failure
-            ' during reading leaves them unwritten, though the assessment and version record may
-            ' already exist.
+            ' during reading leaves them unwritten, and the stored copy is left as it was.
             BELMETEC.CALMEVIO.BELMETEC.AssessmentPreviewDB.AddAssessmentPreview(thePreview)
             'add assessment damageItem
             For Each damageItem As BELMETEC.CALMEVIO.BELMETEC.DamageItem In theDamageItems
