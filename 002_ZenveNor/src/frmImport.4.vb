@@ -18,7 +18,7 @@ Partial Public Class frmImport
         realName = FileName.Substring(0, FileName.Length - 4)
         realExtension = FileName.Replace(realName, "")
         newName = realName & "_" & cntr & realExtension
-        Do While System.IO.File.Exists(outgoingDir & "dir" & newName)  ' returns True.
+        Do While System.IO.File.Exists(System.IO.Path.Combine(outgoingDir, newName))  ' returns True.
             cntr = cntr + 1
             newName = realName & "_" & cntr & realExtension
         Loop
@@ -29,8 +29,8 @@ Partial Public Class frmImport
         Try
             Dim copyFileBMP As New System.IO.FileInfo(slocFile)
             ' FileInfo.CopyTo without the overwrite flag throws if the destination exists, so an
-            ' existing file is deleted first.
-            If System.IO.File.Exists(sdesFile) Then
+            ' existing file is deleted first, but only when the source is there to replace it.
+            If System.IO.File.Exists(sdesFile) AndAlso copyFileBMP.Exists Then
                 System.IO.File.Delete(sdesFile)
                 copyFileBMP.CopyTo(sdesFile)
             Else
@@ -61,9 +61,13 @@ Partial Public Class frmImport
                 ' Counted before the write, so a property whose overwrite then throws is still
                 ' included.
                 numOfPropOverwrites = numOfPropOverwrites + 1
-                ' Not inside the Try: an exception here ends the whole loop, and later rows are
-                ' not processed.
-                CreateProperty(theRow("FileReference"), "Overwrite")
+                ' A failure here is caught, so that property is skipped and the loop goes on
+                ' to the next row.
+                Try
+                    CreateProperty(theRow("FileReference"), "Overwrite")
+                Catch exp As Exception
+
+                End Try
                 Try
                     CheckForDeletion(theRow("PropertyID"))
                 Catch exp As Exception
