@@ -274,16 +274,18 @@ Partial Public Class frmImport
 
             'read in the custom fields for import
             Try
-                Dim fs As New FileStream(selectedPath & "\CustomFieldData.xml", FileMode.Open)
-                modifierDS.ReadXml(fs)
+                Using fs As New FileStream(selectedPath & "\CustomFieldData.xml", FileMode.Open)
+                    modifierDS.ReadXml(fs)
+                End Using
             Catch ex As Exception
             End Try
 
             Try
-                Dim fs2 As New FileStream(selectedPath & "\DeletionData.xml", FileMode.Open)
-                ' importDeletes lists property IDs deleted at the source. CheckForDeletion
-                ' compares IDs against it.
-                importDeletes.ReadXml(fs2)
+                Using fs2 As New FileStream(selectedPath & "\DeletionData.xml", FileMode.Open)
+                    ' importDeletes lists property IDs deleted at the source. CheckForDeletion
+                    ' compares IDs against it.
+                    importDeletes.ReadXml(fs2)
+                End Using
             Catch ex As Exception
 
             End Try
@@ -317,9 +319,9 @@ Partial Public Class frmImport
                     Else
                         CustomField.updCustomField(aCustomField.CustomFieldID, aCustomField.CustomField, aCustomField.IsDefault, aCustomField.IsUnique)
                     End If
+                    'add one to the count of totalfeatureclasses imported
+                    importCustomCount = importCustomCount + 1
                 End If
-                'add one to the count of totalfeatureclasses imported
-                importCustomCount = importCustomCount + 1
             Next
 
         Catch ex As Exception
@@ -506,8 +508,9 @@ Partial Public Class frmImport
                                 Dim x As Integer = CInt(pt.X + (Me.ParentForm.Width / 2) - (150))
                                 Dim y As Integer = CInt(pt.Y + (Me.ParentForm.Height / 2) - (150))
                                 Dim loc As New Point(x, y)
-                                theConfirm.ShowDialog()
+                                theConfirm.StartPosition = FormStartPosition.Manual
                                 theConfirm.Location = loc
+                                theConfirm.ShowDialog()
                                 ' The dialog's answer is stored as the overwrite choice for the
                                 ' parent property.
                                 aRow.Cells("OverwriteProp").Value = theConfirm.theResult
@@ -579,17 +582,26 @@ Partial Public Class frmImport
 
     Private Sub DeleteFromServer()
 
+        Dim failedDeletes As Integer = 0
         Try
-            ' Deletion happens only for server databases. The first exception ends the loop, so
-            ' later IDs are not attempted.
+            ' Deletion happens only for server databases. A failed ID is counted and the loop
+            ' moves on to the next one.
             If DataBaseType = "Server" Then
                 For Each theRow As DataRow In doDeletes.Tables(0).Rows
-                    ThePropertyDB.deletePropertyFromServer(theRow.Item(0))
+                    Try
+                        ThePropertyDB.deletePropertyFromServer(theRow.Item(0))
+                    Catch ex As Exception
+                        failedDeletes = failedDeletes + 1
+                    End Try
                 Next
             End If
 
         Catch ex As Exception
         End Try
+
+        If failedDeletes > 0 Then
+            MsgBox(failedDeletes.ToString & " record(s) could not be deleted from the server.", MsgBoxStyle.Exclamation, "Import")
+        End If
 
     End Sub
 
