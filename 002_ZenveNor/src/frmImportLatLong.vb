@@ -39,12 +39,11 @@ Public Class frmImportLatLong
         Loading = True
         Me.Cursor = Cursors.WaitCursor
 
-        OpenFileDialog1.ShowDialog()
+        Dim pickResult As DialogResult = OpenFileDialog1.ShowDialog()
 
-        ' The ShowDialog result is not checked. After a cancel, FileName keeps its earlier value,
-        ' which starts as "OpenFileDialog1". That name has no .xls extension, so fileUpload
-        ' answers with the select-a-spreadsheet message.
-        If OpenFileDialog1.FileName <> "" Then
+        ' After a cancel, FileName keeps its earlier value, so a file is loaded only when the
+        ' dialog returns OK.
+        If pickResult = DialogResult.OK AndAlso OpenFileDialog1.FileName <> "" Then
             If OpenFileDialog1.CheckPathExists Then
                 OriginalFileLocation = OpenFileDialog1.FileName
                 Call fileUpload()
@@ -131,8 +130,9 @@ Public Class frmImportLatLong
                         theMessage = New frmMessage
                         theMessage.BannerText = "Latitude / Longitude Data Import"
                         theMessage.theMessage = "The format of the Excel sheet that you mapped to is not recognized as SDE Latitude / Longitude Data."
-                        theMessage.ShowDialog()
+                        theMessage.StartPosition = FormStartPosition.Manual
                         theMessage.Location = newLocation
+                        theMessage.ShowDialog()
                         theMessage.Close()
                         theMessage.Dispose()
                         OriginalFileLocation = ""
@@ -147,8 +147,9 @@ Public Class frmImportLatLong
                     theMessage = New frmMessage
                     theMessage.BannerText = "Latitude / Longitude Data Import"
                     theMessage.theMessage = "Please select the EXCEL spreadsheet to upload."
-                    theMessage.ShowDialog()
+                    theMessage.StartPosition = FormStartPosition.Manual
                     theMessage.Location = newLocation
+                    theMessage.ShowDialog()
                     theMessage.Close()
                     theMessage.Dispose()
                     OriginalFileLocation = ""
@@ -163,8 +164,9 @@ Public Class frmImportLatLong
                 theMessage = New frmMessage
                 theMessage.BannerText = "Latitude / Longitude Data Import"
                 theMessage.theMessage = "Please select the EXCEL spreadsheet to upload."
-                theMessage.ShowDialog()
+                theMessage.StartPosition = FormStartPosition.Manual
                 theMessage.Location = newLocation
+                theMessage.ShowDialog()
                 theMessage.Close()
                 theMessage.Dispose()
                 OriginalFileLocation = ""
@@ -189,8 +191,9 @@ Public Class frmImportLatLong
             theMessage = New frmMessage
             theMessage.BannerText = "Latitude / Longitude Data Import"
             theMessage.theMessage = "There was an error, please try again."
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = newLocation
+            theMessage.ShowDialog()
             theMessage.Close()
             theMessage.Dispose()
             OriginalFileLocation = ""
@@ -256,7 +259,13 @@ Public Class frmImportLatLong
                             BELMETEC.CALMEVIO.BELMETEC.ThePropertyDB.updateLatLong(theRow.Cells("SDE PropertyID DON'T CHANGE").Value, theRow.Cells("Latitude").Value, theRow.Cells("Longitude").Value)
                             numImported = numImported + 1
                         Catch ex As Exception
-
+                            Dim additionalInfo As New System.Collections.Specialized.NameValueCollection()
+                            additionalInfo.Add("Form Name", Me.Name)
+                            additionalInfo.Add("Date / Time", Now)
+                            additionalInfo.Add("Stack Trace", ex.StackTrace)
+                            additionalInfo.Add("The Source", ex.Source)
+                            additionalInfo.Add("Property ID", Convert.ToString(theRow.Cells("SDE PropertyID DON'T CHANGE").Value))
+                            ErrorWriter.Publish(ex, additionalInfo)
                         End Try
                     End If
                 End If
@@ -272,8 +281,9 @@ Public Class frmImportLatLong
         theMessage.BannerText = "Latitude / Longitude Data Import"
         ' The count covers only updates that returned without an exception.
         theMessage.theMessage = "Imported " & numImported & " Longitude and Latitude updates."
-        theMessage.ShowDialog()
+        theMessage.StartPosition = FormStartPosition.Manual
         theMessage.Location = newLocation
+        theMessage.ShowDialog()
         theMessage.Close()
         theMessage.Dispose()
         ' The grid stays bound after import, so the same rows can be imported again.
