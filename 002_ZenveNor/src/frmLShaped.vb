@@ -71,8 +71,10 @@ Public Class frmLShaped
             ' Places the message's top-left corner 150 pixels left of and above this form's
             ' centre.
             Dim ltcorner As New Point(Me.PointToScreen(New Point(0, 0)).X + Me.Width / 2 - 150, Me.PointToScreen(New Point(0, 0)).Y + Me.Height / 2 - 150)
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = ltcorner
+            theMessage.ShowDialog()
+            theMessage.Dispose()
 
         End Try
 
@@ -114,8 +116,10 @@ Public Class frmLShaped
                                 theMessage.BannerText = "L Shaped Calculator"
                                 theMessage.theMessage = "The number of stories does not match your selection in the Main Form."
                                 Dim ltcorner As New Point(Me.PointToScreen(New Point(0, 0)).X + Me.Width / 2 - 150, Me.PointToScreen(New Point(0, 0)).Y + Me.Height / 2 - 150)
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = ltcorner
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
 
                         ElseIf Stories = 2 And StoriesA < 2 Then
@@ -125,8 +129,10 @@ Public Class frmLShaped
                                 theMessage.BannerText = "L Shaped Calculator"
                                 theMessage.theMessage = "The number of stories does not match your selection in the Main Form."
                                 Dim ltcorner As New Point(Me.PointToScreen(New Point(0, 0)).X + Me.Width / 2 - 150, Me.PointToScreen(New Point(0, 0)).Y + Me.Height / 2 - 150)
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = ltcorner
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
 
                         End If
@@ -143,8 +149,10 @@ Public Class frmLShaped
                                 theMessage.BannerText = "L Shaped Calculator"
                                 theMessage.theMessage = "The number of stories does not match your selection in the Main Form."
                                 Dim ltcorner As New Point(Me.PointToScreen(New Point(0, 0)).X + Me.Width / 2 - 150, Me.PointToScreen(New Point(0, 0)).Y + Me.Height / 2 - 150)
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = ltcorner
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
 
                         ElseIf Stories = 2 Then
@@ -155,8 +163,10 @@ Public Class frmLShaped
                                     theMessage.BannerText = "L Shaped Calculator"
                                     theMessage.theMessage = "The number of stories does not match your selection in the Main Form."
                                     Dim ltcorner As New Point(Me.PointToScreen(New Point(0, 0)).X + Me.Width / 2 - 150, Me.PointToScreen(New Point(0, 0)).Y + Me.Height / 2 - 150)
-                                    theMessage.ShowDialog()
+                                    theMessage.StartPosition = FormStartPosition.Manual
                                     theMessage.Location = ltcorner
+                                    theMessage.ShowDialog()
+                                    theMessage.Dispose()
 
                                 End If
                             End If
@@ -168,8 +178,10 @@ Public Class frmLShaped
                                 theMessage.BannerText = "L Shaped Calculator"
                                 theMessage.theMessage = "The number of stories does not match your selection in the Main Form."
                                 Dim ltcorner As New Point(Me.PointToScreen(New Point(0, 0)).X + Me.Width / 2 - 150, Me.PointToScreen(New Point(0, 0)).Y + Me.Height / 2 - 150)
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = ltcorner
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
 
                             End If
                         End If
@@ -231,8 +243,10 @@ Public Class frmLShaped
                                 theMessage.BannerText = "L Shaped Calculator"
                                 theMessage.theMessage = "The number of stories does not match your selection in the Main Form."
                                 Dim ltcorner As New Point(Me.PointToScreen(New Point(0, 0)).X + Me.Width / 2 - 150, Me.PointToScreen(New Point(0, 0)).Y + Me.Height / 2 - 150)
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = ltcorner
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
 
                         ElseIf Stories = 2 And StoriesB < 2 Then
@@ -242,8 +256,10 @@ Public Class frmLShaped
                                 theMessage.BannerText = "L Shaped Calculator"
                                 theMessage.theMessage = "The number of stories does not match your selection in the Main Form."
                                 Dim ltcorner As New Point(Me.PointToScreen(New Point(0, 0)).X + Me.Width / 2 - 150, Me.PointToScreen(New Point(0, 0)).Y + Me.Height / 2 - 150)
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = ltcorner
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
 
 
@@ -259,8 +275,10 @@ Public Class frmLShaped
                                 theMessage.BannerText = "L Shaped Calculator"
                                 theMessage.theMessage = "The number of stories does not match your selection in the Main Form."
                                 Dim ltcorner As New Point(Me.PointToScreen(New Point(0, 0)).X + Me.Width / 2 - 150, Me.PointToScreen(New Point(0, 0)).Y + Me.Height / 2 - 150)
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = ltcorner
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
 
                         ElseIf Stories = 2 Then
@@ -271,8 +289,10 @@ Public Class frmLShaped
                                     theMessage.BannerText = "L Shaped Calculator"
                                     theMessage.theMessage = "The number of stories does not match your selection in the Main Form."
                                     Dim ltcorner As New Point(Me.PointToScreen(New Point(0, 0)).X + Me.Width / 2 - 150, Me.PointToScreen(New Point(0, 0)).Y + Me.Height / 2 - 150)
-                                    theMessage.ShowDialog()
+                                    theMessage.StartPosition = FormStartPosition.Manual
                                     theMessage.Location = ltcorner
+                                    theMessage.ShowDialog()
+                                    theMessage.Dispose()
                                 End If
 
                             End If
@@ -284,8 +304,10 @@ Public Class frmLShaped
                                 theMessage.BannerText = "L Shaped Calculator"
                                 theMessage.theMessage = "The number of stories does not match your selection in the Main Form."
                                 Dim ltcorner As New Point(Me.PointToScreen(New Point(0, 0)).X + Me.Width / 2 - 150, Me.PointToScreen(New Point(0, 0)).Y + Me.Height / 2 - 150)
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = ltcorner
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
 
                         End If
@@ -708,11 +730,11 @@ Public Class frmLShaped
 
     ''' <summary>
     ''' Hide rather than Close keeps the form and TheLShape available after the dialog returns. The
-    ''' form hides even when getNewData fails.
+    ''' form stays open when getNewData fails.
     ''' </summary>
     Private Sub btSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSave.Click
         getNewData()
-        Me.Hide()
+        If didSave Then Me.Hide()
 
     End Sub
     Private Sub getNewData()
@@ -767,8 +789,10 @@ Public Class frmLShaped
             theMessage.BannerText = "L Shaped Calculator"
             theMessage.theMessage = "There was an error, please try again."
             Dim ltcorner As New Point(Me.PointToScreen(New Point(0, 0)).X + Me.Width / 2 - 150, Me.PointToScreen(New Point(0, 0)).Y + Me.Height / 2 - 150)
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = ltcorner
+            theMessage.ShowDialog()
+            theMessage.Dispose()
 
         End Try
 
