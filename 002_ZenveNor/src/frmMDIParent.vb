@@ -31,6 +31,7 @@ Public Class frmMDIParent
     Private deleteAllRecords As Boolean = False
     Private deleteAllResults As Boolean = False
     Private dbName As String = ""
+    Private helpEventForms As New ArrayList()
 
     ''' <summary>
     ''' theDataBase must be loaded before getDataBaseNameToDisplay and PopulateMenuStrip, because
@@ -307,7 +308,7 @@ Public Class frmMDIParent
     End Sub
     ''' <summary>
     ''' Every activation refreshes the status bar and connects the ShowHelp event of assessment and
-    ''' main menu children to openHelpPDF.
+    ''' main menu children not yet connected to openHelpPDF.
     ''' </summary>
     Private Sub frmMDIParent_MdiChildActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MdiChildActivate
 
@@ -790,7 +791,8 @@ Public Class frmMDIParent
             End If
         Next
 
-        Dim theFormType As String = Me.ActiveMdiChild.ToString
+        Dim theFormType As String = ""
+        If Me.ActiveMdiChild IsNot Nothing Then theFormType = Me.ActiveMdiChild.ToString
 
         If theFormType.Contains("frmNewResidential") Then
             Me.Cursor = Cursors.WaitCursor
@@ -822,8 +824,10 @@ Public Class frmMDIParent
             theMessage = New frmMessage
             theMessage.BannerText = "Substantial Damage Estimator"
             theMessage.theMessage = "No assessments are open at this time"
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = theLoc
+            theMessage.ShowDialog()
+            theMessage.Dispose()
         End If
         Me.Cursor = Cursors.Default
 
@@ -833,7 +837,8 @@ Public Class frmMDIParent
     ''' report opens alongside them.
     ''' </summary>
     Private Sub DetailedReportForCurrentAssessmentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DetailedReportForCurrentAssessmentToolStripMenuItem.Click
-        Dim theFormType As String = Me.ActiveMdiChild.ToString
+        Dim theFormType As String = ""
+        If Me.ActiveMdiChild IsNot Nothing Then theFormType = Me.ActiveMdiChild.ToString
 
         If theFormType.Contains("frmNewResidential") Then
             Me.Cursor = Cursors.WaitCursor
@@ -862,8 +867,9 @@ Public Class frmMDIParent
             theMessage = New frmMessage
             theMessage.BannerText = "Substantial Damage Estimator"
             theMessage.theMessage = "This function is not available for this form."
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = theLoc
+            theMessage.ShowDialog()
             theMessage.Close()
             theMessage.Dispose()
         End If
@@ -888,8 +894,9 @@ Public Class frmMDIParent
         confirmForm.theQuestion = "Do you still wish to disable this function?"
         confirmForm.bt1Text = "No"
         confirmForm.bt2Text = "Yes"
-        confirmForm.ShowDialog()
+        confirmForm.StartPosition = FormStartPosition.Manual
         confirmForm.Location = theLoc
+        confirmForm.ShowDialog()
         Try
             ' In every confirmation here, theResult is read as the choice of the first button.
             ' Here that button is "No", so True keeps matching on.
@@ -909,6 +916,7 @@ Public Class frmMDIParent
             ' If reading the result fails, matching stays on.
             AddressMatching = True
         End Try
+        confirmForm.Dispose()
     End Sub
     Private Sub CreateSpreadsheetToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreateSpreadsheetToolStripMenuItem.Click
         For Each f As Form In Me.MdiChildren
@@ -1015,8 +1023,9 @@ Public Class frmMDIParent
             confirmForm.theQuestion = "Do you wish to set the location now?"
             confirmForm.bt1Text = "Yes"
             confirmForm.bt2Text = "No"
-            confirmForm.ShowDialog()
+            confirmForm.StartPosition = FormStartPosition.Manual
             confirmForm.Location = theLoc
+            confirmForm.ShowDialog()
             Dim blnResult As Boolean = confirmForm.theResult
             confirmForm.Close()
             confirmForm.Dispose()
@@ -1024,6 +1033,7 @@ Public Class frmMDIParent
             If blnResult Then
                 mappingForm = New frmMapServer
                 mappingForm.ShowDialog()
+                mappingForm.Dispose()
                 ' The path chosen in the mapping dialog is stored for theDataBase after the dialog
                 ' closes.
                 BELMETEC.CALMEVIO.BELMETEC.DataBaseInfoDB.setSeverPath(theDataBase)
@@ -1044,8 +1054,9 @@ Public Class frmMDIParent
             confirmForm.theQuestion = "Do you wish to set the location now?"
             confirmForm.bt1Text = "Yes"
             confirmForm.bt2Text = "No"
-            confirmForm.ShowDialog()
+            confirmForm.StartPosition = FormStartPosition.Manual
             confirmForm.Location = theLoc
+            confirmForm.ShowDialog()
             Dim blnResult As Boolean = confirmForm.theResult
             confirmForm.Close()
             confirmForm.Dispose()
@@ -1053,12 +1064,15 @@ Public Class frmMDIParent
             If blnResult Then
                 Dim mappingForm1 = New frmMapMyServer
                 mappingForm1.ShowDialog()
+                mappingForm1.Dispose()
                 BELMETEC.CALMEVIO.BELMETEC.DataBaseInfoDB.setSeverPath(theDataBase)
                 theMessage = New frmMessage
                 theMessage.BannerText = "Map to Server Database"
                 theMessage.theMessage = "The location of the Server database has been saved."
-                theMessage.ShowDialog()
+                theMessage.StartPosition = FormStartPosition.Manual
                 theMessage.Location = theLoc
+                theMessage.ShowDialog()
+                theMessage.Dispose()
             End If
         End If
 
@@ -1100,8 +1114,10 @@ Public Class frmMDIParent
                 theMessage.theMessage = "There are no Inspectors in this database."
             End If
 
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = theLoc
+            theMessage.ShowDialog()
+            theMessage.Dispose()
 
             If theDataBase.DataBaseType <> "Server" Then
                 Dim frmS As New frmInitialSyn
@@ -1146,8 +1162,10 @@ Public Class frmMDIParent
                 theMessage.theMessage = "There are no Inspectors in this database."
             End If
 
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = theLoc
+            theMessage.ShowDialog()
+            theMessage.Dispose()
 
             If theDataBase.DataBaseType <> "Server" Then
                 Dim frmS As New frmInitialSyn
@@ -1195,8 +1213,10 @@ Public Class frmMDIParent
                 theMessage.theMessage = "There are no Inspectors in this database."
             End If
 
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = theLoc
+            theMessage.ShowDialog()
+            theMessage.Dispose()
 
             If theDataBase.DataBaseType <> "Server" Then
                 Dim frmS As New frmInitialSyn
@@ -1238,9 +1258,11 @@ Public Class frmMDIParent
 
 
             theMessage.theMessage = "You must Login first."
+            theMessage.StartPosition = FormStartPosition.Manual
+            theMessage.Location = theLoc
             theMessage.ShowDialog()
 
-            theMessage.Location = theLoc
+            theMessage.Dispose()
             Try
 
             Catch ex As Exception
@@ -1288,8 +1310,10 @@ Public Class frmMDIParent
                 theMessage.theMessage = "There are no Inspectors in this database."
             End If
 
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = theLoc
+            theMessage.ShowDialog()
+            theMessage.Dispose()
 
             If theDataBase.DataBaseType <> "Server" Then
                 Dim frmS As New frmInitialSyn
@@ -1325,8 +1349,10 @@ Public Class frmMDIParent
                 theMessage = New frmMessage
                 theMessage.BannerText = "Update Inspector"
                 theMessage.theMessage = "There are no Inspectors in this database, please use the 'Add Inspector' function to add Inspectors."
-                theMessage.ShowDialog()
+                theMessage.StartPosition = FormStartPosition.Manual
                 theMessage.Location = theLoc
+                theMessage.ShowDialog()
+                theMessage.Dispose()
             Else
                 Dim frm As New frmUpdateInspector
                 If (frm.ShowDialog(Me) = Windows.Forms.DialogResult.OK) Then
@@ -1341,8 +1367,10 @@ Public Class frmMDIParent
                 theMessage = New frmMessage
                 theMessage.BannerText = "Update Inspector"
                 theMessage.theMessage = "Please LogIn First."
-                theMessage.ShowDialog()
+                theMessage.StartPosition = FormStartPosition.Manual
                 theMessage.Location = theLoc
+                theMessage.ShowDialog()
+                theMessage.Dispose()
             Else
                 Dim theInspectors As New BELMETEC.CALMEVIO.BELMETEC.FieldInspectorCollection
                 theInspectors = BELMETEC.CALMEVIO.BELMETEC.FieldInspector.getAllInspectorsLocal
@@ -1350,8 +1378,10 @@ Public Class frmMDIParent
                     theMessage = New frmMessage
                     theMessage.BannerText = "Update Inspector"
                     theMessage.theMessage = "There are no Inspectors in this database, please synchronize with your Server Database."
-                    theMessage.ShowDialog()
+                    theMessage.StartPosition = FormStartPosition.Manual
                     theMessage.Location = theLoc
+                    theMessage.ShowDialog()
+                    theMessage.Dispose()
                 Else
                     Dim frm As New frmUpdateInspector
                     If (frm.ShowDialog(Me) = Windows.Forms.DialogResult.OK) Then
@@ -1442,7 +1472,10 @@ Public Class frmMDIParent
 
     End Function
     Private Sub AddHelpEvent()
+        Dim stillOpen As New ArrayList()
         For Each frm As Form In Me.MdiChildren
+            stillOpen.Add(frm)
+            If helpEventForms.Contains(frm) Then Continue For
             If frm.Name.Contains("frmNewResidential") Then
                 Dim frmRes As frmNewResidential = frm
                 AddHandler frmRes.ShowHelp, AddressOf openHelpPDF
@@ -1456,6 +1489,7 @@ Public Class frmMDIParent
 
 
         Next
+        helpEventForms = stillOpen
     End Sub
     ''' <summary>
     ''' A Nothing DataBaseID means no database has been set, so the setup dialog opens in "New"
@@ -1503,8 +1537,10 @@ Public Class frmMDIParent
                     theLoc = New Point(theW, theH)
                     theMessage.BannerText = "Server Database"
                     theMessage.theMessage = "There is a connectivity issue with the Server Database."
-                    theMessage.ShowDialog()
+                    theMessage.StartPosition = FormStartPosition.Manual
                     theMessage.Location = theLoc
+                    theMessage.ShowDialog()
+                    theMessage.Dispose()
                 End If
 
             Case 2
@@ -1517,8 +1553,10 @@ Public Class frmMDIParent
                     theLoc = New Point(theW, theH)
                     theMessage.BannerText = "Server Database"
                     theMessage.theMessage = "The Server database can't be found here : " & theDataBase.ServerConnectionString
-                    theMessage.ShowDialog()
+                    theMessage.StartPosition = FormStartPosition.Manual
                     theMessage.Location = theLoc
+                    theMessage.ShowDialog()
+                    theMessage.Dispose()
                 End If
             Case 3
                 'server is on server database,  but needs to be set
@@ -1530,8 +1568,10 @@ Public Class frmMDIParent
                     theLoc = New Point(theW, theH)
                     theMessage.BannerText = "Server Database"
                     theMessage.theMessage = "Please use the 'Set/Reset Server Database Location' function to set the Server database."
-                    theMessage.ShowDialog()
+                    theMessage.StartPosition = FormStartPosition.Manual
                     theMessage.Location = theLoc
+                    theMessage.ShowDialog()
+                    theMessage.Dispose()
                 End If
             Case 4
                 'client is on server database,  location can be found,   connectivity test passed,  database exists
@@ -1547,8 +1587,10 @@ Public Class frmMDIParent
                     theLoc = New Point(theW, theH)
                     theMessage.BannerText = "Server Database"
                     theMessage.theMessage = "There is a connectivity issue with the Server Database."
-                    theMessage.ShowDialog()
+                    theMessage.StartPosition = FormStartPosition.Manual
                     theMessage.Location = theLoc
+                    theMessage.ShowDialog()
+                    theMessage.Dispose()
                 End If
 
             Case 6
@@ -1561,8 +1603,10 @@ Public Class frmMDIParent
                     theLoc = New Point(theW, theH)
                     theMessage.BannerText = "Server Database"
                     theMessage.theMessage = "The Server database can't be found here : " & theDataBase.ServerConnectionString
-                    theMessage.ShowDialog()
+                    theMessage.StartPosition = FormStartPosition.Manual
                     theMessage.Location = theLoc
+                    theMessage.ShowDialog()
+                    theMessage.Dispose()
                 End If
 
             Case 7
@@ -1575,8 +1619,10 @@ Public Class frmMDIParent
                     theLoc = New Point(theW, theH)
                     theMessage.BannerText = "Server Database"
                     theMessage.theMessage = "Please use the 'Set/Reset Server Database Location' function to set the Server database."
-                    theMessage.ShowDialog()
+                    theMessage.StartPosition = FormStartPosition.Manual
                     theMessage.Location = theLoc
+                    theMessage.ShowDialog()
+                    theMessage.Dispose()
                 End If
 
         End Select
@@ -1651,6 +1697,7 @@ Public Class frmMDIParent
             ' theTotal must equal the number of Case branches below (0 to 35). A larger value runs
             ' empty passes, and a smaller one leaves the highest-numbered tables untouched.
             Dim theTotal As Integer = 36
+            Dim allDeleted As Boolean = True
             For i As Integer = 0 To theTotal - 1
                 Select Case i
                     Case 0
@@ -1765,7 +1812,9 @@ Public Class frmMDIParent
                         deleteAllResults = BELMETEC.CALMEVIO.BELMETEC.Utilities.deleteAllRecordsFromAllTables("delete from tblSDEVersions;")
                         Exit Select
                 End Select
+                allDeleted = allDeleted And deleteAllResults
             Next
+            deleteAllResults = allDeleted
         End If
 
     End Sub
@@ -1798,8 +1847,10 @@ Public Class frmMDIParent
         Else
             frm.theMessage = "No records were deleted."
         End If
-        frm.ShowDialog()
+        frm.StartPosition = FormStartPosition.Manual
         frm.Location = theLoc
+        frm.ShowDialog()
+        frm.Dispose()
 
 
         ' Clearing the flag means the next run needs a fresh confirmation.
@@ -1821,8 +1872,9 @@ Public Class frmMDIParent
         confirmForm.theQuestion = "Do you wish to delete all records?"
         confirmForm.bt1Text = "Yes"
         confirmForm.bt2Text = "No"
-        confirmForm.ShowDialog()
+        confirmForm.StartPosition = FormStartPosition.Manual
         confirmForm.Location = theLoc
+        confirmForm.ShowDialog()
         deleteAllRecords = confirmForm.theResult
 
 
