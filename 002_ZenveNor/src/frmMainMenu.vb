@@ -397,6 +397,7 @@ Public Class frmMainMenu
             ' replaced rather than re-enabled.
             Me.Enabled = False
 
+            theDataBaseType = CALMEVIO.BELMETEC.DataBaseInfo.getDataBaseType.DataBaseType
             bcgWorker1.RunWorkerAsync()
 
         End If
@@ -568,7 +569,7 @@ Public Class frmMainMenu
                 Dim thePath As String = ""
                 Dim assessmentString As String = ""
                 Dim count As Integer = 0
-                Dim minDamage As Double
+                Dim minDamage As Double = 0
 
                 ' Only assessments accepted by CheckForKML are written. An exception while
                 ' building one assessment is swallowed by the inner Catch, which drops just that
@@ -586,12 +587,13 @@ Public Class frmMainMenu
                             Try
                                 Dim bmp As System.Drawing.Bitmap
                                 Dim causeDamage As String
-                                Dim width As Integer
-                                Dim height As Integer
+                                Dim width As Integer = 0
+                                Dim height As Integer = 0
 
                                 ' photooperation is cleared so an assessment without a default
                                 ' photo does not take the previous assessment's photo as its own.
                                 photooperation = Nothing
+                                photo1 = ""
                                 photos = Nothing
                                 thePropertyAddress = Nothing
                                 theAssessmentSummary = Nothing
@@ -623,6 +625,7 @@ Public Class frmMainMenu
                                     End If
                                     height = bmp.Height / resizeFactor
                                     width = bmp.Width / resizeFactor
+                                    bmp.Dispose()
 
                                     aPhoto.add(photooperation)
                                     ' Only the file name is kept, because the img src is resolved
