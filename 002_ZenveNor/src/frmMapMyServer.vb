@@ -14,9 +14,9 @@ Public Class frmMapMyServer
         theDBInfo = frmMDIParent.theDataBase
         Me.Cursor = Cursors.WaitCursor
         'Build and display the dialog.  This will suspend the application until closed.
-        OpenFileDialog1.ShowDialog()
+        Dim result As System.Windows.Forms.DialogResult = OpenFileDialog1.ShowDialog()
 
-        If OpenFileDialog1.FileName <> "" Then
+        If result = System.Windows.Forms.DialogResult.OK AndAlso OpenFileDialog1.FileName <> "" Then
             ServerFileLocation = System.IO.Path.GetDirectoryName(OpenFileDialog1.FileName)
             lbPath.Text = ServerFileLocation
             lbPath.Visible = True
@@ -27,6 +27,8 @@ Public Class frmMapMyServer
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        ' Ok does nothing until a file has been chosen.
+        If ServerFileLocation = "" Then Exit Sub
 
         ' Directory plus file name gives back the chosen file's full path, for example "X:\share"
         ' + "\" + "data.mdb".
