@@ -36,6 +36,8 @@ Public Class frmMapServer
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        ' Ok does nothing until a folder has been chosen.
+        If FolderBrowserDialog1.SelectedPath = "" Then Exit Sub
         popup = New frmProcessing
         theMessage = New frmMessage
 
@@ -95,8 +97,10 @@ Public Class frmMapServer
             'following code is for when file exists, which indicates that the db needs to be updated
             If File.Exists(FolderBrowserDialog1.SelectedPath + "\" + "dbSubstantialDamageEstimator.mdb") Then
 
-                File.Delete(FolderBrowserDialog1.SelectedPath + "\" + "dbSubstantialDamageEstimator.mdb")
-                File.Copy(theDBPath, FolderBrowserDialog1.SelectedPath + "\" + "dbSubstantialDamageEstimator.mdb")
+                If Not String.Equals(Path.GetFullPath(theDBPath), Path.GetFullPath(FolderBrowserDialog1.SelectedPath + "\" + "dbSubstantialDamageEstimator.mdb"), StringComparison.OrdinalIgnoreCase) Then
+                    File.Delete(FolderBrowserDialog1.SelectedPath + "\" + "dbSubstantialDamageEstimator.mdb")
+                    File.Copy(theDBPath, FolderBrowserDialog1.SelectedPath + "\" + "dbSubstantialDamageEstimator.mdb")
+                End If
 
                 'update or insert the server info
                 'if the info already exists on this machine update the local server path
@@ -173,8 +177,9 @@ Public Class frmMapServer
         thePoint.X = pointx
         thePoint.Y = pointy
         ' ShowDialog blocks, so this form closes only after the message is dismissed.
-        theMessage.ShowDialog()
+        theMessage.StartPosition = FormStartPosition.Manual
         theMessage.Location = thePoint
+        theMessage.ShowDialog()
         Me.Close()
 
     End Sub
