@@ -150,9 +150,9 @@ Partial Public Class frmMasterQC
                             e.Row.Cells(40).ValueList = structureUseNumStoriesValueList
                             ugRecords.DisplayLayout.Bands(0).Columns(40).Style = Infragistics.Win.UltraWinGrid.ColumnStyle.DropDownList
                     End Select
-                    i = i + 1
                 Catch ex As Exception
                 End Try
+                i = i + 1
             Else
                 'no assessment so we can only edit a few fields these parcels might not show up in the grid but we have it written anyway
                 Select Case e.Row.Cells(i).Column.Index
