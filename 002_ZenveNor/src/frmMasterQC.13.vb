@@ -450,8 +450,9 @@ Partial Public Class frmMasterQC
         messagePoint.Y = y
         frmMessage.BannerText = "Full SDE Data Export"
         frmMessage.theMessage = "The data has been save here : " & strDestinationFolder & strfileName
-        frmMessage.ShowDialog()
+        frmMessage.StartPosition = FormStartPosition.Manual
         frmMessage.Location = messagePoint
+        frmMessage.ShowDialog()
         Cursor = Cursors.Default
         ugRecords.UseAppStyling = True
 
