@@ -85,6 +85,8 @@ Partial Public Class frmMasterQC
             LoadSearchItems()
             LoadDefaultValuesForSearch()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Text)
+            Me.BeginInvoke(New System.Windows.Forms.MethodInvoker(AddressOf Me.Close))
         End Try
     End Sub
 
@@ -163,7 +165,7 @@ Partial Public Class frmMasterQC
             theMessage.theMessage = "Please try again ..."
             theMessage.BannerText = "Bulk Property Editor"
             theMessage.Show()
-            thePopup1.Location = theLocation
+            theMessage.Location = theLocation
         Else
             Dim myLocation As Point = Me.PointToScreen(New Point(0, 0))
             Dim xValue As Integer = myLocation.X + Me.Width / 2 - 150
@@ -196,6 +198,8 @@ Partial Public Class frmMasterQC
                 cbMaxDamaged.Enabled = False
                 cbAssessmentDate.Enabled = False
                 tbSearchCriteria.Enabled = False
+                LoadDefaultValuesForSearch()
+                AssessmentDate = String.Empty
             Else
                 cbSearchItems.SelectedIndex = 0
                 cbSearchItems.Enabled = True
