@@ -34,8 +34,8 @@ Partial Public Class frmMasterQC
 
         maxProgressValue = Utilities.getTotalPropertyCount()
         ' This is the progress step size in properties. For example, 250 properties gives 2.5,
-        ' which Math.Round takes to the even value 2. Fewer than 50 properties gives 0.
-        onePercentValue = Math.Round(maxProgressValue * 0.01)
+        ' which Math.Round takes to the even value 2. Fewer than 50 properties gives a step of 1.
+        onePercentValue = Math.Max(1.0, Math.Round(maxProgressValue * 0.01))
 
         If MinPercentDamaged = "" Then
             theMinPercent = 0.0
@@ -187,7 +187,7 @@ Partial Public Class frmMasterQC
 
         ' Doubling single quotes keeps the search text inside the quoted literal of the filter
         ' expression, so O'Brien becomes O''Brien.
-        Dim filterCriteria As String = Replace(searchCriteria, "'", "''")
+        Dim filterCriteria As String = EscapeLikeValue(Replace(searchCriteria, "'", "''"))
         Select Case searchItem
             ' These case labels must match the search item text exactly, including the double
             ' space in this one. Any other value adds no NFIP or property filter.
@@ -255,6 +255,19 @@ Partial Public Class frmMasterQC
         End If
 
     End Sub
+
+    Private Shared Function EscapeLikeValue(ByVal value As String) As String
+        If String.IsNullOrEmpty(value) Then Return value
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In value
+            If c = "*"c OrElse c = "%"c OrElse c = "["c OrElse c = "]"c Then
+                sb.Append("["c).Append(c).Append("]"c)
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString()
+    End Function
 
 #End Region
 
