@@ -215,8 +215,8 @@ Partial Public Class frmMasterQC
                 firmSuffixValueList.ValueListItems.Add("21", "U")
                 firmSuffixValueList.ValueListItems.Add("22", "V")
                 firmSuffixValueList.ValueListItems.Add("23", "W")
-                firmSuffixValueList.ValueListItems.Add("24", "Y")
-                firmSuffixValueList.ValueListItems.Add("25", "X")
+                firmSuffixValueList.ValueListItems.Add("24", "X")
+                firmSuffixValueList.ValueListItems.Add("25", "Y")
                 firmSuffixValueList.ValueListItems.Add("26", "Z")
             End If
             If Me.depreciationDeterminationValueList.ValueListItems.Count = 0 Then
