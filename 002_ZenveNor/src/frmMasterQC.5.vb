@@ -133,7 +133,8 @@ Partial Public Class frmMasterQC
 
         Try
             theCurrentRow("BAddressLine1") = wProperty.ThePropertyAddress.AddressLine1
-        Catch
+        Catch ex As Exception
+            theCurrentRow("BAddressLine1") = "Not Provided"
         End Try
 
         Try
@@ -203,7 +204,8 @@ Partial Public Class frmMasterQC
 
         Try
             theCurrentRow("OAddressLine1") = wProperty.OwnerAddress.AddressLine1
-        Catch
+        Catch ex As Exception
+            theCurrentRow("OAddressLine1") = "Not Provided"
         End Try
 
         Try
