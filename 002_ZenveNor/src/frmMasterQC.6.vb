@@ -223,7 +223,7 @@ Partial Public Class frmMasterQC
                 End Try
             End If
             Try
-                thePropertyRow("BAddressLine1") = CDbl(avalue)
+                thePropertyRow("BAddressLine1") = avalue
             Catch ex As Exception
 
             End Try
@@ -367,7 +367,7 @@ Partial Public Class frmMasterQC
                 End Try
             End If
             Try
-                thePropertyRow("OAddressLine1") = CDbl(avalue)
+                thePropertyRow("OAddressLine1") = avalue
             Catch ex As Exception
 
             End Try
@@ -654,7 +654,7 @@ Partial Public Class frmMasterQC
                         avalue = "Not Provided"
                     End Try
                 Else
-                    avalue = BELMETEC.CALMEVIO.BELMETEC.RoofingDB.GetRoofingType(wProperty.TheAdjustments.RoofingID).RoofingType
+                    avalue = BELMETEC.CALMEVIO.BELMETEC.RoofingDB.GetRoofingType(avalue).RoofingType
                 End If
                 thePropertyRow("RoofCovering") = avalue
             Else
@@ -670,7 +670,7 @@ Partial Public Class frmMasterQC
                         avalue = "Not Provided"
                     End Try
                 Else
-                    avalue = BELMETEC.CALMEVIO.BELMETEC.SuperStructureDB.GetSuperstructureType(wProperty.TheAdjustments.SuperstructureID).SuperStructureType
+                    avalue = BELMETEC.CALMEVIO.BELMETEC.SuperStructureDB.GetSuperstructureType(avalue).SuperStructureType
                 End If
                 thePropertyRow("Superstructure") = avalue
             Else
@@ -687,7 +687,7 @@ Partial Public Class frmMasterQC
                         avalue = "Not Provided"
                     End Try
                 Else
-                    avalue = BELMETEC.CALMEVIO.BELMETEC.ExteriorFinishDB.GetExteriorFinishType(wProperty.TheAdjustments.ExteriorFinishID).ExteriorFinishType
+                    avalue = BELMETEC.CALMEVIO.BELMETEC.ExteriorFinishDB.GetExteriorFinishType(avalue).ExteriorFinishType
                 End If
                 thePropertyRow("ExteriorFinish") = avalue
             Else
@@ -704,7 +704,7 @@ Partial Public Class frmMasterQC
                         avalue = "Not Provided"
                     End Try
                 Else
-                    avalue = BELMETEC.CALMEVIO.BELMETEC.HVACDB.GetHVACType(wProperty.TheAdjustments.HVACID).HVACType
+                    avalue = BELMETEC.CALMEVIO.BELMETEC.HVACDB.GetHVACType(avalue).HVACType
                 End If
                 thePropertyRow("HVAC") = avalue
             Else
@@ -721,7 +721,7 @@ Partial Public Class frmMasterQC
                         avalue = "Not Provided"
                     End Try
                 Else
-                    avalue = BELMETEC.CALMEVIO.BELMETEC.StoryDB.GetStoryType(wProperty.TheAdjustments.StoryID).StoryType
+                    avalue = BELMETEC.CALMEVIO.BELMETEC.StoryDB.GetStoryType(avalue).StoryType
                 End If
                 thePropertyRow("Story") = avalue
             Else
@@ -739,7 +739,11 @@ Partial Public Class frmMasterQC
                         avalue = "Not Provided"
                     End Try
                 Else
-                    avalue = BELMETEC.CALMEVIO.BELMETEC.StoriesDB.getStories(wProperty.StoriesID).StoriesType
+                    Try
+                        avalue = BELMETEC.CALMEVIO.BELMETEC.StoriesDB.getStories(avalue).StoriesType
+                    Catch ex As Exception
+                        avalue = "Not Provided"
+                    End Try
                 End If
 
                 thePropertyRow("Stories") = avalue
@@ -757,7 +761,11 @@ Partial Public Class frmMasterQC
                         avalue = "Not Provided"
                     End Try
                 Else
-                    avalue = BELMETEC.CALMEVIO.BELMETEC.StructureUse.getStructureUseByID(wProperty.StructureUseID).StructureUseType
+                    Try
+                        avalue = BELMETEC.CALMEVIO.BELMETEC.StructureUse.getStructureUseByID(avalue).StructureUseType
+                    Catch ex As Exception
+                        avalue = "Not Provided"
+                    End Try
                 End If
                 thePropertyRow("StructureUse") = avalue
             Else
@@ -775,7 +783,11 @@ Partial Public Class frmMasterQC
                     End Try
 
                 Else
-                    avalue = BELMETEC.CALMEVIO.BELMETEC.SprinklerDB.getSprinkler(wProperty.TheAdjustments.SprinklerID).SprinklerType
+                    Try
+                        avalue = BELMETEC.CALMEVIO.BELMETEC.SprinklerDB.getSprinkler(avalue).SprinklerType
+                    Catch ex As Exception
+                        avalue = "Not Provided"
+                    End Try
                 End If
                 thePropertyRow("Sprinkler") = avalue
             Else
@@ -797,7 +809,11 @@ Partial Public Class frmMasterQC
                         avalue = "Not Provided"
                     End Try
                 Else
-                    avalue = BELMETEC.CALMEVIO.BELMETEC.ConveyanceDB.getConveyance(wProperty.TheAdjustments.ConveyanceID).ConveyanceType
+                    Try
+                        avalue = BELMETEC.CALMEVIO.BELMETEC.ConveyanceDB.getConveyance(avalue).ConveyanceType
+                    Catch ex As Exception
+                        avalue = "Not Provided"
+                    End Try
                 End If
                 thePropertyRow("Conveyance") = avalue
             Else
@@ -1370,6 +1386,8 @@ Partial Public Class frmMasterQC
 
         Catch ex As Exception
 
+        Finally
+            workingDamageItems.Clear()
         End Try
 
         Return thePropertyRow
