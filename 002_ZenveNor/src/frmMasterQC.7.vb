@@ -345,9 +345,10 @@ Partial Public Class frmMasterQC
                 Next
                 diffAmount = Math.Round(checkTotal - 100, 2)
                 ' Each pass spreads the remaining difference over all items and rounds them again,
-                ' until the total is within 0.3 of 100. The leftover is given to the largest item
-                ' below.
+                ' until the total is within 0.3 of 100 or a pass changes nothing. The leftover is
+                ' given to the largest item below.
                 While diffAmount >= 0.3 Or diffAmount <= -0.3
+                    Dim previousDiff As Double = diffAmount
 
                     checkTotal = 0
                     iRow = 0
@@ -366,6 +367,7 @@ Partial Public Class frmMasterQC
                         iRow = iRow + 1
                     Next
                     diffAmount = Math.Round(checkTotal - 100, 2)
+                    If diffAmount = previousDiff Then Exit While
                 End While
                 Dim maxDamageItem As DamageItem
                 maxDamageItem = workingDamageItems.Item(indexNum)
@@ -395,8 +397,9 @@ Partial Public Class frmMasterQC
                 diffAmount = Math.Round(checkTotal - 100, 2)
 
                 ' This loop stops when the difference equals exactly 0.3, while the loop for a
-                ' positive difference continues at 0.3.
+                ' positive difference continues at 0.3. Both stop when a pass changes nothing.
                 While diffAmount > 0.3 Or diffAmount < -0.3
+                    Dim previousDiff As Double = diffAmount
                     checkTotal = 0
                     iRow = 0
                     percentAdjustment(diffAmount)
@@ -411,6 +414,7 @@ Partial Public Class frmMasterQC
                         iRow = iRow + 1
                     Next
                     diffAmount = Math.Round(checkTotal - 100, 2)
+                    If diffAmount = previousDiff Then Exit While
                 End While
                 Dim maxDamageItem As DamageItem
                 maxDamageItem = workingDamageItems.Item(indexNum)
@@ -546,7 +550,7 @@ Partial Public Class frmMasterQC
                     Dim theLabel() As Control = Me.Controls.Find(biggestColumn, True)
                     If (theLabel.Length > 0) Then
                         Dim thisOne As Label = CType(theLabel(0), Label)
-                        thisOne.Text = String.Format("{0:C}", CType(thisOne.Text, Double) + adjustmentToMake)
+                        thisOne.Text = String.Format("{0:C}", CType(thisOne.Text, Double) - adjustmentToMake)
 
                     End If
                 End If
