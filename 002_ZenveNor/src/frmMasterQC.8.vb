@@ -51,7 +51,7 @@ Partial Public Class frmMasterQC
             For Each sprinklerFactor As BELMETEC.CALMEVIO.BELMETEC.SprinklerFactor In sprinklerCollection
                 Dim y2 As Double = 0
                 Dim z2_1 As Double
-                Dim myIndex2 As Integer
+                Dim myIndex2 As Integer = -1
                 Dim y2_1 As New BELMETEC.CALMEVIO.BELMETEC.DamageItem
                 Dim z2_1Item As New BELMETEC.CALMEVIO.BELMETEC.DamageItem
                 y2_1 = BELMETEC.CALMEVIO.BELMETEC.DamageItem.getDamageID(sprinklerFactor.Damage)
@@ -63,6 +63,7 @@ Partial Public Class frmMasterQC
                     End If
                 Next
 
+                If myIndex2 < 0 Then Continue For
                 z2_1Item = workingDamageItems(myIndex2)
                 z2_1 = z2_1Item.PercentMultiplier
 
@@ -82,7 +83,7 @@ Partial Public Class frmMasterQC
             For Each conveyFactor As BELMETEC.CALMEVIO.BELMETEC.ConveyanceFactor In conveyCollection
                 Dim y3 As Double = 0
                 Dim z3_1 As Double
-                Dim myIndex3 As Integer
+                Dim myIndex3 As Integer = -1
                 Dim y3_1 As New BELMETEC.CALMEVIO.BELMETEC.DamageItem
                 Dim z3_1Item As New BELMETEC.CALMEVIO.BELMETEC.DamageItem
                 y3_1 = BELMETEC.CALMEVIO.BELMETEC.DamageItem.getDamageID(conveyFactor.Damage)
@@ -92,6 +93,7 @@ Partial Public Class frmMasterQC
                     End If
                 Next
 
+                If myIndex3 < 0 Then Continue For
                 z3_1Item = workingDamageItems(myIndex3)
                 z3_1 = z3_1Item.PercentMultiplier
                 y3 = z3_1 + conveyFactor.Percentage
