@@ -39,12 +39,11 @@ Public Class frmMissingPhotos
          Dim infoFile As New IO.FileInfo(CStr(photoRow("ThePath")))
 
          If System.IO.File.Exists(BELMETEC.CALMEVIO.BELMETEC.Utilities.getDataPath() + "\SDEAttachments\" + infoFile.Name) = False Then
-            ' A failure while building one row skips only that photo; the message goes to the
-            ' console.
+            ' A failure while building one row still lists that photo with the fields filled so
+            ' far; the message goes to the console.
+            Dim newRow As DataRow = photoTbl2.NewRow
             Try
                ' get attachment info.
-
-               Dim newRow As DataRow = photoTbl2.NewRow
 
                newRow("AttachmentID") = photoRow("AttachmentID").ToString
                newRow("AssessmentID") = photoRow("AssessmentID").ToString
@@ -65,6 +64,7 @@ Public Class frmMissingPhotos
                photoTbl2.Rows.Add(newRow)
             Catch ex As Exception
                Console.Write(ex.Message)
+               If newRow.RowState = DataRowState.Detached Then photoTbl2.Rows.Add(newRow)
             End Try
          End If
 
