@@ -736,6 +736,8 @@ Public Class frmNewAssignment
                             Else
                                 tempCounty = cbCounty.SelectedValue.ToString
                             End If
+                        ElseIf wProperty.ThePropertyAddress.CountyID > 0 Then
+                            tempCounty = wProperty.ThePropertyAddress.CountyID
                         Else
                             tempCounty = 3255
                         End If
@@ -874,6 +876,8 @@ Public Class frmNewAssignment
             'This preassigns all the fields for the Property so that the Assignment Form only contains the Assessment information.
             If skipCompleted = False Then
                 SaveCustomFields()
+            End If
+            If skipCompleted = False Then
                 theMessage = New frmMessage
                 theMessage.BannerText = "Assignments"
                 theMessage.theMessage = "Assignment Added."
@@ -1050,6 +1054,12 @@ Public Class frmNewAssignment
             theInfo.Add("Stack Trace", ex.StackTrace)
             theInfo.Add("The Source", ex.Source)
             ErrorWriter.Publish(ex, theInfo)
+            skipCompleted = True
+            theMessage = New frmMessage
+            theMessage.BannerText = "Assignments"
+            theMessage.theMessage = "The custom field values could not be saved."
+            theMessage.ShowDialog()
+            theMessage.Close()
 
         End Try
 
@@ -1379,6 +1389,8 @@ Public Class frmNewAssignment
                         Else
                             tempCounty = cbCounty.SelectedValue.ToString
                         End If
+                    ElseIf wProperty.ThePropertyAddress.CountyID > 0 Then
+                        tempCounty = wProperty.ThePropertyAddress.CountyID
                     Else
                         tempCounty = 3255
                     End If
@@ -1516,6 +1528,8 @@ Public Class frmNewAssignment
         'This preassigns all the fields for the Property so that the Assignment Form only contains the Assessment information.
         If skipCompleted = False Then
             SaveCustomFields()
+        End If
+        If skipCompleted = False Then
             theMessage = New frmMessage
             theMessage.BannerText = "Assignments"
             theMessage.theMessage = "Assignment Added."
