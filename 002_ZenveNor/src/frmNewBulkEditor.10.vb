@@ -106,7 +106,8 @@ Partial Public Class frmNewBulkEditor
                         Next
 
                         largestDamage = theDamageItems(smallestIndex).Damage
-                        fromLargest = True
+                        ' remainder is negative here, so subtracting it adds the shortfall.
+                        fromLargest = False
 
                     End If
 
