@@ -64,8 +64,9 @@ Partial Public Class frmNewBulkEditor
                 ' search text adds nothing.
                 If cbSearchItems.SelectedIndex > 0 And Len(Trim(tbSearchCriteria.Text)) > 0 Then
                     ' Doubling apostrophes keeps a quote in the search text from ending the string
-                    ' literal in the filter expression.
-                    Dim SearchText As String = tbSearchCriteria.Text.Replace("'", "''")
+                    ' literal in the filter expression, and bracketing *, %, [ and ] makes Like
+                    ' match them as plain characters.
+                    Dim SearchText As String = System.Text.RegularExpressions.Regex.Replace(tbSearchCriteria.Text.Replace("'", "''"), "[\[\]*%]", "[$0]")
                     ' Case labels must match the dropdown's display text exactly, including the
                     ' double space in "NFIP Community  ID". Text that matches no label adds no
                     ' clause.
@@ -218,6 +219,7 @@ Partial Public Class frmNewBulkEditor
             Next
         Catch ex As Exception
             MsgBox(ex.Message)
+            If ugRecords.DataSource Is Nothing Then Exit Sub
         End Try
 
         '----------------------------------------------------------------------
