@@ -437,7 +437,9 @@ Partial Public Class frmNewBulkEditor
                     ' The edited value is also copied twice: to tblAssessmentPreview under its own
                     ' name, and to tblOutputSummary under that table's name for it. Those names
                     ' are ProfessionalAppraisal, ContractorEstimate, CommunityEstimate, or
-                    ' TaxAssessment plus FactorAdjustment.
+                    ' TaxAssessment plus FactorAdjustment. A number is stored as currency text; a
+                    ' blank stays blank, as the assessment forms store it.
+                    If IsNumeric(sFieldValue) Then sFieldValue = String.Format("{0:C}", CDbl(sFieldValue))
                     Select Case sColumnName
                         Case "AppraisalValue"
                             BELMETEC.CALMEVIO.BELMETEC.Utilities.UpdateBulkDataEdits(sColumnName, String.Format("{0:C}", sFieldValue), "tblAssessmentPreview", e.Cell.Row.Cells("qryAssessments.AssessmentID").Text, "AssessmentID")
@@ -786,7 +788,7 @@ Partial Public Class frmNewBulkEditor
                 ' Automatic depreciation only happens when DepreciationValueID is 1. With any
                 ' other choice, the new year is saved to tblProperty and the depreciation is left
                 ' as it is.
-                If sColumnName = "YearOfConstruction" And e.Cell.Row.Cells("DepreciationValueID").Value = 1 Then
+                If sColumnName = "YearOfConstruction" AndAlso e.Cell.Row.Cells("DepreciationValueID").Value = 1 Then
 
                     ' Calculate the depreciation percentage with a preselected choice or with a user selected choice.
                     ' This is the case where we auto-calculate the depreciation percentage.
