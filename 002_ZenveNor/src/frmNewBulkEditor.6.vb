@@ -218,6 +218,7 @@ Partial Public Class frmNewBulkEditor
                                 Else
                                     e.Row.Cells("Explanation").Activation = Activation.AllowEdit
                                     e.Row.Cells("DepreciationPercentage").Activation = Activation.AllowEdit
+                                    e.Row.Cells("Explanation").Appearance.FontData.Italic = Infragistics.Win.DefaultableBoolean.Default
                                 End If
 
                             Else
@@ -240,6 +241,7 @@ Partial Public Class frmNewBulkEditor
                                 Else
                                     e.Row.Cells("Explanation").Activation = Activation.AllowEdit
                                     e.Row.Cells("DepreciationPercentage").Activation = Activation.AllowEdit
+                                    e.Row.Cells("Explanation").Appearance.FontData.Italic = Infragistics.Win.DefaultableBoolean.Default
                                 End If
                             End If
 
@@ -357,10 +359,10 @@ Partial Public Class frmNewBulkEditor
                                 e.Row.Cells("FactorAdjustment").Activation = Activation.Disabled
                             End If
                     End Select
-                    index += 1
                 Catch ex As Exception
 
                 End Try
+                index += 1
             End If
         Next
     End Sub
@@ -372,10 +374,11 @@ Partial Public Class frmNewBulkEditor
             ' The file always goes to the same name on the current user's desktop.
             Me.UltraGridExcelExporter1.Export(ugRecords, Environment.GetFolderPath(Environment.SpecialFolder.Desktop) & "\FullSDEData.xls")
             ' This line runs only when Export returns normally. If Export throws, control passes
-            ' to the Catch and styling stays off.
+            ' to the Catch, which switches styling back on.
             ugRecords.UseAppStyling = True
             MsgBox("Data has been successfully exported to " & Environment.GetFolderPath(Environment.SpecialFolder.Desktop) & "\FullSDEData.xls.")
         Catch ex As Exception
+            ugRecords.UseAppStyling = True
             MsgBox(ex.Message)
         End Try
     End Sub
@@ -467,8 +470,11 @@ Partial Public Class frmNewBulkEditor
     Private Function RecalculateRepairPercentage(ByVal computedDamages As Double, ByVal computedCashValue As Double) As Double
 
         Dim value As Decimal
-        ' When the cash value is 0, the division yields Infinity or NaN. Storing either in the
-        ' Decimal throws OverflowException.
+        ' A cash value of 0 is handled first, because the division would yield Infinity or NaN,
+        ' which the Decimal cannot hold.
+        If computedCashValue = 0 Then
+            Return If(computedDamages > 0, 1.0, 0.0)
+        End If
         value = Math.Round(computedDamages / computedCashValue, 3)
         ' Damages larger than the cash value are reported as exactly 100 percent.
         If Convert.ToDouble(value) > 1.0 Then
