@@ -350,8 +350,9 @@ Partial Public Class frmNewBulkEditor
                 Next
                 differenceFound = Math.Round(total - 100, 2)
                 ' Each pass reapplies the proportional cut to the newly rounded values. It stops
-                ' once the total is strictly within 0.3 of 100.
+                ' once the total is strictly within 0.3 of 100, or when a pass changes nothing.
                 Do Until differenceFound < 0.3 And differenceFound > -0.3
+                    Dim previousDifference As Double = differenceFound
 
                     total = 0
                     For x As Integer = 0 To 11
@@ -382,8 +383,9 @@ Partial Public Class frmNewBulkEditor
                         End If
                     Next
                     differenceFound = Math.Round(total - 100, 2)
+                    If differenceFound = previousDifference Then Exit Do
                 Loop
-                ' The residual left after the loop, at most ±0.3, is taken from the largest item
+                ' The residual left after the loop is taken from the largest item
                 ' so that the rounded total lands on 100. With a total of 100.2 and a largest item
                 ' of 25.0, that item becomes 24.8.
                 Dim lastAdustment As Double = 0
@@ -429,8 +431,9 @@ Partial Public Class frmNewBulkEditor
                 Next
                 differenceFound = Math.Round(total - 100, 2)
                 ' Unlike the over-100 branch, this bound is inclusive, so a difference of exactly
-                ' ±0.3 ends the loop.
+                ' ±0.3 ends the loop. A pass that changes nothing also ends it.
                 Do Until differenceFound <= 0.3 And differenceFound >= -0.3
+                    Dim previousDifference As Double = differenceFound
 
                     total = 0
                     For x As Integer = 0 To 11
@@ -461,6 +464,7 @@ Partial Public Class frmNewBulkEditor
                         End If
                     Next
                     differenceFound = Math.Round(total - 100, 2)
+                    If differenceFound = previousDifference Then Exit Do
                 Loop
                 ' The same final step as the over-100 branch: subtracting a negative residual
                 ' raises the largest item to close the gap to 100.
