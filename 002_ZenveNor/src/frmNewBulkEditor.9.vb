@@ -143,8 +143,8 @@ Partial Public Class frmNewBulkEditor
                         Next
 
                         DamageComponent = theDamageItems(LargestDamageCostIndex).Damage
-                        ' True makes the Select Case add CostDifference instead of subtracting it.
-                        newFactorValues = True
+                        ' CostDifference is negative here, so subtracting it adds the shortfall.
+                        newFactorValues = False
                     End If
 
                 End If
