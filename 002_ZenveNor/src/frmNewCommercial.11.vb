@@ -250,6 +250,7 @@ Partial Public Class frmNewCommercial
                 WorkingSprinkler = New BELMETEC.CALMEVIO.BELMETEC.DamageItem
                 WorkingSprinkler = BELMETEC.CALMEVIO.BELMETEC.DamageItem.getDamageID(item.Damage)
 
+                index = -1
                 For Each TempMyDamageItem In DamageItemsList
                     If TempMyDamageItem.Damage = WorkingSprinkler.Damage Then
                         ' Every match overwrites index, so if several items share a Damage, the
@@ -258,12 +259,14 @@ Partial Public Class frmNewCommercial
                     End If
                 Next
 
-                TempIncreaser = DamageItemsList(index)
-                OldPercentMultiplier = TempIncreaser.PercentMultiplier
-                TempPercents = OldPercentMultiplier + item.Percentage
-                TempIncreaser.PercentMultiplier = TempPercents
-                DamageItemsList(index) = TempIncreaser
-                TotalPercent += item.Percentage
+                If index >= 0 Then
+                    TempIncreaser = DamageItemsList(index)
+                    OldPercentMultiplier = TempIncreaser.PercentMultiplier
+                    TempPercents = OldPercentMultiplier + item.Percentage
+                    TempIncreaser.PercentMultiplier = TempPercents
+                    DamageItemsList(index) = TempIncreaser
+                    TotalPercent += item.Percentage
+                End If
             Next
         End If
 
@@ -276,11 +279,13 @@ Partial Public Class frmNewCommercial
                 WorkingSprinkler = New BELMETEC.CALMEVIO.BELMETEC.DamageItem
                 WorkingSprinkler = BELMETEC.CALMEVIO.BELMETEC.DamageItem.getDamageID(item.Damage)
 
+                index2 = -1
                 For Each TempMyDamageItem In DamageItemsList
                     If TempMyDamageItem.Damage = WorkingSprinkler.Damage Then
                         index2 = DamageItemsList.LastIndexOf(TempMyDamageItem)
                     End If
                 Next
+                If index2 < 0 Then Continue For
 
                 TempIncreaser2 = DamageItemsList(index2)
                 OldPercentMultiplier = TempIncreaser2.PercentMultiplier
@@ -357,13 +362,13 @@ Partial Public Class frmNewCommercial
     ''' </summary>
     Private Sub tpBreakdown_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabBreakdown.Enter
         'This is needed so that the  correct total and number is shown
-        lbTotalReplacementCost.Text = String.Format("{0:C}", lbTotalReplacementCostBaseCost.Text)
         Dim CurrencyText As Double
         Try
             CurrencyText = CDbl(lbTotalReplacementCostBaseCost.Text)
         Catch ex As Exception
             CurrencyText = 0.0
         End Try
+        lbTotalReplacementCost.Text = String.Format("{0:C}", CurrencyText)
 
         enablePercentDamages()
         populateItemCost()
