@@ -171,9 +171,13 @@ Partial Public Class frmNewCommercial
         Catch ex As Exception
             tri = 0
             ' If the total cannot be parsed, it is copied from the base-cost total and the whole
-            ' pass runs again against that value.
+            ' pass runs again against that value, but only when that text is numeric; otherwise
+            ' the total is taken as 0.
             lbTotalReplacementCost.Text = String.Format("{0:C}", lbTotalReplacementCostBaseCost.Text)
-            Call populateItemCost()
+            If IsNumeric(lbTotalReplacementCostBaseCost.Text) Then
+                Call populateItemCost()
+                Exit Sub
+            End If
 
         End Try
 
@@ -190,7 +194,7 @@ Partial Public Class frmNewCommercial
                     ' example, 25 and 200,000 give 50,000.00.
                     ObjlbCost.Text = String.Format("{0:C}", Math.Round(CDbl(ObjlbRevised.Text) / 100 * tri, 2))
                 Catch ex As Exception
-                    ObjlbRevised.Text = String.Format("{0:C}", 0)
+                    ObjlbCost.Text = String.Format("{0:C}", 0)
                 End Try
 
             End If
@@ -263,9 +267,8 @@ Partial Public Class frmNewCommercial
                     objRemove.Text = String.Format("{0:C}", CDbl(objRemove.Text) - difference)
                 End If
             Else
-                ' When the items are short, the loop picks the smallest positive item among items
-                ' 2 to 7 and falls back to item 1. Subtracting the negative difference adds the
-                ' shortfall to it.
+                ' When the items are short, the loop picks the largest item, as above.
+                ' Subtracting the negative difference adds the shortfall to it.
                 Dim foundControlsCostRemove As Control()
                 For i = 1 To 7 Step 1
                     Dim objlbCostToRemove As Label
@@ -276,10 +279,10 @@ Partial Public Class frmNewCommercial
                         If i = 1 Then
                             objlbCostMax = CType(foundControlsCostRemove(0), Label)
                             A = i
-
+                            listValues = CDbl(objlbCostMax.Text)
                         Else
                             objlbCostToRemove = CType(foundControlsCostRemove(0), Label)
-                            If listValues > CDbl(objlbCostToRemove.Text) And CDbl(objlbCostToRemove.Text) > 0 Then
+                            If listValues < CDbl(objlbCostToRemove.Text) And CDbl(objlbCostToRemove.Text) > 0 Then
                                 A = i
                                 listValues = CDbl(objlbCostToRemove.Text)
                             End If
@@ -430,11 +433,10 @@ Partial Public Class frmNewCommercial
         Call doCalculations()
 
         Call doSave()
-        ' The snapshot is retaken after saving so a later close compares against the saved values.
-        Call InitialData.Clear()
+        ' doSave retakes the snapshot only when it starts the save, so a later close still sees
+        ' the changes of a save that did not start.
         If Not HardClose Then
             Call UpdateCustomFields()
-            Call loadSaveDataIntoHash(Me, InitialData)
         End If
 
         Cursor = System.Windows.Forms.Cursors.Default
@@ -501,9 +503,9 @@ Partial Public Class frmNewCommercial
 
 
             Me.bcgWorker1.RunWorkerAsync()
+            Call InitialData.Clear()
+            Call loadSaveDataIntoHash(Me, InitialData)
         End If
-        Call InitialData.Clear()
-        Call loadSaveDataIntoHash(Me, InitialData)
 
     End Sub
 
@@ -511,6 +513,7 @@ Partial Public Class frmNewCommercial
 
         Try
             Dim doActivity As Boolean = False
+            Dim assignmentSaved As Boolean = True
             TheProperty.UpdateFullProperty(ThisProperty, Nothing)
             ' Completeness follows ErrorProvider2 alone. ErrorProvider1 and ErrorProvider3 do not
             ' affect it.
@@ -617,14 +620,20 @@ Partial Public Class frmNewCommercial
                     End If
                 End If
             Catch ex As Exception
-
+                assignmentSaved = False
+                Dim info As New System.Collections.Specialized.NameValueCollection
+                info.Add("Form Name", Me.Name)
+                info.Add("Date / Time", Now())
+                info.Add("Stack Trace", ex.StackTrace)
+                info.Add("The Source", ex.Source)
+                ErrorWriter.Publish(ex, info)
             End Try
             Dim pm As frmMDIParent = CType(Me.ParentForm, frmMDIParent)
             ' The saved records are removed from the parent's pending-delete lists so the parent
             ' does not delete them later.
             pm.deleteAssessment.Remove(ThisAssessment.AssessmentID)
             pm.deleteProperties.Remove(ThisProperty.ThePropertyID)
-            e.Result = True
+            e.Result = assignmentSaved
         Catch ex As Exception
 
             Dim info As New System.Collections.Specialized.NameValueCollection
