@@ -33,9 +33,12 @@ Partial Public Class frmNewCommercial
                 PropertyID = qqqqd.PropertyID
                 qqqqd.Dispose()
 
-                ' HardClose marks a cancelled association for the caller. Load itself carries on.
+                ' HardClose marks a cancelled association for the caller. Load stops here.
                 If PropertyID = "CancThis" Then
                     HardClose = True
+                    Me.Cursor = Cursors.Default
+                    loadingDepreciation = False
+                    Exit Sub
                 End If
 
 
@@ -55,6 +58,7 @@ Partial Public Class frmNewCommercial
                         youSure.bt2Text = "No"
                         youSure.ShowDialog()
                         useDefalutValues = youSure.theResult
+                        youSure.Dispose()
                     End If
                 ElseIf qqqqd.cbdvLoadDefaultValues.CheckState = CheckState.Checked Then
                     useDefalutValues = True
@@ -131,9 +135,6 @@ Partial Public Class frmNewCommercial
 
             End Try
             UcPhotoManager2.AssessmentID = Me.AssessmentID
-            ' The snapshot is taken after every list and value is filled, so it holds the loaded
-            ' state rather than blank controls.
-            loadSaveDataIntoHash(Me, InitialData)
 
             ' setValue stays False while the stories-dependent lists are rebuilt and turns True
             ' once they hold their saved values.
@@ -182,6 +183,9 @@ Partial Public Class frmNewCommercial
             If cbOwnerCounty.Text.Length = 0 Then
                 cbOwnerCounty.SelectedIndex = 0
             End If
+            ' The snapshot is taken after every list and value is filled, so it holds the loaded
+            ' state rather than blank controls.
+            loadSaveDataIntoHash(Me, InitialData)
             setValue = True
 
         Catch ex As Exception
@@ -656,6 +660,7 @@ Partial Public Class frmNewCommercial
                 ' When HistoricProperty is Nothing, as for a new property, it starts empty at 0
                 ' square feet.
                 .TheSquareFoot = CloneSquareFoot(HistoricProperty.TheSquareFoot)
+                .TheSquareFoot.AssessmentID = AssessmentID
             End If
             .TheAdditionalAdjustments.AdditionalAdjustmentsID = Guid.NewGuid.ToString
             .TheAdditionalAdjustments.AssessmentID = AssessmentID
