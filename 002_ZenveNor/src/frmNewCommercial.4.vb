@@ -66,7 +66,7 @@ Partial Public Class frmNewCommercial
         cbOwnerStreetSuffix.SelectedValue = ThisProperty.OwnerAddress.StreetSuffixID
         tbOwnerCity.Text = ThisProperty.OwnerAddress.City
 
-        cbOwnerState.SelectedIndex = ThisProperty.OwnerAddress.StateID
+        cbOwnerState.SelectedValue = ThisProperty.OwnerAddress.StateID
         If cbOwnerState.SelectedValue > 0 And cbOwnerState.SelectedValue < 60 Then
             cbOwnerCounty.SelectedValue = ThisProperty.OwnerAddress.CountyID
         End If
