@@ -40,10 +40,9 @@ Partial Public Class frmNewCommercial
                 End Try
                 Try
                     ' Index 0 is taken to be the placeholder, so it counts as unset. The stored
-                    ' StateID is used as a list position, not as a SelectedValue, so it matches
-                    ' only while the state list order lines up with those IDs.
+                    ' StateID is selected by value, as the owner state is on load.
                     If cbState.SelectedIndex < 1 Then
-                        Me.cbState.SelectedIndex = theDefaults.item(0).StateID
+                        Me.cbState.SelectedValue = theDefaults.item(0).StateID
                     End If
                 Catch ex As Exception
                 End Try
@@ -114,7 +113,8 @@ Partial Public Class frmNewCommercial
                     ' TrimEnd strips these characters only from the end of the stored number. For
                     ' example, "(555) 123-" becomes "(555) 123", and any inside the number stay.
                     Dim charsNotWanted() As Char = {"("c, ")"c, "-"c}
-                    If Me.tbInspectorPhoneNumber.Text.Length > 4 Then
+                    ' An empty masked box still reads "(   )    -", so only the digits count.
+                    If Len(Trim(Me.tbInspectorPhoneNumber.Text).Replace("(", "").Replace(")", "").Replace("-", "").Replace(" ", "")) <= 4 Then
                         Me.tbInspectorPhoneNumber.Text = theDefaults.item(0).InspectorsPhone.TrimEnd(charsNotWanted)
                     End If
                 Catch ex As Exception
@@ -189,7 +189,7 @@ Partial Public Class frmNewCommercial
                 Catch ex As Exception
                 End Try
                 Try
-                    If Me.rtbCommunityUse.SelectedText.Length < 1 Then
+                    If Me.rtbCommunityUse.Text.Length < 1 Then
                         Me.rtbCommunityUse.Text = theDefaults.item(0).CommunityUse
                     End If
                 Catch ex As Exception
