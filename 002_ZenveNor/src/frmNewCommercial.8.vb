@@ -185,7 +185,7 @@ Partial Public Class frmNewCommercial
         End If
     End Sub
     Private Sub cbUse_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbUse.Leave
-        validationCheckNon(Me, "cbStories", ThisProperty, ThisAssessment)
+        validationCheckNon(Me, "cbUse", ThisProperty, ThisAssessment)
     End Sub
 
     Public Shadows Sub cbConveyance_MouseWheel(ByVal sender As Object, ByVal m As System.Windows.Forms.MouseEventArgs) Handles cbConveyance.MouseWheel
@@ -400,7 +400,7 @@ Partial Public Class frmNewCommercial
     End Sub
 
     Private Sub rtbCommunityUse_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles rtbCommunityUse.Leave
-        validationCheckNon(Me, "cbCommunityUse", ThisProperty, ThisAssessment)
+        validationCheckNon(Me, "rtbCommunityUse", ThisProperty, ThisAssessment)
     End Sub
     Public Function CheckDepthOfFlood(ByVal Value As String) As Boolean
         Try
