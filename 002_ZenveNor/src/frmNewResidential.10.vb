@@ -44,7 +44,7 @@ Partial Public Class frmNewResidential
             Return False
         End Try
 
-        If CDbl(Value) < 0.000001 And CDbl(Value) > 1000 Then
+        If CDbl(Value) < 0.000001 Or CDbl(Value) > 1000 Then
 
             Return False
         End If
@@ -75,7 +75,7 @@ Partial Public Class frmNewResidential
             Return False
         End Try
 
-        If CDbl(Value) < 0.000001 And CDbl(Value) > 1000 Then
+        If CDbl(Value) < 0.000001 Or CDbl(Value) > 1000 Then
 
             Return False
         End If
@@ -240,8 +240,8 @@ Partial Public Class frmNewResidential
 
         Dim initialSquareFoot As Integer
         ' Taken before the calculator runs, for the change check after saving. CInt rounds, e.g.
-        ' "1250.6" gives 1251. Text that is not numeric raises an exception here.
-        initialSquareFoot = CInt(tbTotalSquareFoot.Text)
+        ' "1250.6" gives 1251. Text that is not numeric leaves it at 0.
+        If IsNumeric(tbTotalSquareFoot.Text) Then initialSquareFoot = CInt(tbTotalSquareFoot.Text)
 
         aSquareFootCalc.NumberOfStories = theNumStories
         aSquareFootCalc.StructureType = "Residential"
@@ -339,16 +339,16 @@ Partial Public Class frmNewResidential
     Private Sub tbBaseCostPerSF_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbBaseCostPerSF.LostFocus
         validationCheck(Me, "tbBaseCostPerSF", Nothing, ThisAssessment)
     End Sub
-    Private Sub tbLocalMultiplier_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbBaseCostPerSF.Click
+    Private Sub tbLocalMultiplier_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbLocalMultiplier.Click
         tbLocalMultiplier.SelectAll()
     End Sub
-    Private Sub tbLocalMultiplier_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbBaseCostPerSF.Enter
+    Private Sub tbLocalMultiplier_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbLocalMultiplier.Enter
         tbLocalMultiplier.SelectAll()
     End Sub
     Private Sub tbLocalMultiplier_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbLocalMultiplier.TextChanged
         doCalculations()
     End Sub
-    Private Sub tbLocalMultiplier_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbBaseCostPerSF.Leave
+    Private Sub tbLocalMultiplier_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbLocalMultiplier.Leave
         validationCheck(Me, "tbLocalMultiplier", Nothing, ThisAssessment)
         doCalculations()
     End Sub
