@@ -520,7 +520,7 @@ Partial Public Class frmNewResidential
     End Sub
 
     Private Sub tbAddRefine2Name_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbAddRefine2Name.Leave
-        validationCheck(Me, "tbAddRefine1Name", Nothing, ThisAssessment)
+        validationCheck(Me, "tbAddRefine2Name", Nothing, ThisAssessment)
     End Sub
 
     Private Sub tbAddRefine2Qty_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbAddRefine2Qty.Click
@@ -596,7 +596,7 @@ Partial Public Class frmNewResidential
     End Sub
 
     Private Sub tbAddRefine3Name_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbAddRefine3Name.Leave
-        validationCheck(Me, "tbAddRefine1Name", Nothing, ThisAssessment)
+        validationCheck(Me, "tbAddRefine3Name", Nothing, ThisAssessment)
     End Sub
 
     Private Sub tbAddRefine3Qty_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbAddRefine3Qty.Click
