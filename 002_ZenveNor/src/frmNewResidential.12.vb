@@ -361,9 +361,11 @@ Partial Public Class frmNewResidential
 
             ' Clearing the items resets the index to -1, so this assignment raises
             ' SelectedIndexChanged. Outside loading, that handler also calls
-            ' populateDepreciationPercentage.
+            ' populateDepreciationPercentage. The direct call below is only made when the index
+            ' does not change.
+            Dim IndexWillChange As Boolean = cbDepreciation.SelectedIndex <> SavedIndex
             cbDepreciation.SelectedIndex = SavedIndex
-            If Not loadingDepreciation Then
+            If Not loadingDepreciation And Not IndexWillChange Then
                 populateDepreciationPercentage()
             End If
 
