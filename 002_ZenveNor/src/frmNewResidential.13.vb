@@ -92,11 +92,10 @@ Partial Public Class frmNewResidential
                     End If
 
                 Else
-                    ' In this branch theTotalCosts still holds the sum of all costs and is not
-                    ' reset for item 1. The scan therefore keeps the smallest positive cost below
-                    ' the running value among items 2 to 12, and falls back to item 1 when none
-                    ' qualifies. Subtracting the negative theDiff below adds the shortfall to that
-                    ' item.
+                    ' In this branch theTotalCosts is reset to item 1's cost and reused as the
+                    ' running maximum, so the scan keeps the largest cost, ties going to the
+                    ' lowest index. Subtracting the negative theDiff below adds the shortfall to
+                    ' that item.
                     Dim idxOfBiggest As Integer
                     For i As Integer = 1 To 12
                         Dim theCtrl As Control() = Controls.Find("lbItemCost" & i, True)
@@ -104,9 +103,10 @@ Partial Public Class frmNewResidential
                             If i = 1 Then
                                 Dim theLabel As Label = theCtrl(0)
                                 idxOfBiggest = i
+                                theTotalCosts = CDbl(theLabel.Text)
                             Else
                                 Dim theLabel As Label = theCtrl(0)
-                                If theTotalCosts > CDbl(theLabel.Text) And CDbl(theLabel.Text) > 0 Then
+                                If theTotalCosts < CDbl(theLabel.Text) And CDbl(theLabel.Text) > 0 Then
                                     idxOfBiggest = i
                                     theTotalCosts = CDbl(theLabel.Text)
                                 End If
@@ -170,7 +170,6 @@ Partial Public Class frmNewResidential
     End Function
 
     Private Sub tpBreakdown_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles tabBreakdown.Enter
-        lbTotalReplacementCost.Text = String.Format("{0:C}", lbTotalReplacementCostBaseCost.Text)
         Dim totalCost As Double
         Try
             ' A non-numeric base cost falls back to 0 instead of throwing.
@@ -178,6 +177,7 @@ Partial Public Class frmNewResidential
         Catch ex As Exception
             totalCost = 0
         End Try
+        lbTotalReplacementCost.Text = String.Format("{0:C}", totalCost)
 
         ' Index 0 of the residence type leaves percent entry disabled and skips filling costs and
         ' damage values. Any other index fills item costs before damage values.
