@@ -250,13 +250,16 @@ Partial Public Class frmNewResidential
         Dim TotalRepair As Double
         Try
             ' If the total is not numeric, the base cost text is copied in and the method runs
-            ' again. The retry only gets past this point once lbTotalReplacementCostBaseCost holds
-            ' text that CDbl accepts.
+            ' again, but only when lbTotalReplacementCostBaseCost holds numeric text; otherwise
+            ' the total is taken as 0.
             TotalRepair = CDbl(lbTotalReplacementCost.Text)
         Catch ex As Exception
             TotalRepair = 0
             lbTotalReplacementCost.Text = String.Format("{0:C}", lbTotalReplacementCostBaseCost.Text)
-            populateItemCost()
+            If IsNumeric(lbTotalReplacementCostBaseCost.Text) Then
+                populateItemCost()
+                Exit Sub
+            End If
         End Try
         ' Items are numbered 1 to 16. A number is skipped when either of its labels is not found.
         For i = 1 To 16
@@ -275,7 +278,7 @@ Partial Public Class frmNewResidential
                     CostControl.Text = String.Format("{0:C}", Math.Round(cost * TotalRepair, 2))
                 Catch ex As Exception
 
-                    PercentControl.Text = String.Format("{0:C}", 0)
+                    CostControl.Text = String.Format("{0:C}", 0)
                 End Try
 
             End If
@@ -351,8 +354,7 @@ Partial Public Class frmNewResidential
     End Sub
     ''' <summary>
     ''' The damage ratio is repair cost / building value, from the sources chosen in gbRepairs and
-    ''' gbValue. percentDamaged is form state, not local: any branch that does not assign it keeps
-    ''' the value from the previous run.
+    ''' gbValue. percentDamaged is form state, not local; every branch below assigns it.
     ''' </summary>
     Public Sub GetPercentDamaged()
         Dim damage = 0.0
@@ -367,8 +369,8 @@ Partial Public Class frmNewResidential
             If RBDamage.Checked Then
                 Select Case RBDamage.Text
                     Case "Computed Actual Cash Value"
-                        ' If the chosen source is not numeric, assessedValue stays 0, and the
-                        ' preview text and ID keep their earlier values.
+                        ' If the chosen source is not numeric, assessedValue stays 0 and the ID
+                        ' keeps its earlier value; the incomplete branch clears the preview text.
                         If IsNumeric(lbComputedCashValueOST.Text) Then
                             assessedValue = CDbl(lbComputedCashValueOST.Text)
                             ThisAssessment.TheAssessmentPreview.ValueDetermination = ("Computed Actual Cash Value")
@@ -462,8 +464,11 @@ Partial Public Class frmNewResidential
             lbRepairReconstructionOST.Text = "0.0%"
 
         Else 'incomplete
-            ' percentDamaged is not reset here, so the checks below still see the previous run's
+            ' percentDamaged is reset here, so the checks below do not see the previous run's
             ' ratio.
+            percentDamaged = 0
+            If damage = 0 Then ThisAssessment.TheAssessmentPreview.CostDetermination = ""
+            If assessedValue = 0 Then ThisAssessment.TheAssessmentPreview.ValueDetermination = ""
             If Not cbNoPyhsicalDamage.Checked Then
                 lbPercentDamaged.Text = "Data Entry Incomplete"
                 lbDamageMessage.Text = "Data Entry Incomplete"
