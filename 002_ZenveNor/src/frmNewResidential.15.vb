@@ -305,16 +305,10 @@ Partial Public Class frmNewResidential
         doCalculations()
         doSave()
 
-        InitialData.Clear()
-
-        ' Skipped on a hard close, because doSave may already have closed the form.
+        ' Skipped on a hard close, because doSave may already have closed the form. doSave
+        ' retakes the snapshot only when it starts the save.
         If Not HardClose Then
-            'Grabs data after calculations are done,
-            ' as it was storing old data for comparison later
             UpdateCustomFields()
-            ' The snapshot is taken after custom fields are updated, so the close check compares
-            ' against saved data.
-            loadSaveDataIntoHash(Me, InitialData)
         End If
 
         Me.Cursor = Cursors.Default
@@ -389,10 +383,10 @@ Partial Public Class frmNewResidential
             popup.Location = cp
 
             bcgWorker.RunWorkerAsync()
-        End If
 
-        InitialData.Clear()
-        loadSaveDataIntoHash(Me, InitialData)
+            InitialData.Clear()
+            loadSaveDataIntoHash(Me, InitialData)
+        End If
 
     End Sub
 
@@ -400,6 +394,7 @@ Partial Public Class frmNewResidential
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bcgWorker.DoWork
         Try
             Dim bChanged As Boolean = False
+            Dim assignmentSaved As Boolean = True
 
             ' The property is saved before the assessment and its refinements and damage items.
             CALMEVIO.BELMETEC.TheProperty.UpdateFullProperty(ThisProperty, Nothing)
@@ -457,8 +452,8 @@ Partial Public Class frmNewResidential
             ThisProperty = CALMEVIO.BELMETEC.TheProperty.getTheProperty(HistoricProperty.ThePropertyID)
 
             Try
-                ' Assignment updates have their own Try, so a failure there does not mark the save
-                ' as failed.
+                ' Assignment updates have their own Try; a failure there is published and marks
+                ' the save as failed.
                 If Not TheAssignment.AssignmentID Is Nothing Then
 
 
@@ -497,7 +492,13 @@ Partial Public Class frmNewResidential
 
                 End If
             Catch ex As Exception
-
+                assignmentSaved = False
+                Dim aNameValues As New NameValueCollection
+                aNameValues.Add("Form Name", Me.Name)
+                aNameValues.Add("Date / Time", Now())
+                aNameValues.Add("Stack Trace", ex.StackTrace)
+                aNameValues.Add("The Source", ex.Source)
+                ErrorWriter.Publish(ex, aNameValues)
             End Try
 
             Dim theMdiParent As frmMDIParent = Me.ParentForm
@@ -506,7 +507,7 @@ Partial Public Class frmNewResidential
             theMdiParent.deleteProperties.Remove(ThisProperty.ThePropertyID)
 
             ' The completion handler reads this to choose between the success and error messages.
-            e.Result = True
+            e.Result = assignmentSaved
 
         Catch ex As Exception
 
