@@ -1244,7 +1244,8 @@ Partial Public Class frmNewResidential
             End If
 
         Catch ex As Exception
-            'not sure what we want to do if there is an exception
+            'pass the exception on so the caller knows the save did not complete
+            Throw
         End Try
     End Sub
 #End Region
