@@ -128,13 +128,13 @@ Partial Public Class frmNewResidential
     ''' <summary>
     ''' Damage rows for this assessment are deleted first, then written back one per item. Each row
     ''' is read from "lbItemNName" and "tbPercentDamagedN", for N from 1 to the item count. Nothing
-    ''' is written back unless there are at least two items.
+    ''' is written back when there are no items.
     ''' </summary>
     Private Sub UpdateDamageItem()
 
         gCALMEVIO.DamageItem.deleteAssessment_Damage(AssessmentID)
 
-        If TheDamageItems.Count > 1 Then
+        If TheDamageItems.Count > 0 Then
 
             Dim damNameControl As String = "lbItem"
             Dim damPercentControl As String = "tbPercentDamaged"
