@@ -55,6 +55,7 @@ Partial Public Class frmNewResidential
 
                         msg.ShowDialog()
                         useDefalutValues = msg.theResult
+                        msg.Dispose()
                     End If
                 ElseIf associateForm.cbdvLoadDefaultValues.CheckState = CheckState.Checked Then
                     useDefalutValues = True
@@ -129,11 +130,8 @@ Partial Public Class frmNewResidential
                 End Try
 
                 UcPhotoManager1.AssessmentID = AssessmentID
-                ' The snapshot holds control values as they stand after loading and calculating.
-                ' Anything set later, such as the second calculation below, is not in it.
-                loadSaveDataIntoHash(Me, InitialData)
-                ' Change handlers stay muted until the data is fully loaded, so populating
-                ' controls does not trigger them.
+                ' Change handlers run while the data is filled in: cbSame relies on this to lock
+                ' the owner fields of a saved "same as building" address.
                 StopEvents = False
                 ' 0 is the "Select a Type" placeholder from loadResidentialType. The feature
                 ' combos are enabled only once a real type is chosen.
@@ -152,6 +150,9 @@ Partial Public Class frmNewResidential
                 If cbOwnerCounty.Text.Length = 0 Then
                     cbOwnerCounty.SelectedIndex = 0
                 End If
+                ' The snapshot holds control values as they stand after loading and calculating.
+                ' Anything set later, such as the second calculation below, is not in it.
+                loadSaveDataIntoHash(Me, InitialData)
             End If
         Catch ex As Exception
             Dim aCol As New System.Collections.Specialized.NameValueCollection
@@ -167,7 +168,7 @@ Partial Public Class frmNewResidential
         StopEvents = False
         loadingDepreciation = False
         'setup the name string so MDI toolbar.
-        Dim theName As String = tbAddressLine1.Text & " " & tbAddressLine2.Text & " " & BELMETEC.CALMEVIO.BELMETEC.StreetSuffix.getStreetSuffix(cbStreetSuffix.SelectedIndex).StreetSuffix
+        Dim theName As String = tbAddressLine1.Text & " " & tbAddressLine2.Text & " " & BELMETEC.CALMEVIO.BELMETEC.StreetSuffix.getStreetSuffix(cbStreetSuffix.SelectedValue).StreetSuffix
         If theName.Trim.Length < 1 Then
             theName = "No Address Provided"
         End If
