@@ -141,6 +141,7 @@ Partial Public Class frmNewResidential
                 'If there is historic property
 
                 ThisAssessment.TheSquareFoot = CloneSquareFoot(HistoricProperty.TheSquareFoot)
+                ThisAssessment.TheSquareFoot.AssessmentID = AssessmentID
 
             End If
 
@@ -212,7 +213,7 @@ Partial Public Class frmNewResidential
         tbOwnerAddressLine2.Text = ThisProperty.OwnerAddress.AddressLine2
         cbOwnerStreetSuffix.SelectedValue = ThisProperty.OwnerAddress.StreetSuffixID
         tbOwnerCity.Text = ThisProperty.OwnerAddress.City
-        cbOwnerState.SelectedIndex = ThisProperty.OwnerAddress.StateID
+        cbOwnerState.SelectedValue = ThisProperty.OwnerAddress.StateID
         If cbOwnerState.SelectedValue > 0 And cbOwnerState.SelectedValue < 60 Then
             cbOwnerCounty.SelectedValue = ThisProperty.OwnerAddress.CountyID
         End If
