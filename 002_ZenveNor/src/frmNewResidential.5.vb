@@ -42,12 +42,9 @@ Partial Public Class frmNewResidential
 
                 Try
                     ' Index 0 is the first list entry, so a selection of 0 or -1 counts as unset.
-                    ' StateID is used as a list position, not a value, so it must match the state
-                    ' list's order.
+                    ' StateID is selected by value, as the owner state is on load.
                     If cbState.SelectedIndex < 1 Then
-                        ' An out-of-range index throws here, and the empty Catch leaves the state
-                        ' unset.
-                        cbState.SelectedIndex = theDefaultValues.item(0).StateID
+                        cbState.SelectedValue = theDefaultValues.item(0).StateID
                     End If
                 Catch ex As Exception
                 End Try
@@ -119,7 +116,8 @@ Partial Public Class frmNewResidential
                 End Try
                 Try
                     Dim removeChars() As Char = New Char(2) {CChar("("), CChar(")"), CChar("-")}
-                    If tbInspectorPhoneNumber.Text.Length > 4 Then
+                    ' An empty masked box still reads "(   )    -", so only the digits count.
+                    If Len(Trim(tbInspectorPhoneNumber.Text).Replace("(", "").Replace(")", "").Replace("-", "").Replace(" ", "")) <= 4 Then
                         ' TrimEnd strips only trailing "(", ")" and "-" characters; ones inside
                         ' the number stay.
                         tbInspectorPhoneNumber.Text = theDefaultValues.item(0).InspectorsPhone.TrimEnd(removeChars)
@@ -198,7 +196,7 @@ Partial Public Class frmNewResidential
                 Catch ex As Exception
                 End Try
                 Try
-                    If rtbCommunityUse.SelectedText.Length < 1 Then
+                    If rtbCommunityUse.Text.Length < 1 Then
                         rtbCommunityUse.Text = theDefaultValues.item(0).CommunityUse
                     End If
                 Catch ex As Exception
