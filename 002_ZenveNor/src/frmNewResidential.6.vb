@@ -46,7 +46,7 @@ Partial Public Class frmNewResidential
                 Dim TotalFactors As Double = 0.0
                 Dim ActualDamage As New DamageItem()
                 Dim TmpDamageItemPercentMultiplier As Double
-                Dim index As Integer
+                Dim index As Integer = -1
 
                 ActualDamage = DamageItem.getDamageID(tmpSelectedFoundationFactor.Damage)
                 ' If several working items share the same Damage text, the last one in the list
@@ -56,6 +56,7 @@ Partial Public Class frmNewResidential
                         index = WorkingDamageItems.LastIndexOf(wda)
                     End If
                 Next
+                If index < 0 Then Continue For
                 TmpFactoredDamageItem = WorkingDamageItems(index)
                 TmpDamageItemPercentMultiplier = CDbl(TmpFactoredDamageItem.PercentMultiplier)
                 TotalFactors = TmpDamageItemPercentMultiplier + tmpSelectedFoundationFactor.Percentage
@@ -74,7 +75,7 @@ Partial Public Class frmNewResidential
                 Dim TotalFactors As Double = 0.0
                 Dim ActualDamage As New DamageItem()
                 Dim TmpDamageItemPercentMultiplier As Double
-                Dim index As Integer
+                Dim index As Integer = -1
 
                 ActualDamage = DamageItem.getDamageID(tmpSelectedSuperStructureFactor.Damage)
                 For Each wda As DamageItem In WorkingDamageItems
@@ -82,6 +83,7 @@ Partial Public Class frmNewResidential
                         index = WorkingDamageItems.LastIndexOf(wda)
                     End If
                 Next
+                If index < 0 Then Continue For
                 TmpFactoredDamageItem = WorkingDamageItems(index)
                 TmpDamageItemPercentMultiplier = CDbl(TmpFactoredDamageItem.PercentMultiplier)
                 TotalFactors = TmpDamageItemPercentMultiplier + tmpSelectedSuperStructureFactor.Percentage
@@ -99,7 +101,7 @@ Partial Public Class frmNewResidential
                 Dim TotalFactors As Double = 0.0
                 Dim ActualDamage As New DamageItem()
                 Dim TmpDamageItemPercentMultiplier As Double
-                Dim index As Integer
+                Dim index As Integer = -1
 
                 ActualDamage = DamageItem.getDamageID(tmpSelectedRoofingFactor.Damage)
                 For Each wda As DamageItem In WorkingDamageItems
@@ -107,6 +109,7 @@ Partial Public Class frmNewResidential
                         index = WorkingDamageItems.LastIndexOf(wda)
                     End If
                 Next
+                If index < 0 Then Continue For
                 TmpFactoredDamageItem = WorkingDamageItems(index)
                 TmpDamageItemPercentMultiplier = CDbl(TmpFactoredDamageItem.PercentMultiplier)
                 TotalFactors = TmpDamageItemPercentMultiplier + tmpSelectedRoofingFactor.Percentage
@@ -124,7 +127,7 @@ Partial Public Class frmNewResidential
                 Dim TotalFactors As Double = 0.0
                 Dim ActualDamage As New DamageItem()
                 Dim TmpDamageItemPercentMultiplier As Double
-                Dim index As Integer
+                Dim index As Integer = -1
 
                 ActualDamage = DamageItem.getDamageID(tmpSelectedExteriorFinishFactor.Damage)
                 For Each wda As DamageItem In WorkingDamageItems
@@ -132,6 +135,7 @@ Partial Public Class frmNewResidential
                         index = WorkingDamageItems.LastIndexOf(wda)
                     End If
                 Next
+                If index < 0 Then Continue For
                 TmpFactoredDamageItem = WorkingDamageItems(index)
                 TmpDamageItemPercentMultiplier = CDbl(TmpFactoredDamageItem.PercentMultiplier)
                 TotalFactors = TmpDamageItemPercentMultiplier + tmpSelectedExteriorFinishFactor.Percentage
@@ -150,7 +154,7 @@ Partial Public Class frmNewResidential
                 Dim TotalFactors As Double = 0.0
                 Dim ActualDamage As New DamageItem()
                 Dim TmpDamageItemPercentMultiplier As Double
-                Dim index As Integer
+                Dim index As Integer = -1
 
                 ActualDamage = DamageItem.getDamageID(tmpSelectedHVACFactor.Damage)
                 For Each Wda As DamageItem In WorkingDamageItems
@@ -158,6 +162,7 @@ Partial Public Class frmNewResidential
                         index = WorkingDamageItems.LastIndexOf(Wda)
                     End If
                 Next
+                If index < 0 Then Continue For
                 TmpFactoredDamageItem = WorkingDamageItems(index)
                 TmpDamageItemPercentMultiplier = CDbl(TmpFactoredDamageItem.PercentMultiplier)
                 TotalFactors = TmpDamageItemPercentMultiplier + tmpSelectedHVACFactor.Percentage
