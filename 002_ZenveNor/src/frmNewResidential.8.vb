@@ -62,10 +62,6 @@ Partial Public Class frmNewResidential
     End Sub
 
     Private Sub cbStreetSuffix_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbStreetSuffix.Leave
-        ' The suffix ID is stored straight on ThisProperty before the typed text is checked. With
-        ' no selection, SelectedValue is Nothing and CInt gives 0.
-        ThisProperty.ThePropertyAddress.StreetSuffixID = CInt(cbStreetSuffix.SelectedValue)
-
         'this is for the tool strip
         Dim strStreetSuffixText As String = cbStreetSuffix.Text
         If strStreetSuffixText.Contains("Select") Then
@@ -90,6 +86,7 @@ Partial Public Class frmNewResidential
                     bolMessage = True
                 Else
                     bolMessage = False
+                    cbStreetSuffix.SelectedIndex = idx
                     cbStreetSuffix.Text = strSuffix
                     Exit For
                 End If
@@ -103,6 +100,7 @@ Partial Public Class frmNewResidential
                 theMessage.BannerText = "Residential Assessment"
                 theMessage.theMessage = "'" & cbStreetSuffix.Text & "' is not a correct street suffix. Please select a correct street suffix name from the list."
                 theMessage.ShowDialog()
+                cbStreetSuffix.SelectedIndex = -1
                 cbStreetSuffix.Text = ""
             End If
         Catch ex As Exception
@@ -111,6 +109,10 @@ Partial Public Class frmNewResidential
             theMessage.theMessage = "Error: Unable to determine value for street suffix. Please select a correct street suffix name from the list."
             theMessage.ShowDialog()
         End Try
+
+        ' The suffix ID is stored on ThisProperty after the typed text is checked. With no
+        ' selection, SelectedValue is Nothing and CInt gives 0.
+        ThisProperty.ThePropertyAddress.StreetSuffixID = CInt(cbStreetSuffix.SelectedValue)
 
     End Sub
 
@@ -244,8 +246,8 @@ Partial Public Class frmNewResidential
     End Sub
 
     Private Sub cbOwnerStreetSuffix_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbOwnerStreetSuffix.Leave
-        ' Unlike the property suffix, the owner suffix goes through validationCheck and is not
-        ' written to ThisProperty here.
+        ' The owner suffix also goes through validationCheck; its ID is stored once the typed
+        ' text is checked, as for the property suffix.
         ValidationRules.validationCheck(Me, "cbOwnerStreetSuffix", ThisProperty, Nothing)
 
         Dim idx As Integer = 0
@@ -273,6 +275,7 @@ Partial Public Class frmNewResidential
                 theMessage.BannerText = "Residential Assessment"
                 theMessage.theMessage = "'" & cbOwnerStreetSuffix.Text & "' is not a correct street suffix. Please select a correct street suffix name from the list."
                 theMessage.ShowDialog()
+                cbOwnerStreetSuffix.SelectedIndex = -1
                 cbOwnerStreetSuffix.Text = ""
             End If
         Catch ex As Exception
@@ -281,6 +284,7 @@ Partial Public Class frmNewResidential
             theMessage.theMessage = "Error: Unable to determine value for street suffix. Please select a correct street suffix name from the list."
             theMessage.ShowDialog()
         End Try
+        ThisProperty.OwnerAddress.StreetSuffixID = CInt(cbOwnerStreetSuffix.SelectedValue)
 
     End Sub
 
