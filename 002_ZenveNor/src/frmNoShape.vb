@@ -62,8 +62,10 @@ Public Class frmNoShape
             Dim screenTopLeftX As Integer = (rect.X + Me.Width / 2) - (300 / 2)
             Dim screenTopLeftY As Integer = (rect.Y + Me.Height / 2) - (300 / 2)
             Dim topLeftPoint As New Point(screenTopLeftX, screenTopLeftY)
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = topLeftPoint
+            theMessage.ShowDialog()
+            theMessage.Dispose()
             Me.Close()
 
         End Try
@@ -99,7 +101,9 @@ Public Class frmNoShape
 
     Private Sub btSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSave.Click
         Me.getNewData()
-        Me.Hide()
+        If didSave Then
+            Me.Hide()
+        End If
     End Sub
     Private Sub getNewData()
         Try
@@ -131,8 +135,10 @@ Public Class frmNoShape
             Dim screenTopLeftX As Integer = (rect.X + Me.Width / 2) - (300 / 2)
             Dim screenTopLeftY As Integer = (rect.Y + Me.Height / 2) - (300 / 2)
             Dim topLeftPoint As New Point(screenTopLeftX, screenTopLeftY)
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = topLeftPoint
+            theMessage.ShowDialog()
+            theMessage.Dispose()
 
         End Try
     End Sub
