@@ -644,7 +644,7 @@ Public Class frmPick
                 Dim thePercentDamaged As String = ""
                 Dim theDamageSum As String = ""
                 Dim theCount As Integer = 0
-                Dim theMax As Double
+                Dim theMax As Double = 0
                 For Each theAssessmentPreview As AssessmentPreview In thePreviewCol
                     Try
 
@@ -656,6 +656,7 @@ Public Class frmPick
                                 ' These are cleared per assessment so a default photo found for an
                                 ' earlier assessment is not reused when this one has none.
                                 thePhoto = Nothing
+                                imagePath = ""
                                 thePhotoOperations = Nothing
                                 theAddressRecord = Nothing
                                 theOutputSummary = Nothing
@@ -672,8 +673,8 @@ Public Class frmPick
                                         thePhoto = aPhotoOperation
                                     End If
                                 Next
-                                Dim nHeight As Integer
-                                Dim nWidth As Integer
+                                Dim nHeight As Integer = 0
+                                Dim nWidth As Integer = 0
                                 If thePhoto Is Nothing = False Then
                                     Dim defaultImage As Bitmap = Bitmap.FromFile(thePhoto.Path)
                                     ' Scales the longer side to 200 pixels. A 1600 by 1200 photo
@@ -687,6 +688,7 @@ Public Class frmPick
                                     End If
                                     nHeight = defaultImage.Height / ratio
                                     nWidth = defaultImage.Width / ratio
+                                    defaultImage.Dispose()
 
                                     theAttachments.add(thePhoto)
                                     Dim theImagePath As String = thePhoto.Path.ToLower
@@ -789,8 +791,9 @@ Public Class frmPick
                     If counter = 0 Then
                         thePlacemark &= de.Value
                     Else
-                        thePlacemark = (thePlacemark & "<br></br>" & thePlacemark = thePlacemark & de.Value)
+                        thePlacemark = thePlacemark & "<br></br>" & de.Value
                     End If
+                    counter += 1
                 Next
                 ' KML coordinates are longitude first, then latitude, then altitude, here fixed at
                 ' 0.
