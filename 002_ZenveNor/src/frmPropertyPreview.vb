@@ -241,6 +241,7 @@ Public Class frmPropertyPreview
             ' button (Residential) and "False" as the second (Non Residential).
             Dim result As String = theConfirm.theResult
             theConfirm.Close()
+            theConfirm.Dispose()
 
             ' Any result other than "True" or "False", such as the cancel button, opens nothing
             ' and leaves this preview open.
