@@ -138,8 +138,9 @@ Public Class frmSearchAssignments
 
         My.Forms.frmMessage.BannerText = "Assignment Data"
         My.Forms.frmMessage.theMessage = "The data has been save here : " & tempString & theFileName
-        My.Forms.frmMessage.ShowDialog()
+        My.Forms.frmMessage.StartPosition = FormStartPosition.Manual
         My.Forms.frmMessage.Location = tempp1
+        My.Forms.frmMessage.ShowDialog()
 
         Me.Cursor = Cursors.Default
 
