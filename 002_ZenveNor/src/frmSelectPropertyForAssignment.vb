@@ -64,6 +64,11 @@ Public Class frmSelectPropertyForAssignment
         ' The popup closes even when no rows came back, and in that case the grid stays unbound.
         popup.Close()
 
+        If e.Error IsNot Nothing Then
+            MsgBox("The properties could not be loaded. Please try again ...", MsgBoxStyle.Exclamation, "Property Preview")
+            Return
+        End If
+
         If showProperties.Rows.Count > 0 Then
             UltraGrid1.DataSource = showProperties
             UltraGrid1.DataBind()
@@ -133,9 +138,10 @@ Public Class frmSelectPropertyForAssignment
                 Dim y As Integer = center.Y + Me.Height / 2 - 300 / 2
                 Dim pad As New Point(x, y)
 
-                theMessage.ShowDialog()
-
+                theMessage.StartPosition = System.Windows.Forms.FormStartPosition.Manual
                 theMessage.Location = pad
+
+                theMessage.ShowDialog()
 
             Else
                 Me.Close()
@@ -162,9 +168,10 @@ Public Class frmSelectPropertyForAssignment
             Dim y As Integer = center.Y + Me.Height / 2 - 300 / 2
             Dim pad As New Point(x, y)
 
-            theMessage.ShowDialog()
-
+            theMessage.StartPosition = System.Windows.Forms.FormStartPosition.Manual
             theMessage.Location = pad
+
+            theMessage.ShowDialog()
 
         End Try
     End Sub
