@@ -37,7 +37,9 @@ Public Class frmSetDataBase
             End If
         Else
             Me.doUpdate()
-            Me.Close()
+            If didSave Then
+                Me.Close()
+            End If
         End If
     End Sub
 
@@ -70,6 +72,7 @@ Public Class frmSetDataBase
     End Function
 
     Private Sub doUpdate()
+        didSave = False
         Try
             BELMETEC.CALMEVIO.BELMETEC.DataBaseInfo.updateDataBaseInfo(frmMDIParent.theDataBase.DataBaseID, _
                                                         frmMDIParent.theDataBase.DataBaseType, _
@@ -77,6 +80,7 @@ Public Class frmSetDataBase
             ' The in-memory name changes only after the stored record has been updated, so a
             ' failed update leaves it as it was.
             frmMDIParent.theDataBase.DataBaseName = tbName.Text.Trim
+            didSave = True
         Catch ex As Exception
             Dim theErrors As New Collections.Specialized.NameValueCollection
             theErrors.Add("Form Name", Me.Name)
