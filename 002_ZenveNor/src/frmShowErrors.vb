@@ -224,7 +224,7 @@ Public Class frmShowErrors
                 theString = "Quality|"
                 ' SelectedItem is read late-bound. The entry column uses the item's Quality
                 ' member, not the displayed text.
-                theString = theString & theForm.cbQuality.SelectedItem.Quality & "|"
+                theString = theString & If(theForm.cbQuality.SelectedItem Is Nothing, "", theForm.cbQuality.SelectedItem.Quality) & "|"
                 theString = theString & theForm.ErrorProvider2.GetError(theControl).ToString & "|ComboBox"
             Case "cbDateOfDamage"
                 theString = "Date Damage Occurred|"
@@ -232,7 +232,7 @@ Public Class frmShowErrors
                 theString = theString & theForm.ErrorProvider2.GetError(theControl).ToString & "|UltraDateTime"
             Case "cbDamage"
                 theString = "Cause of Damage|"
-                theString = theString & theForm.cbDamage.SelectedItem.DamageType & "|"
+                theString = theString & If(theForm.cbDamage.SelectedItem Is Nothing, "", theForm.cbDamage.SelectedItem.DamageType) & "|"
                 theString = theString & theForm.ErrorProvider2.GetError(theControl).ToString & "|ComboBox"
             Case "tbDurationOfFlood"
                 theString = "Duration of Flood (Value)|"
@@ -264,7 +264,7 @@ Public Class frmShowErrors
                 theString = theString & theForm.ErrorProvider2.GetError(theControl).ToString & "|UltraDateTime"
             Case "cbFirmZone"
                 theString = "FIRM Zone|"
-                theString = theString & theForm.cbFirmZone.SelectedItem.FirmZone & "|"
+                theString = theString & If(theForm.cbFirmZone.SelectedItem Is Nothing, "", theForm.cbFirmZone.SelectedItem.FirmZone) & "|"
                 theString = theString & theForm.ErrorProvider2.GetError(theControl).ToString & "|ComboBox"
             Case "tbBFE"
                 theString = "Base Flood Elevation|"
@@ -272,7 +272,7 @@ Public Class frmShowErrors
                 theString = theString & theForm.ErrorProvider2.GetError(theControl).ToString & "|TextBox"
             Case "cbFloodWay"
                 theString = "Regulatory Floodway|"
-                theString = theString & theForm.cbFloodWay.SelectedItem.Floodway & "|"
+                theString = theString & If(theForm.cbFloodWay.SelectedItem Is Nothing, "", theForm.cbFloodWay.SelectedItem.Floodway) & "|"
                 theString = theString & theForm.ErrorProvider2.GetError(theControl).ToString & "|ComboBox"
             Case "tbBaseCostPerSF"
                 theString = "Base Cost per SqFt|"
@@ -292,7 +292,7 @@ Public Class frmShowErrors
                 theString = theString & theForm.ErrorProvider2.GetError(theControl).ToString & "|TextBox"
             Case "rtbExplanation"
                 theString = "Explanation for depreciation|"
-                theString = theString & theForm.rtbCommunityUse.Text & "|"
+                theString = theString & theForm.rtbExplanation.Text & "|"
                 theString = theString & theForm.ErrorProvider2.GetError(theControl).ToString & "|RichTextBox"
             Case "tbFirstName"
                 theString = "Building First Name|"
@@ -320,7 +320,7 @@ Public Class frmShowErrors
                 theString = theString & theForm.ErrorProvider3.GetError(theControl).ToString & "|TextBox"
             Case "cbState"
                 theString = "Building State|"
-                theString = theString & theForm.cbState.SelectedItem.State & "|"
+                theString = theString & If(theForm.cbState.SelectedItem Is Nothing, "", theForm.cbState.SelectedItem.State) & "|"
                 theString = theString & theForm.ErrorProvider3.GetError(theControl).ToString & "|ComboBox"
             Case "cbCounty"
                 theString = "Building County|"
@@ -474,8 +474,6 @@ Public Class frmShowErrors
                 Dim ctrlFound() As Control = theForm.Controls.Find(e.Cell.Row.Cells("ControlID").Value, True)
                 If ctrlFound.Length > 0 Then
                     Dim theTextBox As TextBox = ctrlFound(0)
-                    theTextBox.SelectAll()
-                    theTextBox.Focus()
                     ' Location and floor elevation fields are on tab 0, cost fields on tab 2, and
                     ' every other warning TextBox on tab 1.
                     If ctrlFound(0).Name = "tbLongitude" Or ctrlFound(0).Name = "tbLatitude" Or ctrlFound(0).Name = "tbFloorElevation" Then
@@ -486,6 +484,8 @@ Public Class frmShowErrors
                         theForm.tabControlMain.SelectedIndex = 1
                     End If
 
+                    theTextBox.SelectAll()
+                    theTextBox.Focus()
                     Me.Close()
                 End If
             Case "UltraDateTime"
@@ -502,9 +502,9 @@ Public Class frmShowErrors
                 Dim ctrlFound() As Control = theForm.Controls.Find(e.Cell.Row.Cells("ControlID").Value, True)
                 If ctrlFound.Length > 0 Then
                     Dim theRTB As RichTextBox = ctrlFound(0)
+                    theForm.tabControlMain.SelectedIndex = 2
                     theRTB.SelectAll()
                     theRTB.Focus()
-                    theForm.tabControlMain.SelectedIndex = 2
                     Me.Close()
                 End If
         End Select
