@@ -193,7 +193,7 @@ Public Class frmShowErrorsNon
                 'and begin the remaining fields on page one.
             Case "cbStories"
                 theReturn = "Stories|"
-                theReturn &= theForm.cbStories.SelectedItem.StoriesType & "|"
+                theReturn &= If(theForm.cbStories.SelectedItem Is Nothing, "Not Selected", theForm.cbStories.SelectedItem.StoriesType) & "|"
                 theReturn &= theForm.ErrorProvider1.GetError(theControl).ToString & "|ComboBox"
             Case "tbCommunityNameID"
                 theReturn = "NFIP Community ID|"
@@ -236,7 +236,7 @@ Public Class frmShowErrorsNon
                 theReturn &= theForm.ErrorProvider2.GetError(theControl).ToString & "|TextBox"
             Case "cbQuality"
                 theReturn = "Quality|"
-                theReturn &= theForm.cbQuality.SelectedItem.Quality & "|"
+                theReturn &= If(theForm.cbQuality.SelectedItem Is Nothing, "Not Selected", theForm.cbQuality.SelectedItem.Quality) & "|"
                 theReturn &= theForm.ErrorProvider2.GetError(theControl).ToString & "|ComboBox"
             Case "cbDateOfDamage"
                 theReturn = "Date Damage Occurred|"
@@ -244,7 +244,7 @@ Public Class frmShowErrorsNon
                 theReturn &= theForm.ErrorProvider2.GetError(theControl).ToString & "|UltraDateTime"
             Case "cbDamage"
                 theReturn = "Cause of Damage|"
-                theReturn &= theForm.cbDamage.SelectedItem.DamageType & "|"
+                theReturn &= If(theForm.cbDamage.SelectedItem Is Nothing, "Not Selected", theForm.cbDamage.SelectedItem.DamageType) & "|"
                 theReturn &= theForm.ErrorProvider2.GetError(theControl).ToString & "|ComboBox"
             Case "tbDurationOfFlood"
                 theReturn = "Duration of Flood (Value)|"
@@ -276,7 +276,7 @@ Public Class frmShowErrorsNon
                 theReturn &= theForm.ErrorProvider2.GetError(theControl).ToString & "|UltraDateTime"
             Case "cbFirmZone"
                 theReturn = "FIRM Zone|"
-                theReturn &= theForm.cbFirmZone.SelectedItem.FirmZone & "|"
+                theReturn &= If(theForm.cbFirmZone.SelectedItem Is Nothing, "Not Selected", theForm.cbFirmZone.SelectedItem.FirmZone) & "|"
                 theReturn &= theForm.ErrorProvider2.GetError(theControl).ToString & "|ComboBox"
             Case "tbBFE"
                 theReturn = "Base Flood Elevation|"
@@ -284,7 +284,7 @@ Public Class frmShowErrorsNon
                 theReturn &= theForm.ErrorProvider2.GetError(theControl).ToString & "|TextBox"
             Case "cbFloodWay"
                 theReturn = "Regulatory Floodway|"
-                theReturn &= theForm.cbFloodWay.SelectedItem.Floodway & "|"
+                theReturn &= If(theForm.cbFloodWay.SelectedItem Is Nothing, "Not Selected", theForm.cbFloodWay.SelectedItem.Floodway) & "|"
                 theReturn &= theForm.ErrorProvider2.GetError(theControl).ToString & "|ComboBox"
 
                 ' Pricing Tab Error Stuff
@@ -336,7 +336,7 @@ Public Class frmShowErrorsNon
                 theReturn &= theForm.ErrorProvider3.GetError(theControl).ToString & "|TextBox"
             Case "cbState"
                 theReturn = "Building State|"
-                theReturn &= theForm.cbState.SelectedItem.State & "|"
+                theReturn &= If(theForm.cbState.SelectedItem Is Nothing, "Not Selected", theForm.cbState.SelectedItem.State) & "|"
                 theReturn &= theForm.ErrorProvider3.GetError(theControl).ToString & "|ComboBox"
             Case "cbCounty"
                 theReturn = "Building County|"
@@ -467,8 +467,7 @@ Public Class frmShowErrorsNon
     End Sub
 
     ''' <summary>
-    ''' Same lookup and cast rules as the blocking-error grid. In the TextBox and RichTextBox
-    ''' branches, Focus runs before the tab switch.
+    ''' Same lookup and cast rules as the blocking-error grid.
     ''' </summary>
     Private Sub UltraGrid2_DoubleClickCell(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.DoubleClickCellEventArgs) Handles ugWarning.DoubleClickCell
         Me.isValid = False
@@ -485,8 +484,6 @@ Public Class frmShowErrorsNon
                 Dim theObject() As Control = theForm.Controls.Find(e.Cell.Row.Cells("ControlID").Value, True)
                 If theObject.Length > 0 Then
                     Dim theControl As TextBox = theObject(0)
-                    theControl.SelectAll()
-                    theControl.Focus()
                     ' The tab is chosen by control name here, not by ControlType alone. The
                     ' position and floor-elevation fields go to tab 0, the listed pricing fields
                     ' to tab 2, everything else to tab 1.
@@ -500,6 +497,8 @@ Public Class frmShowErrorsNon
                         End If
                     End If
 
+                    theControl.SelectAll()
+                    theControl.Focus()
                     Me.Close()
                 End If
             Case "UltraDateTime"
@@ -515,9 +514,9 @@ Public Class frmShowErrorsNon
                 Dim theObject() As Control = theForm.Controls.Find(e.Cell.Row.Cells("ControlID").Value, True)
                 If theObject.Length > 0 Then
                     Dim theControl As RichTextBox = theObject(0)
+                    Me.theForm.tabControlMain.SelectedIndex = 2
                     theControl.SelectAll()
                     theControl.Focus()
-                    Me.theForm.tabControlMain.SelectedIndex = 2
                     Me.Close()
                 End If
         End Select
