@@ -11,7 +11,7 @@ Public Class frmShowProgress
         Me.Text = BannerText
         Me.Label1.Text = message
         Me.pbShowPercentage.Visible = True
-        Me.pbShowPercentage.Minimum = 1
+        Me.pbShowPercentage.Minimum = 0
     End Sub
     Public Sub setMaxSize(ByVal max As Integer)
         Me.pbShowPercentage.Maximum = max
