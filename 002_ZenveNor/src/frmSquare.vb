@@ -63,8 +63,10 @@ Public Class frmSquare
             Dim locY As Integer = loc.Y + Me.Height / 2 - 150
             Dim NewPoint As New Point(locX, locY)
 
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = NewPoint
+            theMessage.ShowDialog()
+            theMessage.Dispose()
 
             Me.Close()
         End Try
@@ -140,8 +142,10 @@ Public Class frmSquare
                                 Dim locY As Integer = loc.Y + Me.Height / 2 - 150
                                 Dim NewPoint As New Point(locX, locY)
 
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = NewPoint
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
                         ElseIf Stories = 2 And CDbl(tbStories.Text) < 2 Then
                             If ShowWarning = True Then
@@ -155,8 +159,10 @@ Public Class frmSquare
                                 Dim locY As Integer = loc.Y + Me.Height / 2 - 150
                                 Dim NewPoint As New Point(locX, locY)
 
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = NewPoint
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
                         End If
                     End If
@@ -177,8 +183,10 @@ Public Class frmSquare
                                 Dim locY As Integer = loc.Y + Me.Height / 2 - 150
                                 Dim NewPoint As New Point(locX, locY)
 
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = NewPoint
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
                         ElseIf Stories = 2 Then
                             If CDbl(tbStories.Text) <> 2 And CDbl(tbStories.Text) <> 3 And CDbl(tbStories.Text) <> 4 Then
@@ -193,8 +201,10 @@ Public Class frmSquare
                                     Dim locY As Integer = loc.Y + Me.Height / 2 - 150
                                     Dim NewPoint As New Point(locX, locY)
 
-                                    theMessage.ShowDialog()
+                                    theMessage.StartPosition = FormStartPosition.Manual
                                     theMessage.Location = NewPoint
+                                    theMessage.ShowDialog()
+                                    theMessage.Dispose()
                                 End If
                             End If
                         ElseIf Stories = 3 And CDbl(tbStories.Text) < 5 Then
@@ -209,8 +219,10 @@ Public Class frmSquare
                                 Dim locY As Integer = loc.Y + Me.Height / 2 - 150
                                 Dim NewPoint As New Point(locX, locY)
 
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = NewPoint
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
                         End If
                     End If
@@ -267,9 +279,11 @@ Public Class frmSquare
     End Sub
 
     Private Sub btSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSave.Click
-        ' The form is hidden even when getNewData fails, after its error message has been shown.
+        ' The form is hidden only when getNewData succeeds; on failure it stays open after its error message.
         getNewData()
-        Me.Hide()
+        If didSave Then
+            Me.Hide()
+        End If
     End Sub
 
 
@@ -322,8 +336,10 @@ Public Class frmSquare
             Dim locY As Integer = loc.Y + Me.Height / 2 - 150
             Dim NewPoint As New Point(locX, locY)
 
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = NewPoint
+            theMessage.ShowDialog()
+            theMessage.Dispose()
 
             Exit Sub
         End Try
