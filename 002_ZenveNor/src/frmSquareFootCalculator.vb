@@ -233,11 +233,12 @@ Public Class frmSquareFootCalculator
             Dim ForX As Integer = tScreenLoc.X + (Me.Width / 2 - 150)
             Dim ForY As Integer = tScreenLoc.Y + (Me.Height / 2 - 150)
             Dim ConfirmLoc As New Point(ForX, ForY)
+            theConfirm1.StartPosition = FormStartPosition.Manual
+            theConfirm1.Location = ConfirmLoc
             theConfirm1.ShowDialog()
 
-            theConfirm1.Location = ConfirmLoc
-
             tPromptResult = theConfirm1.theResult
+            theConfirm1.Dispose()
 
             If tPromptResult = True Then
                 tPromptResult = True
@@ -307,10 +308,12 @@ Public Class frmSquareFootCalculator
             Dim ForX As Integer = tScreenLoc.X + (Me.Width / 2 - 150)
             Dim ForY As Integer = tScreenLoc.Y + (Me.Height / 2 - 150)
             Dim ConfirmLoc As New Point(ForX, ForY)
-            theConfirm.ShowDialog()
+            theConfirm.StartPosition = FormStartPosition.Manual
             theConfirm.Location = ConfirmLoc
+            theConfirm.ShowDialog()
 
             theResult = theConfirm.theResult
+            theConfirm.Dispose()
 
             ' Only a Yes in frmConfirm deletes. The shape is removed from PassOutSquareFoot, and
             ' the grid is rebuilt at the end of this handler.
@@ -689,7 +692,7 @@ Public Class frmSquareFootCalculator
         theSquareColumn2.DataType = Type.GetType("System.Double")
 
         Dim theSquareColumn3 As New DataColumn
-        theSquareColumn1.DataType = Type.GetType("System.Double")
+        theSquareColumn3.DataType = Type.GetType("System.Double")
 
         Dim theSquareColumn4 As New DataColumn
         theSquareColumn4.DataType = Type.GetType("System.String")
