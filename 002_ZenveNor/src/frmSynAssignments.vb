@@ -115,9 +115,10 @@ Public Class frmSynAssignments
     End Sub
 
     ''' <summary>
-    ''' Runs on a worker thread. Any failure for a single assignment is swallowed, so theCount only
-    ''' counts assignments that got through the status updates. A failure fetching the assignment
-    ''' list or in SynStatuses lands in the outer Catch and is reported through the result.
+    ''' Runs on a worker thread. A failure for a single assignment is kept for the result and the
+    ''' loop goes on, so theCount only counts assignments that got through the status updates. A
+    ''' failure fetching the assignment list or in SynStatuses lands in the outer Catch. Either is
+    ''' reported through the result.
     ''' </summary>
     Private Sub bcgWorker2_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bcgWorker2.DoWork
 
@@ -258,7 +259,7 @@ Public Class frmSynAssignments
                     Next
 
                 Catch exx As Exception
-
+                    ex = exx
                 End Try
 
             Next
@@ -360,6 +361,7 @@ Public Class frmSynAssignments
     End Sub
 
     Private Sub SynStatuses()
+        Dim firstError As Exception = Nothing
         ' Tables(0) is the AssignmentTable built by buildData, and Item(0) is its AssignmentID. It
         ' stays empty when the load checks failed.
         For Each aRow As DataRow In theData.Tables(0).Rows
@@ -400,11 +402,17 @@ Public Class frmSynAssignments
 
                     End Select
                 Catch ex As Exception
-
+                    If firstError Is Nothing Then
+                        firstError = ex
+                    End If
                 End Try
 
             Next
         Next
+
+        If firstError IsNot Nothing Then
+            Throw firstError
+        End If
 
 
     End Sub
@@ -455,6 +463,23 @@ Public Class frmSynAssignments
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bcgWorker1.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            popup.Close()
+            Me.Enabled = True
+            Try
+                Dim nvc As New System.Collections.Specialized.NameValueCollection()
+
+                nvc.Add("Form Name", Me.Name)
+                nvc.Add("Date / Time", Now)
+                nvc.Add("Stack Trace", e.Error.StackTrace)
+                nvc.Add("The Source", e.Error.Source)
+
+                ErrorWriter.Publish(e.Error, nvc)
+            Catch ex As Exception
+
+            End Try
+            Return
+        End If
         Dim asDataSet As System.Data.DataSet = New DataSet
         asDataSet = buildData(e.Result)
 
