@@ -80,6 +80,26 @@ Public Class AssignmentTests
     End Sub
 
     <Fact>
+    Public Sub NewAssignment_ForALockedProperty_KeepsItsCounty()
+        Dim p = NewProperty("Kim")
+        p.IsOverwritable = False
+        TheProperty.AddBasePropertyInfo(p)
+        Using f As New frmNewAssignment With {.NewProperty = False}
+            Messages(Sub() f.Show(), Sub(d)
+                                         If TypeOf d Is frmSelectPropertyForAssignment AndAlso Ctl(Of UltraGrid)(d, "UltraGrid1").Rows.Count > 0 Then
+                                             CType(d, frmSelectPropertyForAssignment).PropertyID = p.ThePropertyID
+                                             Ctl(Of Button)(d, "Button1").PerformClick()
+                                         End If
+                                     End Sub)
+            Ctl(Of ComboBox)(f, "cbInspectors").SelectedValue = "ivy"
+            Assert.Equal({"Assignment Added."}, Click(f, "btAssign"))
+        End Using
+        For Each file In {db.DataFile, server}
+            Assert.Equal("3252", TestDatabase.Run(file, "SELECT CountyID FROM tblPropertyAddress WHERE FirstName = 'Kim'").Rows(0)(0))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub NewAssignment_WithANewProperty_NeedsAStructureType()
         Using f As New frmNewAssignment With {.NewProperty = True}
             f.Show()
