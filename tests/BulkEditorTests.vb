@@ -69,4 +69,33 @@ Public Class BulkEditorTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub BulkEditor_SearchTextWithBrackets_FindsTheRecord()
+        Dim id = ReportTests.SaveAssessment("Residential", "Lane", "40%", "$0.00")
+        TestDatabase.Run(db.DataFile, "UPDATE tblNFIPInfo SET CommunityName = 'Baldwin County [Unincorporated]' WHERE PropertyID = (SELECT PropertyID FROM tblAssessment WHERE AssessmentID = ?)", id)
+        Using f As New frmNewBulkEditor()
+            f.Show()
+            Dim search = Ctl(Of Infragistics.Win.UltraWinEditors.UltraComboEditor)(f, "cbSearchItems")
+            search.SelectedIndex = Enumerable.Range(0, search.Items.Count).First(Function(i) search.Items(i).DisplayText = "NFIP Community Name")
+            Ctl(Of Control)(f, "tbSearchCriteria").Text = "[Unincorporated]"
+            Assert.Empty(Dialogs(Sub() Ctl(Of Button)(f, "btnFilter").PerformClick(), Function(d) Nothing))
+            Assert.Equal(1, Ctl(Of UltraGrid)(f, "ugRecords").Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BulkEditor_FullDepreciation_GivesNoCashValueAndFullDamage()
+        Dim id = ReportTests.SaveAssessment("Residential", "Pike", "40%", "$0.00")
+        TestDatabase.Run(db.DataFile, "UPDATE tblDepreciation SET DepreciationValueID = 2 WHERE AssessmentID = ?", id)
+        Using f As New frmNewBulkEditor()
+            f.Show()
+            Dim grid = Ctl(Of UltraGrid)(f, "ugRecords")
+            Dim row = grid.Rows.Cast(Of UltraGridRow)().First(Function(r) CStr(r.Cells("qryAssessments.AssessmentID").Value) = id)
+            Assert.Empty(Dialogs(Sub() row.Cells("DepreciationPercentage").Value = 100, Function(d) Nothing))
+            Dim p = Preview(id)
+            Assert.Equal("$0.00", p("ComputedValue"))
+            Assert.Equal("100%", p("PercentDamaged"))
+        End Using
+    End Sub
+
 End Class
