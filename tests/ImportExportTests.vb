@@ -107,6 +107,25 @@ Public Class ImportExportTests
     End Sub
 
     <Fact>
+    Public Sub ImportData_OverwriteFromAFileMissingAColumn_KeepsTheStoredAssessment()
+        Dim a = AddAssessment("Roy")
+        Dim folder = ExportPackage()
+        Dim file1 = Directory.GetFiles(folder, "AssessmentData*.xml", SearchOption.AllDirectories).First(Function(p) File.ReadAllText(p).Contains(a.AssessmentID))
+        File.WriteAllText(file1, Text.RegularExpressions.Regex.Replace(File.ReadAllText(file1), "<InspectorPhone>.*?</InspectorPhone>", ""))
+        Dim f As New frmImport()
+        Mb(f, "frmImport_Load", Nothing, EventArgs.Empty)
+        Mb(f, "selectedPath", folder)
+        Dim summary As DataSet = Mb(f, "CreateSummaryDataSet")
+        summary.ReadXml(folder & "\SummaryData.xml")
+        Mb(f, "SummaryDataSet", summary)
+        Dim ds As DataSet = CType(Work(f, "BackgroundWorker_DoWork"), Hashtable)("newDataSet")
+        ds.Tables(1).Select("AssessmentID = '" & a.AssessmentID & "'")(0)("Overwrite Assessment") = True
+        Mb(f, "ds", ds)
+        Messages(Sub() Work(f, "BackgroundWorker1_DoWork"), Sub(m) m.Close())
+        Assert.Equal(1, PhotoOperation.getAttachments(a.AssessmentID).Count)
+    End Sub
+
+    <Fact>
     Public Sub EnterpriseImport_CsvWithMappedColumns_AddsParsedProperties()
         Dim csv = Path.Combine(db.Folder, "owners.csv")
         File.WriteAllText(csv, "First,Last,Address,City,County,State,Zip,Parcel" & vbCrLf & "Cy,Fox,7 Elm Road,Mobile,Mobile,Alabama,36604,E-1" & vbCrLf & "Di,Ng,9 Bay Street,Mobile,Mobile,AL,36605,E-2" & vbCrLf)
@@ -133,6 +152,27 @@ Public Class ImportExportTests
         Assert.Equal("Bay", rows.Rows(0)("AddressLine2").ToString().Trim())
         Assert.Equal("Street", StreetSuffix.getStreetSuffix(rows.Rows(0)("StreetSuffixID")).StreetSuffix)
         Assert.Equal("Alabama", State.getState(rows.Rows(0)("StateID")).State)
+    End Sub
+
+    <Fact>
+    Public Sub EnterpriseImport_FirmZoneA10_StoresTheA1ToA30Zone()
+        Dim csv = Path.Combine(db.Folder, "zones.csv")
+        File.WriteAllText(csv, "Parcel,Zone" & vbCrLf & "Z-1,A10")
+        Dim f As New frmEnterpriseImport()
+        Mb(f, "OriginalFileLocation", csv)
+        Mb(f, "fileUpload")
+        Mb(f, "cbValues").SelectedIndex = 1
+        Mb(f, "nupNumberOfColumns").Value = 2
+        Mb(f, "cbHeaders").SelectedIndex = 1
+        Mb(f, "btFormatCSV_Click", Mb(f, "btFormatCSV"), EventArgs.Empty)
+        Mb(f, "btCSVImport_Click", Nothing, EventArgs.Empty)
+        Mb(f, "cbParcelNumber").SelectedIndex = 1
+        Mb(f, "cbFirmZone").SelectedIndex = 2
+        Mb(f, "importDataTable", Mb(f, "refreshDataTable"))
+        Mb(f, "loadMappings")
+        Assert.Contains("Wrote 1 records", Work(f, "bcgWorker1_DoWork").ToString())
+        Dim rows = TestDatabase.Run(db.DataFile, "SELECT n.FirmZoneID FROM tblProperty p INNER JOIN tblNFIPInfo n ON n.PropertyID = p.PropertyID WHERE p.ParcelNumber = ?", "Z-1")
+        Assert.Equal("A1-A30", FirmZoneDB.getFirmZone(rows.Rows(0)(0)).FirmZone)
     End Sub
 
     <Fact>
