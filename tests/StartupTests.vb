@@ -165,6 +165,16 @@ Public Class StartupTests
     End Sub
 
     <Fact>
+    Public Sub J39_CurrentAssessmentReports_SayNoneIsOpenWithoutAWindow()
+        Dim m = Shell()
+        For Each c In m.MdiChildren
+            c.Close()
+        Next
+        Assert.Equal({"No assessments are open at this time"}, Messages(Sub() Item("SummaryReportForCurrentAssessmentToolStripMenuItem").PerformClick()))
+        Assert.Equal({"This function is not available for this form."}, Messages(Sub() Item("DetailedReportForCurrentAssessmentToolStripMenuItem").PerformClick()))
+    End Sub
+
+    <Fact>
     Public Sub J8_MainMenu_ComesBackMaximisedOrIsOpenedAgain()
         Dim m = Shell()
         Using other As New Form With {.MdiParent = m}
