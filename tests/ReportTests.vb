@@ -120,6 +120,18 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub J41_MissingPhotos_ListsThePhotoOfAnUnfinishedAssessment()
+        ' the assessment has no date yet
+        Dim r = SaveAssessment("Residential", "Opal", "", "", False)
+        PhotoOperation.addPhoto(Guid.NewGuid().ToString(), "side", r, True, "C:\gone\side.jpg", True)
+        Using f As New frmMissingPhotos
+            f.getMissingPhotos()
+            Dim grid = DirectCast(f.Controls.Find("grdMissingPhotos", True)(0), DataGridView)
+            Assert.Single(DirectCast(grid.DataSource, DataTable).Select("AssessmentID = '" & r & "'"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J42_RefreshAllTables_CountsEachTablesRows()
         SaveAssessment("Residential", "Lee", "42.8 %", "$60,000.00")
         Using f As New refreshAllTables
