@@ -246,4 +246,42 @@ Public Class ImportExportTests
         End Using
     End Sub
 
+    ''' <summary>Runs the Excel export's worker with no filter on a shown frmExcelExport and returns its rows.</summary>
+    Private Shared Function ExcelRows() As DataTable
+        Using f As New frmExcelExport()
+            f.Show()
+            Dim popup As New frmShowProgress()
+            Mb(popup, "pbShowPercentage").Value = 100
+            Mb(f, "theProgressPopup", popup)
+            Mb(f, "_bcgWorker1", New BackgroundWorker() With {.WorkerReportsProgress = True})
+            Work(f, "bcgWorker1_DoWork")
+            Return Mb(f, "theResult")
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub ExcelExport_RowHoldsTheAssessmentsOverrideAndItsIDs()
+        Dim a = AddAssessment("Ruiz")
+        ' the inspector changed the property's roofing (1) to Tile / Slate (3)
+        AssessmentOverride.AddAssessmentOverride(Guid.NewGuid().ToString(), a.AssessmentID, Windows.CALMEVIOWindowsFields.AdjustmentsRoofing, "1", "3", "Bo Inspector")
+        Dim row = ExcelRows().Select("Parcel = 'P-Ruiz'").Single()
+        Assert.Equal("Tile / Slate", row("RoofCovering"))
+        Assert.Equal(a.AssessmentID, row("AssessmentID"))
+        Assert.Equal(a.PropertyID, row("PropertyID"))
+    End Sub
+
+    <Fact>
+    Public Sub ExcelExport_AssessmentThatCannotBeLoaded_IsLeftOutAndTheOthersListed()
+        Dim a = AddAssessment("Tate")
+        ' the assessment forms store "TBD" when they cannot work out the repair percentage
+        a.RepairRecon = "TBD"
+        Assessment.UpdateAssessment(a)
+        AddAssessment("Vance")
+        ' the error goes to the log in the program folder's Documentation
+        Directory.CreateDirectory(Path.Combine(Path.GetDirectoryName(GetType(frmExcelExport).Assembly.Location), "Documentation"))
+        Dim rows = ExcelRows()
+        Assert.Single(rows.Select("Parcel = 'P-Vance'"))
+        Assert.DoesNotContain(rows.Rows.Cast(Of DataRow)(), Function(r) r.ItemArray.All(Function(v) IsDBNull(v)))
+    End Sub
+
 End Class
