@@ -140,6 +140,22 @@ Public Class StartupTests
     End Sub
 
     <Fact>
+    Public Sub J5_ServerLocation_MappedAgainToItsOwnFolder_KeepsTheDatabase()
+        Dim share = Path.Combine(db.Folder, "own")
+        Directory.CreateDirectory(share)
+        File.Copy(db.DataFile, Path.Combine(share, TestDatabase.DbName))
+        Mdi().theDataBase = DataBaseInfo.getDataBaseType()
+        ' the path as the mapping stores it
+        Mdi().theDataBase.ServerConnectionString = share & "\" & TestDatabase.DbName
+        Using f As New frmMapServer
+            f.Show()
+            CType(Member(f, "FolderBrowserDialog1"), FolderBrowserDialog).SelectedPath = share
+            Assert.Equal({"The server database has been established."}, Click(f, "Button2", 1))
+        End Using
+        Assert.True(File.Exists(Path.Combine(share, TestDatabase.DbName)))
+    End Sub
+
+    <Fact>
     Public Sub J6_RecentList_KeepsItsEntriesWhenRebuilt()
         TestDatabase.Run(db.DataFile, "DELETE FROM tblLastFiveAssesments; INSERT INTO tblLastFiveAssesments VALUES ('a-1', 'p-1', '12 Main St Assessment of 01/01/2024', 'Residential', 0)")
         ' built on start and again each time the main window gets the focus
