@@ -604,6 +604,7 @@ Partial Public Class frmNewCommercial
                 frm.ShowDialog()
                 ' The rejected text is cleared only after the message is closed, so the message
                 ' can quote what was typed.
+                cbStreetSuffix.SelectedIndex = -1
                 cbStreetSuffix.Text = ""
             End If
 
@@ -614,6 +615,8 @@ Partial Public Class frmNewCommercial
             frm.theMessage = "Error: Unable to determine value for street suffix. Please select a correct street suffix name from the list."
             frm.ShowDialog()
         End Try
+        ' Stored once the typed text is checked, so a cleared suffix does not keep the last pick.
+        ThisProperty.ThePropertyAddress.StreetSuffixID = CInt(cbStreetSuffix.SelectedValue)
 
     End Sub
 
