@@ -124,6 +124,17 @@ Public Class ResidentialTests
     End Sub
 
     <Fact>
+    Public Sub J19_CalculatorButton_OpensTheCalculatorWhenTheTotalIsBlank()
+        Using f = House()
+            Ctl(Of TextBox)(f, "tbTotalSquareFoot").Text = ""
+            Dim tab = Ctl(Of TabPage)(f, "tabCost")
+            CType(tab.Parent, TabControl).SelectedTab = tab
+            Assert.Contains("frmSquareFootCalculator", Dialogs(Sub() Ctl(Of Button)(f, "btCalculator").PerformClick(), Function(d) Nothing))
+            Dialogs(Sub() f.Close(), Function(d) "btNo")
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J20_Photo_IsCopiedIntoAttachmentsShownAndMadeTheDefault()
         Dim jpg = IO.Path.Combine(db.Folder, "Front.jpg")
         Using b As New Bitmap(40, 30)
@@ -312,6 +323,45 @@ Public Class ResidentialTests
                 Leave(f, box)
             Next
             Assert.Equal({"tbLumpSumRefine1Name", "tbLumpSumRefine2Name"}, {a.TheAdditionalAdjustments.LumpSumRefine1Name, a.TheAdditionalAdjustments.LumpSumRefine2Name})
+            Dialogs(Sub() f.Close(), Function(d) "btNo")
+        End Using
+    End Sub
+
+    ''' <summary>What the user leaving a box sets off (the Leave event, as the form wires it).</summary>
+    Private Shared Sub LeaveBox(ByVal box As Control)
+        GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub Validation_OnLeave_RefusesDepthsOutOfRangeAndMarksAZeroLocalMultiplier()
+        Using f = House()
+            Dim a = CType(GetType(frmNewResidential).GetField("ThisAssessment", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Assessment)
+            Ctl(Of ComboBox)(f, "cbDamage").SelectedIndex = 2
+            For Each v In {"tbDepthOfFloodAboveFloor=2", "tbDepthOfFlood=1500", "tbDepthOfFloodAboveFloor=0"}
+                Ctl(Of TextBox)(f, v.Split("="c)(0)).Text = v.Split("="c)(1)
+                LeaveBox(Ctl(Of TextBox)(f, v.Split("="c)(0)))
+            Next
+            ' depths are kept only from 0.000001 to 1000 feet
+            Assert.Equal({"", "2"}, {a.DepthOfFlood, a.DepthOfFloodAboveFloor})
+            Ctl(Of TextBox)(f, "tbLocalMultiplier").Text = "0"
+            LeaveBox(Ctl(Of TextBox)(f, "tbLocalMultiplier"))
+            Assert.Equal("Please enter the local multiplier.", f.ErrorProvider2.GetError(Ctl(Of TextBox)(f, "tbLocalMultiplier")))
+            Dialogs(Sub() f.Close(), Function(d) "btNo")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Address_RefusedSuffixesTypedOverPickedOnes_AreNotKept()
+        Using f = House()
+            Dim p = CType(GetType(frmNewResidential).GetField("ThisProperty", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), TheProperty)
+            For Each cb In {Ctl(Of ComboBox)(f, "cbStreetSuffix"), Ctl(Of ComboBox)(f, "cbOwnerStreetSuffix")}
+                cb.SelectedValue = 4
+                cb.Text = "Avenu"
+                Assert.Equal({"frmMessage"}, Dialogs(Sub() LeaveBox(cb), Function(d) Nothing))
+                Assert.Equal("", cb.Text)
+            Next
+            ' the boxes are cleared, and so are the suffixes the property keeps
+            Assert.Equal({0, 0}, {p.ThePropertyAddress.StreetSuffixID, p.OwnerAddress.StreetSuffixID})
             Dialogs(Sub() f.Close(), Function(d) "btNo")
         End Using
     End Sub
