@@ -114,4 +114,20 @@ Public Class NonResidentialTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Address_RefusedSuffixesTypedOverPickedOnes_AreNotKept()
+        Using f = RetailStore()
+            Dim p = CType(GetType(frmNewCommercial).GetField("ThisProperty", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), TheProperty)
+            For Each cb In {Ctl(Of ComboBox)(f, "cbStreetSuffix"), Ctl(Of ComboBox)(f, "cbOwnerStreetSuffix")}
+                cb.SelectedValue = 4
+                cb.Text = "Avenu"
+                Assert.Equal({"frmMessage"}, Dialogs(Sub() GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(cb, {EventArgs.Empty}), Function(d) Nothing))
+                Assert.Equal("", cb.Text)
+            Next
+            ' the boxes are cleared, and so are the suffixes the property keeps
+            Assert.Equal({0, 0}, {p.ThePropertyAddress.StreetSuffixID, p.OwnerAddress.StreetSuffixID})
+            CustomFieldTests.Dialogs(Sub() f.Close())
+        End Using
+    End Sub
+
 End Class
