@@ -55,6 +55,29 @@ Public Class CustomFieldTests
     End Sub
 
     <Fact>
+    Public Sub J54_CustomFields_UpdateNeedsAFieldAndThreeAutomaticFieldsLeaveNoUniqueChoice()
+        Using f As New frmCustomFields
+            f.Show()
+            ' "Select One..." is chosen: Update neither changes nor reports anything
+            Assert.Empty(Click(f, "btUpdateCustomField"))
+        End Using
+        For Each n In {"A1", "A2", "A3"}
+            CustomField.AddCustomField("cf-" & n, n, "test", True, False)
+        Next
+        Try
+            Using f As New frmCustomFields
+                f.Show()
+                ' unique would make a fourth automatic field, which has no slot
+                Assert.False(Ctl(Of CheckBox)(f, "cbIsUnique").Enabled)
+            End Using
+        Finally
+            For Each n In {"A1", "A2", "A3"}
+                CustomField.DeleteCustomField("cf-" & n)
+            Next
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub J55_DefaultValues_SavedOnceWithTheRefusedYearDroppedAndKeptOnClose()
         DefaultValues.deleteDefaultValues()
         Dim asked As List(Of String)
@@ -88,6 +111,18 @@ Public Class CustomFieldTests
         Assert.Equal(1, all.Count)
         Assert.Equal("Davis", all.item(0).City)
         Assert.Equal("Ann Lee", all.item(0).InspectedBy)
+    End Sub
+
+    <Fact>
+    Public Sub J55_DefaultValues_UnknownCountyIsReportedOnce()
+        Using f As New frmDefaultValues
+            f.Show()
+            Ctl(Of ComboBox)(f, "cbdvState").SelectedIndex = 1
+            Ctl(Of ComboBox)(f, "cbdvCounty").Text = "Nowhere"
+            Dim leave = Sub() GetType(frmDefaultValues).GetMethod("cbdvCounty_Leave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {f, EventArgs.Empty})
+            Assert.Equal({"'Nowhere' is not a correct county name. Please select a correct county name from the list."}, Messages(leave))
+            Dialogs(Sub() f.Close())
+        End Using
     End Sub
 
     <Fact>
