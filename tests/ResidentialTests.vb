@@ -135,6 +135,32 @@ Public Class ResidentialTests
     End Sub
 
     <Fact>
+    Public Sub J19_Calculator_ShapeThatFailsToSaveStaysOpenAndAddsNothing()
+        Dim sf As New SquareFoot With {.SquareFootID = "sf"}
+        Using c As New frmSquareFootCalculator With {.NumberOfStories = 1, .StructureType = "Residential", .PassInSquareFoot = sf}
+            c.Show()
+            ' a lone decimal point left in a box: Save reports the error and the dialog stays for the user to close
+            Dim stayed = 0
+            For Each shape In {"btSquareShape tbLength=30 tbWidth=40 tbStories=1 tbLength=.", "btLShape tbTotalLength=50 tbLengthA=30 tbLengthB=20 tbTotalWidth=40 tbWidthA=20 tbWidthB=20 tbStoriesA=1 tbStoriesB=1 tbLengthA=.", "btnNoShape tbTotalSquareFootage=."}
+                Dim steps = shape.Split(" "c)
+                Assert.Equal({"There was an error, please try again."}, Messages(Sub() Ctl(Of Button)(c, steps(0)).PerformClick(),
+                    Sub(d)
+                        If d.Owner IsNot c OrElse Application.OpenForms.OfType(Of frmMessage)().Any(Function(m) m.Visible) Then Return
+                        If d.Tag IsNot Nothing Then stayed += 1 : Ctl(Of Button)(d, "btClose").PerformClick() : Return
+                        d.Tag = "saved"
+                        For Each v In steps.Skip(1)
+                            Ctl(Of TextBox)(d, v.Split("="c)(0)).Text = v.Split("="c)(1)
+                        Next
+                        ' posted, so its error message opens outside this answer
+                        d.BeginInvoke(New Action(Sub() Ctl(Of Button)(d, "btSave").PerformClick()))
+                    End Sub))
+            Next
+            Assert.Equal(3, stayed)
+            Assert.Equal(0, sf.SquareShapes.Count + sf.LShapes.Count + sf.NoShapes.Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J20_Photo_IsCopiedIntoAttachmentsShownAndMadeTheDefault()
         Dim jpg = IO.Path.Combine(db.Folder, "Front.jpg")
         Using b As New Bitmap(40, 30)
@@ -226,6 +252,16 @@ Public Class ResidentialTests
             Assert.Equal("Save Complete", Save(Sub() f.Close()))
             Assert.Equal(110.0, BaseCost(aid))
             Assert.Empty(Dialogs(Sub() f.Close(), Function(d) "btNo"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J18_Save_WithTheStateBoxEmptiedStillSaves()
+        Using f = SavableHouse()
+            ' the user emptied the state box: no state is selected
+            Ctl(Of ComboBox)(f, "cbState").SelectedIndex = -1
+            Assert.Equal("Save Complete", Save(Sub() f.SaveFunction()))
+            Dialogs(Sub() f.Close(), Function(d) "btNo")
         End Using
     End Sub
 
