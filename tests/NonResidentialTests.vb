@@ -76,6 +76,18 @@ Public Class NonResidentialTests
     End Sub
 
     <Fact>
+    Public Sub J24_Save_WithTheStateBoxEmptiedStillSaves()
+        Using f = RetailStore()
+            Ctl(Of TextBox)(f, "tbCommunityNameID").Text = "015007"
+            Ctl(Of Infragistics.Win.UltraWinEditors.UltraDateTimeEditor)(f, "cbDateOfInspection").Value = Today
+            ' the user emptied the state box: no state is selected
+            Ctl(Of ComboBox)(f, "cbState").SelectedIndex = -1
+            Assert.Equal({"frmShowErrorsNon", "frmMessage"}, CustomFieldTests.Dialogs(Sub() f.SaveFunction(), "frmMessage"))
+            CustomFieldTests.Dialogs(Sub() f.Close())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J22_CarryOver_FillsCommunityNameAndInspectionDateAndCalculationsGoOn()
         Mdi().CarryOverHash("CommunityName") = "Mobile County"
         Mdi().CarryOverHash("DateOfInspection") = #12/10/2026#
