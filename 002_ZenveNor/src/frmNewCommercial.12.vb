@@ -297,8 +297,8 @@ Partial Public Class frmNewCommercial
 
         ' Every control inside gbValue must be a RadioButton; the loop variable is typed as one,
         ' so any other control placed in the group box would fail the cast. If the checked
-        ' option's figure is not numeric, ValueUsed stays 0 and the preview fields keep their
-        ' earlier values.
+        ' option's figure is not numeric, ValueUsed stays 0 and the ID keeps its earlier value;
+        ' the incomplete branch below clears the preview text.
         For Each RB As RadioButton In gbValue.Controls
             If RB.Checked Then
                 Select Case RB.Text
@@ -389,6 +389,10 @@ Partial Public Class frmNewCommercial
             lbDamageMessage.Text = "No Physical Damage"
             lbRepairReconstructionOST.Text = "0.0%"
         ElseIf cbNoPyhsicalDamage.Checked = False Then
+            ' The previous run's ratio and sources are cleared so the preview does not keep them.
+            percentDamaged = 0
+            If CostUsed = 0 Then ThisAssessment.TheAssessmentPreview.CostDetermination = ""
+            If ValueUsed = 0 Then ThisAssessment.TheAssessmentPreview.ValueDetermination = ""
             lbPercentDamaged.Text = "Data Entry Incomplete"
             lbDamageMessage.Text = "Data Entry Incomplete"
             lbRepairReconstructionOST.Text = "TBD"
