@@ -438,8 +438,11 @@ Partial Public Class frmNewCommercial
             BasedOnOther.Name = "Other"
             cbDepreciation.Items.Add(BasedOnOther)
 
+            ' A changed index raises SelectedIndexChanged, which already calls
+            ' populateDepreciationPercentage, so the direct call is only made when it does not.
+            Dim IndexWillChange As Boolean = cbDepreciation.SelectedIndex <> SelectedIndex
             cbDepreciation.SelectedIndex = SelectedIndex
-            If Not loadingDepreciation Then
+            If Not loadingDepreciation And Not IndexWillChange Then
                 populateDepreciationPercentage()
             End If
         End If
