@@ -112,7 +112,7 @@ Partial Public Class frmNewCommercial
         ' Save the Damage Items
         CALMEVIO.BELMETEC.DamageItem.deleteAssessment_Damage(AssessmentID)
         ' 1 through 7
-        If TheDamageItems.Count > 1 Then
+        If TheDamageItems.Count > 0 Then
 
             Dim sItem As String = "lbItem"
             Dim sPercent As String = "tbPercentDamaged"
