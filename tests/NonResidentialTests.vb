@@ -88,6 +88,22 @@ Public Class NonResidentialTests
     End Sub
 
     <Fact>
+    Public Sub J24_NewPropertyWithDefaultValues_FillsTheEmptyInspectorPhone()
+        DefaultValues.AddDefaultValues(New DefaultValues With {.InspectedBy = "Joe Smith", .InspectorsPhone = "(251) 555-0100"})
+        Using f As New frmNewCommercial With {.DataBaseID = "test", .MdiParent = Mdi()}
+            ' the user asks for the default values and a new property (asked again when there is no property to pick)
+            Ui.Dialogs(Sub() f.Show(), Function(d)
+                                          If TypeOf d Is frmConfirm Then Return "btYes"
+                                          Ctl(Of Infragistics.Win.UltraWinEditors.UltraCheckEditor)(d, "cbdvLoadDefaultValues").Checked = True
+                                          Return "btNoSelection"
+                                      End Function)
+            Assert.Equal({"Joe Smith", "(251) 555-0100"}, {Ctl(Of TextBox)(f, "tbInspectorName").Text, Ctl(Of MaskedTextBox)(f, "tbInspectorPhoneNumber").Text})
+            CustomFieldTests.Dialogs(Sub() f.Close())
+        End Using
+        DefaultValues.deleteDefaultValues()
+    End Sub
+
+    <Fact>
     Public Sub J22_CarryOver_FillsCommunityNameAndInspectionDateAndCalculationsGoOn()
         Mdi().CarryOverHash("CommunityName") = "Mobile County"
         Mdi().CarryOverHash("DateOfInspection") = #12/10/2026#

@@ -266,6 +266,33 @@ Public Class ResidentialTests
     End Sub
 
     <Fact>
+    Public Sub J18_SaveLeftToFixTheListedFields_StillAsksOnClose()
+        Using f = SavableHouse()
+            Ctl(Of TextBox)(f, "tbCommunityNameID").Text = ""
+            Assert.Equal({"frmShowErrors"}, Dialogs(Sub() f.SaveFunction(), Function(d) "btFix"))
+            ' nothing was saved, so the entries are still offered for saving
+            Assert.Equal({"frmVerifiySave"}, Dialogs(Sub() f.Close(), Function(d) "btNo"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J17_PercentDamaged_AClearedEstimateLeavesNoEarlierSourceInThePreview()
+        Using f = House()
+            Ctl(Of TextBox)(f, "tbProfessionalAppraisal").Text = "120000"
+            Ctl(Of RadioButton)(f, "rbProfessionalAppraisal").Checked = True
+            Ctl(Of TextBox)(f, "tbContractorsEstimate").Text = "66000"
+            Ctl(Of RadioButton)(f, "rbContractorsEstimate").Checked = True
+            Assert.Equal("55.0 %", Ctl(Of Label)(f, "lbPercentDamaged").Text)
+            Ctl(Of TextBox)(f, "tbContractorsEstimate").Text = ""
+            f.GetPercentDamaged()
+            Assert.Equal("Data Entry Incomplete", Ctl(Of Label)(f, "lbPercentDamaged").Text)
+            Dim a = CType(GetType(frmNewResidential).GetField("ThisAssessment", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), Assessment)
+            Assert.Equal({"Data Entry Incomplete", ""}, {a.TheAssessmentPreview.PercentDamaged, a.TheAssessmentPreview.CostDetermination})
+            Dialogs(Sub() f.Close(), Function(d) "btNo")
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J21_CustomField_IsSavedWithTheAssessmentShownOnReopenAndRemoved()
         CustomField.AddCustomField("cf-parcel", "Parcel Code", "test", False, False)
         Dim pid, aid As String
