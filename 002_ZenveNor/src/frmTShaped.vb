@@ -100,8 +100,10 @@ Public Class frmTShaped
 
             Dim uiPoint As New Point(newx, newy)
 
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = uiPoint
+            theMessage.ShowDialog()
+            theMessage.Dispose()
         End Try
     End Sub
 
@@ -149,8 +151,10 @@ Public Class frmTShaped
 
                                 Dim uiPoint As New Point(newx, newy)
 
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = uiPoint
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
                         ElseIf Stories = 2 And StoriesA < 2 Then
                             If ShowWarning Then
@@ -164,8 +168,10 @@ Public Class frmTShaped
 
                                 Dim uiPoint As New Point(newx, newy)
 
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = uiPoint
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
                         End If
                     End If
@@ -183,8 +189,10 @@ Public Class frmTShaped
 
                                 Dim uiPoint As New Point(newx, newy)
 
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = uiPoint
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
                         ElseIf Stories = 2 Then
                             If Not (StoriesA = 2 Or StoriesA = 3 Or StoriesA = 4) Then
@@ -199,8 +207,10 @@ Public Class frmTShaped
 
                                     Dim uiPoint As New Point(newx, newy)
 
-                                    theMessage.ShowDialog()
+                                    theMessage.StartPosition = FormStartPosition.Manual
                                     theMessage.Location = uiPoint
+                                    theMessage.ShowDialog()
+                                    theMessage.Dispose()
                                 End If
                             End If
                         ElseIf Stories = 3 And StoriesA < 5 Then
@@ -215,8 +225,10 @@ Public Class frmTShaped
 
                                 Dim uiPoint As New Point(newx, newy)
 
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = uiPoint
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
                         End If
                     End If
@@ -284,8 +296,10 @@ Public Class frmTShaped
 
                                 Dim uiPoint As New Point(newx, newy)
 
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = uiPoint
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
                         ElseIf Stories = 2 And StoriesB < 2 Then
                             If ShowWarning Then
@@ -299,8 +313,10 @@ Public Class frmTShaped
 
                                 Dim uiPoint As New Point(newx, newy)
 
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = uiPoint
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
                         End If
                     End If
@@ -318,8 +334,10 @@ Public Class frmTShaped
 
                                 Dim uiPoint As New Point(newx, newy)
 
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = uiPoint
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
                         ElseIf Stories = 2 Then
                             If Not (StoriesB = 2 Or StoriesB = 3 Or StoriesB = 4) Then
@@ -334,8 +352,10 @@ Public Class frmTShaped
 
                                     Dim uiPoint As New Point(newx, newy)
 
-                                    theMessage.ShowDialog()
+                                    theMessage.StartPosition = FormStartPosition.Manual
                                     theMessage.Location = uiPoint
+                                    theMessage.ShowDialog()
+                                    theMessage.Dispose()
                                 End If
                             End If
                         ElseIf Stories = 3 And StoriesB < 5 Then
@@ -350,8 +370,10 @@ Public Class frmTShaped
 
                                 Dim uiPoint As New Point(newx, newy)
 
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = uiPoint
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
                         End If
                     End If
@@ -413,8 +435,10 @@ Public Class frmTShaped
 
                                 Dim uiPoint As New Point(newx, newy)
 
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = uiPoint
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
                         ElseIf Stories = 2 And StoriesC < 2 Then
                             If ShowWarning Then
@@ -428,8 +452,10 @@ Public Class frmTShaped
 
                                 Dim uiPoint As New Point(newx, newy)
 
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = uiPoint
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
                         End If
                     End If
@@ -447,8 +473,10 @@ Public Class frmTShaped
 
                                 Dim uiPoint As New Point(newx, newy)
 
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = uiPoint
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
                         ElseIf Stories = 2 Then
                             If Not (StoriesC = 2 Or StoriesC = 3 Or StoriesC = 4) Then
@@ -463,8 +491,10 @@ Public Class frmTShaped
 
                                     Dim uiPoint As New Point(newx, newy)
 
-                                    theMessage.ShowDialog()
+                                    theMessage.StartPosition = FormStartPosition.Manual
                                     theMessage.Location = uiPoint
+                                    theMessage.ShowDialog()
+                                    theMessage.Dispose()
                                 End If
                             End If
                         ElseIf Stories = 3 And StoriesC < 5 Then
@@ -479,8 +509,10 @@ Public Class frmTShaped
 
                                 Dim uiPoint As New Point(newx, newy)
 
-                                theMessage.ShowDialog()
+                                theMessage.StartPosition = FormStartPosition.Manual
                                 theMessage.Location = uiPoint
+                                theMessage.ShowDialog()
+                                theMessage.Dispose()
                             End If
                         End If
                     End If
@@ -1202,7 +1234,9 @@ Public Class frmTShaped
     ''' </summary>
     Private Sub btSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSave.Click
         getNewData()
-        Me.Hide()
+        If didSave Then
+            Me.Hide()
+        End If
     End Sub
 
     ''' <summary>
@@ -1291,8 +1325,10 @@ Public Class frmTShaped
 
             Dim uiPoint As New Point(newx, newy)
 
-            theMessage.ShowDialog()
+            theMessage.StartPosition = FormStartPosition.Manual
             theMessage.Location = uiPoint
+            theMessage.ShowDialog()
+            theMessage.Dispose()
         End Try
 
     End Sub
