@@ -160,6 +160,7 @@ Public Class frmUShaped
         theMessage.BannerText = "U Shaped Calculator"
         theMessage.theMessage = text
         theMessage.ShowDialog(Me)
+        theMessage.Dispose()
     End Sub
 
 End Class
