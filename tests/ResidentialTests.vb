@@ -141,7 +141,7 @@ Public Class ResidentialTests
             c.Show()
             ' a lone decimal point left in a box: Save reports the error and the dialog stays for the user to close
             Dim stayed = 0
-            For Each shape In {"btSquareShape tbLength=30 tbWidth=40 tbStories=1 tbLength=.", "btLShape tbTotalLength=50 tbLengthA=30 tbLengthB=20 tbTotalWidth=40 tbWidthA=20 tbWidthB=20 tbStoriesA=1 tbStoriesB=1 tbLengthA=.", "btnNoShape tbTotalSquareFootage=."}
+            For Each shape In {"btSquareShape tbLength=30 tbWidth=40 tbStories=1 tbLength=.", "btLShape tbTotalLength=50 tbLengthA=30 tbLengthB=20 tbTotalWidth=40 tbWidthA=20 tbWidthB=20 tbStoriesA=1 tbStoriesB=1 tbLengthA=.", "btnNoShape tbTotalSquareFootage=.", "btTShape tbLengthA=20 tbLengthB=40 tbLengthD=20 tbWidthB=10 tbWidthC=15 tbWidthD=10 tbStoriesA=1 tbStoriesB=1 tbStoriesC=1 tbStoriesA=."}
                 Dim steps = shape.Split(" "c)
                 Assert.Equal({"There was an error, please try again."}, Messages(Sub() Ctl(Of Button)(c, steps(0)).PerformClick(),
                     Sub(d)
@@ -155,8 +155,8 @@ Public Class ResidentialTests
                         d.BeginInvoke(New Action(Sub() Ctl(Of Button)(d, "btSave").PerformClick()))
                     End Sub))
             Next
-            Assert.Equal(3, stayed)
-            Assert.Equal(0, sf.SquareShapes.Count + sf.LShapes.Count + sf.NoShapes.Count)
+            Assert.Equal(4, stayed)
+            Assert.Equal(0, sf.SquareShapes.Count + sf.LShapes.Count + sf.NoShapes.Count + sf.TShapes.Count)
         End Using
     End Sub
 
