@@ -161,6 +161,7 @@ Partial Public Class frmNewCommercial
                 theMessage.theMessage = "'" & cbOwnerStreetSuffix.Text & "' is not a correct street suffix. Please select a correct street suffix name from the list."
                 theMessage.ShowDialog()
 
+                cbOwnerStreetSuffix.SelectedIndex = -1
                 cbOwnerStreetSuffix.Text = ""
             End If
 
@@ -170,6 +171,7 @@ Partial Public Class frmNewCommercial
             theMessage.theMessage = "Error: Unable to determine value for street suffix. Please select a correct street suffix name from the list."
             theMessage.ShowDialog()
         End Try
+        ThisProperty.OwnerAddress.StreetSuffixID = CInt(cbOwnerStreetSuffix.SelectedValue)
 
     End Sub
 
