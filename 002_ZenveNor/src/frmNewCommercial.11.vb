@@ -259,14 +259,13 @@ Partial Public Class frmNewCommercial
                     End If
                 Next
 
-                If index >= 0 Then
-                    TempIncreaser = DamageItemsList(index)
-                    OldPercentMultiplier = TempIncreaser.PercentMultiplier
-                    TempPercents = OldPercentMultiplier + item.Percentage
-                    TempIncreaser.PercentMultiplier = TempPercents
-                    DamageItemsList(index) = TempIncreaser
-                    TotalPercent += item.Percentage
-                End If
+                If index < 0 Then Continue For
+                TempIncreaser = DamageItemsList(index)
+                OldPercentMultiplier = TempIncreaser.PercentMultiplier
+                TempPercents = OldPercentMultiplier + item.Percentage
+                TempIncreaser.PercentMultiplier = TempPercents
+                DamageItemsList(index) = TempIncreaser
+                TotalPercent += item.Percentage
             Next
         End If
 
