@@ -93,6 +93,13 @@ Public Class frmUpdateInspector
 
     Private Sub btSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSave.Click
         If frmMDIParent.theDataBase.DataBaseType = "Server" Then
+            If cbInspectors.SelectedIndex <= 0 OrElse theInspector.FieldInspectorID Is Nothing Then
+                theMessage = New frmMessage
+                theMessage.BannerText = "Update Inspector Information"
+                theMessage.theMessage = "Please select an inspector."
+                theMessage.ShowDialog()
+                Exit Sub
+            End If
             Try
                 FieldInspector.updateInspector(theInspector.FieldInspectorID, tbInspectorName.Text.Trim, True, tbPhoneNumber.Text.Trim, theInspector.DataBaseID, tbPassword.Text)
                 BELMETEC.CALMEVIO.BELMETEC.Utilities.SynchronizeInspectorsForServer()
