@@ -229,6 +229,7 @@ Public Class ucExportView
         ' Checking the property does not tick its assessments. Only unchecking cascades down to
         ' them.
         If cbExportProperty.CheckState = CheckState.Unchecked Then
+            exportProperty = False
             For Each row As UltraGridRow In Me.UltraGrid1.DisplayLayout.Bands(0).GetRowEnumerator(GridRowType.DataRow)
                 If row.Cells(5).Value = PropertyID Then
                     row.Cells(0).Value = False
