@@ -16,14 +16,13 @@ Public Class ucPropertyView
     Private theConfirm As frmConfirm
     Public PropertyAndAssessmentDataSet As DataSet
     Private Sub ucPropertyView_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        newGridSize = Me.Height
         UltraGrid1.DisplayLayout.Override.BorderStyleRow = Infragistics.Win.UIElementBorderStyle.None
         UltraGrid1.DisplayLayout.Override.DefaultRowHeight = 22
         ' Same sizing as loadAssessments: 22 px per top-level row, plus the header height, plus 2.
         UltraGrid1.Size = New Size(UltraGrid1.Size.Width, (UltraGrid1.DisplayLayout.Override.DefaultRowHeight * UltraGrid1.DisplayLayout.Rows.Count) + UltraGrid1.DisplayLayout.Bands(0).Columns(0).Header.SizeResolved.Height + 2)
-        newGridSize = UltraGrid1.Size.Height
-        If newGridSize > Me.Height Then
-            Me.Height = Me.Height + (newGridSize + 10)
+        If UltraGrid1.Size.Height > Me.Height Then
+            newGridSize = UltraGrid1.Size.Height + 10
+            Me.Height = Me.Height + newGridSize
         End If
     End Sub
     ''' <summary>
@@ -183,8 +182,10 @@ Public Class ucPropertyView
         ' control and an 88 px grid, Height becomes 29 + 98 = 127.
         If ultraGridNewHeight > Me.Height Then
             Me.Height = Me.Height + (ultraGridNewHeight + 10)
+            newGridSize = ultraGridNewHeight + 10
             btnExpandCollapse.Visible = True
         Else
+            newGridSize = 0
             btnExpandCollapse.Visible = False
         End If
         Dim ourColumn As Infragistics.Win.UltraWinGrid.UltraGridColumn
@@ -259,6 +260,7 @@ Public Class ucPropertyView
                         Else
                             cbOverwriteProperty.CheckState = CheckState.Unchecked
                         End If
+                        theConfirm.Dispose()
                     End If
                 End If
             End If
@@ -290,7 +292,7 @@ Public Class ucPropertyView
     End Sub
     Private Sub cbOverwriteProperty_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbOverwriteProperty.CheckedChanged
         If (cbOverwriteProperty.AutoCheck = True) Then
-            overwriteProperty = True
+            overwriteProperty = cbOverwriteProperty.Checked
         End If
     End Sub
 End Class
