@@ -87,7 +87,7 @@ Public Class ucSearchResultsView
 
     End Sub
 
-    Private Sub ucSearchResultsView_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MouseLeave, pbEdit.MouseLeave, pbEdit.MouseLeave, lblNumberOfAssessmentsForProperty.MouseLeave, lblPropertyAddress.MouseLeave, lblOwnerName.MouseLeave, lblFirmPanelNumber.MouseLeave, lblCommunity.MouseLeave, pbStructureType.MouseLeave
+    Private Sub ucSearchResultsView_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.MouseLeave, pbEdit.MouseLeave, pbDeleteProperty.MouseLeave, lblNumberOfAssessmentsForProperty.MouseLeave, lblPropertyAddress.MouseLeave, lblOwnerName.MouseLeave, lblFirmPanelNumber.MouseLeave, lblCommunity.MouseLeave, pbStructureType.MouseLeave
         Me.BackColor = Color.Gainsboro
     End Sub
 
@@ -191,6 +191,11 @@ Public Class ucSearchResultsView
                 theMessage.ShowDialog()
                 theMessage.Close()
             Catch ex As Exception
+                theMessage = New frmMessage
+                theMessage.BannerText = "Search"
+                theMessage.theMessage = "The property record could not be deleted."
+                theMessage.ShowDialog()
+                theMessage.Close()
             End Try
 
         End If
@@ -401,7 +406,7 @@ Public Class ucSearchResultsView
         ' cells do nothing.
         If e.Cell.Column.ToString = "Edit" Then
             If Me.bcgWorker2.IsBusy Then
-                Me.bcgWorker1.CancelAsync()
+                Me.bcgWorker2.CancelAsync()
                 Dim screenLocationMDI As Point = Me.PointToScreen(New Point(0, 0))
                 Dim ptX As Integer = CInt(screenLocationMDI.X + Me.Width / 2 - 150)
                 Dim ptY As Integer = CInt(screenLocationMDI.Y + Me.Height / 2 - 150)
@@ -410,7 +415,7 @@ Public Class ucSearchResultsView
                 theMessage.theMessage = "Please try again ..."
                 theMessage.BannerText = "Assessment Preview"
                 theMessage.Show()
-                popup.Location = ptLocation
+                theMessage.Location = ptLocation
             Else
                 Dim screenLocationFormParent As Point = Me.ParentForm.PointToScreen(New Point(0, 0))
                 Dim ptX As Integer = CInt(screenLocationFormParent.X + Me.ParentForm.Width / 2 - 150)
@@ -460,7 +465,11 @@ Public Class ucSearchResultsView
                     theMessage.Close()
 
                 Catch ex As Exception
-
+                    theMessage = New frmMessage
+                    theMessage.BannerText = "Search"
+                    theMessage.theMessage = "The assessment could not be deleted."
+                    theMessage.ShowDialog()
+                    theMessage.Close()
                 End Try
             End If
 
