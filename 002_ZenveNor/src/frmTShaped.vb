@@ -980,7 +980,7 @@ Public Class frmTShaped
             ' written back below do not run through the TextChanged parsing.
             checking = True
             If WidthA > 0 And WidthB > 0 And WidthC > 0 And WidthD > 0 Then
-                If WidthA <> (WidthD + WidthB + WidthC) Then
+                If CDec(WidthA) <> (CDec(WidthD) + CDec(WidthB) + CDec(WidthC)) Then
                     'Something's wrong
                     ret = False
                 End If
@@ -1073,7 +1073,7 @@ Public Class frmTShaped
         checking = True
         If LengthA > 0 And LengthB > 0 And LengthC > 0 And LengthD > 0 Then
             'All lengths are filled in, check they add up correctly
-            If LengthB <> (LengthC + (Math.Min(LengthA, LengthD))) Then
+            If CDec(LengthB) <> (CDec(LengthC) + CDec(Math.Min(LengthA, LengthD))) Then
                 'Something's wrong
                 ret = False
             End If
