@@ -619,7 +619,7 @@ Public Class frmLShaped
         checking = True
 
         If LengthA > 0 And LengthB > 0 And TotalLength > 0 Then
-            If TotalLength <> LengthA + LengthB Then
+            If CDec(TotalLength) <> CDec(LengthA) + CDec(LengthB) Then
                 verify = False
             End If
         End If
@@ -665,7 +665,7 @@ Public Class frmLShaped
         checking = True
 
         If WidthA > 0 And WidthB > 0 And TotalWidth > 0 Then
-            If TotalWidth <> WidthA + WidthB Then
+            If CDec(TotalWidth) <> CDec(WidthA) + CDec(WidthB) Then
                 verify = False
             End If
         End If
