@@ -100,7 +100,7 @@ Public Class frmUShaped
         Dim B As Double = Math.Round(middle * num(tbWidthC) * num(tbStoriesB), 2)
         Dim C As Double = Math.Round(num(tbLengthD) * num(tbWidthD) * num(tbStoriesC), 2)
         Dim T As Double = Math.Round(num(tbInnerLength) * num(tbInnerWidth) * num(tbInnerStories), 2) / 2
-        Dim fits As Boolean = num(tbWidthA) = 0 Or num(tbWidthA) = num(tbWidthB) + num(tbWidthC) + num(tbWidthD)
+        Dim fits As Boolean = num(tbWidthA) = 0 Or CDec(num(tbWidthA)) = CDec(num(tbWidthB)) + CDec(num(tbWidthC)) + CDec(num(tbWidthD))
         lbLengthMiddle.Text = middle
         lbCheck.Text = If(fits, "", "Total width must equal the three element widths.")
         If A > 0 And B > 0 And C > 0 And fits Then
