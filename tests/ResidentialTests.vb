@@ -161,6 +161,28 @@ Public Class ResidentialTests
     End Sub
 
     <Fact>
+    Public Sub J19_ShapeDialogs_KeepDecimalWidthsThatAddUpExactly()
+        ' 30.3 = 10.1 + 10.1 + 10.1, 20.3 = 12.1 + 8.2 and 30.3 = 10.1 + 20.2, though not in binary floating point;
+        ' a bare name is a box the user leaves, which must keep its value
+        Dim shapes As New Dictionary(Of Form, String) From {
+            {New frmTShaped, "808 tbLengthA=20 tbLengthB=40 tbLengthC=20 tbLengthD=20 tbWidthA=30.3 tbWidthB=10.1 tbWidthC=10.1 tbWidthD=10.1 tbStoriesA=1 tbStoriesB=1 tbStoriesC=1 tbWidthD"},
+            {New frmLShaped, "370.67 tbTotalLength=20.3 tbLengthA=12.1 tbLengthB=8.2 tbTotalWidth=30.3 tbWidthA=10.1 tbWidthB=20.2 tbStoriesA=1 tbStoriesB=1 tbLengthB tbWidthB"},
+            {New frmUShaped, "909 tbLengthA=40 tbLengthB=10 tbLengthC=10 tbLengthD=30 tbWidthB=10.1 tbWidthC=10.1 tbWidthD=10.1 tbStoriesA=1 tbStoriesB=1 tbStoriesC=1 tbWidthA=30.3"}}
+        For Each d In shapes.Keys
+            d.Show()
+            Dim steps = shapes(d).Split(" "c)
+            For Each v In steps.Skip(1)
+                If v.Contains("=") Then Ctl(Of TextBox)(d, v.Split("="c)(0)).Text = v.Split("="c)(1) : Continue For
+                d.GetType().GetMethod(v & "_LostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(d, {d, EventArgs.Empty})
+                Assert.NotEqual("0", Ctl(Of TextBox)(d, v).Text)
+            Next
+            Assert.True(Ctl(Of Button)(d, "btSave").Visible, d.Name)
+            Assert.Equal(CDbl(steps(0)), CDbl(Ctl(Of Label)(d, "lbTotalSqFt").Text), 2)
+            d.Dispose()
+        Next
+    End Sub
+
+    <Fact>
     Public Sub J20_Photo_IsCopiedIntoAttachmentsShownAndMadeTheDefault()
         Dim jpg = IO.Path.Combine(db.Folder, "Front.jpg")
         Using b As New Bitmap(40, 30)
