@@ -165,6 +165,15 @@ Public Class InspectorTests
     End Sub
 
     <Fact>
+    Public Sub UpdateInspector_OnAServerNeedsAnInspectorPicked()
+        Become(db, "Server")
+        Using f As New frmUpdateInspector
+            f.Show()
+            Assert.Equal({"Please select an inspector."}, Click(f, "btSave"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SynchronizeInspectors_AddsAndUpdatesFromTheServer()
         FieldInspector.addInspector("di", "Di", True, "2", "srv", "pw")
         FieldInspector.addInspector("ed", "Ed", True, "3", "srv", "pw")
