@@ -181,6 +181,7 @@ Public Class ucExportView
             newHeight = UltraGrid1.Size.Height
             If newHeight > Me.Height Then
                 Me.Height = Me.Height + newHeight
+                newGridSize = newHeight
                 btnExpandCollapse.Visible = True
             Else
                 btnExpandCollapse.Visible = False
