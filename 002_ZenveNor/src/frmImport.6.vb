@@ -34,6 +34,11 @@ Partial Public Class frmImport
                         Else
                             dr.Item("Import Property") = False
                         End If
+                        If pv.overwriteProperty = True Then
+                            dr.Item("OverwriteProp") = True
+                        Else
+                            dr.Item("OverwriteProp") = False
+                        End If
                     End If
 
                     'now repeat for the assessments
