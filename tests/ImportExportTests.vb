@@ -126,6 +126,29 @@ Public Class ImportExportTests
     End Sub
 
     <Fact>
+    Public Sub ImportData_OverwriteAllThenOnePropertyUnticked_KeepsThatStoredProperty()
+        Dim a = AddAssessment("Abe")
+        Dim folder = ExportPackage()
+        TestDatabase.Run(db.DataFile, "UPDATE tblProperty SET ParcelNumber = 'P-Kept' WHERE PropertyID = ?", a.PropertyID)
+        Dim f As New frmImport()
+        Mb(f, "frmImport_Load", Nothing, EventArgs.Empty)
+        Mb(f, "selectedPath", folder)
+        Dim summary As DataSet = Mb(f, "CreateSummaryDataSet")
+        summary.ReadXml(folder & "\SummaryData.xml")
+        Mb(f, "SummaryDataSet", summary)
+        Messages(Sub()
+                     Mb(f, "BackgroundWorker_RunWorkerCompleted", Nothing, New RunWorkerCompletedEventArgs(Work(f, "BackgroundWorker_DoWork"), Nothing, False))
+                     ' Overwrite All ticked, then the user unticks this property's overwrite box
+                     Mb(f, "overwriteAllChecked", True)
+                     Work(f, "bcgWorker7_DoWork")
+                     Mb(f, "bcgWorker7_RunWorkerCompleted", Nothing, New RunWorkerCompletedEventArgs(Nothing, Nothing, False))
+                     Mb(Ctl(Of FlowLayoutPanel)(f, "FlowLayoutPanel1").Controls.OfType(Of ucPropertyView)().First(Function(v) v.PropertyID = a.PropertyID), "cbOverwriteProperty").Checked = False
+                     Work(f, "BackgroundWorker1_DoWork")
+                 End Sub, Sub(m) m.Close())
+        Assert.Equal("P-Kept", ThePropertyDB.getTheProperty(a.PropertyID).ParcelNumber)
+    End Sub
+
+    <Fact>
     Public Sub EnterpriseImport_CsvWithMappedColumns_AddsParsedProperties()
         Dim csv = Path.Combine(db.Folder, "owners.csv")
         File.WriteAllText(csv, "First,Last,Address,City,County,State,Zip,Parcel" & vbCrLf & "Cy,Fox,7 Elm Road,Mobile,Mobile,Alabama,36604,E-1" & vbCrLf & "Di,Ng,9 Bay Street,Mobile,Mobile,AL,36605,E-2" & vbCrLf)
