@@ -312,9 +312,11 @@ Partial Class ucSearchResultsView
         '
         'bcgWorker1
         '
+        Me.bcgWorker1.WorkerSupportsCancellation = True
         '
         'bcgWorker2
         '
+        Me.bcgWorker2.WorkerSupportsCancellation = True
         '
         'ShapeContainer1
         '
