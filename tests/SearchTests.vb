@@ -120,4 +120,56 @@ Public Class SearchTests
             Assert.Equal(22, TestDatabase.Run(db.DataFile, "SELECT * FROM tblAssessmentPreview").Rows.Count)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub J37_LeavingTheDeleteIcon_ClearsTheRowHighlight()
+        Using f = OpenSearch()
+            Dim uc = Ctl(Of Control)(f, "FlowLayoutPanel1").Controls.OfType(Of ucSearchResultsView)().First()
+            Dim trash = Ctl(Of Control)(uc, "pbDeleteProperty")
+            For Each ev In {"OnMouseEnter", "OnMouseLeave"}
+                GetType(Control).GetMethod(ev, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(trash, {EventArgs.Empty})
+            Next
+            Assert.Equal(Drawing.Color.Gainsboro, uc.BackColor)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J37_DeleteProperty_WhenTheDatabaseRefuses_SaysSoAndKeepsTheRow()
+        Using f = OpenSearch()
+            Dim uc = Ctl(Of Control)(f, "FlowLayoutPanel1").Controls.OfType(Of ucSearchResultsView)().First()
+            ' another user's database refuses the delete
+            TestDatabase.Run(db.DataFile, "CREATE TRIGGER tNoDelete BEFORE DELETE ON tblProperty BEGIN SELECT RAISE(ABORT, 'database is locked'); END")
+            Try
+                Dim shown = Messages(Sub() uc.DeleteProperty(), Sub(m) If TypeOf m Is frmConfirm Then Ctl(Of Button)(m, "btYes").PerformClick())
+                Assert.Equal({"The property record could not be deleted."}, shown)
+            Finally
+                TestDatabase.Run(db.DataFile, "DROP TRIGGER tNoDelete")
+            End Try
+            Assert.Equal(1, TestDatabase.Run(db.DataFile, "SELECT * FROM tblProperty WHERE PropertyID = ?", uc.PropertyID).Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J36_EditAssessment_ClickedAgainWhileItOpens_AsksToRetryOverTheRow()
+        Using f = OpenSearch()
+            Dim uc = Ctl(Of Control)(f, "FlowLayoutPanel1").Controls.OfType(Of ucSearchResultsView)().First()
+            Dim grid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(uc, "UltraGrid1")
+            Dim click = Sub() GetType(ucSearchResultsView).GetMethod("UltraGrid1_ClickCell", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(uc, {grid, New Infragistics.Win.UltraWinGrid.ClickCellEventArgs(grid.Rows(0).Cells("Edit"))})
+            click()
+            ' the second click comes before the first open has finished
+            click()
+            Dim retry = Application.OpenForms.OfType(Of frmMessage)().Single()
+            Assert.Equal("Please try again ...", retry.theMessage)
+            Dim corner = uc.PointToScreen(Drawing.Point.Empty)
+            Assert.InRange(retry.Left - (corner.X + uc.Width / 2 - 150), -1, 1)
+            Assert.InRange(retry.Top - (corner.Y + uc.Height / 2 - 150), -1, 1)
+            retry.Close()
+            ' the first click's assessment opens and closes its "Loading" box
+            Dim loading = CType(GetType(ucSearchResultsView).GetField("popup", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(uc), Form)
+            Pump(Function() loading.IsDisposed)
+            For Each house In Mdi().MdiChildren.OfType(Of frmNewResidential)().ToList()
+                Dialogs(Sub() house.Close(), Function(d) "btNo")
+            Next
+        End Using
+    End Sub
 End Class
