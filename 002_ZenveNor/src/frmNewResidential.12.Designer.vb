@@ -1,4 +1,0 @@
-Partial Class frmNewResidential
-    Inherits System.Windows.Forms.Form
-
-End Class
