@@ -421,13 +421,13 @@ Partial Public Class frmEnterpriseImport
         importDataTable = refreshDataTable()
 
         ' validate assignment to a unique field
-        Dim adequateAssignmentBSecret As Boolean = False
+        Dim uniqueFieldMapped As Boolean = False
 
         If cbLotNumber.SelectedIndex = 0 And _
             cbParcelNumber.SelectedIndex = 0 And _
             cbAddressLine1.SelectedIndex = 0 And _
             cbAddressLine2.SelectedIndex = 0 And _
-            adequateAssignmentBSecret = False Then
+            uniqueFieldMapped = False Then
 
             ' Present message to user
             theMessage = New frmMessage
