@@ -179,12 +179,12 @@ Public Class frmAssignmentDetails
                     Me.lbCustomField3.Visible = False
                     Me.lbCustomField3.Text = ""
                 End If
-                Dim site As Integer = 0
+                Dim idx3 As Integer = 0
                 For Each item As BELMETEC.CALMEVIO.BELMETEC.CustomField In theCustomFields
                     If item.CustomField = Me.gbCF3.Text Then
                         Exit For
                     End If
-                    site = site + 1
+                    idx3 = idx3 + 1
                 Next
 
 
@@ -219,12 +219,12 @@ Public Class frmAssignmentDetails
                     Me.lbCustomField2.Visible = False
                     Me.lbCustomField2.Text = ""
                 End If
-                Dim boy As Integer = 0
+                Dim idx2 As Integer = 0
                 For Each item As BELMETEC.CALMEVIO.BELMETEC.CustomField In theCustomFields
                     If item.CustomField = Me.gbCF2.Text Then
                         Exit For
                     End If
-                    boy = boy + 1
+                    idx2 = idx2 + 1
                 Next
 
                 '3rd
@@ -238,12 +238,12 @@ Public Class frmAssignmentDetails
                     Me.lbCustomField3.Visible = False
                     Me.lbCustomField3.Text = ""
                 End If
-                Dim girl As Integer = 0
+                Dim idx3 As Integer = 0
                 For Each item As BELMETEC.CALMEVIO.BELMETEC.CustomField In theCustomFields
                     If item.CustomField = Me.gbCF3.Text Then
                         Exit For
                     End If
-                    girl = girl + 1
+                    idx3 = idx3 + 1
                 Next
         End Select
     End Sub
@@ -431,12 +431,12 @@ Public Class frmAssignmentDetails
                     Me.lbCustomField3.Visible = False
                     Me.lbCustomField3.Text = ""
                 End If
-                Dim site As Integer = 0
+                Dim idx3 As Integer = 0
                 For Each item As BELMETEC.CALMEVIO.BELMETEC.CustomField In theCustomFields
                     If item.CustomField = Me.gbCF3.Text Then
                         Exit For
                     End If
-                    site = site + 1
+                    idx3 = idx3 + 1
                 Next
 
 
@@ -471,12 +471,12 @@ Public Class frmAssignmentDetails
                     Me.lbCustomField2.Visible = False
                     Me.lbCustomField2.Text = ""
                 End If
-                Dim boy As Integer = 0
+                Dim idx2 As Integer = 0
                 For Each item As BELMETEC.CALMEVIO.BELMETEC.CustomField In theCustomFields
                     If item.CustomField = Me.gbCF2.Text Then
                         Exit For
                     End If
-                    boy = boy + 1
+                    idx2 = idx2 + 1
                 Next
 
                 '3rd
@@ -490,12 +490,12 @@ Public Class frmAssignmentDetails
                     Me.lbCustomField3.Visible = False
                     Me.lbCustomField3.Text = ""
                 End If
-                Dim girl As Integer = 0
+                Dim idx3 As Integer = 0
                 For Each item As BELMETEC.CALMEVIO.BELMETEC.CustomField In theCustomFields
                     If item.CustomField = Me.gbCF3.Text Then
                         Exit For
                     End If
-                    girl = girl + 1
+                    idx3 = idx3 + 1
                 Next
 
         End Select
@@ -747,8 +747,8 @@ Public Class frmAssignmentDetails
                 ErrorWriter.Publish(ex, theError)
 
             End Try
-            Dim test As New Point(0, 0)
-            Dim screenLocation As Point = Me.PointToScreen(test)
+            Dim formOrigin As New Point(0, 0)
+            Dim screenLocation As Point = Me.PointToScreen(formOrigin)
 
 
             Dim xloc As Integer = ((screenLocation.X + ((Me.Width / 2) - 150)))
@@ -767,19 +767,19 @@ Public Class frmAssignmentDetails
     End Sub
 
     Private Sub btAssessmentToSDERes_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim income As New frmNewResidential
-        income.PropertyID = theAssignment.wProperty.ThePropertyID
-        income.MdiParent = frmMDIParent
-        income.TheAssignment = theAssignment
+        Dim assessmentForm As New frmNewResidential
+        assessmentForm.PropertyID = theAssignment.wProperty.ThePropertyID
+        assessmentForm.MdiParent = frmMDIParent
+        assessmentForm.TheAssignment = theAssignment
         If ActiveStatus > 3 Then
-            income.AssessmentID = theAssignment.AssessmentID
-            income.RelateAssignment = False
+            assessmentForm.AssessmentID = theAssignment.AssessmentID
+            assessmentForm.RelateAssignment = False
         Else
 
-            income.RelateAssignment = True
+            assessmentForm.RelateAssignment = True
         End If
 
-        income.Show()
+        assessmentForm.Show()
         Me.Close()
     End Sub
 
@@ -834,10 +834,10 @@ Public Class frmAssignmentDetails
     ''' The non-residential assessment receives only the property ID, with no assignment or status.
     ''' </summary>
     Private Sub btAssessmentToSDENon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btAssessmentToSDENon.Click
-        Dim income As New frmNewCommercial
-        income.PropertyID = theAssignment.wProperty.ThePropertyID
-        income.MdiParent = frmMDIParent
-        income.Show()
+        Dim assessmentForm As New frmNewCommercial
+        assessmentForm.PropertyID = theAssignment.wProperty.ThePropertyID
+        assessmentForm.MdiParent = frmMDIParent
+        assessmentForm.Show()
         Me.Close()
     End Sub
 
@@ -847,20 +847,20 @@ Public Class frmAssignmentDetails
     ''' child of frmMDIParent, so it stays open after this form closes.
     ''' </summary>
     Private Sub btAssessmentToSDERes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btAssessmentToSDERes.Click
-        Dim income As New frmNewResidential
-        income.PropertyID = theAssignment.wProperty.ThePropertyID
-        income.MdiParent = frmMDIParent
-        income.TheAssignment = Me.theAssignment
+        Dim assessmentForm As New frmNewResidential
+        assessmentForm.PropertyID = theAssignment.wProperty.ThePropertyID
+        assessmentForm.MdiParent = frmMDIParent
+        assessmentForm.TheAssignment = Me.theAssignment
 
         If ActiveStatus > 3 Then
-            income.AssessmentID = theAssignment.AssessmentID
-            income.RelateAssignment = False
+            assessmentForm.AssessmentID = theAssignment.AssessmentID
+            assessmentForm.RelateAssignment = False
         Else
 
-            income.RelateAssignment = True
+            assessmentForm.RelateAssignment = True
         End If
 
-        income.Show()
+        assessmentForm.Show()
         Me.Close()
     End Sub
 
@@ -917,8 +917,8 @@ Public Class frmAssignmentDetails
                 ErrorWriter.Publish(ex, theError)
 
             End Try
-            Dim test As New Point(0, 0)
-            Dim screenLocation As Point = Me.PointToScreen(test)
+            Dim formOrigin As New Point(0, 0)
+            Dim screenLocation As Point = Me.PointToScreen(formOrigin)
 
 
             Dim xloc As Integer = ((screenLocation.X + ((Me.Width / 2) - 150)))
