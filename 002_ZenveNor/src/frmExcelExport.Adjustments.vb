@@ -28,8 +28,8 @@ Partial Public Class frmExcelExport
         theDiff = Math.Round((theDiff), 2)
         ' Reset here because the loops below sum checkTotal again from zero.
         checkTotal = 0.0
-        Dim theMilitantPercent As Double = 0.0
-        Dim theMilitantItemIndex As Integer
+        Dim theLargestPercent As Double = 0.0
+        Dim theLargestItemIndex As Integer
         Dim tempIndex As Integer = 0
         If theDiff <> 0.0 Then
             Dim nextItem As DamageItem
@@ -40,15 +40,15 @@ Partial Public Class frmExcelExport
 
                 percentAdjustment(theDiff)
 
-                theMilitantPercent = 0.0
+                theLargestPercent = 0.0
                 For Each workDamageItem As DamageItem In workingDamageItems
 
                     If workDamageItem.PercentMultiplier.ToString.Length > 0 Then
                         checkTotal = checkTotal + workDamageItem.PercentMultiplier
 
-                        If theMilitantPercent < workDamageItem.PercentMultiplier Then
-                            theMilitantItemIndex = tempIndex
-                            theMilitantPercent = workDamageItem.PercentMultiplier
+                        If theLargestPercent < workDamageItem.PercentMultiplier Then
+                            theLargestItemIndex = tempIndex
+                            theLargestPercent = workDamageItem.PercentMultiplier
                         End If
 
                     End If
@@ -67,12 +67,12 @@ Partial Public Class frmExcelExport
                     For Each workDamageItem As DamageItem In workingDamageItems
                         If workDamageItem.PercentMultiplier.ToString.Length > 0 Then
                             checkTotal = checkTotal + workDamageItem.PercentMultiplier
-                            ' theMilitantPercent is not reset inside the loop. The index therefore
+                            ' theLargestPercent is not reset inside the loop. The index therefore
                             ' moves only to an item above the largest value seen in any earlier
                             ' pass.
-                            If theMilitantPercent < workDamageItem.PercentMultiplier Then
-                                theMilitantItemIndex = tempIndex
-                                theMilitantPercent = workDamageItem.PercentMultiplier
+                            If theLargestPercent < workDamageItem.PercentMultiplier Then
+                                theLargestItemIndex = tempIndex
+                                theLargestPercent = workDamageItem.PercentMultiplier
                             End If
 
                         End If
@@ -85,12 +85,12 @@ Partial Public Class frmExcelExport
                 ' The remaining difference is taken from the largest share. For example, a total
                 ' of 100.2 turns a largest share of 35.0 into 34.8. The result goes through Format
                 ' to round to one decimal, and the string converts back on assignment.
-                nextItem = workingDamageItems.Item(theMilitantItemIndex)
+                nextItem = workingDamageItems.Item(theLargestItemIndex)
                 If nextItem.PercentMultiplier.ToString.Length > 0 Then
                     ' A share already near 0 can go below 0 here when theDiff is positive, because
                     ' this step has no clamp.
                     nextItem.PercentMultiplier = Format((nextItem.PercentMultiplier - theDiff), "0.0")
-                    workingDamageItems.Item(theMilitantItemIndex) = nextItem
+                    workingDamageItems.Item(theLargestItemIndex) = nextItem
 
                 End If
 
@@ -100,15 +100,15 @@ Partial Public Class frmExcelExport
                 tempIndex = 0
                 percentAdjustment(theDiff)
 
-                theMilitantPercent = 0.0
+                theLargestPercent = 0.0
 
                 For Each workDamageItem As DamageItem In workingDamageItems
                     If workDamageItem.PercentMultiplier.ToString.Length > 0 Then
                         checkTotal = checkTotal + workDamageItem.PercentMultiplier
 
-                        If theMilitantPercent < workDamageItem.PercentMultiplier Then
-                            theMilitantItemIndex = tempIndex
-                            theMilitantPercent = workDamageItem.PercentMultiplier
+                        If theLargestPercent < workDamageItem.PercentMultiplier Then
+                            theLargestItemIndex = tempIndex
+                            theLargestPercent = workDamageItem.PercentMultiplier
                         End If
 
                     End If
@@ -130,9 +130,9 @@ Partial Public Class frmExcelExport
                             checkTotal = checkTotal + workDamageItem.PercentMultiplier
 
 
-                            If theMilitantPercent < workDamageItem.PercentMultiplier Then
-                                theMilitantItemIndex = tempIndex
-                                theMilitantPercent = workDamageItem.PercentMultiplier
+                            If theLargestPercent < workDamageItem.PercentMultiplier Then
+                                theLargestItemIndex = tempIndex
+                                theLargestPercent = workDamageItem.PercentMultiplier
                             End If
 
                         End If
@@ -143,10 +143,10 @@ Partial Public Class frmExcelExport
 
                 End While
 
-                fooItemShort = workingDamageItems.Item(theMilitantItemIndex)
+                fooItemShort = workingDamageItems.Item(theLargestItemIndex)
                 If fooItemShort.PercentMultiplier.ToString.Length > 0 Then
                     fooItemShort.PercentMultiplier = Format((fooItemShort.PercentMultiplier - theDiff), "0.0")
-                    workingDamageItems.Item(theMilitantItemIndex) = fooItemShort
+                    workingDamageItems.Item(theLargestItemIndex) = fooItemShort
 
                 End If
 
