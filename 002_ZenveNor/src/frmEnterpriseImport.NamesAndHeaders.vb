@@ -230,10 +230,10 @@ Partial Public Class frmEnterpriseImport
                     theMessage.ShowDialog()
                 Else
                     ReDim theHeaders(Convert.ToInt32(nupNumberOfColumns.Value - 1))
-                    Dim yta As Integer = 0
+                    Dim headerIndex As Integer = 0
                     For Each theHeader As String In theRawHeaders
-                        theHeaders(yta) = theHeader.Trim
-                        yta += 1
+                        theHeaders(headerIndex) = theHeader.Trim
+                        headerIndex += 1
                     Next
                     Dim goodHeaders As Boolean = True
 
@@ -273,10 +273,10 @@ Partial Public Class frmEnterpriseImport
                     theMessage.ShowDialog()
                 Else
                     ReDim theHeaders(Convert.ToInt32(nupNumberOfColumns.Value - 1))
-                    Dim yta As Integer = 0
+                    Dim headerIndex As Integer = 0
                     For Each theHeader As String In theRawHeaders
-                        theHeaders(yta) = theHeader.Trim
-                        yta += 1
+                        theHeaders(headerIndex) = theHeader.Trim
+                        headerIndex += 1
                     Next
                     Dim goodHeaders As Boolean = True
 
