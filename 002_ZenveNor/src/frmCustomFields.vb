@@ -455,18 +455,18 @@ Public Class frmCustomFields
 
             ' Open residential and commercial windows are given the new ID, while the import
             ' window reloads its whole panel.
-            For Each json As System.Windows.Forms.Form In frmMDIParent.MdiChildren
-                If TypeOf json Is frmNewResidential Then
+            For Each frm As System.Windows.Forms.Form In frmMDIParent.MdiChildren
+                If TypeOf frm Is frmNewResidential Then
 
-                    Dim theForm As frmNewResidential = json
+                    Dim theForm As frmNewResidential = frm
                     theForm.ReLoadCustomFieldPanel(theCustomFieldID)
 
-                ElseIf TypeOf json Is frmNewCommercial Then
-                    Dim theForm As frmNewCommercial = json
+                ElseIf TypeOf frm Is frmNewCommercial Then
+                    Dim theForm As frmNewCommercial = frm
                     theForm.ReLoadCustomFieldPanel(theCustomFieldID)
 
-                ElseIf TypeOf json Is frmEnterpriseImport Then
-                    Dim theForm As frmEnterpriseImport = json
+                ElseIf TypeOf frm Is frmEnterpriseImport Then
+                    Dim theForm As frmEnterpriseImport = frm
                     theForm.ReLoadCustomFieldPanel()
 
                 End If
