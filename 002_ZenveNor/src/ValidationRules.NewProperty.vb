@@ -143,14 +143,14 @@ Partial Public Class ValidationRules
         If ControlName = "cbDateOfConstruction" Or ControlName = "" Then
             Dim message As String = ""
             validationEntry = theForm.tbYearOfConstruction.Text.Trim
-            Dim Test As Integer
+            Dim theYear As Integer
             Dim intYear As Integer = Today.Year
             Try
                 ' Non-numeric text makes the implicit conversion throw, and the Catch then clears
                 ' the box and reports the error.
-                Test = theForm.tbYearOfConstruction.Text
+                theYear = theForm.tbYearOfConstruction.Text
                 ' Accepts years from 1609 through the current year.
-                If Not (Test > 1608 And Test <= intYear) Then
+                If Not (theYear > 1608 And theYear <= intYear) Then
                     message = "Please enter a valid Year"
                 End If
             Catch ex As Exception
