@@ -905,7 +905,7 @@ Public Class frmDefaultValues
         Me.cbdvState.SelectedIndex = 0
         Me.cbdvCounty.SelectedIndex = 0
         Me.tbdvZip.Text = String.Empty
-        Me.tbdvYearOfConstruction.Text = CStr(String.Empty)
+        Me.tbdvYearOfConstruction.Text = String.Empty
         Me.tbdvDatum.Text = String.Empty
         'datedamaged occured
         Me.cbdvDateDamagedOccurred.Value = String.Empty
@@ -970,7 +970,7 @@ Public Class frmDefaultValues
             Me.cbdvState.SelectedIndex = 0
             Me.cbdvCounty.SelectedIndex = 0
             Me.tbdvZip.Text = String.Empty
-            Me.tbdvYearOfConstruction.Text = CStr(String.Empty)
+            Me.tbdvYearOfConstruction.Text = String.Empty
             Me.tbdvDatum.Text = String.Empty
             'datedamaged occured
             Me.cbdvDateDamagedOccurred.Value = String.Empty

@@ -467,7 +467,7 @@ Partial Public Class frmEnterpriseImport
 
                 ' BuildAddress returns pipe-separated parts in the order AddressLine1,
                 ' AddressLine2, street suffix ID. For example, "12 Oak St|Rear|4" fills all three.
-                Dim arrStr() As String = CType(add, String).Split("|"c)
+                Dim arrStr() As String = add.Split("|"c)
 
                 ' The assignments run in order and stop at the first failure. "12 Oak St|Rear"
                 ' sets both address lines and leaves StreetSuffixID unset. StreetSuffixID is an
@@ -565,7 +565,7 @@ Partial Public Class frmEnterpriseImport
                     If TotalSquareFootage > 0 Then
 
                         h = New Hashtable
-                        h = Me.doFactoring(CDbl(TotalSquareFootage))
+                        h = Me.doFactoring(TotalSquareFootage)
 
                         row("Length") = h.Item("Length")
                         row("Width") = h.Item("Width")

@@ -252,7 +252,7 @@ Public Class frmExportData
             searchTable = CStr(cbSearchItems.SelectedItem.DataValue)
             searchItem = cbSearchItems.SelectedItem.DisplayText
         End If
-        StructureType = CStr(cbStructureType.SelectedItem.ToString)
+        StructureType = cbStructureType.SelectedItem.ToString
         If StructureType = "Non-Residential" Then
             StructureType = "NonResidential"
         End If

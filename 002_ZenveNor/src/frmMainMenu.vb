@@ -619,9 +619,9 @@ Public Class frmMainMenu
                                     ' 200 x 100.
                                     Dim resizeFactor As Double
                                     If bmp.Height > bmp.Width Then
-                                        resizeFactor = CType(bmp.Height / 200, Double)
+                                        resizeFactor = bmp.Height / 200
                                     Else
-                                        resizeFactor = CType(bmp.Width / 200, Double)
+                                        resizeFactor = bmp.Width / 200
                                     End If
                                     height = bmp.Height / resizeFactor
                                     width = bmp.Width / resizeFactor

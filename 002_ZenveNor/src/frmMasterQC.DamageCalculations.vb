@@ -87,7 +87,7 @@ Partial Public Class frmMasterQC
             ' Math.Round rounds to the nearest whole percent, with halves going to the even
             ' neighbour. Example: Residential built 30 years ago sums 30 × 1.14 = 34.2, stored as
             ' 34; NonResidential after 50 years sums 104 and is capped at 100.
-            depreciation = CType(Math.Round(depreciation), Double)
+            depreciation = Math.Round(depreciation)
 
             If depreciation > 100 Then
                 depreciation = 100

@@ -208,7 +208,7 @@ Partial Public Class frmMasterQC
 
                     Dim refinementId As Integer
 
-                    refinementId = CInt(getRefinmentID(e.Cell.Column.ToString, e.Cell.Row.Cells(updateColumn - 1).Text, e.Cell.Row.Cells(updateColumn - 3).Text))
+                    refinementId = getRefinmentID(e.Cell.Column.ToString, e.Cell.Row.Cells(updateColumn - 1).Text, e.Cell.Row.Cells(updateColumn - 3).Text)
                     whereClause = addRefinmentToWhereClause(whereClause, refinementId)
 
                 End If
@@ -218,7 +218,7 @@ Partial Public Class frmMasterQC
 
                     Dim damageId As Integer
 
-                    damageId = CInt(getDamageID(e.Cell.Column.ToString, e.Cell.Row.Cells(updateColumn - 1).Text))
+                    damageId = getDamageID(e.Cell.Column.ToString, e.Cell.Row.Cells(updateColumn - 1).Text)
                     whereClause = addDamagedIdToWhereClause(whereClause, damageId)
 
                 End If
