@@ -61,7 +61,7 @@ Public Class frmLogin
     End Sub
 
     Private Sub tbPassword_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles tbPassword.KeyUp
-        If e.KeyValue = 13 Then 'Return
+        If e.KeyValue = Keys.Return Then
             btLogin_Click(Me, System.EventArgs.Empty)
         End If
     End Sub

@@ -854,14 +854,14 @@ Public Class frmMainMenu
 
         theString = theString.Replace(vbCrLf, "")
         theString = theString.Replace(vbNewLine, "")
-        theString = theString.Replace(Chr(9), "")
+        theString = theString.Replace(vbTab, "")
         theString = theString.Replace(vbBack, "")
         theString = theString.Replace(vbCr, "")
         theString = theString.Replace(vbFormFeed, "")
         theString = theString.Replace(vbLf, "")
         theString = theString.Replace(vbNullChar, "")
-        theString = theString.Replace(Chr(34), "")
-        theString = theString.Replace(Chr(11), "")
+        theString = theString.Replace(ControlChars.Quote, "")
+        theString = theString.Replace(vbVerticalTab, "")
         '& -> and
         theString = theString.Replace(Chr(38), " and ")
 
