@@ -370,8 +370,7 @@ Partial Public Class frmEnterpriseImport
                 Y = Y - (Me.lbExcelHeaders.Height + 2)
 
             End If
-            Dim NewLocation As Point = New Point(X, Y)
-            Me.ugVerifiyCSV.Location = NewLocation
+            Me.ugVerifiyCSV.Location = New Point(X, Y)
             Me.btCSVImport.Visible = True
             Me.excelNumberOFColumns = Me.importDataTable.Columns.Count
         Catch ex As Exception

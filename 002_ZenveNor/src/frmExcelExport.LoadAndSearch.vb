@@ -42,8 +42,7 @@ Partial Public Class frmExcelExport
     Private Sub frmExcelExport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.UltraPanel1.Visible = False
 
-        Dim thisFileName As String = "frmExcelExport"
-        Me.Name = thisFileName
+        Me.Name = "frmExcelExport"
         frmMDIParent.loadStatusBar()
 
         Try
@@ -117,8 +116,7 @@ Partial Public Class frmExcelExport
 
     Public Sub getResults()
 
-        Dim thisFileName As String = "frmExcelExport"
-        Me.Name = thisFileName
+        Me.Name = "frmExcelExport"
         frmMDIParent.loadStatusBar()
 
         'popup to show the running of the while the process runs

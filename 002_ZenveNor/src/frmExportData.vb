@@ -651,8 +651,7 @@ Public Class frmExportData
         End If
 
 
-        Dim selector As String = searchItem
-        Select Case selector
+        Select Case searchItem
             Case "NFIP Community  ID"
                 filterByNFIPInfo = filterByNFIPInfo & " CommunityID LIKE '%" & searchCriteria & "%'"
             Case "NFIP Community Name"

@@ -251,8 +251,7 @@ Public Class frmImportRSDE
             theAbb = workingSuffix
         End If
 
-        Dim theID As Integer = BELMETEC.CALMEVIO.BELMETEC.StreetSuffixAbbDB.getStreetSuffixAbbByAdd(theAbb).StreetSuffixID
-        Return theID
+        Return BELMETEC.CALMEVIO.BELMETEC.StreetSuffixAbbDB.getStreetSuffixAbbByAdd(theAbb).StreetSuffixID
     End Function
 
     Private Sub PopulateRecords(ByVal e As System.ComponentModel.DoWorkEventArgs)
@@ -1210,8 +1209,7 @@ ruok:
                                     aCustomField.CustomField = newRow.Cells(2).Value.ToString
                                     BELMETEC.CALMEVIO.BELMETEC.CustomField.AddCustomField(aCustomField.CustomFieldID, aCustomField.CustomField, aCustomField.OriginalDatabaseID, False, False)
                                 End If
-                                Dim theVale As String = GetTheValue(ProjectID, newRow.Cells(2).Value.ToString)
-                                aCustomField.theValue = theVale
+                                aCustomField.theValue = GetTheValue(ProjectID, newRow.Cells(2).Value.ToString)
                                 BELMETEC.CALMEVIO.BELMETEC.CustomField.AddCustomFieldForProperty(aCustomField, aProperty.ThePropertyID)
 
 
@@ -1220,8 +1218,7 @@ ruok:
 
                                 Dim theCustomField As New BELMETEC.CALMEVIO.BELMETEC.CustomField
                                 theCustomField = BELMETEC.CALMEVIO.BELMETEC.CustomFieldDB.GetCustomFieldByName(newRow.Cells(1).Value.ToString)
-                                Dim aValue As String = GetTheValue(ProjectID, newRow.Cells(2).Value.ToString)
-                                theCustomField.theValue = aValue
+                                theCustomField.theValue = GetTheValue(ProjectID, newRow.Cells(2).Value.ToString)
 
                                 ' Default fields are stored even with an empty value; others are
                                 ' stored only when the source value is non-empty.

@@ -283,10 +283,9 @@ Partial Public Class frmMasterQC
 
     End Function
     Private Function getDamageID(ByVal column As String, ByVal DamageItemName As String) As Integer
-        Dim damageItem = DamageItemName
         ' Exact, case-sensitive match on the item's display name. Unknown names return 0, which a
         ' caller will then put into a DamageID condition.
-        Select Case damageItem
+        Select Case DamageItemName
             Case "Foundation" '  looking for the foundation
                 Return 1
             Case "Superstructure" 'looking for the superstrucutre
