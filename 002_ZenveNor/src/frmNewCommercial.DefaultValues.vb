@@ -221,89 +221,89 @@ Partial Public Class frmNewCommercial
                     ThisProperty.StoriesID = CType(anOR.NewValue, Integer)
                 Case 3
                     ThisProperty.StructureUseID = CType(anOR.NewValue, Integer)
-                Case 5
+                Case Windows.CALMEVIOWindowsFields.ParcelNumber
                     ThisProperty.ParcelNumber = anOR.NewValue
-                Case 6
+                Case Windows.CALMEVIOWindowsFields.LotNumber
                     ThisProperty.LotNumber = anOR.NewValue
-                Case 7
+                Case Windows.CALMEVIOWindowsFields.Subdivision
                     ThisProperty.Subdivision = anOR.NewValue
-                Case 8
+                Case Windows.CALMEVIOWindowsFields.YearOfConstruction
                     ThisProperty.YearOfConstruction = anOR.NewValue
-                Case 9
+                Case Windows.CALMEVIOWindowsFields.Longitude
                     ThisProperty.Longitude = anOR.NewValue
-                Case 10
+                Case Windows.CALMEVIOWindowsFields.Latitude
                     ThisProperty.Latitude = anOR.NewValue
-                Case 11
+                Case Windows.CALMEVIOWindowsFields.Datum
                     ThisProperty.Datum = anOR.NewValue
-                Case 13
+                Case Windows.CALMEVIOWindowsFields.FloorElevation
                     ThisProperty.FloorElevation = anOR.NewValue
-                Case 14
+                Case Windows.CALMEVIOWindowsFields.ResidenceInformation
                     ThisProperty.ResidenceInformation = anOR.NewValue
-                Case 15
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressFirstName
                     ThisProperty.ThePropertyAddress.FirstName = anOR.NewValue
-                Case 16
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressLastName
                     ThisProperty.ThePropertyAddress.LastName = anOR.NewValue
-                Case 17
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine1
                     ThisProperty.ThePropertyAddress.AddressLine1 = anOR.NewValue
-                Case 18
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine2
                     ThisProperty.ThePropertyAddress.AddressLine2 = anOR.NewValue
-                Case 19
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressStreetSuffix
                     ThisProperty.ThePropertyAddress.StreetSuffixID = CType(anOR.NewValue, Integer)
-                Case 20
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressCounty
                     ThisProperty.ThePropertyAddress.CountyID = CType(anOR.NewValue, Integer)
-                Case 21
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressState
                     ThisProperty.ThePropertyAddress.StateID = CType(anOR.NewValue, Integer)
-                Case 22
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressZip
                     ThisProperty.ThePropertyAddress.Zip = anOR.NewValue
-                Case 23
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressCity
                     ThisProperty.ThePropertyAddress.City = anOR.NewValue
-                Case 24
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressPhone
                     ThisProperty.ThePropertyAddress.AddressPhone = anOR.NewValue
-                Case 25
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressCellPhone
                     ThisProperty.ThePropertyAddress.CellPhone = anOR.NewValue
-                Case 28
+                Case Windows.CALMEVIOWindowsFields.NFIPFloodwayID
                     ThisProperty.NFIPInfo.FloodWayID = CType(anOR.NewValue, Integer)
-                Case 29
+                Case Windows.CALMEVIOWindowsFields.NFIPFirmZoneID
                     ThisProperty.NFIPInfo.FirmZoneID = CType(anOR.NewValue, Integer)
-                Case 30
+                Case Windows.CALMEVIOWindowsFields.NFIPFirmPanelNumber
                     ThisProperty.NFIPInfo.FirmPanelNumber = anOR.NewValue
-                Case 31
+                Case Windows.CALMEVIOWindowsFields.NFIPFirmPanelDate
                     ThisProperty.NFIPInfo.FirmPanelDate = anOR.NewValue
-                Case 32
+                Case Windows.CALMEVIOWindowsFields.NFIPBaseFloodElevation
                     ThisProperty.NFIPInfo.BaseFloodElevation = anOR.NewValue
-                Case 33
+                Case Windows.CALMEVIOWindowsFields.NFIPSuffix
                     ThisProperty.NFIPInfo.Suffix = anOR.NewValue
-                Case 34
+                Case Windows.CALMEVIOWindowsFields.NFIPCommunityName
                     ThisProperty.NFIPInfo.CommunityName = anOR.NewValue
-                Case 35
+                Case Windows.CALMEVIOWindowsFields.NFIPCommunityNameID
                     ThisProperty.NFIPInfo.CommunityNameID = anOR.NewValue
                 Case 40
                     ThisProperty.TheAdjustments.SprinklerID = CType(anOR.NewValue, Integer)
                 Case 41
                     ThisProperty.TheAdjustments.ConveyanceID = CType(anOR.NewValue, Integer)
-                Case 49
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressFirstName
                     ThisProperty.OwnerAddress.FirstName = anOR.NewValue
-                Case 50
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressLastName
                     ThisProperty.OwnerAddress.LastName = anOR.NewValue
-                Case 51
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine1
                     ThisProperty.OwnerAddress.AddressLine1 = anOR.NewValue
-                Case 52
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine2
                     ThisProperty.OwnerAddress.AddressLine2 = anOR.NewValue
-                Case 53
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressStreetSuffix
                     ThisProperty.OwnerAddress.StreetSuffixID = CType(anOR.NewValue, Integer)
-                Case 54
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressCounty
                     ThisProperty.OwnerAddress.CountyID = CType(anOR.NewValue, Integer)
-                Case 55
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressState
                     ThisProperty.OwnerAddress.StateID = CType(anOR.NewValue, Integer)
-                Case 56
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressZip
                     ThisProperty.OwnerAddress.Zip = anOR.NewValue
-                Case 57
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressCity
                     ThisProperty.OwnerAddress.City = anOR.NewValue
-                Case 58
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressPhone
                     ThisProperty.OwnerAddress.AddressPhone = anOR.NewValue
-                Case 60
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressCareOf
                     ThisProperty.OwnerAddress.CareOf = anOR.NewValue
-                Case 64
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressSameChecked
                     ThisProperty.OwnerAddress.SameChecked = anOR.NewValue
             End Select
         Next
