@@ -224,62 +224,62 @@ Partial Public Class frmNewResidential
         For Each theOverride As AssessmentOverride In theOverrides
             Select Case theOverride.PropertyFieldID
                 'page 1
-                Case 1 : ThisProperty.ResidenceTypeID = theOverride.NewValue
-                Case 4 : ThisProperty.QualityID = theOverride.NewValue
-                Case 5 : ThisProperty.ParcelNumber = theOverride.NewValue
-                Case 6 : ThisProperty.LotNumber = theOverride.NewValue
-                Case 7 : ThisProperty.Subdivision = theOverride.NewValue
-                Case 8 : ThisProperty.YearOfConstruction = theOverride.NewValue
-                Case 9 : ThisProperty.Longitude = theOverride.NewValue
-                Case 10 : ThisProperty.Latitude = theOverride.NewValue
-                Case 11 : ThisProperty.Datum = theOverride.NewValue
-                Case 13 : ThisProperty.FloorElevation = theOverride.NewValue
-                Case 14 : ThisProperty.ResidenceInformation = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.ResidenceType : ThisProperty.ResidenceTypeID = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.Quality : ThisProperty.QualityID = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.ParcelNumber : ThisProperty.ParcelNumber = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.LotNumber : ThisProperty.LotNumber = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.Subdivision : ThisProperty.Subdivision = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.YearOfConstruction : ThisProperty.YearOfConstruction = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.Longitude : ThisProperty.Longitude = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.Latitude : ThisProperty.Latitude = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.Datum : ThisProperty.Datum = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.FloorElevation : ThisProperty.FloorElevation = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.ResidenceInformation : ThisProperty.ResidenceInformation = theOverride.NewValue
 
                 'property address
-                Case 15 : ThisProperty.ThePropertyAddress.FirstName = theOverride.NewValue
-                Case 16 : ThisProperty.ThePropertyAddress.LastName = theOverride.NewValue
-                Case 17 : ThisProperty.ThePropertyAddress.AddressLine1 = theOverride.NewValue
-                Case 18 : ThisProperty.ThePropertyAddress.AddressLine2 = theOverride.NewValue
-                Case 19 : ThisProperty.ThePropertyAddress.StreetSuffixID = theOverride.NewValue
-                Case 20 : ThisProperty.ThePropertyAddress.CountyID = theOverride.NewValue
-                Case 21 : ThisProperty.ThePropertyAddress.StateID = theOverride.NewValue
-                Case 22 : ThisProperty.ThePropertyAddress.Zip = theOverride.NewValue
-                Case 23 : ThisProperty.ThePropertyAddress.City = theOverride.NewValue
-                Case 24 : ThisProperty.ThePropertyAddress.AddressPhone = theOverride.NewValue
-                Case 25 : ThisProperty.ThePropertyAddress.CellPhone = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressFirstName : ThisProperty.ThePropertyAddress.FirstName = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressLastName : ThisProperty.ThePropertyAddress.LastName = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine1 : ThisProperty.ThePropertyAddress.AddressLine1 = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine2 : ThisProperty.ThePropertyAddress.AddressLine2 = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressStreetSuffix : ThisProperty.ThePropertyAddress.StreetSuffixID = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressCounty : ThisProperty.ThePropertyAddress.CountyID = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressState : ThisProperty.ThePropertyAddress.StateID = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressZip : ThisProperty.ThePropertyAddress.Zip = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressCity : ThisProperty.ThePropertyAddress.City = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressPhone : ThisProperty.ThePropertyAddress.AddressPhone = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.PropertyAddressCellPhone : ThisProperty.ThePropertyAddress.CellPhone = theOverride.NewValue
 
 
-                Case 28 : ThisProperty.NFIPInfo.FloodWayID = theOverride.NewValue
-                Case 29 : ThisProperty.NFIPInfo.FirmZoneID = theOverride.NewValue
-                Case 30 : ThisProperty.NFIPInfo.FirmPanelNumber = theOverride.NewValue
-                Case 31 : ThisProperty.NFIPInfo.FirmPanelDate = theOverride.NewValue
-                Case 32 : ThisProperty.NFIPInfo.BaseFloodElevation = theOverride.NewValue
-                Case 33 : ThisProperty.NFIPInfo.Suffix = theOverride.NewValue
-                Case 34 : ThisProperty.NFIPInfo.CommunityName = theOverride.NewValue
-                Case 35 : ThisProperty.NFIPInfo.CommunityNameID = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.NFIPFloodwayID : ThisProperty.NFIPInfo.FloodWayID = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.NFIPFirmZoneID : ThisProperty.NFIPInfo.FirmZoneID = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.NFIPFirmPanelNumber : ThisProperty.NFIPInfo.FirmPanelNumber = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.NFIPFirmPanelDate : ThisProperty.NFIPInfo.FirmPanelDate = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.NFIPBaseFloodElevation : ThisProperty.NFIPInfo.BaseFloodElevation = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.NFIPSuffix : ThisProperty.NFIPInfo.Suffix = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.NFIPCommunityName : ThisProperty.NFIPInfo.CommunityName = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.NFIPCommunityNameID : ThisProperty.NFIPInfo.CommunityNameID = theOverride.NewValue
 
                 'structural tab
-                Case 36 : ThisProperty.TheAdjustments.FoundationID = theOverride.NewValue
-                Case 37 : ThisProperty.TheAdjustments.RoofingID = theOverride.NewValue
-                Case 38 : ThisProperty.TheAdjustments.SuperstructureID = theOverride.NewValue
-                Case 39 : ThisProperty.TheAdjustments.HVACID = theOverride.NewValue
-                Case 42 : ThisProperty.TheAdjustments.ExteriorFinishID = theOverride.NewValue
-                Case 43 : ThisProperty.TheAdjustments.StoryID = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.AdjustmentsFoundation : ThisProperty.TheAdjustments.FoundationID = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.AdjustmentsRoofing : ThisProperty.TheAdjustments.RoofingID = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.AdjustmentsSuperstructure : ThisProperty.TheAdjustments.SuperstructureID = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.AdjustmentsHVAC : ThisProperty.TheAdjustments.HVACID = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.AdjustmentsExteriorFinish : ThisProperty.TheAdjustments.ExteriorFinishID = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.AdjustmentsStory : ThisProperty.TheAdjustments.StoryID = theOverride.NewValue
 
                 'owner page
-                Case 49 : ThisProperty.OwnerAddress.FirstName = theOverride.NewValue
-                Case 50 : ThisProperty.OwnerAddress.LastName = theOverride.NewValue
-                Case 51 : ThisProperty.OwnerAddress.AddressLine1 = theOverride.NewValue
-                Case 52 : ThisProperty.OwnerAddress.AddressLine2 = theOverride.NewValue
-                Case 53 : ThisProperty.OwnerAddress.StreetSuffixID = theOverride.NewValue
-                Case 54 : ThisProperty.OwnerAddress.CountyID = theOverride.NewValue
-                Case 55 : ThisProperty.OwnerAddress.StateID = theOverride.NewValue
-                Case 56 : ThisProperty.OwnerAddress.Zip = theOverride.NewValue
-                Case 57 : ThisProperty.OwnerAddress.City = theOverride.NewValue
-                Case 58 : ThisProperty.OwnerAddress.AddressPhone = theOverride.NewValue
-                Case 60 : ThisProperty.OwnerAddress.CareOf = theOverride.NewValue
-                Case 64 : ThisProperty.OwnerAddress.SameChecked = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressFirstName : ThisProperty.OwnerAddress.FirstName = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressLastName : ThisProperty.OwnerAddress.LastName = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine1 : ThisProperty.OwnerAddress.AddressLine1 = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine2 : ThisProperty.OwnerAddress.AddressLine2 = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressStreetSuffix : ThisProperty.OwnerAddress.StreetSuffixID = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressCounty : ThisProperty.OwnerAddress.CountyID = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressState : ThisProperty.OwnerAddress.StateID = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressZip : ThisProperty.OwnerAddress.Zip = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressCity : ThisProperty.OwnerAddress.City = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressPhone : ThisProperty.OwnerAddress.AddressPhone = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressCareOf : ThisProperty.OwnerAddress.CareOf = theOverride.NewValue
+                Case Windows.CALMEVIOWindowsFields.OwnerAddressSameChecked : ThisProperty.OwnerAddress.SameChecked = theOverride.NewValue
 
             End Select
         Next
