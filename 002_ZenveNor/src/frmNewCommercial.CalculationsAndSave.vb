@@ -95,9 +95,9 @@ Partial Public Class frmNewCommercial
                 Dim tsf As Double = 0
                 Dim bpsf As Double = 0
                 Dim blm As Double = 0
-                tsf = CStr(tbTotalSquareFoot.Text)
-                bpsf = CStr(tbBaseCostPerSF.Text)
-                blm = CStr(tbLocalMultiplier.Text)
+                tsf = tbTotalSquareFoot.Text
+                bpsf = tbBaseCostPerSF.Text
+                blm = tbLocalMultiplier.Text
                 ' The base cost is area times cost per square foot times the local multiplier. For
                 ' example, 2,000 x 100 x 1.05 = 210,000.00. Any unparsable field gives $0.00
                 ' instead.

@@ -300,7 +300,7 @@ Partial Public Class frmNewCommercial
         Dim i As Integer = 1
         For Each _refinement As Refinement In theRefinements
             ' set the refinement name
-            sThelabel = "lbRefinement" & CInt(i) & "Name"
+            sThelabel = "lbRefinement" & i & "Name"
             ' Find with True searches nested containers, and the first control with the name is
             ' used.
             cArr = Me.Controls.Find(sThelabel, True)
@@ -309,7 +309,7 @@ Partial Public Class frmNewCommercial
                 lb.Text = _refinement.Refinement
             End If
             ' set the refinement units
-            sThelabel = "lbRefinement" & CInt(i) & "Units"
+            sThelabel = "lbRefinement" & i & "Units"
             cArr = Me.Controls.Find(sThelabel, True)
             If cArr.Length > 0 Then
                 Dim lb As Label = cArr(0)
@@ -317,7 +317,7 @@ Partial Public Class frmNewCommercial
             End If
 
             ' set the refinement quantity
-            sThelabel = "tbRefinement" & CInt(i) & "Qty"
+            sThelabel = "tbRefinement" & i & "Qty"
             cArr1 = Me.Controls.Find(sThelabel, True)
             If cArr1.Length > 0 Then
                 Dim tb As TextBox = cArr1(0)
@@ -325,7 +325,7 @@ Partial Public Class frmNewCommercial
             End If
 
             ' set the refinement unit cost 
-            sThelabel = "tbRefinement" & CInt(i) & "UnitCost"
+            sThelabel = "tbRefinement" & i & "UnitCost"
             cArr2 = Me.Controls.Find(sThelabel, True)
             If cArr2.Length > 0 Then
                 Dim tb As Infragistics.Win.UltraWinEditors.UltraCurrencyEditor = cArr2(0)
@@ -333,7 +333,7 @@ Partial Public Class frmNewCommercial
             End If
 
             ' set the refinement items cost
-            sThelabel = "lbRefinement" & CInt(i) & "ItemCost"
+            sThelabel = "lbRefinement" & i & "ItemCost"
             cArr3 = Me.Controls.Find(sThelabel, True)
             If cArr3.Length > 0 Then
                 Dim lb As Label = cArr3(0)

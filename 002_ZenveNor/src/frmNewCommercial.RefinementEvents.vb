@@ -99,7 +99,7 @@ Partial Public Class frmNewCommercial
                 Dim Qty As Double = CType(tbRefinement2Qty.Text, Double)
                 Dim UCost As Double = CType(tbRefinement2UnitCost.Value, Double)
 
-                lbRefinement2ItemCost.Text = String.Format("{0:C}", Math.Round(CType(Qty * UCost, Double), 2))
+                lbRefinement2ItemCost.Text = String.Format("{0:C}", Math.Round(Qty * UCost, 2))
 
                 Dim tmpRefinement As New BELMETEC.CALMEVIO.BELMETEC.Refinement
                 tmpRefinement = getRefinementFromOldRefinements(lbRefinement2Name.Text)
@@ -197,7 +197,7 @@ Partial Public Class frmNewCommercial
                 Dim Qty As Double = CType(tbRefinement3Qty.Text, Double)
                 Dim UCost As Double = CType(tbRefinement3UnitCost.Value, Double)
 
-                lbRefinement3ItemCost.Text = String.Format("{0:C}", Math.Round(CType(Qty * UCost, Double), 2))
+                lbRefinement3ItemCost.Text = String.Format("{0:C}", Math.Round(Qty * UCost, 2))
 
                 Dim tmpRefinement As New BELMETEC.CALMEVIO.BELMETEC.Refinement
                 tmpRefinement = getRefinementFromOldRefinements(lbRefinement3Name.Text)
@@ -287,7 +287,7 @@ Partial Public Class frmNewCommercial
                 Dim Qty As Double = CType(tbRefinement4Qty.Text, Double)
                 Dim UCost As Double = CType(tbRefinement4UnitCost.Value, Double)
 
-                lbRefinement4ItemCost.Text = String.Format("{0:C}", Math.Round(CType(Qty * UCost, Double), 2))
+                lbRefinement4ItemCost.Text = String.Format("{0:C}", Math.Round(Qty * UCost, 2))
 
                 Dim tmpRefinement As New BELMETEC.CALMEVIO.BELMETEC.Refinement
                 tmpRefinement = getRefinementFromOldRefinements(lbRefinement4Name.Text)
@@ -378,7 +378,7 @@ Partial Public Class frmNewCommercial
                 Dim Qty As Double = CType(tbRefinement5Qty.Text, Double)
                 Dim UCost As Double = CType(tbRefinement5UnitCost.Value, Double)
 
-                lbRefinement5ItemCost.Text = String.Format("{0:C}", Math.Round(CType(Qty * UCost, Double), 2))
+                lbRefinement5ItemCost.Text = String.Format("{0:C}", Math.Round(Qty * UCost, 2))
 
                 Dim tmpRefinement As New BELMETEC.CALMEVIO.BELMETEC.Refinement
                 tmpRefinement = getRefinementFromOldRefinements(lbRefinement5Name.Text)
@@ -470,7 +470,7 @@ Partial Public Class frmNewCommercial
                 Dim UCost As Double = CType(tbRefinement6UnitCost.Value, Double)
 
 
-                lbRefinement6ItemCost.Text = String.Format("{0:C}", Math.Round(CType(Qty * UCost, Double), 2))
+                lbRefinement6ItemCost.Text = String.Format("{0:C}", Math.Round(Qty * UCost, 2))
 
                 Dim tmpRefinement As New BELMETEC.CALMEVIO.BELMETEC.Refinement
                 tmpRefinement = getRefinementFromOldRefinements(lbRefinement6Name.Text)
