@@ -58,7 +58,7 @@ Partial Public Class frmNewResidential
                 Next
                 If index < 0 Then Continue For
                 TmpFactoredDamageItem = WorkingDamageItems(index)
-                TmpDamageItemPercentMultiplier = CDbl(TmpFactoredDamageItem.PercentMultiplier)
+                TmpDamageItemPercentMultiplier = TmpFactoredDamageItem.PercentMultiplier
                 TotalFactors = TmpDamageItemPercentMultiplier + tmpSelectedFoundationFactor.Percentage
                 TmpFactoredDamageItem.PercentMultiplier = TotalFactors
                 WorkingDamageItems(index) = TmpFactoredDamageItem
@@ -85,7 +85,7 @@ Partial Public Class frmNewResidential
                 Next
                 If index < 0 Then Continue For
                 TmpFactoredDamageItem = WorkingDamageItems(index)
-                TmpDamageItemPercentMultiplier = CDbl(TmpFactoredDamageItem.PercentMultiplier)
+                TmpDamageItemPercentMultiplier = TmpFactoredDamageItem.PercentMultiplier
                 TotalFactors = TmpDamageItemPercentMultiplier + tmpSelectedSuperStructureFactor.Percentage
                 TmpFactoredDamageItem.PercentMultiplier = TotalFactors
                 WorkingDamageItems(index) = TmpFactoredDamageItem
@@ -111,7 +111,7 @@ Partial Public Class frmNewResidential
                 Next
                 If index < 0 Then Continue For
                 TmpFactoredDamageItem = WorkingDamageItems(index)
-                TmpDamageItemPercentMultiplier = CDbl(TmpFactoredDamageItem.PercentMultiplier)
+                TmpDamageItemPercentMultiplier = TmpFactoredDamageItem.PercentMultiplier
                 TotalFactors = TmpDamageItemPercentMultiplier + tmpSelectedRoofingFactor.Percentage
                 TmpFactoredDamageItem.PercentMultiplier = TotalFactors
                 WorkingDamageItems(index) = TmpFactoredDamageItem
@@ -137,7 +137,7 @@ Partial Public Class frmNewResidential
                 Next
                 If index < 0 Then Continue For
                 TmpFactoredDamageItem = WorkingDamageItems(index)
-                TmpDamageItemPercentMultiplier = CDbl(TmpFactoredDamageItem.PercentMultiplier)
+                TmpDamageItemPercentMultiplier = TmpFactoredDamageItem.PercentMultiplier
                 TotalFactors = TmpDamageItemPercentMultiplier + tmpSelectedExteriorFinishFactor.Percentage
                 TmpFactoredDamageItem.PercentMultiplier = TotalFactors
                 WorkingDamageItems(index) = TmpFactoredDamageItem
@@ -164,7 +164,7 @@ Partial Public Class frmNewResidential
                 Next
                 If index < 0 Then Continue For
                 TmpFactoredDamageItem = WorkingDamageItems(index)
-                TmpDamageItemPercentMultiplier = CDbl(TmpFactoredDamageItem.PercentMultiplier)
+                TmpDamageItemPercentMultiplier = TmpFactoredDamageItem.PercentMultiplier
                 TotalFactors = TmpDamageItemPercentMultiplier + tmpSelectedHVACFactor.Percentage
                 TmpFactoredDamageItem.PercentMultiplier = TotalFactors
                 WorkingDamageItems(index) = TmpFactoredDamageItem

@@ -113,7 +113,7 @@ Partial Public Class frmNewResidential
             ' Example: items of 100.004 and 50 with a multiplier of 1.1 give (100.00 + 50.00) ×
             ' 1.1 = $165.00. If any label fails to parse, the whole statement is skipped and the
             ' previous total stays on screen.
-            lbTotalRefinementCost.Text = String.Format("{0:C}", (CDbl(tbLocalMultiplier.Text) * (1 * (CDbl(Math.Round(CDbl(lbRefinement1ItemCost.Text), 2)) + CDbl(Math.Round(CDbl(lbRefinement2ItemCost.Text), 2)) + CDbl(Math.Round(CDbl(lbRefinement3ItemCost.Text), 2)) + CDbl(Math.Round(CDbl(lbRefinement4ItemCost.Text), 2)) + CDbl(Math.Round(CDbl(lbRefinement5ItemCost.Text), 2)) + CDbl(Math.Round(CDbl(lbRefinement6ItemCost.Text), 2)) + CDbl(Math.Round(CDbl(Total7), 2)) + CDbl(Math.Round(CDbl(lbAddRefine1ItemCost.Text), 2)) + CDbl(Math.Round(CDbl(lbAddRefine2ItemCost.Text), 2)) + CDbl(Math.Round(CDbl(lbAddRefine3ItemCost.Text), 2)) + CDbl(Math.Round(CDbl(lbLumpSumRefine1ItemCost.Text), 2)) + CDbl(Math.Round(CDbl(lbLumpSumRefine2ItemCost.Text), 2))))))
+            lbTotalRefinementCost.Text = String.Format("{0:C}", (CDbl(tbLocalMultiplier.Text) * (1 * (Math.Round(CDbl(lbRefinement1ItemCost.Text), 2) + Math.Round(CDbl(lbRefinement2ItemCost.Text), 2) + Math.Round(CDbl(lbRefinement3ItemCost.Text), 2) + Math.Round(CDbl(lbRefinement4ItemCost.Text), 2) + Math.Round(CDbl(lbRefinement5ItemCost.Text), 2) + Math.Round(CDbl(lbRefinement6ItemCost.Text), 2) + Math.Round(Total7, 2) + Math.Round(CDbl(lbAddRefine1ItemCost.Text), 2) + Math.Round(CDbl(lbAddRefine2ItemCost.Text), 2) + Math.Round(CDbl(lbAddRefine3ItemCost.Text), 2) + Math.Round(CDbl(lbLumpSumRefine1ItemCost.Text), 2) + Math.Round(CDbl(lbLumpSumRefine2ItemCost.Text), 2)))))
 
         Catch ex As Exception
 
