@@ -276,8 +276,8 @@ Partial Public Class frmNewCommercial
         MyBase.OnMouseWheel(m)
         ' The cast assumes MouseWheel is raised with HandledMouseEventArgs; other args would throw
         ' here.
-        Dim HanMouse As HandledMouseEventArgs = CType(m, HandledMouseEventArgs)
-        HanMouse.Handled = True
+        Dim handledMouseEvent As HandledMouseEventArgs = CType(m, HandledMouseEventArgs)
+        handledMouseEvent.Handled = True
     End Sub
 
     Private Sub cbDepreciation_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbDepreciation.SelectedIndexChanged

@@ -94,14 +94,14 @@ Partial Public Class frmNewCommercial
             If cbNoPyhsicalDamage.CheckState = CheckState.Unchecked Then
                 Dim tsf As Double = 0
                 Dim bpsf As Double = 0
-                Dim blm As Double = 0
+                Dim localMultiplier As Double = 0
                 tsf = tbTotalSquareFoot.Text
                 bpsf = tbBaseCostPerSF.Text
-                blm = tbLocalMultiplier.Text
+                localMultiplier = tbLocalMultiplier.Text
                 ' The base cost is area times cost per square foot times the local multiplier. For
                 ' example, 2,000 x 100 x 1.05 = 210,000.00. Any unparsable field gives $0.00
                 ' instead.
-                lbBaseCost.Text = String.Format("{0:C}", tsf * bpsf * blm)
+                lbBaseCost.Text = String.Format("{0:C}", tsf * bpsf * localMultiplier)
 
             Else
                 lbBaseCost.Text = String.Format("{0:C}", 0.0)
@@ -218,7 +218,7 @@ Partial Public Class frmNewCommercial
             Dim listValues As Double = 0
             Dim difference As Double = 0
             Dim lbItemCostName As String
-            Dim A As Integer
+            Dim largestIndex As Integer
             Dim foundControlsCost As Control()
             Dim ObjlbCost As Label
             triValue = CDbl(lbTotalReplacementCost.Text)
@@ -247,19 +247,19 @@ Partial Public Class frmNewCommercial
                     If foundControlsCostRemove.Length > 0 Then
                         If i = 1 Then
                             objlbCostMax = CType(foundControlsCostRemove(0), Label)
-                            A = i
+                            largestIndex = i
                             listValues = CDbl(objlbCostMax.Text)
                         Else
                             objlbCostToRemove = CType(foundControlsCostRemove(0), Label)
                             If listValues < CDbl(objlbCostToRemove.Text) Then
-                                A = i
+                                largestIndex = i
                                 listValues = CDbl(objlbCostToRemove.Text)
                             End If
                         End If
                     End If
                 Next
                 'now adjust the largest value
-                Dim removeName As String = "lbItemCost" & A
+                Dim removeName As String = "lbItemCost" & largestIndex
                 Dim foundControlsRemove As Control()
                 foundControlsRemove = Me.Controls.Find(removeName, True)
                 If foundControlsRemove.Length > 0 Then
@@ -278,19 +278,19 @@ Partial Public Class frmNewCommercial
                     If foundControlsCostRemove.Length > 0 Then
                         If i = 1 Then
                             objlbCostMax = CType(foundControlsCostRemove(0), Label)
-                            A = i
+                            largestIndex = i
                             listValues = CDbl(objlbCostMax.Text)
                         Else
                             objlbCostToRemove = CType(foundControlsCostRemove(0), Label)
                             If listValues < CDbl(objlbCostToRemove.Text) And CDbl(objlbCostToRemove.Text) > 0 Then
-                                A = i
+                                largestIndex = i
                                 listValues = CDbl(objlbCostToRemove.Text)
                             End If
                         End If
                     End If
                 Next
                 'now adjust the largest value
-                Dim removeName As String = "lbItemCost" & A
+                Dim removeName As String = "lbItemCost" & largestIndex
                 Dim foundControlsRemove As Control()
                 foundControlsRemove = Me.Controls.Find(removeName, True)
                 If foundControlsRemove.Length > 0 Then

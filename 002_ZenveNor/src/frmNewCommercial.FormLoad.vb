@@ -26,12 +26,12 @@ Partial Public Class frmNewCommercial
             tbLocalMultiplier.Text = "1.0"
 
             If PropertyID Is Nothing Then
-                Dim qqqqd As New frmAssociateProperty
-                qqqqd.StructureType = "NonResidential"
-                If qqqqd.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+                Dim associateForm As New frmAssociateProperty
+                associateForm.StructureType = "NonResidential"
+                If associateForm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 End If
-                PropertyID = qqqqd.PropertyID
-                qqqqd.Dispose()
+                PropertyID = associateForm.PropertyID
+                associateForm.Dispose()
 
                 ' HardClose marks a cancelled association for the caller. Load stops here.
                 If PropertyID = "CancThis" Then
@@ -45,7 +45,7 @@ Partial Public Class frmNewCommercial
                 ' The prompt appears only for a new property with the load-defaults box unchecked,
                 ' and only when at least one default value exists. A checked box turns defaults on
                 ' without asking.
-                If PropertyID = "New" And qqqqd.cbdvLoadDefaultValues.CheckState = CheckState.Unchecked Then
+                If PropertyID = "New" And associateForm.cbdvLoadDefaultValues.CheckState = CheckState.Unchecked Then
                     'GOT TO GRAB THE DEFAULT VALUES HERE
                     Dim tmpDVColl As WT.DefaultValuesCollection = WT.DefaultValuesDB.getAllDefaultValues
                     If tmpDVColl.Count > 0 Then
@@ -60,7 +60,7 @@ Partial Public Class frmNewCommercial
                         useDefalutValues = youSure.theResult
                         youSure.Dispose()
                     End If
-                ElseIf qqqqd.cbdvLoadDefaultValues.CheckState = CheckState.Checked Then
+                ElseIf associateForm.cbdvLoadDefaultValues.CheckState = CheckState.Checked Then
                     useDefalutValues = True
 
                 End If
