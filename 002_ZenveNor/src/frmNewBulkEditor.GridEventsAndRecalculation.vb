@@ -488,16 +488,16 @@ Partial Public Class frmNewBulkEditor
     ''' the type has no items.
     ''' </summary>
     Private Function populateDamageItems(ByVal resTypeID As Integer, ByVal replacementCost As Double) As ArrayList
-        Dim foo As New ArrayList
+        Dim damageItemList As New ArrayList
         Dim damageItems As DamageItemCollection
         Dim damageItem As DamageItem
 
         damageItems = DamageItem.getDamageItemByTypeID(resTypeID)
         For Each damageItem In damageItems
-            foo.Add(damageItem)
+            damageItemList.Add(damageItem)
         Next
 
-        Return foo
+        Return damageItemList
     End Function
 
 End Class
