@@ -136,7 +136,6 @@ Partial Public Class frmNewBulkEditor
                 ' blocks the generic save and selects the damage recalculation block.
                 Dim bIsDamageType As Boolean = False
 
-                Dim sUseOnlyMatchingCode As String = ""
                 Dim sTableName As String = ""
                 Dim sPrimaryKey As String = ""
                 Dim sWhereClause As String = ""

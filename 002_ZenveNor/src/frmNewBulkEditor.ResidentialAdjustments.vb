@@ -16,7 +16,6 @@ Partial Public Class frmNewBulkEditor
                            ByVal exteriorFinish As Double, ByVal interiorFinish As Double, ByVal doorWindows As Double, ByVal cabCounters As Double, _
                            ByVal floorFinish As Double, ByVal plumbing As Double, ByVal electrical As Double, _
                            ByVal appliances As Double, ByVal hvac As Double, ByVal skirting As Double) As Double
-        Dim damageFactorFound As Boolean = False
         Dim foundationFactors As FoundationFactorCollection
         Dim foundationPercentCheck As Double
         Dim onePercent As Double = 0
@@ -314,7 +313,6 @@ Partial Public Class frmNewBulkEditor
         margin = 0
         If differenceFound <> 0 Then
             If differenceFound > 0 Then
-                Dim differencePerDamageItem As Double = 0
                 For x As Integer = 0 To 11
                     Dim InitialCalc2 As Double = 0
 

@@ -290,7 +290,6 @@ Partial Public Class frmNewCommercial
         ' Index 0 is the empty choice. At most three fields are allowed, one for each of the gbCF1
         ' to gbCF3 panels.
         If cbCustomeFields.SelectedIndex > 0 And WorkCustomFields.Count < 3 Then
-            Dim nc As Integer = WorkCustomFields.Count
             WorkCustomFields.add(CType(cbCustomeFields.SelectedItem, CALMEVIO.BELMETEC.CustomField))
             ReLoadCustomFieldPanel("")
         End If

@@ -1327,7 +1327,6 @@ Public Class frmNewProperty
     Private Sub btAddField_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btAddField.Click
         If cbCustomeFields.SelectedIndex > 0 And WorkCustomFields.Count < 3 Then
             ' add to WorkCustomFieldCollection
-            Dim index As Integer = WorkCustomFields.Count
             WorkCustomFields.add(cbCustomeFields.SelectedItem)
             ' reload the panel
             ReLoadCustomFieldPanel()

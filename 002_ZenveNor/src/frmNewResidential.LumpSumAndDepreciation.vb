@@ -471,9 +471,6 @@ Partial Public Class frmNewResidential
     End Sub
     Private Sub CalculateDeprciation()
         Dim years As Integer = 0
-        Dim DepStartYears As Integer = 0
-        Dim DepStartYears2 As Integer = 0
-        Dim DepStartYears3 As Integer = 0
         DepBasedOnAge = 0
         Dim Yearsold As Object
 

@@ -383,8 +383,6 @@ Partial Public Class frmNewResidential
         ' gbCF1 to gbCF3.
         If cbCustomeFields.SelectedIndex > 0 And WorkCustomFields.Count < 3 Then
 
-            Dim i As Integer = WorkCustomFields.Count
-
             WorkCustomFields.add(cbCustomeFields.SelectedItem)
 
             ReLoadCustomFieldPanel("")
