@@ -509,9 +509,8 @@ Partial Public Class frmNewCommercial
                 End If
             End If
         Catch ex As Exception
-            Dim compname As String = Me.Name
             Dim values As New System.Collections.Specialized.NameValueCollection
-            values.Add("Form Name", compname)
+            values.Add("Form Name", Me.Name)
             values.Add("Date / Time", Now)
             values.Add("Stack Trace", ex.StackTrace)
             values.Add("The Source", ex.Source)

@@ -69,8 +69,7 @@ Partial Public Class frmNewCommercial
             ' saved.
             If sName.Length > 1 Then
                 Dim refineID As Integer
-                Dim theRefinementNameName As String = sName
-                refineID = CALMEVIO.BELMETEC.Refinement.getRefinementID(theRefinementNameName)
+                refineID = CALMEVIO.BELMETEC.Refinement.getRefinementID(sName)
 
                 ' Text that is not numeric is saved as zero rather than rejected.
                 If IsNumeric(sQuantity) Then

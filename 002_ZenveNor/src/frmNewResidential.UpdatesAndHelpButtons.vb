@@ -100,8 +100,7 @@ Partial Public Class frmNewResidential
             ' refinement record.
             If RefText.Length > 1 Then
 
-                Dim theRef As String = RefText
-                Dim RefID As Integer = gCALMEVIO.Refinement.getRefinementID(theRef)
+                Dim RefID As Integer = gCALMEVIO.Refinement.getRefinementID(RefText)
 
                 ' A non-numeric quantity or unit cost is saved as 0.
                 If IsNumeric(QtyText) Then Qty = CType(QtyText, Double) Else Qty = 0
