@@ -24,7 +24,7 @@ Partial Class ucExportView
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim Appearance1 As Infragistics.Win.Appearance = New Infragistics.Win.Appearance
-        Dim BOB As Infragistics.Win.UltraWinGrid.UltraGridBand = New Infragistics.Win.UltraWinGrid.UltraGridBand("Band 0", -1)
+        Dim UltraGridBand1 As Infragistics.Win.UltraWinGrid.UltraGridBand = New Infragistics.Win.UltraWinGrid.UltraGridBand("Band 0", -1)
         Dim Export_Assessment As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("Export Assessment")
         Dim Assessment_Date As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("Assessment Date")
         Dim Percent_Damaged As Infragistics.Win.UltraWinGrid.UltraGridColumn = New Infragistics.Win.UltraWinGrid.UltraGridColumn("Percent Damaged", 0)
@@ -125,7 +125,7 @@ Partial Class ucExportView
         Appearance1.BorderColor = System.Drawing.SystemColors.InactiveCaption
         Me.UltraGrid1.DisplayLayout.Appearance = Appearance1
         Me.UltraGrid1.DisplayLayout.AutoFitStyle = Infragistics.Win.UltraWinGrid.AutoFitStyle.ExtendLastColumn
-        BOB.Columns.AddRange(New Object() {Export_Assessment, Assessment_Date, Percent_Damaged, Inspector_Name, AssessmentID, APropertyID})
+        UltraGridBand1.Columns.AddRange(New Object() {Export_Assessment, Assessment_Date, Percent_Damaged, Inspector_Name, AssessmentID, APropertyID})
         Export_Assessment.Header.VisiblePosition = 0
         Export_Assessment.Style = Infragistics.Win.UltraWinGrid.ColumnStyle.CheckBox
         Export_Assessment.Width = 138
@@ -143,7 +143,7 @@ Partial Class ucExportView
         APropertyID.CellActivation = Infragistics.Win.UltraWinGrid.Activation.NoEdit
         APropertyID.Header.VisiblePosition = 5
         APropertyID.Hidden = True
-        Me.UltraGrid1.DisplayLayout.BandsSerializer.Add(BOB)
+        Me.UltraGrid1.DisplayLayout.BandsSerializer.Add(UltraGridBand1)
         Me.UltraGrid1.DisplayLayout.BorderStyle = Infragistics.Win.UIElementBorderStyle.Solid
         Me.UltraGrid1.DisplayLayout.CaptionVisible = Infragistics.Win.DefaultableBoolean.[False]
         Appearance2.BackColor = System.Drawing.SystemColors.ActiveBorder
