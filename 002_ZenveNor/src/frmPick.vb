@@ -648,8 +648,7 @@ Public Class frmPick
                 For Each theAssessmentPreview As AssessmentPreview In thePreviewCol
                     Try
 
-                        Dim passVar As Boolean = CheckForKML(aProperty, theAssessmentPreview)
-                        If passVar = True Then
+                        If CheckForKML(aProperty, theAssessmentPreview) = True Then
 
                             Dim theComment As String = ""
                             Try
