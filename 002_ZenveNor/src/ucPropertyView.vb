@@ -247,7 +247,7 @@ Public Class ucPropertyView
                         ' Requires the control to be on a form, since ParentForm is used. The
                         ' dialog's corner goes 150 px up and left of the form centre; a form at
                         ' (100, 50) sized 1000x800 puts it at (450, 300).
-                        Dim mainFormLocation As Point = CType(ParentForm.PointToScreen(New Point(0, 0)), Point)
+                        Dim mainFormLocation As Point = ParentForm.PointToScreen(New Point(0, 0))
                         Dim xCoord As Integer = CType((mainFormLocation.X + (ParentForm.Width / 2)) - 150, Integer)
                         Dim yCoord As Integer = CType((mainFormLocation.Y + (ParentForm.Height / 2)) - 150, Integer)
                         Dim formPoint As New System.Drawing.Point(xCoord, yCoord)
