@@ -46,10 +46,10 @@ Public Class ucPropertyView
             btnExpandCollapse.Text = "-"
         End If
     End Sub
-    Private Sub ucSearchResultsView_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseEnter
+    Private Sub ucPropertyView_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseEnter
         Me.BackColor = Color.FromArgb(209, 236, 253)
     End Sub
-    Private Sub ucSearchResultsView_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave
+    Private Sub ucPropertyView_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave
         Me.BackColor = Color.Gainsboro
     End Sub
     Public Sub CheckAll()
