@@ -95,7 +95,7 @@ Public Class frmSetDataBase
     ''' In "New" mode the dialog cannot be closed until a database has been saved or Exit
     ''' Application was chosen.
     ''' </summary>
-    Private Sub frmGetMeasure_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmSetDataBase_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If Mode = "New" And Not didSave And Not doExit Then
             e.Cancel = True
             Exit Sub
