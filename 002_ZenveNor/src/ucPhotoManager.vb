@@ -268,9 +268,6 @@ Public Class ucPhotoManager
     End Sub
 
     ''' <summary>
-    ''' Callback required by GetThumbnailImage. Returning False never asks for an abort.
-    ''' </summary>
-    ''' <summary>
     ''' Reads a stored photo or a type logo through the file layer, which takes the program's "\" and
     ''' lower-cased paths under Mono; GDI+ itself would be handed the path as it stands.
     ''' </summary>
@@ -278,6 +275,9 @@ Public Class ucPhotoManager
         Return Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(path)))
     End Function
 
+    ''' <summary>
+    ''' Callback required by GetThumbnailImage. Returning False never asks for an abort.
+    ''' </summary>
     Private Function ThumbNailAbort() As Boolean
         Return False
     End Function
