@@ -403,12 +403,12 @@ Public Class ucPhotoManager
                             '' If file is pic then copy it to the application folder then display in the picturebox
                             Dim origImage As New Bitmap(OriginalFileLocation)
 
-                            Dim res100 As Integer = 20
+                            Dim dpi As Integer = 20
                             Dim thmrec As New Rectangle(0, 0, 20, 20)
 
                             ' SetResolution only changes the DPI stored with the image. The pixel
                             ' width and height of the saved copy are unchanged.
-                            origImage.SetResolution(res100, res100)
+                            origImage.SetResolution(dpi, dpi)
 
                             origImage.Save((Me.OUTGOINGDIRECTORY & "\" & OriginalFileName).Replace("\", "/"))
                             Me.NewFileName = OriginalFileName
@@ -475,10 +475,10 @@ Public Class ucPhotoManager
                         '' If file is pic then copy it to the application folder then display in the picturebox
                         Dim origImage As New Bitmap(OriginalFileLocation)
 
-                        Dim res100 As Integer = 20
+                        Dim dpi As Integer = 20
                         Dim thmrec As New Rectangle(0, 0, 20, 20)
 
-                        origImage.SetResolution(res100, res100)
+                        origImage.SetResolution(dpi, dpi)
 
                         ' The preview loads from the source file, before the copy is saved to the
                         ' attachments folder.
