@@ -214,8 +214,7 @@ Public Class ucPhotoManager
                     lbTHMName.Text = strOUT
                     ' Name holds the full stored path, which docLabel_Click opens.
                     lbTHMName.Name = sFileName
-                    Dim myNewDoc As System.Drawing.Font = New System.Drawing.Font("Microsoft Sans Serif", 8, System.Drawing.FontStyle.Underline)
-                    lbTHMName.Font = myNewDoc
+                    lbTHMName.Font = New System.Drawing.Font("Microsoft Sans Serif", 8, System.Drawing.FontStyle.Underline)
                     AddHandler lbTHMName.Click, AddressOf docLabel_Click
                     picTHMPanel.Controls.Add(lbTHMName)
 
