@@ -537,14 +537,14 @@ Public Class frmSynAssignments
         ' entries for the same AssignmentID give one parent row with three child rows.
         For Each aStatus As Assignment In theStatuses
 
-            Dim does As Boolean = True
+            Dim isNewAssignment As Boolean = True
             For Each aSARow As DataRow In theAssignments.Rows
                 If aSARow("AssignmentID") = aStatus.AssignmentID Then
-                    does = False
+                    isNewAssignment = False
                 End If
             Next
 
-            If does Then
+            If isNewAssignment Then
                 Dim newAssignmentRow As DataRow = theAssignments.NewRow
                 newAssignmentRow(0) = aStatus.AssignmentID
                 ' With parts 12, Oak, Ave, Dover, Kent, DE and 19901 this gives "12 Oak Ave, Dover
