@@ -356,10 +356,10 @@ Public Class frmLShaped
             LengthA = tbLengthA.Text
             ' checkLength may also fill in the total or the other length. checking is True while
             ' it writes, so those boxes are not parsed again.
-            Dim a As Boolean = checkLength()
+            Dim lengthsOK As Boolean = checkLength()
             ' On a failed check only this box is reset to 0, and the other lengths keep their
             ' values. Clearing checking re-enables parsing in the TextChanged handlers.
-            If a = False Then
+            If lengthsOK = False Then
                 tbLengthA.Text = "0"
                 tbLengthA.SelectAll()
                 LengthA = 0
@@ -402,8 +402,8 @@ Public Class frmLShaped
     Private Sub tbLengthB_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbLengthB.LostFocus
         Try
             LengthB = tbLengthB.Text
-            Dim a As Boolean = checkLength()
-            If a = False Then
+            Dim lengthsOK As Boolean = checkLength()
+            If lengthsOK = False Then
                 tbLengthB.Text = "0"
                 tbLengthB.SelectAll()
                 LengthB = 0
@@ -443,8 +443,8 @@ Public Class frmLShaped
     Private Sub tbTotalLength_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbTotalLength.LostFocus
         Try
             TotalLength = tbTotalLength.Text
-            Dim a As Boolean = checkLength()
-            If a = False Then
+            Dim lengthsOK As Boolean = checkLength()
+            If lengthsOK = False Then
                 tbTotalLength.Text = "0"
                 tbTotalLength.SelectAll()
                 TotalLength = 0
@@ -484,8 +484,8 @@ Public Class frmLShaped
     Private Sub tbWidthA_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbWidthA.LostFocus
         Try
             WidthA = tbWidthA.Text
-            Dim a As Boolean = checkWidth()
-            If a = False Then
+            Dim widthOK As Boolean = checkWidth()
+            If widthOK = False Then
                 tbWidthA.Text = "0"
                 tbWidthA.SelectAll()
                 WidthA = 0
@@ -529,8 +529,8 @@ Public Class frmLShaped
     Private Sub tbWidthB_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbWidthB.LostFocus
         Try
             WidthB = tbWidthB.Text
-            Dim a As Boolean = checkWidth()
-            If a = False Then
+            Dim widthOK As Boolean = checkWidth()
+            If widthOK = False Then
                 tbWidthB.Text = "0"
                 tbWidthB.SelectAll()
                 WidthB = 0
@@ -574,8 +574,8 @@ Public Class frmLShaped
     Private Sub tbTotalWidth_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbTotalWidth.LostFocus
         Try
             TotalWidth = tbTotalWidth.Text
-            Dim a As Boolean = checkWidth()
-            If a = False Then
+            Dim widthOK As Boolean = checkWidth()
+            If widthOK = False Then
                 tbTotalWidth.Text = "0"
                 tbTotalWidth.SelectAll()
                 TotalWidth = 0
