@@ -481,14 +481,14 @@ Public Class frmSquareFootCalculator
 
                         pbText = pbTextArray(0)
 
-                        Dim squareShapeCount As Integer = 0
+                        Dim LShapeCount As Integer = 0
                         For Each ls As BELMETEC.CALMEVIO.BELMETEC.LShape In PassOutSquareFoot.LShapes
                             If ls.LShapeID = pbText Then
-                                PassOutSquareFoot.LShapes.RemoveAt(squareShapeCount)
+                                PassOutSquareFoot.LShapes.RemoveAt(LShapeCount)
                                 PassOutSquareFoot.LShapes.add(theform.TheLShape)
                                 Exit For
                             Else
-                                squareShapeCount += 1
+                                LShapeCount += 1
 
                             End If
                         Next
@@ -525,14 +525,14 @@ Public Class frmSquareFootCalculator
 
                         pbText = pbTextArray(0)
 
-                        Dim squareShapeCount As Integer = 0
+                        Dim TShapeCount As Integer = 0
                         For Each ts As BELMETEC.CALMEVIO.BELMETEC.TShape In PassOutSquareFoot.TShapes
                             If ts.TShapeID = pbText Then
-                                PassOutSquareFoot.TShapes.RemoveAt(squareShapeCount)
+                                PassOutSquareFoot.TShapes.RemoveAt(TShapeCount)
                                 PassOutSquareFoot.TShapes.add(theform.TheTShape)
                                 Exit For
                             Else
-                                squareShapeCount += 1
+                                TShapeCount += 1
 
                             End If
                         Next
@@ -568,14 +568,14 @@ Public Class frmSquareFootCalculator
 
                         pbText = pbTextArray(0)
 
-                        Dim squareShapeCount As Integer = 0
+                        Dim UShapeCount As Integer = 0
                         For Each us As BELMETEC.CALMEVIO.BELMETEC.UShape In PassOutSquareFoot.UShapes
                             If us.UShapeID = pbText Then
-                                PassOutSquareFoot.UShapes.RemoveAt(squareShapeCount)
+                                PassOutSquareFoot.UShapes.RemoveAt(UShapeCount)
                                 PassOutSquareFoot.UShapes.add(theform.TheUShape)
                                 Exit For
                             Else
-                                squareShapeCount += 1
+                                UShapeCount += 1
 
                             End If
                         Next
@@ -611,14 +611,14 @@ Public Class frmSquareFootCalculator
 
                         pbText = pbTextArray(0)
 
-                        Dim squareShapeCount As Integer = 0
+                        Dim NoShapeCount As Integer = 0
                         For Each ns As BELMETEC.CALMEVIO.BELMETEC.NoShape In PassOutSquareFoot.NoShapes
                             If ns.NoShapeID = pbText Then
-                                PassOutSquareFoot.NoShapes.RemoveAt(squareShapeCount)
+                                PassOutSquareFoot.NoShapes.RemoveAt(NoShapeCount)
                                 PassOutSquareFoot.NoShapes.add(theform.NoShapeSelected)
                                 Exit For
                             Else
-                                squareShapeCount += 1
+                                NoShapeCount += 1
 
                             End If
                         Next
