@@ -555,7 +555,7 @@ Public Class frmShowErrors
             Case "MaskedTextBox"
                 Dim ctrlFound() As Control = theForm.Controls.Find(e.Cell.Row.Cells("ControlID").Value, True)
                 If ctrlFound.Length > 0 Then
-                    Dim theRTB As MaskedTextBox = ctrlFound(0)
+                    Dim theMaskedTextBox As MaskedTextBox = ctrlFound(0)
                     ' The same tbInspector substring rule sends tbInspectorPhoneNumber to tab 1
                     ' and the building and mailing phone fields to tab 0.
                     If ctrlFound(0).Name.Contains("tbInspector") Then
@@ -564,8 +564,8 @@ Public Class frmShowErrors
                         theForm.tabControlMain.SelectedIndex = 0
                     End If
 
-                    theRTB.SelectAll()
-                    theRTB.Focus()
+                    theMaskedTextBox.SelectAll()
+                    theMaskedTextBox.Focus()
                     Me.Close()
                 End If
         End Select
