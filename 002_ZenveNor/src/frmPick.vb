@@ -195,11 +195,11 @@ Public Class frmPick
         If theDataBaseType = "Server" Or theDataBaseType = "Client" Or theDataBaseType = "Stand Alone" Then
 
             Me.Cursor = Cursors.WaitCursor
-            Dim testReportForm As New frmReport
-            testReportForm.AssessmentID = "All"
-            testReportForm.MdiParent = ParentForm
-            testReportForm.ReportTitle = cboReports.SelectedItem
-            testReportForm.Show()
+            Dim reportForm As New frmReport
+            reportForm.AssessmentID = "All"
+            reportForm.MdiParent = ParentForm
+            reportForm.ReportTitle = cboReports.SelectedItem
+            reportForm.Show()
             Me.Cursor = Cursors.Default
 
         Else
