@@ -121,25 +121,25 @@ Public Class frmSearchAssignments
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' The list is exported as it is bound to the grid, so the grid must already hold data.
         Me.Cursor = Cursors.WaitCursor
-        Dim tempp1, tempp2, tempp3, tempPoint1 As Drawing.Point
+        Dim messageLocation, parentCorner, parentCentre, tempPoint1 As Drawing.Point
         Dim tempString As String = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Desktop) & "\"
         System.IO.Directory.CreateDirectory(tempString)
         Dim theFileName As String = CheckFileName("AssignmentData")
         UltraGridExcelExporter1.Export(Me.UltraGrid1, tempString & theFileName)
-        tempp1 = New Drawing.Point()
+        messageLocation = New Drawing.Point()
 
-        tempp2 = frmMDIParent.PointToScreen(New Drawing.Point(0, 0))
+        parentCorner = frmMDIParent.PointToScreen(New Drawing.Point(0, 0))
         ' Finds the centre of the MDI parent on screen. The "/" gives a Double that is rounded on
         ' assignment to the Integer X, so a width of 1001 gives 500.5, which rounds to 500.
-        tempp3.X = tempp2.X + (My.Forms.frmMDIParent.Width / 2)
-        tempp3.Y = tempp2.Y + (My.Forms.frmMDIParent.Height / 2)
-        tempp1.X = tempp3.X
-        tempp1.Y = tempp3.Y
+        parentCentre.X = parentCorner.X + (My.Forms.frmMDIParent.Width / 2)
+        parentCentre.Y = parentCorner.Y + (My.Forms.frmMDIParent.Height / 2)
+        messageLocation.X = parentCentre.X
+        messageLocation.Y = parentCentre.Y
 
         My.Forms.frmMessage.BannerText = "Assignment Data"
         My.Forms.frmMessage.theMessage = "The data has been save here : " & tempString & theFileName
         My.Forms.frmMessage.StartPosition = FormStartPosition.Manual
-        My.Forms.frmMessage.Location = tempp1
+        My.Forms.frmMessage.Location = messageLocation
         My.Forms.frmMessage.ShowDialog()
 
         Me.Cursor = Cursors.Default
