@@ -14,18 +14,18 @@ Public Class UShapeDB
     ''' rather than Nothing. Only the first row is read; any further matching rows are ignored.
     ''' </summary>
     Public Shared Function getUShape(ByVal UShapeID As String, ByVal TheType As String) As UShape
-        Dim conLuther As New OleDbConnection(ConnectionString("Local"))
-        conLuther.Open()
+        Dim localConnection As New OleDbConnection(ConnectionString("Local"))
+        localConnection.Open()
 
         Dim cmdGetUShapeFromLocal As New OleDbCommand
         ' The comparison is exact, so a caller passing a differently cased type string will
         ' silently read the assessment table.
         If TheType = "Property" Then
             cmdGetUShapeFromLocal.CommandText = "qryGetUShape_Property"
-            cmdGetUShapeFromLocal.Connection = conLuther
+            cmdGetUShapeFromLocal.Connection = localConnection
         Else
             cmdGetUShapeFromLocal.CommandText = "qryGetUShape_Assessment"
-            cmdGetUShapeFromLocal.Connection = conLuther
+            cmdGetUShapeFromLocal.Connection = localConnection
         End If
 
         cmdGetUShapeFromLocal.CommandType = CommandType.StoredProcedure
@@ -77,7 +77,7 @@ Public Class UShapeDB
             ' The reader is closed before the connection, which is the order ADO.NET expects for a
             ' reader bound to that connection.
             If Not drUShape Is Nothing Then drUShape.Close()
-            conLuther.Close()
+            localConnection.Close()
         End Try
     End Function
 
@@ -89,17 +89,17 @@ Public Class UShapeDB
     Public Shared Sub addUShape(ByVal Item As UShape, _
         ByVal TheType As String)
 
-        Dim conLuther As New OleDbConnection(ConnectionString("Local"))
-        conLuther.Open()
+        Dim localConnection As New OleDbConnection(ConnectionString("Local"))
+        localConnection.Open()
         Try
 
         Dim cmdAddUShape As New OleDbCommand
         If TheType = "Property" Then
             cmdAddUShape.CommandText = "qryAddUShape_Property"
-            cmdAddUShape.Connection = conLuther
+            cmdAddUShape.Connection = localConnection
         Else
             cmdAddUShape.CommandText = "qryAddUShape_Assessment"
-            cmdAddUShape.Connection = conLuther
+            cmdAddUShape.Connection = localConnection
         End If
 
 
@@ -206,7 +206,7 @@ Public Class UShapeDB
         drAddUShapeToLocal.Close()
 
         Finally
-        conLuther.Close()
+        localConnection.Close()
         End Try
     End Sub
 
@@ -223,17 +223,17 @@ Public Class UShapeDB
         ByVal DescriptionC As String, ByVal InnerLength As Double, ByVal InnerWidth As Double, _
         ByVal InnerStories As Double, ByVal TheType As String)
 
-        Dim conLuther As New OleDbConnection(ConnectionString("Local"))
-        conLuther.Open()
+        Dim localConnection As New OleDbConnection(ConnectionString("Local"))
+        localConnection.Open()
         Try
 
         Dim cmdUpdUShapeOnLocal As New OleDbCommand
         If TheType = "Property" Then
             cmdUpdUShapeOnLocal.CommandText = "qryUpdUShape_Property"
-            cmdUpdUShapeOnLocal.Connection = conLuther
+            cmdUpdUShapeOnLocal.Connection = localConnection
         Else
             cmdUpdUShapeOnLocal.CommandText = "qryUpdUShape_Assessment"
-            cmdUpdUShapeOnLocal.Connection = conLuther
+            cmdUpdUShapeOnLocal.Connection = localConnection
         End If
 
         cmdUpdUShapeOnLocal.CommandType = CommandType.StoredProcedure
@@ -326,7 +326,7 @@ Public Class UShapeDB
         drUpdUShapeToLocal.Close()
 
         Finally
-        conLuther.Close()
+        localConnection.Close()
         End Try
     End Sub
 
@@ -337,18 +337,18 @@ Public Class UShapeDB
     Public Shared Sub delUShape(ByVal UShapeID As String, _
         ByVal TheType As String)
 
-        Dim conLuther As New OleDbConnection(ConnectionString("Local"))
+        Dim localConnection As New OleDbConnection(ConnectionString("Local"))
         Dim drDelUShapeFromLocal As OleDbDataReader
-        conLuther.Open()
+        localConnection.Open()
         Try
 
         Dim cmdDelUShapeFromLocal As New OleDbCommand
         If TheType = "Property" Then
             cmdDelUShapeFromLocal.CommandText = "qryDelUShape_Property"
-            cmdDelUShapeFromLocal.Connection = conLuther
+            cmdDelUShapeFromLocal.Connection = localConnection
         Else
             cmdDelUShapeFromLocal.CommandText = "qryDelUShape_Assessment"
-            cmdDelUShapeFromLocal.Connection = conLuther
+            cmdDelUShapeFromLocal.Connection = localConnection
         End If
 
 
@@ -363,7 +363,7 @@ Public Class UShapeDB
             cmdDelUShapeFromLocal.ExecuteReader
 
         Finally
-        conLuther.Close()
+        localConnection.Close()
         End Try
         drDelUShapeFromLocal.Close()
     End Sub
@@ -379,20 +379,20 @@ Public Class UShapeDB
         Dim colUShapes As New UShapeCollection
 
         'Local Database
-        Dim conLuther As New OleDbConnection
+        Dim localConnection As New OleDbConnection
         ' The connection comes from getLocalDatabaseConnection instead of being opened from
         ' ConnectionString("Local"). The OleDbConnection created on the line above is replaced and
         ' never opened.
-        conLuther = TheDataBaseConnection.getLocalDatabaseConnection
+        localConnection = TheDataBaseConnection.getLocalDatabaseConnection
 
 
         Dim cmdGetAllUShapesFromLocal As New OleDbCommand
         If TheType = "Property" Then
             cmdGetAllUShapesFromLocal.CommandText = "qryGetAllUShapes_Property"
-            cmdGetAllUShapesFromLocal.Connection = conLuther
+            cmdGetAllUShapesFromLocal.Connection = localConnection
         Else
             cmdGetAllUShapesFromLocal.CommandText = "qryGetAllUShapes_Assessment"
-            cmdGetAllUShapesFromLocal.Connection = conLuther
+            cmdGetAllUShapesFromLocal.Connection = localConnection
         End If
 
         cmdGetAllUShapesFromLocal.CommandType = CommandType.StoredProcedure
@@ -453,16 +453,16 @@ Public Class UShapeDB
         ByVal TheType As String) As UShapeCollection
         Dim colUShapes As New UShapeCollection
 
-        Dim conBigWilly As New OleDbConnection(ConnectionString("Server"))
-        conBigWilly.Open()
+        Dim serverConnection As New OleDbConnection(ConnectionString("Server"))
+        serverConnection.Open()
 
         Dim cmdGetAllUShapesFromServer As New OleDbCommand
         If TheType = "Property" Then
             cmdGetAllUShapesFromServer.CommandText = "qryGetAllUShapes_Property"
-            cmdGetAllUShapesFromServer.Connection = conBigWilly
+            cmdGetAllUShapesFromServer.Connection = serverConnection
         Else
             cmdGetAllUShapesFromServer.CommandText = "qryGetAllUShapes_Assessment"
-            cmdGetAllUShapesFromServer.Connection = conBigWilly
+            cmdGetAllUShapesFromServer.Connection = serverConnection
         End If
 
 
@@ -510,7 +510,7 @@ Public Class UShapeDB
         Finally
             ' Here both the reader and this method's own connection are closed, in that order.
             If Not drAllUShapes Is Nothing Then drAllUShapes.Close()
-            conBigWilly.Close()
+            serverConnection.Close()
         End Try
 
         Return colUShapes
@@ -521,13 +521,13 @@ Public Class UShapeDB
     ''' the shape came from, and there is no type argument to select the assessment table.
     ''' </summary>
     Public Shared Sub AddUShapeToAssignmentServer(ByVal Item As UShape)
-        Dim conBigWilly As New OleDbConnection(ConnectionString("Server"))
-        conBigWilly.Open()
+        Dim serverConnection As New OleDbConnection(ConnectionString("Server"))
+        serverConnection.Open()
         Try
 
         Dim cmdAddUShape As New OleDbCommand
         cmdAddUShape.CommandText = "qryAddUShape_Property"
-        cmdAddUShape.Connection = conBigWilly
+        cmdAddUShape.Connection = serverConnection
 
         cmdAddUShape.CommandType = CommandType.StoredProcedure
 
@@ -626,7 +626,7 @@ Public Class UShapeDB
 
         drAddUShapeToServer.Close()
         Finally
-        conBigWilly.Close()
+        serverConnection.Close()
         End Try
     End Sub
 End Class
