@@ -103,8 +103,8 @@ Public Class OutputSummaryDB
 
         ' ExecuteReader runs the action query. The reader is closed at once and nothing is
         ' read from it.
-        Dim testAdmin As OleDbDataReader = dbCommand.ExecuteReader()
-        testAdmin.Close()
+        Dim dbReader As OleDbDataReader = dbCommand.ExecuteReader()
+        dbReader.Close()
 
         Finally
         DBConnection.Close()
@@ -207,8 +207,8 @@ Public Class OutputSummaryDB
 
         ' As in the local insert, the reader only carries out the query and holds no rows to
         ' read.
-        Dim testAdmin As OleDbDataReader = dbCommand.ExecuteReader()
-        testAdmin.Close()
+        Dim dbReader As OleDbDataReader = dbCommand.ExecuteReader()
+        dbReader.Close()
 
         Finally
         DBConnection.Close()
@@ -309,8 +309,8 @@ Public Class OutputSummaryDB
 
         ' The reader runs the update and is closed straight away. If no record has this ID, no
         ' row changes and this code raises no error.
-        Dim testAdmin As OleDbDataReader = dbCommand.ExecuteReader()
-        testAdmin.Close()
+        Dim dbReader As OleDbDataReader = dbCommand.ExecuteReader()
+        dbReader.Close()
 
         Finally
         ' Close the connection
@@ -419,8 +419,8 @@ Public Class OutputSummaryDB
         dbCommand.Parameters.Add(myOutputSummaryIDParam)
 
         ' If no record has this ID, nothing is deleted and this code raises no error.
-        Dim testAdmin As OleDbDataReader = dbCommand.ExecuteReader()
-        testAdmin.Close()
+        Dim dbReader As OleDbDataReader = dbCommand.ExecuteReader()
+        dbReader.Close()
 
         Finally
         ' Close the connection
