@@ -151,21 +151,21 @@ Public Class SquareFoot
         Next
 
         'Save TShapes
-        Dim llItem As TShape
-        For Each llItem In Item.TShapes
-            TShapeDB.addTShape(llItem, TheType)
+        Dim tItem As TShape
+        For Each tItem In Item.TShapes
+            TShapeDB.addTShape(tItem, TheType)
         Next
 
         'Save UShapes
-        Dim lllItem As UShape
-        For Each lllItem In Item.UShapes
-            UShapeDB.addUShape(lllItem, TheType)
+        Dim uItem As UShape
+        For Each uItem In Item.UShapes
+            UShapeDB.addUShape(uItem, TheType)
         Next
 
         'Save NoShapes
-        Dim llllItem As NoShape
-        For Each llllItem In Item.NoShapes
-            NoShapeDB.addNoShape(llllItem, TheType)
+        Dim noShapeItem As NoShape
+        For Each noShapeItem In Item.NoShapes
+            NoShapeDB.addNoShape(noShapeItem, TheType)
         Next
 
     End Sub
@@ -191,21 +191,21 @@ Public Class SquareFoot
             Next
 
             'Save TShapes
-            Dim llItem As TShape
-            For Each llItem In Item.TShapes
-                TShapeDB.addTShape(llItem, TheType)
+            Dim tItem As TShape
+            For Each tItem In Item.TShapes
+                TShapeDB.addTShape(tItem, TheType)
             Next
 
             'Save UShapes
-            Dim lllItem As UShape
-            For Each lllItem In Item.UShapes
-                UShapeDB.addUShape(lllItem, TheType)
+            Dim uItem As UShape
+            For Each uItem In Item.UShapes
+                UShapeDB.addUShape(uItem, TheType)
             Next
 
             'Save NoShapes
-            Dim llllItem As NoShape
-            For Each llllItem In Item.NoShapes
-                NoShapeDB.addNoShape(llllItem, TheType)
+            Dim noShapeItem As NoShape
+            For Each noShapeItem In Item.NoShapes
+                NoShapeDB.addNoShape(noShapeItem, TheType)
             Next
 
         Catch ex As Exception
@@ -263,21 +263,21 @@ Public Class SquareFoot
         Next
 
         'T Shapes
-        Dim llItem As TShape
-        For Each llItem In theSquareFoot.TShapes
-            TShapeDB.AddTShapeToAssignmentServer(llItem)
+        Dim tItem As TShape
+        For Each tItem In theSquareFoot.TShapes
+            TShapeDB.AddTShapeToAssignmentServer(tItem)
         Next
 
         'U Shapes
-        Dim lllItem As UShape
-        For Each lllItem In theSquareFoot.UShapes
-            UShapeDB.AddUShapeToAssignmentServer(lllItem)
+        Dim uItem As UShape
+        For Each uItem In theSquareFoot.UShapes
+            UShapeDB.AddUShapeToAssignmentServer(uItem)
         Next
 
         'No Shapes
-        Dim llllItem As NoShape
-        For Each llllItem In theSquareFoot.NoShapes
-            NoShapeDB.AddNoShapeToAssignmentServer(llllItem)
+        Dim noShapeItem As NoShape
+        For Each noShapeItem In theSquareFoot.NoShapes
+            NoShapeDB.AddNoShapeToAssignmentServer(noShapeItem)
         Next
 
     End Sub
