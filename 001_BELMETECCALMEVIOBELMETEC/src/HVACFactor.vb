@@ -25,7 +25,7 @@ Public Class HVACFactor
             Return m_Percentage
         End Get
         Set(ByVal value As Double)
-            m_Percentage = CDbl(value)
+            m_Percentage = value
         End Set
     End Property
 

@@ -271,7 +271,7 @@ Partial Public Class ReportUtility
                     If overrideString = "" Then
                         overrideString = CStr(insData.Item("DateOfConstruction"))
                     End If
-                    row.Item(17) = CStr(overrideString)
+                    row.Item(17) = overrideString
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 18 
                     overrideString = ""

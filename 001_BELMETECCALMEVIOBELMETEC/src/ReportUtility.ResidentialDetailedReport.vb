@@ -496,7 +496,7 @@ Partial Public Class ReportUtility
         Else
             ' Base cost is square feet × base cost per square foot × local multiplier, e.g.
             ' 1,500 × 100 × 1.1 = $165,000.00.
-            newrow("BaseCost") = String.Format("{0:C}", CDbl(theAssessment.TheSquareFoot.TotalSquareFoot) * CDbl(theAssessment.BaseCostPerSF) * CDbl(theAssessment.LocalMultiplier))
+            newrow("BaseCost") = String.Format("{0:C}", CDbl(theAssessment.TheSquareFoot.TotalSquareFoot) * theAssessment.BaseCostPerSF * CDbl(theAssessment.LocalMultiplier))
         End If
 
         Dim depreciationpercent As Double
@@ -534,7 +534,7 @@ Partial Public Class ReportUtility
             newrow("Adjustment" & iCount & "Qty") = refinementItem.Quantity
             newrow("Adjustment" & iCount & "Unit") = refinementItem.Units
             newrow("Adjustment" & iCount & "UnitCost") = String.Format("{0:C}", refinementItem.UnitCost)
-            newrow("Adjustment" & iCount & "ItemCost") = String.Format("{0:C}", CDbl(refinementItem.Quantity) * CDbl(refinementItem.UnitCost))
+            newrow("Adjustment" & iCount & "ItemCost") = String.Format("{0:C}", refinementItem.Quantity * refinementItem.UnitCost)
             ' The total adds the cent-rounded text of each item rather than the raw product,
             ' so it matches the printed figures. This and the later Replace("$", "") steps
             ' expect the current culture's "C" format to produce a "$" symbol.
@@ -547,19 +547,19 @@ Partial Public Class ReportUtility
         newrow("AddAdj1Name") = theAssessment.TheAdditionalAdjustments.AddRefine1Name
         newrow("AddAdj1Qty") = theAssessment.TheAdditionalAdjustments.AddRefine1Qty
         newrow("AddAdj1UnitCost") = String.Format("{0:C}", theAssessment.TheAdditionalAdjustments.AddRefine1UnitCost)
-        newrow("AddAdj1ItemCost") = String.Format("{0:C}", CDbl(theAssessment.TheAdditionalAdjustments.AddRefine1Qty) * CDbl(theAssessment.TheAdditionalAdjustments.AddRefine1UnitCost))
+        newrow("AddAdj1ItemCost") = String.Format("{0:C}", theAssessment.TheAdditionalAdjustments.AddRefine1Qty * theAssessment.TheAdditionalAdjustments.AddRefine1UnitCost)
         refinementTotal += CDbl(newrow("AddAdj1ItemCost").Replace("$", ""))
         '2
         newrow("AddAdj2Name") = theAssessment.TheAdditionalAdjustments.AddRefine2Name
         newrow("AddAdj2Qty") = theAssessment.TheAdditionalAdjustments.AddRefine2Qty
         newrow("AddAdj2UnitCost") = String.Format("{0:C}", theAssessment.TheAdditionalAdjustments.AddRefine2UnitCost)
-        newrow("AddAdj2ItemCost") = String.Format("{0:C}", CDbl(theAssessment.TheAdditionalAdjustments.AddRefine2Qty) * CDbl(theAssessment.TheAdditionalAdjustments.AddRefine2UnitCost))
+        newrow("AddAdj2ItemCost") = String.Format("{0:C}", theAssessment.TheAdditionalAdjustments.AddRefine2Qty * theAssessment.TheAdditionalAdjustments.AddRefine2UnitCost)
         refinementTotal += CDbl(newrow("AddAdj2ItemCost").Replace("$", ""))
         ' 3
         newrow("AddAdj3Name") = theAssessment.TheAdditionalAdjustments.AddRefine3Name
         newrow("AddAdj3Qty") = theAssessment.TheAdditionalAdjustments.AddRefine3Qty
         newrow("AddAdj3UnitCost") = String.Format("{0:C}", theAssessment.TheAdditionalAdjustments.AddRefine3UnitCost)
-        newrow("AddAdj3ItemCost") = String.Format("{0:C}", CDbl(theAssessment.TheAdditionalAdjustments.AddRefine3Qty) * CDbl(theAssessment.TheAdditionalAdjustments.AddRefine3UnitCost))
+        newrow("AddAdj3ItemCost") = String.Format("{0:C}", theAssessment.TheAdditionalAdjustments.AddRefine3Qty * theAssessment.TheAdditionalAdjustments.AddRefine3UnitCost)
         refinementTotal += CDbl(newrow("AddAdj3ItemCost").Replace("$", ""))
         ' 4
         newrow("LumpSum1Name") = theAssessment.TheAdditionalAdjustments.LumpSumRefine1Name
@@ -813,7 +813,7 @@ Partial Public Class ReportUtility
 
 
         ' total estimated damages
-        newrow("TotalEstimatedDamages") = String.Format("{0:C}", CDbl(dblTotalEstimatedDamages))
+        newrow("TotalEstimatedDamages") = String.Format("{0:C}", dblTotalEstimatedDamages)
 
         ' fill in the rest with stuff from the card (an apparent replacement for the stuff above and below...)
         newrow("ValueOfBuilding") = thePreview.ValueDetermination
