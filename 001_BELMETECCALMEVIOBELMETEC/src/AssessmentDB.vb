@@ -914,11 +914,8 @@ Public Class AssessmentDB
         theCommand.Parameters.Add(p_theAssessmentID)
         theDataReader = theCommand.ExecuteReader
 
-        Dim Returner As Boolean
         ' True when at least one row matches. The row contents are never read.
-        Returner = theDataReader.HasRows
-
-        Return Returner
+        Return theDataReader.HasRows
         Finally
         If theDataReader IsNot Nothing Then theDataReader.Close()
         theConnection.Close()

@@ -266,9 +266,7 @@ Public Class NFIPInfoDB
         m_cmd.Parameters.Add(m_paramFirmZoneID)
         '------------------------------------------------------------------
         If theNFIP.FirmPanelNumber Is Nothing Then
-            Dim myTempHolder As String
-            myTempHolder = ""
-            theNFIP.FirmPanelNumber = myTempHolder
+            theNFIP.FirmPanelNumber = ""
         End If
         m_paramFirmPanelNumber = New OleDbParameter
         m_paramFirmPanelNumber.ParameterName = "FirmPanelNumber"
@@ -367,9 +365,7 @@ Public Class NFIPInfoDB
         m_cmd.Parameters.Add(m_paramFirmZoneID)
         '------------------------------------------------------------------
         If theNFIP.FirmPanelNumber Is Nothing Then
-            Dim myTempHolder As String
-            myTempHolder = ""
-            theNFIP.FirmPanelNumber = myTempHolder
+            theNFIP.FirmPanelNumber = ""
         End If
         m_paramFirmPanelNumber = New OleDbParameter
         m_paramFirmPanelNumber.ParameterName = "FirmPanelNumber"
@@ -439,9 +435,7 @@ Public Class NFIPInfoDB
         m_cmd.CommandType = CommandType.StoredProcedure
         '------------------------------------------------------------------
         If theNFIP.FirmPanelNumber Is Nothing Then
-            Dim myTempHolder As String
-            myTempHolder = ""
-            theNFIP.FirmPanelNumber = myTempHolder
+            theNFIP.FirmPanelNumber = ""
         End If
         ' Parameters here start with FirmPanelNumber and end with NFIPInfoID, a different order
         ' from the insert. OLE DB matches them by position to qryUpdateNFIPInfo, so moving any
@@ -659,9 +653,7 @@ Public Class NFIPInfoDB
         m_cmd.CommandType = CommandType.StoredProcedure
         '------------------------------------------------------------------
         If theNFIP.FirmPanelNumber Is Nothing Then
-            Dim myTempHolder As String
-            myTempHolder = ""
-            theNFIP.FirmPanelNumber = myTempHolder
+            theNFIP.FirmPanelNumber = ""
         End If
         ' Same positional rule as the local update: this order must match qryUpdateNFIPInfo on the
         ' server.
