@@ -113,8 +113,7 @@ Public Class AssessmentOverride
     ''' check AssessmentOverrideID to tell the cases apart.
     ''' </summary>
     Public Shared Function getAssessmentOverrideForSingleField(ByVal AssessmentID As String, ByVal PropertyFieldID As Integer) As AssessmentOverride
-        Dim ao As AssessmentOverride = AssessmentOverrideDB.getAssessmentOverrideForSingleField(AssessmentID, PropertyFieldID)
-        Return ao
+        Return AssessmentOverrideDB.getAssessmentOverrideForSingleField(AssessmentID, PropertyFieldID)
     End Function
 
 

@@ -155,17 +155,13 @@ Public Class Assignment
 
     Public Shared Function getAllAssignments() As AssignmentCollection
 
-        Dim theAssignments As New AssignmentCollection
-        theAssignments = AssignmentDB.getAllAssignments()
-        Return theAssignments
+        Return AssignmentDB.getAllAssignments()
     End Function
     'added 03/13/2004
     'for getting assignments from server
     Public Shared Function getAllAssignmentsFromServer() As AssignmentCollection
 
-        Dim theAssignments As New AssignmentCollection
-        theAssignments = AssignmentDB.getAllAssignmentsFromServer()
-        Return theAssignments
+        Return AssignmentDB.getAllAssignmentsFromServer()
     End Function
     'end of adding
 
@@ -225,9 +221,7 @@ Public Class Assignment
 
 
     Public Shared Function getFieldInspectorID_AssignmentID(ByVal AssignmentID As String) As String
-        Dim FieldInspectorID As String
-        FieldInspectorID = AssignmentDB.getFieldInspectorID_AssignmentID(AssignmentID)
-        Return FieldInspectorID
+        Return AssignmentDB.getFieldInspectorID_AssignmentID(AssignmentID)
     End Function
 
     'added on 10/22/2003
@@ -241,9 +235,7 @@ Public Class Assignment
     '**************************************
     Public Shared Function getAllAssignments_InspectorID(ByVal InspectorID As String) As AssignmentCollection
 
-        Dim theAssignments As New AssignmentCollection
-        theAssignments = AssignmentDB.getAllAssignments_InspectorID(InspectorID)
-        Return theAssignments
+        Return AssignmentDB.getAllAssignments_InspectorID(InspectorID)
     End Function
 
     '*************************************

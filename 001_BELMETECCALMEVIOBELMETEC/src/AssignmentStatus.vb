@@ -94,9 +94,7 @@ Public Class AssignmentStatus
     ''' theDBType "Client" reads the local database. Any other value reads the server.
     ''' </summary>
     Public Shared Function getAllStatuses_Assignment(ByVal AssignmentID As String, ByVal theDBType As String) As AssignmentStatusCollection
-        Dim myDB As New AssignmentStatusCollection
-        myDB = AssignmentStatusDB.getAllStatuses_Assignment(AssignmentID, theDBType)
-        Return myDB
+        Return AssignmentStatusDB.getAllStatuses_Assignment(AssignmentID, theDBType)
     End Function
 
     ''' <summary>
@@ -104,18 +102,14 @@ Public Class AssignmentStatus
     ''' AssignmentStatusID 0.
     ''' </summary>
     Public Shared Function getActiveStatus(ByVal AssignmentID As String) As AssignmentStatus
-        Dim myDB As New AssignmentStatus
-        myDB = AssignmentStatusDB.getActiveStatus(AssignmentID)
-        Return myDB
+        Return AssignmentStatusDB.getActiveStatus(AssignmentID)
     End Function
 
     ''' <summary>
     ''' Runs the same query against the server database.
     ''' </summary>
     Public Shared Function getActiveStatusServer(ByVal AssignmentID As String) As AssignmentStatus
-        Dim myDB As New AssignmentStatus
-        myDB = AssignmentStatusDB.getActiveStatusServer(AssignmentID)
-        Return myDB
+        Return AssignmentStatusDB.getActiveStatusServer(AssignmentID)
     End Function
 
     ''' <summary>

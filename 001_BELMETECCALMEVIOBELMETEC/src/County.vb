@@ -81,16 +81,11 @@ Public Class County
 #Region " Methods "
 
     Public Shared Function getCountyID_StateID(ByVal theStateID As Integer, ByVal CountyName As String) As Integer
-        ' Nothing assigned to an Integer is 0.
-        Dim myValue As Integer = Nothing
-        myValue = CountyDB.getCountyID_StateID(theStateID, CountyName)
-        Return myValue
+        Return CountyDB.getCountyID_StateID(theStateID, CountyName)
     End Function
 
     Public Shared Function getCountyByStateID(ByVal StateID As Integer) As CountyCollection
-        Dim myDB As New CountyCollection
-        myDB = CountyDB.getCountyByStateID(StateID)
-        Return myDB
+        Return CountyDB.getCountyByStateID(StateID)
     End Function
 
     ''' <summary>
@@ -116,9 +111,7 @@ Public Class County
     End Function
 
     Public Shared Function getAllCounties() As CountyCollection
-        Dim myDB As New CountyCollection
-        myDB = CountyDB.getAllCounties()
-        Return myDB
+        Return CountyDB.getAllCounties()
     End Function
 
 

@@ -95,15 +95,11 @@ Public Class CustomField
   End Sub
   'BELMETEC Indicator File
   Public Shared Function getAllCustomFields() As CustomFieldCollection
-    Dim theCustomFields As New CustomFieldCollection
-    theCustomFields = CustomFieldDB.getAllCustomField
-    Return theCustomFields
+    Return CustomFieldDB.getAllCustomField
   End Function
   'BELMETEC Indicator File
   Public Shared Function getAutomaticCustomFields() As CustomFieldCollection
-    Dim theCustomFields As New CustomFieldCollection
-    theCustomFields = CustomFieldDB.getAutomaticCustomFields
-    Return theCustomFields
+    Return CustomFieldDB.getAutomaticCustomFields
   End Function
   'BELMETEC Indicator File
   Public Shared Sub DeleteCustomField(ByVal CustomFieldID As String)
@@ -126,9 +122,7 @@ Public Class CustomField
   End Sub
   'BELMETEC Indicator File
   Public Shared Function GetCustomFieldForAssessment(ByVal AssessmentID As String) As CustomFieldCollection
-    Dim theCustomFields As New CustomFieldCollection
-    theCustomFields = CustomFieldDB.GetCustomFieldForAssessment(AssessmentID)
-    Return theCustomFields
+    Return CustomFieldDB.GetCustomFieldForAssessment(AssessmentID)
   End Function
   'BELMETEC Indicator File
   Public Shared Sub AddCustomFieldForAssessment(ByVal theCustomField As CustomField, ByVal AssessmentID As String)
@@ -144,9 +138,7 @@ Public Class CustomField
   End Sub
 
   Public Shared Function GetCustomFieldsForProperty(ByVal PropertyID As String) As CustomFieldCollection
-    Dim theCustomFields As New CustomFieldCollection
-    theCustomFields = CustomFieldDB.GetCustomFieldsForProperty(PropertyID)
-    Return theCustomFields
+    Return CustomFieldDB.GetCustomFieldsForProperty(PropertyID)
   End Function
 
   Public Shared Sub updCustomFieldValue(ByVal CustomField As CustomField, ByVal PropertyID As String)
@@ -180,9 +172,7 @@ Public Class CustomField
   End Sub
   'BELMETEC Indicator File
   Public Shared Function GetCustomFieldsForPropertyFromMyServer(ByVal PropertyID As String) As CustomFieldCollection
-    Dim theCustomFields As New CustomFieldCollection
-    theCustomFields = CustomFieldDB.GetCustomFieldsForPropertyFromMyServer(PropertyID)
-    Return theCustomFields
+    Return CustomFieldDB.GetCustomFieldsForPropertyFromMyServer(PropertyID)
   End Function
   'BELMETEC Indicator File
   Public Shared Sub AddCustomFieldToServer(ByVal theCustomField As CustomField)

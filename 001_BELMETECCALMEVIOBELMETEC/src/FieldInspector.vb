@@ -139,26 +139,20 @@ Public Class FieldInspector
     ''' Lists every inspector, active or not, from the server database.
     ''' </summary>
     Public Shared Function getAllInspectors() As FieldInspectorCollection
-        Dim inspectors As New FieldInspectorCollection
-        inspectors = FieldInspectorDB.getAllInspectors
-        Return inspectors
+        Return FieldInspectorDB.getAllInspectors
     End Function
 
     ''' <summary>
     ''' On the local database this runs the active-only query, so inactive inspectors are left out.
     ''' </summary>
     Public Shared Function getAllInspectorsLocal() As FieldInspectorCollection
-        Dim inspectors As New FieldInspectorCollection
-        inspectors = FieldInspectorDB.getAllInspectorsLocal
-        Return inspectors
+        Return FieldInspectorDB.getAllInspectorsLocal
     End Function
     ''' <summary>
     ''' Runs the same server query as getAllInspectors.
     ''' </summary>
     Public Shared Function getAllInspectorsFromMyServer() As FieldInspectorCollection
-        Dim inspectors As New FieldInspectorCollection
-        inspectors = FieldInspectorDB.getAllInspectorsFromMyServer
-        Return inspectors
+        Return FieldInspectorDB.getAllInspectorsFromMyServer
     End Function
     Public Shared Sub addInspector(ByVal InspectorID As String, ByVal InspectorName As String, ByVal Active As Boolean, ByVal PhoneNumber As String, ByVal DataBaseID As String, ByVal Password As String)
         FieldInspectorDB.addInspector(InspectorID, InspectorName, Active, PhoneNumber, DataBaseID, Password)
@@ -191,22 +185,16 @@ Public Class FieldInspector
         FieldInspectorDB.RemoveInspector(InspectorID)
     End Sub
     Public Shared Function getAllInspectorsFromServerDataBase() As FieldInspectorCollection
-        Dim inspectors As New FieldInspectorCollection
-        inspectors = FieldInspectorDB.getAllInspectorsFromServerDataBase
-        Return inspectors
+        Return FieldInspectorDB.getAllInspectorsFromServerDataBase
     End Function
     Public Shared Function getAllInspectorsFromServerForServer() As FieldInspectorCollection
-        Dim inspectors As New FieldInspectorCollection
-        inspectors = FieldInspectorDB.getAllInspectorsFromServerForServer
-        Return inspectors
+        Return FieldInspectorDB.getAllInspectorsFromServerForServer
     End Function
     ''' <summary>
     ''' Only active inspectors, read from the server database.
     ''' </summary>
     Public Shared Function getAllActiveInspectors() As FieldInspectorCollection
-        Dim inspectors As New FieldInspectorCollection
-        inspectors = FieldInspectorDB.getAllActiveInspectors()
-        Return inspectors
+        Return FieldInspectorDB.getAllActiveInspectors()
     End Function
 
 #End Region 'functions

@@ -175,8 +175,7 @@ Public Class OutputSummary
     ''' touch that object. A Nothing result makes the copy constructor throw.
     ''' </summary>
     Public Shared Function getOutputSummary(ByVal SummaryID As Integer) As OutputSummary
-        Dim OutputSummary As OutputSummary = New OutputSummary(OutputSummaryDB.getOutputSummary(SummaryID))
-        Return OutputSummary
+        Return New OutputSummary(OutputSummaryDB.getOutputSummary(SummaryID))
     End Function
     ''' <summary>
     ''' Persistence is passed straight to OutputSummaryDB; these shared members add no checks of
@@ -199,8 +198,7 @@ Public Class OutputSummary
     ''' same way as getOutputSummary.
     ''' </summary>
     Public Shared Function getOutputSummary_AssessmentID(ByVal AssessmentID As String) As OutputSummary
-        Dim OutputSummary As OutputSummary = New OutputSummary(OutputSummaryDB.getOutputSummary_AssessmentID(AssessmentID))
-        Return OutputSummary
+        Return New OutputSummary(OutputSummaryDB.getOutputSummary_AssessmentID(AssessmentID))
     End Function
 #End Region
 

@@ -97,8 +97,7 @@ Public Class PropertyOverride
     End Sub
 
     Public Shared Function getOverrideByPropertyAndField(ByVal PropertyID As String, ByVal fieldID As Integer) As PropertyOverride
-        Dim PropertyOverride As PropertyOverride = PropertyOverrideDB.getOverrideByPropertyAndField(PropertyID, fieldID)
-        Return PropertyOverride
+        Return PropertyOverrideDB.getOverrideByPropertyAndField(PropertyID, fieldID)
     End Function
     ''' <summary>
     ''' Returns the overrides for a property as a new collection that holds the same

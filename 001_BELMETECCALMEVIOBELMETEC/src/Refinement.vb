@@ -77,19 +77,13 @@ Public Class Refinement
         RefinementDB.deleteAessment_Refinement(AssessmentID)
     End Sub
     Public Shared Function getRefinementID_RefinementNameOBJ(ByVal RefinementName As String) As Refinement
-        Dim reObj As New Refinement
-        reObj = RefinementDB.getRefinementID_RefinementNameOBJ(RefinementName)
-        Return reObj
+        Return RefinementDB.getRefinementID_RefinementNameOBJ(RefinementName)
     End Function
     Public Shared Sub udpAssessment_Refinement(ByVal AssessmentID As String, ByVal RefinementID As Integer, ByVal Quantity As Double, ByVal Cost As Double)
         RefinementDB.updAssessment_Refinement(AssessmentID, RefinementID, Quantity, Cost)
     End Sub
     Public Shared Function getRefinementID(ByVal RefinementName As String) As Integer
-        Dim temp As New Integer
-        temp = 0
-        ' The 0 set above is overwritten, so the result is whatever RefinementDB returns.
-        temp = RefinementDB.getRefinementID(RefinementName)
-        Return temp
+        Return RefinementDB.getRefinementID(RefinementName)
 
     End Function
     Public Shared Function getRefinementsByTypeID(ByVal TypeID As Integer) As RefinementCollection
@@ -121,15 +115,10 @@ Public Class Refinement
 
     End Function
     Public Shared Function getRefinementID_RefinementName(ByVal RefinementName As String) As Integer
-        Dim intID As Integer
-        intID = 0
-        intID = RefinementDB.getRefinementID_RefinementName(RefinementName)
-        Return intID
+        Return RefinementDB.getRefinementID_RefinementName(RefinementName)
     End Function
     Public Shared Function getRefinements_AssessmentID(ByVal AssessmentID As String) As ArrayList
-        Dim tempArray As New ArrayList
-        tempArray = RefinementDB.getRefinements_AssessmentID(AssessmentID)
-        Return tempArray
+        Return RefinementDB.getRefinements_AssessmentID(AssessmentID)
     End Function
 #End Region
 

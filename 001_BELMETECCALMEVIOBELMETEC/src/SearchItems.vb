@@ -86,8 +86,7 @@ Public Class SearchItems
     ''' strings, not Nothing.
     ''' </summary>
     Public Shared Function getSearchItem_Name(ByVal Name As String) As SearchItems
-        Dim tmp As SearchItems = SearchItemsDB.getSearchItem_Name(Name)
-        Return tmp
+        Return SearchItemsDB.getSearchItem_Name(Name)
     End Function
 End Class
 

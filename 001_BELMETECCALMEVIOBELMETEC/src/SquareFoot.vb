@@ -108,10 +108,7 @@ Public Class SquareFoot
     End Sub
 
     Public Shared Function getSquareFoot(ByVal SquareFootID As String, ByVal TheType As String) As SquareFoot
-        Dim aSquareFoot As New SquareFoot()
-        ' The new instance above is replaced by whatever the DB call returns.
-        aSquareFoot = SquareFootDB.getSquareFoot(SquareFootID, TheType)
-        Return aSquareFoot
+        Return SquareFootDB.getSquareFoot(SquareFootID, TheType)
     End Function
 
     Public Shared Sub delSquareFoot(ByVal SquareFootID As String, ByVal TheType As String)
@@ -216,16 +213,12 @@ Public Class SquareFoot
 
     'Get Square Foot for Assessment
     Public Shared Function getSquareFootForAssessment(ByVal AssessmentID As String, ByVal TheType As String) As SquareFoot
-        Dim aSquareFoot As New SquareFoot()
-        aSquareFoot = SquareFootDB.getSquareFootForAssessment(AssessmentID, TheType)
-        Return aSquareFoot
+        Return SquareFootDB.getSquareFootForAssessment(AssessmentID, TheType)
     End Function
 
     'Get SquareFoot for Property
     Public Shared Function getSquareFootForProperty(ByVal PropertyID As String, ByVal TheType As String) As SquareFoot
-        Dim aSquareFoot As New SquareFoot()
-        aSquareFoot = SquareFootDB.getSquareFootForProperty(PropertyID, TheType)
-        Return aSquareFoot
+        Return SquareFootDB.getSquareFootForProperty(PropertyID, TheType)
     End Function
 
     Public Shared Function getSquareFootForPropertyFromServer(ByVal PropertyID As String, ByVal TheType As String) As SquareFoot

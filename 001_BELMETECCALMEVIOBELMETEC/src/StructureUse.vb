@@ -56,18 +56,14 @@ Public Class StructureUse
     ''' if no real use has ID 0.
     ''' </summary>
     Public Shared Function getStructureUseID(ByVal storiesID As Integer, ByVal Use As String) As Integer
-        Dim myUseID As Integer
-        myUseID = StructureUseDB.getStructureUseID(storiesID, Use)
-        Return myUseID
+        Return StructureUseDB.getStructureUseID(storiesID, Use)
     End Function
 
     ''' <summary>
     ''' Returns the database record itself, not a copy.
     ''' </summary>
     Public Shared Function getStructureUseByID(ByVal StructureUseID As Integer) As StructureUse
-        Dim myStructuteUse As StructureUse
-        myStructuteUse = StructureUseDB.getStructureUseByID(StructureUseID)
-        Return myStructuteUse
+        Return StructureUseDB.getStructureUseByID(StructureUseID)
     End Function
 
 End Class

@@ -339,18 +339,14 @@ Public Sub New(ByVal reader As OleDb.OleDbDataReader, Optional ByVal TheDataBase
         Return localThePropertyCollection
     End Function
     Public Shared Function getAllPropertiesAsTable() As DataTable
-        Dim PropertyTable As DataTable = New DataTable
-        PropertyTable = ThePropertyDB.getAllPropertiesAsTable
-        Return PropertyTable
+        Return ThePropertyDB.getAllPropertiesAsTable
     End Function
     Public Shared Function getTheProperty(ByVal PropertyID As String) As TheProperty
         ' No database argument is passed, so the constructor uses its default of "Local".
-        Dim TheProperty As TheProperty = New TheProperty(ThePropertyDB.getTheProperty(PropertyID))
-        Return TheProperty
+        Return New TheProperty(ThePropertyDB.getTheProperty(PropertyID))
     End Function
     Public Shared Function getThePropertyFromServer(ByVal PropertyID As String) As TheProperty
-        Dim TheProperty As TheProperty = New TheProperty(ThePropertyDB.getThePropertyFromServer(PropertyID))
-        Return TheProperty
+        Return New TheProperty(ThePropertyDB.getThePropertyFromServer(PropertyID))
     End Function
     ''' <summary>
     ''' Writes the property row locally, then adds its related records. Square-foot data is not

@@ -40,9 +40,7 @@ Public Class ZipCodeInfo
     ''' The result is never Nothing; when no row matches, every property stays Nothing.
     ''' </summary>
     Shared Function getZipCodeInfo(ByVal wZipCode As String) As ZipCodeInfo
-        Dim myZipCodeInfo As New ZipCodeInfo
-        myZipCodeInfo = ZipCodeInfoDB.getZipCodeInfo(wZipCode)
-        Return myZipCodeInfo
+        Return ZipCodeInfoDB.getZipCodeInfo(wZipCode)
     End Function
 
 End Class

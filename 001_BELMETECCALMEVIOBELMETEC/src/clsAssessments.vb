@@ -210,9 +210,7 @@ Public Class AdditionalAdjustments
     ''' store. If the data store returns Nothing, this call throws.
     ''' </summary>
     Public Shared Function getAdditionalAdjustments(ByVal AssessmentID As String) As AdditionalAdjustments
-        Dim rtnAdjustments As AdditionalAdjustments
-        rtnAdjustments = New AdditionalAdjustments(AdditionalAdjustmentsDB.getAdditionalAdjustments(AssessmentID))
-        Return rtnAdjustments
+        Return New AdditionalAdjustments(AdditionalAdjustmentsDB.getAdditionalAdjustments(AssessmentID))
     End Function
 
     ''' <summary>
