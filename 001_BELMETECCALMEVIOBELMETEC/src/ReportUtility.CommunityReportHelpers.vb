@@ -503,8 +503,8 @@ Partial Public Class ReportUtility
         ' VB's & treats Nothing as an empty string, so missing overrides give ", ". After Trim
         ' that is "," with length 1, which falls below 2 and triggers the address lookup. If only
         ' one name is present, for example "Smith, ", the text is kept.
-        firstName = AssessmentOverride.getAssessmentOverrideForSingleField(AssessmentID, 15).NewValue
-        lastName = AssessmentOverride.getAssessmentOverrideForSingleField(AssessmentID, 16).NewValue
+        firstName = AssessmentOverride.getAssessmentOverrideForSingleField(AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressFirstName).NewValue
+        lastName = AssessmentOverride.getAssessmentOverrideForSingleField(AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressLastName).NewValue
         ownerName = lastName & ", " & firstName
         If ownerName.Trim.Length < 2 Then
             propertyAddress = New ThePropertyAddress
@@ -521,7 +521,7 @@ Partial Public Class ReportUtility
     Public Shared Function getResidenceType(ByVal AssessmentID As String) As String
         Dim residencyTypeID As String
         Dim theResidenceType As String = ""
-        residencyTypeID = AssessmentOverride.getAssessmentOverrideForSingleField(AssessmentID, 1).NewValue
+        residencyTypeID = AssessmentOverride.getAssessmentOverrideForSingleField(AssessmentID, Windows.CALMEVIOWindowsFields.ResidenceType).NewValue
         ' An override is used whenever one exists. Only Nothing falls back to the property's own
         ' value, and an empty override string still reaches CInt. The ID must be numeric text, or
         ' CInt throws.

@@ -48,14 +48,14 @@ Partial Public Class ReportUtility
             row.Item(0) = 0
 
             temper = ""
-            temper = CStr(overrideHash(7))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.Subdivision)))
             If temper = "" Then
                 temper = subjectProperty.Subdivision
             End If
             row.Item(1) = temper
 
             temper = ""
-            temper = CStr(overrideHash(5))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.ParcelNumber)))
             If temper = "" Then
                 temper = subjectProperty.ParcelNumber
             End If
@@ -63,42 +63,42 @@ Partial Public Class ReportUtility
 
 
             temper = ""
-            temper = CStr(overrideHash(6))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.LotNumber)))
             If temper = "" Then
                 temper = subjectProperty.LotNumber
             End If
             row.Item(3) = temper
 
             temper = ""
-            temper = CStr(overrideHash(13))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.FloorElevation)))
             If temper = "" Then
                 temper = subjectProperty.FloorElevation
             End If
             row.Item(4) = temper
 
             temper = ""
-            temper = CStr(overrideHash(11))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.Datum)))
             If temper = "" Then
                 temper = subjectProperty.Datum
             End If
             row.Item(5) = temper
 
             temper = ""
-            temper = CStr(overrideHash(34))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPCommunityName)))
             If temper = "" Then
                 temper = subjectProperty.NFIPInfo.CommunityName
             End If
             row.Item(6) = temper
 
             temper = ""
-            temper = CStr(overrideHash(10))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.Latitude)))
             If temper = "" Then
                 temper = subjectProperty.Latitude
             End If
             row.Item(7) = temper
 
             temper = ""
-            temper = CStr(overrideHash(9))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.Longitude)))
             If temper = "" Then
                 temper = subjectProperty.Longitude
             End If
@@ -107,7 +107,7 @@ Partial Public Class ReportUtility
             temper = ""
             ' Both parts empty give ", ", which trims to ",", so the stored name is used only when
             ' both override parts are blank. If one part is set the override wins, e.g. "Smith, ".
-            temper = CStr(overrideHash(16) & ", " & overrideHash(15))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressLastName)) & ", " & overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressFirstName)))
             If temper.Trim() = "," Then
                 temper = subjectProperty.ThePropertyAddress.LastName & ", " & subjectProperty.ThePropertyAddress.FirstName
             End If
@@ -115,9 +115,9 @@ Partial Public Class ReportUtility
 
             AddressLine1 = "" : AddressLine2 = "" : Street = ""
 
-            AddressLine1 = CStr(overrideHash(17))
-            AddressLine2 = CStr(overrideHash(18))
-            Street = CStr(overrideHash(19))
+            AddressLine1 = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine1)))
+            AddressLine2 = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine2)))
+            Street = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressStreetSuffix)))
 
             If AddressLine1 = "" Then
                 AddressLine1 = subjectProperty.ThePropertyAddress.AddressLine1
@@ -134,14 +134,14 @@ Partial Public Class ReportUtility
             row.Item(10) = AddressLine1 & " " & AddressLine2 & " " & StreetSuffix.getStreetSuffix(CInt(Street)).StreetSuffix
 
             temper = ""
-            temper = CStr(overrideHash(23))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressCity)))
             If temper = "" Then
                 temper = subjectProperty.ThePropertyAddress.City
             End If
             row.Item(11) = temper
 
             temper = ""
-            temper = CStr(overrideHash(20))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressCounty)))
             If temper = "" Then
                 ' An override here holds a county ID rather than a name, so it is passed through
                 ' CInt to the same lookup. The state, structure use, quality, firm zone and
@@ -152,7 +152,7 @@ Partial Public Class ReportUtility
             End If
 
             temper = ""
-            temper = CStr(overrideHash(21))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressState)))
             If temper = "" Then
                 row.Item(13) = State.getState(subjectProperty.ThePropertyAddress.StateID).State
             Else
@@ -160,14 +160,14 @@ Partial Public Class ReportUtility
             End If
 
             temper = ""
-            temper = CStr(overrideHash(22))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressZip)))
             If temper = "" Then
                 temper = subjectProperty.ThePropertyAddress.Zip
             End If
             row.Item(14) = temper
 
             temper = ""
-            temper = CStr(overrideHash(24))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressPhone)))
             If temper = "" Then
                 temper = subjectProperty.ThePropertyAddress.AddressPhone
             End If
@@ -176,7 +176,7 @@ Partial Public Class ReportUtility
             row.Item(16) = "file://" & getDefaultImage(AssessmentID)
 
             temper = ""
-            temper = CStr(overrideHash(8))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.YearOfConstruction)))
             If temper = "" Then
                 temper = subjectProperty.YearOfConstruction
             End If
@@ -191,7 +191,7 @@ Partial Public Class ReportUtility
             End If
 
             temper = ""
-            temper = CStr(overrideHash(4))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.Quality)))
             If temper = "" Then
                 row.Item(19) = Quality.getQuality(subjectProperty.QualityID).Quality
             Else
@@ -222,21 +222,21 @@ Partial Public Class ReportUtility
             row.Item(26) = theAssessment.DepthOfFloodAboveFloor
 
             temper = ""
-            temper = CStr(overrideHash(14))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.ResidenceInformation)))
             If temper = "" Then
                 temper = subjectProperty.ResidenceInformation
             End If
             row.Item(27) = temper
 
             temper = ""
-            temper = CStr(overrideHash(35))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPCommunityNameID)))
             If temper = "" Then
                 temper = subjectProperty.NFIPInfo.CommunityNameID
             End If
             row.Item(28) = temper
 
             temper = ""
-            temper = CStr(overrideHash(30))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmPanelNumber)))
             If temper = "" Then
                 row.Item(29) = subjectProperty.NFIPInfo.FirmPanelNumber
             Else
@@ -245,7 +245,7 @@ Partial Public Class ReportUtility
 
 
             temper = ""
-            temper = CStr(overrideHash(33))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPSuffix)))
             If temper = "" Then
                 row.Item(30) = subjectProperty.NFIPInfo.Suffix
             Else
@@ -253,14 +253,14 @@ Partial Public Class ReportUtility
             End If
 
             temper = ""
-            temper = CStr(overrideHash(31))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmPanelDate)))
             If temper = "" Then
                 temper = subjectProperty.NFIPInfo.FirmPanelDate
             End If
             row.Item(31) = temper
 
             temper = ""
-            temper = CStr(overrideHash(29))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmZoneID)))
             If temper = "" Then
                 row.Item(32) = FirmZoneDB.getFirmZone(subjectProperty.NFIPInfo.FirmZoneID).FirmZone
             Else
@@ -268,7 +268,7 @@ Partial Public Class ReportUtility
             End If
 
             temper = ""
-            temper = CStr(overrideHash(32))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPBaseFloodElevation)))
             If temper = "" Then
                 row.Item(33) = subjectProperty.NFIPInfo.BaseFloodElevation
             Else
@@ -276,7 +276,7 @@ Partial Public Class ReportUtility
             End If
 
             temper = ""
-            temper = CStr(overrideHash(28))
+            temper = CStr(overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFloodwayID)))
             If temper = "" Then
                 row.Item(34) = FloodWayTypeDB.getFloodWayType(subjectProperty.NFIPInfo.FloodWayID).FloodWay
             Else

@@ -40,7 +40,7 @@ Partial Public Class ReportUtility
             ov = ""
             ' A missing key yields Nothing, which compares equal to "", so an absent override
             ' falls back to the stored value just like an empty one.
-            ov = overrideHash(7)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Subdivision))
             If ov = "" Then
                 ov = theProperty.Subdivision
             End If
@@ -49,7 +49,7 @@ Partial Public Class ReportUtility
 
             'parcel 5
             ov = ""
-            ov = overrideHash(5)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.ParcelNumber))
             If ov = "" Then
                 ov = theProperty.ParcelNumber
             End If
@@ -58,7 +58,7 @@ Partial Public Class ReportUtility
 
             'lot 6
             ov = ""
-            ov = overrideHash(6)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.LotNumber))
             If ov = "" Then
                 ov = theProperty.LotNumber
             End If
@@ -66,7 +66,7 @@ Partial Public Class ReportUtility
 
             'floor elevation 13
             ov = ""
-            ov = overrideHash(13)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.FloorElevation))
             If ov = "" Then
                 ov = theProperty.FloorElevation
             End If
@@ -74,7 +74,7 @@ Partial Public Class ReportUtility
 
             'datum 11
             ov = ""
-            ov = overrideHash(11)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Datum))
             If ov = "" Then
                 ov = theProperty.Datum
             End If
@@ -82,7 +82,7 @@ Partial Public Class ReportUtility
 
             'community name 34
             ov = ""
-            ov = overrideHash(34)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPCommunityName))
             If ov = "" Then
                 ov = theProperty.NFIPInfo.CommunityName
             End If
@@ -90,7 +90,7 @@ Partial Public Class ReportUtility
 
             'latitude 10
             ov = ""
-            ov = overrideHash(10)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Latitude))
             If ov = "" Then
                 ov = theProperty.Latitude
             End If
@@ -98,7 +98,7 @@ Partial Public Class ReportUtility
 
             'longitude 9
             ov = ""
-            ov = overrideHash(9)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Longitude))
             If ov = "" Then
                 ov = theProperty.Longitude
             End If
@@ -109,7 +109,7 @@ Partial Public Class ReportUtility
             ' With both parts missing this gives ", ", which trims to ","; the stored name is used
             ' only when both last and first overrides are empty. One override alone gives, for
             ' example, "Smith, ".
-            ov = overrideHash(16) & ", " & overrideHash(15)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressLastName)) & ", " & overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressFirstName))
             If ov.Trim = "," Then
                 ov = theProperty.ThePropertyAddress.LastName & ", " & theProperty.ThePropertyAddress.FirstName
             End If
@@ -122,10 +122,10 @@ Partial Public Class ReportUtility
             Dim ov3 As String = ""
             ' Each address part is overridden on its own, so override and stored parts can be
             ' mixed in one address.
-            ov1 = overrideHash(17)
-            ov2 = overrideHash(18)
+            ov1 = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine1))
+            ov2 = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine2))
             ' Field 19 holds a street suffix ID, which is turned into text below.
-            ov3 = overrideHash(19)
+            ov3 = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressStreetSuffix))
             If ov1 = "" Then
                 ov1 = theProperty.ThePropertyAddress.AddressLine1
             End If
@@ -141,7 +141,7 @@ Partial Public Class ReportUtility
 
             'rcity 23
             ov = ""
-            ov = overrideHash(23)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressCity))
             If ov = "" Then
                 ov = theProperty.ThePropertyAddress.City
             End If
@@ -151,7 +151,7 @@ Partial Public Class ReportUtility
             ov = ""
             ' The county override is an ID passed to County.getCounty, not a county name; the
             ' state, residence type, quality, firm zone and floodway overrides work the same way.
-            ov = overrideHash(20)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressCounty))
             If ov = "" Then
                 row(12) = County.getCounty(theProperty.ThePropertyAddress.CountyID).County
             Else
@@ -160,7 +160,7 @@ Partial Public Class ReportUtility
 
             'rstate 21
             ov = ""
-            ov = overrideHash(21)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressState))
             If ov = "" Then
                 row(13) = State.getState(theProperty.ThePropertyAddress.StateID).State
             Else
@@ -169,7 +169,7 @@ Partial Public Class ReportUtility
 
             'rzip 22
             ov = ""
-            ov = overrideHash(22)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressZip))
             If ov = "" Then
                 ov = theProperty.ThePropertyAddress.Zip
             End If
@@ -177,7 +177,7 @@ Partial Public Class ReportUtility
 
             'rphonenumber 24
             ov = ""
-            ov = overrideHash(24)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressPhone))
             If ov = "" Then
                 ov = theProperty.ThePropertyAddress.AddressPhone
             End If
@@ -191,7 +191,7 @@ Partial Public Class ReportUtility
 
             'yearbuilt 8
             ov = ""
-            ov = overrideHash(8)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.YearOfConstruction))
             If ov = "" Then
                 ov = theProperty.YearOfConstruction
             End If
@@ -201,7 +201,7 @@ Partial Public Class ReportUtility
 
             'residencetype 1
             ov = ""
-            ov = overrideHash(1)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.ResidenceType))
             If ov = "" Then
                 row(18) = ResidenceType.getResidenceTypeInfo(theProperty.ResidenceTypeID).ResidenceType
             Else
@@ -210,7 +210,7 @@ Partial Public Class ReportUtility
 
             'qualifier 4
             ov = ""
-            ov = overrideHash(4)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Quality))
             If ov = "" Then
                 row(19) = Quality.getQuality(theProperty.QualityID).Quality
             Else
@@ -245,7 +245,7 @@ Partial Public Class ReportUtility
 
             'historic 14
             ov = ""
-            ov = overrideHash(14)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.ResidenceInformation))
             If ov = "" Then
                 ov = theProperty.ResidenceInformation
             End If
@@ -253,7 +253,7 @@ Partial Public Class ReportUtility
 
             'communityid 35
             ov = ""
-            ov = overrideHash(35)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPCommunityNameID))
             If ov = "" Then
                 ov = theProperty.NFIPInfo.CommunityNameID
             End If
@@ -261,7 +261,7 @@ Partial Public Class ReportUtility
 
             'firmpanel 30
             ov = ""
-            ov = overrideHash(30)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmPanelNumber))
             If ov = "" Then
                 row(29) = theProperty.NFIPInfo.FirmPanelNumber
             Else
@@ -270,7 +270,7 @@ Partial Public Class ReportUtility
 
             'suffix 33
             ov = ""
-            ov = overrideHash(33)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPSuffix))
             If ov = "" Then
                 row(30) = theProperty.NFIPInfo.Suffix
             Else
@@ -279,7 +279,7 @@ Partial Public Class ReportUtility
 
             'firmpaneldate 31
             ov = ""
-            ov = overrideHash(31)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmPanelDate))
             If ov = "" Then
                 ov = theProperty.NFIPInfo.FirmPanelDate
             End If
@@ -287,7 +287,7 @@ Partial Public Class ReportUtility
 
             'firmzone 29
             ov = ""
-            ov = overrideHash(29)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmZoneID))
             If ov = "" Then
                 row(32) = FirmZoneDB.getFirmZone(theProperty.NFIPInfo.FirmZoneID).FirmZone
             Else
@@ -296,7 +296,7 @@ Partial Public Class ReportUtility
 
             'bfe 32
             ov = ""
-            ov = overrideHash(32)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPBaseFloodElevation))
             If ov = "" Then
                 row(33) = theProperty.NFIPInfo.BaseFloodElevation
             Else
@@ -305,7 +305,7 @@ Partial Public Class ReportUtility
 
             'floodway 28
             ov = ""
-            ov = overrideHash(28)
+            ov = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFloodwayID))
             If ov = "" Then
                 row(34) = FloodWayTypeDB.getFloodWayType(theProperty.NFIPInfo.FloodWayID).FloodWay
             Else

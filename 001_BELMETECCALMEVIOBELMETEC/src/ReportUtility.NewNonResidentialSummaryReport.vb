@@ -118,9 +118,9 @@ Partial Public Class ReportUtility
                     Dim overrideString As String = ""
                     ' A key with no correction gives Nothing, and CStr(Nothing) is "", so a
                     ' missing correction and an empty one both fall back to the recorded column.
-                    ' The literal keys are boxed Integers, and a Hashtable matches them only
-                    ' against PropertyFieldID values also stored as Integer.
-                    overrideString = CStr(overrideHash.Item(7))
+                    ' The keys are passed as Integers through CInt, because a Hashtable matches
+                    ' them only against PropertyFieldID values also stored as Integer.
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.Subdivision)))
                     If overrideString = "" Then
                         ' CStr throws on a DBNull column value, and the outer Catch then replaces
                         ' the whole report table with Nothing.
@@ -131,7 +131,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 -  Row 2
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(5))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.ParcelNumber)))
                     If overrideString = "" Then
                         overrideString = CStr(insData.Item("Parcel"))
                     End If
@@ -139,7 +139,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 -  Row 3
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(6))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.LotNumber)))
 
                     If overrideString = "" Then
                         overrideString = CStr(insData.Item("LotNumber"))
@@ -148,7 +148,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 4
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(13))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.FloorElevation)))
 
                     If overrideString = "" Then
                         overrideString = CStr(insData.Item("FloorElevation"))
@@ -157,7 +157,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 5
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(11))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.Datum)))
 
                     If overrideString = "" Then
                         overrideString = CStr(insData.Item("Datum"))
@@ -166,7 +166,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 6
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(34))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.NFIPCommunityName)))
 
                     If overrideString = "" Then
                         overrideString = CStr(insData.Item("CommunityName"))
@@ -175,7 +175,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 7
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(10))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.Latitude)))
 
                     If overrideString = "" Then
                         overrideString = CStr(insData.Item("Latitude"))
@@ -184,7 +184,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 8
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(9))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.Longitude)))
 
                     If overrideString = "" Then
                         overrideString = CStr(insData.Item("Longitude"))
@@ -196,7 +196,7 @@ Partial Public Class ReportUtility
                     ' When both parts are missing the result is ", ", which trims to "," and
                     ' triggers the fallback. If only one part is corrected, the other side stays
                     ' blank instead of falling back.
-                    overrideString = CStr(overrideHash.Item(16) & ", " & overrideHash.Item(15))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressLastName)) & ", " & overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressFirstName)))
                     If overrideString.Trim = "," Then
                         overrideString = insData.Item("LastName") & ", " & insData.Item("FirstName")
                     End If
@@ -207,7 +207,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 11
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(23))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressCity)))
 
                     If overrideString = "" Then
                         overrideString = CStr(insData.Item("City"))
@@ -216,7 +216,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 12
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(20))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressCounty)))
 
                     If overrideString = "" Then
                         row.Item(12) = (insData.Item("County"))
@@ -229,7 +229,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 13
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(21))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressState)))
 
                     If overrideString = "" Then
                         row.Item(13) = (insData.Item("State"))
@@ -239,7 +239,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 14
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(22))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressZip)))
 
                     If overrideString = "" Then
                         overrideString = CStr(insData.Item("Zip"))
@@ -248,7 +248,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 15
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(24))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressPhone)))
 
                     If overrideString = "" Then
                         overrideString = CStr(insData.Item("Phone"))
@@ -266,7 +266,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 17 
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(8))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.YearOfConstruction)))
 
                     If overrideString = "" Then
                         overrideString = CStr(insData.Item("DateOfConstruction"))
@@ -275,7 +275,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 18 
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(1))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.ResidenceType)))
 
                     If overrideString = "" Then
                         row.Item(18) = insData.Item("StructureUseType")
@@ -285,7 +285,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 19 
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(4))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.Quality)))
 
                     If overrideString = "" Then
                         row.Item(19) = insData.Item("Quality")
@@ -316,7 +316,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 27
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(14))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.ResidenceInformation)))
 
                     If overrideString = "" Then
                         overrideString = CStr(insData.Item("ResidenceInfo"))
@@ -325,7 +325,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 28
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(35))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.NFIPCommunityNameID)))
 
                     If overrideString = "" Then
                         overrideString = CStr(insData.Item("NFIPID"))
@@ -334,7 +334,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 29
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(30))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmPanelNumber)))
 
                     If overrideString = "" Then
                         row.Item(29) = insData.Item("FirmPanel")
@@ -344,7 +344,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 30
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(33))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.NFIPSuffix)))
 
                     If overrideString = "" Then
                         row.Item(30) = insData.Item("Suffix")
@@ -354,7 +354,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 31
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(31))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmPanelDate)))
 
                     If overrideString = "" Then
                         overrideString = CStr(insData.Item("DateOfFirmPanel"))
@@ -363,7 +363,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 32
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(29))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmZoneID)))
 
                     If overrideString = "" Then
                         row.Item(32) = insData.Item("FirmZone")
@@ -373,7 +373,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 33
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(32))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.NFIPBaseFloodElevation)))
 
                     If overrideString = "" Then
                         row.Item(33) = insData.Item("BFE")
@@ -383,7 +383,7 @@ Partial Public Class ReportUtility
                     '''''   '   '''''''''    ''''' ''''  ''''   '  '''''''''   '  '''' '''''
                     '  J2988 - Row 34
                     overrideString = ""
-                    overrideString = CStr(overrideHash.Item(28))
+                    overrideString = CStr(overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.NFIPFloodwayID)))
 
                     If overrideString = "" Then
                         row.Item(34) = insData.Item("RegFloodWay")

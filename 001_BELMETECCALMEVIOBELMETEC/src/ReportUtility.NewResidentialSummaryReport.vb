@@ -127,7 +127,7 @@ Partial Public Class ReportUtility
 
                     ' Keys are PropertyFieldID values. A missing key returns Nothing, which VB
                     ' treats as equal to "", so the assessment column is used instead.
-                    tempString = overrideHash.Item(7)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.Subdivision))
 
                     If tempString = "" Then
                         tempString = dr.Item("Subdivision")
@@ -137,7 +137,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(5)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.ParcelNumber))
 
                     If tempString = "" Then
                         tempString = dr.Item("Parcel")
@@ -147,7 +147,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(6)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.LotNumber))
 
                     If tempString = "" Then
                         tempString = dr.Item("LotNumber")
@@ -157,7 +157,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(13)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.FloorElevation))
 
                     If tempString = "" Then
                         tempString = dr.Item("FloorElevation")
@@ -167,7 +167,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(11)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.Datum))
 
                     If tempString = "" Then
                         tempString = dr.Item("Datum")
@@ -177,7 +177,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(34)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.NFIPCommunityName))
 
                     If tempString = "" Then
                         tempString = dr.Item("CommunityName")
@@ -187,7 +187,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(10)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.Latitude))
 
                     If tempString = "" Then
                         tempString = dr.Item("Latitude")
@@ -197,7 +197,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(9)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.Longitude))
 
                     If tempString = "" Then
                         tempString = dr.Item("Longitude")
@@ -210,7 +210,7 @@ Partial Public Class ReportUtility
                     ' With neither name part overridden this is ", ", which trims to ",". If
                     ' only one part is overridden, the other part stays blank rather than
                     ' falling back.
-                    tempString = overrideHash.Item(16) & ", " & overrideHash.Item(15)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressLastName)) & ", " & overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressFirstName))
 
                     If tempString.Trim = "," Then
                         tempString = dr.Item("LastName") & ", " & dr.Item("FirstName")
@@ -223,7 +223,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(23)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressCity))
                     If tempString = "" Then
                         tempString = dr.Item("City")
                     End If
@@ -232,7 +232,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(20)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressCounty))
 
                     If tempString = "" Then
                         drrow.Item(12) = dr.Item("County")
@@ -244,7 +244,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(21)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressState))
 
                     If tempString = "" Then
                         drrow.Item(13) = dr.Item("State")
@@ -254,7 +254,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(22)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressZip))
 
                     If tempString = "" Then
                         tempString = dr.Item("Zip")
@@ -264,7 +264,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(24)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressPhone))
                     If tempString = "" Then
                         tempString = dr.Item("Phone")
                     End If
@@ -281,7 +281,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(8)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.YearOfConstruction))
 
                     If tempString = "" Then
                         tempString = dr.Item("DateOfConstruction")
@@ -291,7 +291,7 @@ Partial Public Class ReportUtility
 
                     tempString = "" 'for residence type override
 
-                    tempString = overrideHash.Item(1)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.ResidenceType))
 
                     If tempString = "" Then
                         drrow.Item(18) = dr.Item("ResidenceType")
@@ -301,7 +301,7 @@ Partial Public Class ReportUtility
 
                     tempString = "" 'for quality override
 
-                    tempString = overrideHash.Item(4)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.Quality))
 
                     If tempString = "" Then
                         drrow.Item(19) = dr.Item("Quality")
@@ -320,7 +320,7 @@ Partial Public Class ReportUtility
 
                     tempString = "" 'for residence info override
 
-                    tempString = overrideHash.Item(14)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.ResidenceInformation))
 
                     If tempString = "" Then
                         tempString = dr.Item("ResidenceInfo")
@@ -330,7 +330,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(35)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.NFIPCommunityNameID))
 
                     If tempString = "" Then
                         tempString = dr.Item("NFIPID")
@@ -340,7 +340,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(30)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmPanelNumber))
 
                     If tempString = "" Then
                         drrow.Item(29) = dr.Item("FirmPanel")
@@ -350,7 +350,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(33)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.NFIPSuffix))
 
                     If tempString = "" Then
                         drrow.Item(30) = dr.Item("Suffix")
@@ -360,7 +360,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(31)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmPanelDate))
 
                     If tempString = "" Then
                         tempString = dr.Item("DateOfFirmPanel")
@@ -370,7 +370,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(29)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmZoneID))
 
                     If tempString = "" Then
                         drrow.Item(32) = dr.Item("FirmZone")
@@ -380,7 +380,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(32)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.NFIPBaseFloodElevation))
 
                     If tempString = "" Then
                         drrow.Item(33) = dr.Item("BFE")
@@ -390,7 +390,7 @@ Partial Public Class ReportUtility
 
                     tempString = ""
 
-                    tempString = overrideHash.Item(28)
+                    tempString = overrideHash.Item(CInt(Windows.CALMEVIOWindowsFields.NFIPFloodwayID))
 
                     If tempString = "" Then
                         drrow.Item(34) = dr.Item("RegFloodWay")

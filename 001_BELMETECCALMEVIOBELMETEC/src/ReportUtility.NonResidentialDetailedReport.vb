@@ -67,7 +67,7 @@ Partial Public Class ReportUtility
         Dim yesOrNo As String = ""
 
         '7
-        yesOrNo = overrideHash(7)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Subdivision))
         If yesOrNo = "" Then
             adjRow("Subdivision") = CommunityPropertyInfo.Subdivision
         Else
@@ -77,7 +77,7 @@ Partial Public Class ReportUtility
 
         '5
         yesOrNo = ""
-        yesOrNo = overrideHash(5)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.ParcelNumber))
         If yesOrNo = "" Then
             adjRow("Parcel") = CommunityPropertyInfo.ParcelNumber
         Else
@@ -86,7 +86,7 @@ Partial Public Class ReportUtility
 
         '6
         yesOrNo = ""
-        yesOrNo = overrideHash(6)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.LotNumber))
         If yesOrNo = "" Then
             adjRow("Lot") = CommunityPropertyInfo.LotNumber
         Else
@@ -94,7 +94,7 @@ Partial Public Class ReportUtility
         End If
         '13
         yesOrNo = ""
-        yesOrNo = overrideHash(13)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.FloorElevation))
         If yesOrNo = "" Then
             adjRow("LowestFloorElevation") = CommunityPropertyInfo.FloorElevation
         Else
@@ -103,7 +103,7 @@ Partial Public Class ReportUtility
 
         '11
         yesOrNo = ""
-        yesOrNo = overrideHash(11)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Datum))
         If yesOrNo = "" Then
             adjRow("Datum") = CommunityPropertyInfo.Datum
         Else
@@ -112,7 +112,7 @@ Partial Public Class ReportUtility
 
         '34
         yesOrNo = ""
-        yesOrNo = overrideHash(34)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPCommunityName))
         If yesOrNo = "" Then
             adjRow("CommunityName") = CommunityPropertyInfo.NFIPInfo.CommunityName
         Else
@@ -121,7 +121,7 @@ Partial Public Class ReportUtility
 
         '10
         yesOrNo = ""
-        yesOrNo = overrideHash(10)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Latitude))
         If yesOrNo = "" Then
             adjRow("Latitude") = CommunityPropertyInfo.Latitude
         Else
@@ -130,7 +130,7 @@ Partial Public Class ReportUtility
 
         '9
         yesOrNo = ""
-        yesOrNo = overrideHash(9)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Longitude))
         If yesOrNo = "" Then
             adjRow("Longitude") = CommunityPropertyInfo.Longitude
         Else
@@ -142,7 +142,7 @@ Partial Public Class ReportUtility
         ' Both halves are joined with ", ", so with no overrides the text trims to ",". Only then
         ' are the stored names used. If just one half is overridden, the other stays blank, e.g.
         ' "Smith, ".
-        yesOrNo = overrideHash(16) & ", " & overrideHash(15)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressLastName)) & ", " & overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressFirstName))
         If yesOrNo.Trim = "," Then
             adjRow("BName") = CommunityPropertyInfo.ThePropertyAddress.LastName & ", " & CommunityPropertyInfo.ThePropertyAddress.FirstName
         Else
@@ -157,9 +157,9 @@ Partial Public Class ReportUtility
         propertyLine1 = ""
         propertyLine2 = ""
         propertyStreetSuffix = ""
-        propertyLine1 = overrideHash(17)
-        propertyLine2 = overrideHash(18)
-        propertyStreetSuffix = overrideHash(19)
+        propertyLine1 = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine1))
+        propertyLine2 = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine2))
+        propertyStreetSuffix = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressStreetSuffix))
 
         If propertyLine1 = "" Then
             propertyLine1 = CommunityPropertyInfo.ThePropertyAddress.AddressLine1
@@ -176,7 +176,7 @@ Partial Public Class ReportUtility
 
         '23
         yesOrNo = ""
-        yesOrNo = overrideHash(23)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressCity))
         If yesOrNo = "" Then
             adjRow("BCity") = CommunityPropertyInfo.ThePropertyAddress.City
         Else
@@ -185,7 +185,7 @@ Partial Public Class ReportUtility
 
         '20
         yesOrNo = ""
-        yesOrNo = overrideHash(20)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressCounty))
         If yesOrNo = "" Then
             ' Override values for county, state, stories, structure use, sprinkler, conveyance,
             ' quality, FIRM zone and floodway are IDs passed to the lookup, not display text.
@@ -196,7 +196,7 @@ Partial Public Class ReportUtility
 
         '21
         yesOrNo = ""
-        yesOrNo = overrideHash(21)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressState))
         If yesOrNo = "" Then
             adjRow("BState") = State.getState(CommunityPropertyInfo.ThePropertyAddress.StateID).StateAbb
         Else
@@ -204,7 +204,7 @@ Partial Public Class ReportUtility
         End If
         '22
         yesOrNo = ""
-        yesOrNo = overrideHash(22)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressZip))
         If yesOrNo = "" Then
             adjRow("BZip") = CommunityPropertyInfo.ThePropertyAddress.Zip
         Else
@@ -213,7 +213,7 @@ Partial Public Class ReportUtility
 
         '24
         yesOrNo = ""
-        yesOrNo = overrideHash(24)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressPhone))
         If yesOrNo = "" Then
             adjRow("BPhone") = CommunityPropertyInfo.ThePropertyAddress.AddressPhone
         Else
@@ -224,7 +224,7 @@ Partial Public Class ReportUtility
         yesOrNo = ""
         ' The same rule as the building name applies: only when both name overrides are empty does
         ' the stored owner name replace the joined text.
-        yesOrNo = overrideHash(49) & ", " & overrideHash(50)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressFirstName)) & ", " & overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressLastName))
         If yesOrNo.Trim = "," Then
             adjRow("MName") = CommunityPropertyInfo.OwnerAddress.LastName & ", " & CommunityPropertyInfo.OwnerAddress.FirstName
         Else
@@ -238,9 +238,9 @@ Partial Public Class ReportUtility
         mailingLine1 = ""
         mailingLine2 = ""
         mailingStreetSuffix = ""
-        mailingLine1 = overrideHash(51)
-        mailingLine2 = overrideHash(52)
-        mailingStreetSuffix = overrideHash(53)
+        mailingLine1 = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine1))
+        mailingLine2 = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine2))
+        mailingStreetSuffix = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressStreetSuffix))
         If mailingLine1 = "" Then
             mailingLine1 = CommunityPropertyInfo.OwnerAddress.AddressLine1
         End If
@@ -255,7 +255,7 @@ Partial Public Class ReportUtility
 
         '57
         yesOrNo = ""
-        yesOrNo = overrideHash(57)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressCity))
         If yesOrNo = "" Then
             adjRow("MCity") = CommunityPropertyInfo.OwnerAddress.City
         Else
@@ -263,7 +263,7 @@ Partial Public Class ReportUtility
         End If
         '54
         yesOrNo = ""
-        yesOrNo = overrideHash(54)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressCounty))
         If yesOrNo = "" Then
             adjRow("MCounty") = County.getCounty(CommunityPropertyInfo.OwnerAddress.CountyID).County
         Else
@@ -271,7 +271,7 @@ Partial Public Class ReportUtility
         End If
         '55
         yesOrNo = ""
-        yesOrNo = overrideHash(55)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressState))
         If yesOrNo = "" Then
             adjRow("MState") = State.getState(CommunityPropertyInfo.OwnerAddress.StateID).StateAbb
         Else
@@ -281,7 +281,7 @@ Partial Public Class ReportUtility
 
         '56
         yesOrNo = ""
-        yesOrNo = overrideHash(56)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressZip))
         If yesOrNo = "" Then
             adjRow("MZip") = CommunityPropertyInfo.OwnerAddress.Zip
         Else
@@ -290,7 +290,7 @@ Partial Public Class ReportUtility
 
         '58
         yesOrNo = ""
-        yesOrNo = overrideHash(58)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressPhone))
         If yesOrNo = "" Then
             adjRow("MPhone") = CommunityPropertyInfo.OwnerAddress.AddressPhone
         Else
@@ -299,7 +299,7 @@ Partial Public Class ReportUtility
 
         '60
         yesOrNo = ""
-        yesOrNo = overrideHash(60)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressCareOf))
         If yesOrNo = "" Then
             adjRow("CareOf") = CommunityPropertyInfo.OwnerAddress.CareOf
         Else
@@ -308,7 +308,7 @@ Partial Public Class ReportUtility
 
         '8
         yesOrNo = ""
-        yesOrNo = overrideHash(8)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.YearOfConstruction))
         If yesOrNo = "" Then
             adjRow("YearOfConstruction") = CommunityPropertyInfo.YearOfConstruction
         Else
@@ -321,7 +321,7 @@ Partial Public Class ReportUtility
 
         '14
         yesOrNo = ""
-        yesOrNo = overrideHash(14)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.ResidenceInformation))
         If yesOrNo = "" Then
             adjRow("ResidenceInfo") = CommunityPropertyInfo.ResidenceInformation
         Else
@@ -375,7 +375,7 @@ Partial Public Class ReportUtility
 
         '4
         yesOrNo = ""
-        yesOrNo = overrideHash(4)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Quality))
         If yesOrNo = "" Then
             adjRow("Quality") = Quality.getQuality(CommunityPropertyInfo.QualityID).Quality
         Else
@@ -387,7 +387,7 @@ Partial Public Class ReportUtility
         adjRow("DepthAboveFloor") = registeredAssessment.DepthOfFloodAboveFloor
         '35
         yesOrNo = ""
-        yesOrNo = overrideHash(35)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPCommunityNameID))
         If yesOrNo = "" Then
             adjRow("NFIPID") = CommunityPropertyInfo.NFIPInfo.CommunityNameID
         Else
@@ -396,7 +396,7 @@ Partial Public Class ReportUtility
 
         '30
         yesOrNo = ""
-        yesOrNo = overrideHash(30)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmPanelNumber))
         If yesOrNo = "" Then
             adjRow("FirmPanel") = CommunityPropertyInfo.NFIPInfo.FirmPanelNumber
         Else
@@ -405,7 +405,7 @@ Partial Public Class ReportUtility
 
         '33
         yesOrNo = ""
-        yesOrNo = overrideHash(33)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPSuffix))
         If yesOrNo = "" Then
             adjRow("Suffix") = CommunityPropertyInfo.NFIPInfo.Suffix
         Else
@@ -413,7 +413,7 @@ Partial Public Class ReportUtility
         End If
         '31
         yesOrNo = ""
-        yesOrNo = overrideHash(31)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmPanelDate))
         If yesOrNo = "" Then
             adjRow("DateOfFirmPanel") = CommunityPropertyInfo.NFIPInfo.FirmPanelDate
         Else
@@ -421,7 +421,7 @@ Partial Public Class ReportUtility
         End If
         '29
         yesOrNo = ""
-        yesOrNo = overrideHash(29)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmZoneID))
         If yesOrNo = "" Then
             adjRow("FirmZone") = FirmZoneDB.getFirmZone(CommunityPropertyInfo.NFIPInfo.FirmZoneID).FirmZone
         Else
@@ -429,7 +429,7 @@ Partial Public Class ReportUtility
         End If
         '32
         yesOrNo = ""
-        yesOrNo = overrideHash(32)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPBaseFloodElevation))
         If yesOrNo = "" Then
             adjRow("BFE") = CommunityPropertyInfo.NFIPInfo.BaseFloodElevation
         Else
@@ -437,7 +437,7 @@ Partial Public Class ReportUtility
         End If
         '28
         yesOrNo = ""
-        yesOrNo = overrideHash(28)
+        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFloodwayID))
         If yesOrNo = "" Then
             adjRow("RegFloodway") = FloodWayTypeDB.getFloodWayType(CommunityPropertyInfo.NFIPInfo.FloodWayID).FloodWay
         Else

@@ -46,7 +46,7 @@ Partial Public Class ReportUtility
 #Region "Application Info"
 
         ' subdivision
-        checkval = overrideHash(7)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Subdivision))
         ' An empty override falls back to the stored value. A Nothing value compares equal to
         ' "" in VB, so it falls back as well.
         If checkval = "" Then
@@ -56,7 +56,7 @@ Partial Public Class ReportUtility
         End If
 
         ' parcel number
-        checkval = overrideHash(5)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.ParcelNumber))
         If checkval = "" Then
             newrow("Parcel") = currentProperty.ParcelNumber
         Else
@@ -64,7 +64,7 @@ Partial Public Class ReportUtility
         End If
 
         ' lot
-        checkval = overrideHash(6)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.LotNumber))
         If checkval = "" Then
             newrow("Lot") = currentProperty.LotNumber
         Else
@@ -72,7 +72,7 @@ Partial Public Class ReportUtility
         End If
 
         ' lowest floor elevation
-        checkval = overrideHash(13)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.FloorElevation))
         If checkval = "" Then
             newrow("LowestFloorElevation") = currentProperty.FloorElevation
         Else
@@ -80,7 +80,7 @@ Partial Public Class ReportUtility
         End If
 
         ' datum
-        checkval = overrideHash(11)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Datum))
         If checkval = "" Then
             newrow("Datum") = currentProperty.Datum
         Else
@@ -88,7 +88,7 @@ Partial Public Class ReportUtility
         End If
 
         ' community name
-        checkval = overrideHash(34)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPCommunityName))
         If checkval = "" Then
             newrow("CommunityName") = currentProperty.NFIPInfo.CommunityName
         Else
@@ -96,7 +96,7 @@ Partial Public Class ReportUtility
         End If
 
         ' latitude
-        checkval = overrideHash(10)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Latitude))
         If checkval = "" Then
             newrow("Latitude") = currentProperty.Latitude
         Else
@@ -104,7 +104,7 @@ Partial Public Class ReportUtility
         End If
 
         ' longitude
-        checkval = overrideHash(9)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Longitude))
         If checkval = "" Then
             newrow("Longitude") = currentProperty.Longitude
         Else
@@ -116,7 +116,7 @@ Partial Public Class ReportUtility
 #Region "Building Owner and Insured Info"
 
         ' owner/insured name
-        checkval = overrideHash(16) & ", " & overrideHash(15)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressLastName)) & ", " & overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressFirstName))
         ' With both overrides empty the text is ", ", which trims to ","; only then is the
         ' stored name used. If just one part is overridden, the other stays blank, e.g.
         ' "Smith, ".
@@ -132,9 +132,9 @@ Partial Public Class ReportUtility
         Dim tempsuffix As String = ""
 
 
-        tempstreetaddress = overrideHash(17)
-        tempaddress2 = overrideHash(18)
-        tempsuffix = overrideHash(19)
+        tempstreetaddress = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine1))
+        tempaddress2 = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine2))
+        tempsuffix = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressStreetSuffix))
 
         If tempstreetaddress = "" Then
             tempstreetaddress = currentProperty.ThePropertyAddress.AddressLine1
@@ -151,7 +151,7 @@ Partial Public Class ReportUtility
         newrow("BStreet") = tempstreetaddress & " " & tempaddress2 & " " & StreetSuffix.getStreetSuffix(tempsuffix).StreetSuffix
 
         ' city
-        checkval = overrideHash(23)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressCity))
         If checkval = "" Then
             newrow("BCity") = currentProperty.ThePropertyAddress.City
         Else
@@ -159,7 +159,7 @@ Partial Public Class ReportUtility
         End If
 
         ' County
-        checkval = overrideHash(20)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressCounty))
         If checkval = "" Then
             newrow("BCounty") = County.getCounty(currentProperty.ThePropertyAddress.CountyID).County
         Else
@@ -169,7 +169,7 @@ Partial Public Class ReportUtility
         End If
 
         ' State
-        checkval = overrideHash(21)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressState))
         If checkval = "" Then
             newrow("BState") = State.getState(currentProperty.ThePropertyAddress.StateID).State
         Else
@@ -177,7 +177,7 @@ Partial Public Class ReportUtility
         End If
 
         ' zip code
-        checkval = overrideHash(22)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressZip))
         If checkval = "" Then
             newrow("BZip") = currentProperty.ThePropertyAddress.Zip
         Else
@@ -185,7 +185,7 @@ Partial Public Class ReportUtility
         End If
 
         ' phone
-        checkval = overrideHash(24)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressPhone))
         If checkval = "" Then
             newrow("BPhone") = currentProperty.ThePropertyAddress.AddressPhone
         Else
@@ -193,7 +193,7 @@ Partial Public Class ReportUtility
         End If
 
         ' mailing owner/insured name
-        checkval = overrideHash(49) & ", " & overrideHash(50)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressFirstName)) & ", " & overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressLastName))
         If checkval.Trim = "," Then
             newrow("MName") = currentProperty.OwnerAddress.LastName & ", " + currentProperty.OwnerAddress.FirstName
         Else
@@ -201,9 +201,9 @@ Partial Public Class ReportUtility
         End If
 
         ' mailing address
-        tempstreetaddress = overrideHash(51)
-        tempaddress2 = overrideHash(52)
-        tempsuffix = overrideHash(53)
+        tempstreetaddress = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine1))
+        tempaddress2 = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine2))
+        tempsuffix = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressStreetSuffix))
 
         If tempstreetaddress = "" Then
             tempstreetaddress = currentProperty.OwnerAddress.AddressLine1
@@ -218,7 +218,7 @@ Partial Public Class ReportUtility
         newrow("MStreet") = tempstreetaddress & " " & tempaddress2 & " " & StreetSuffix.getStreetSuffix(tempsuffix).StreetSuffix
 
         ' city
-        checkval = overrideHash(57)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressCity))
         If checkval = "" Then
             newrow("MCity") = currentProperty.OwnerAddress.City
         Else
@@ -226,7 +226,7 @@ Partial Public Class ReportUtility
         End If
 
         ' County
-        checkval = overrideHash(54)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressCounty))
         If checkval = "" Then
             newrow("MCounty") = County.getCounty(currentProperty.OwnerAddress.CountyID).County
         Else
@@ -234,7 +234,7 @@ Partial Public Class ReportUtility
         End If
 
         ' State
-        checkval = overrideHash(55)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressState))
         If checkval = "" Then
             newrow("MState") = State.getState(currentProperty.OwnerAddress.StateID).State
         Else
@@ -242,7 +242,7 @@ Partial Public Class ReportUtility
         End If
 
         ' zip code
-        checkval = overrideHash(56)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressZip))
         If checkval = "" Then
             newrow("MZip") = currentProperty.OwnerAddress.Zip
         Else
@@ -250,7 +250,7 @@ Partial Public Class ReportUtility
         End If
 
         ' phone
-        checkval = overrideHash(58)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressPhone))
         If checkval = "" Then
             newrow("MPhone") = currentProperty.OwnerAddress.AddressPhone
         Else
@@ -258,7 +258,7 @@ Partial Public Class ReportUtility
         End If
 
         ' care of
-        checkval = overrideHash(60)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressCareOf))
         If checkval = "" Then
             newrow("CareOf") = currentProperty.OwnerAddress.CareOf
         Else
@@ -270,7 +270,7 @@ Partial Public Class ReportUtility
 #Region "Damage Info"
 
         ' year of construction
-        checkval = overrideHash(8)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.YearOfConstruction))
         If checkval = "" Then
             newrow("YearOfConstruction") = currentProperty.YearOfConstruction
         Else
@@ -291,7 +291,7 @@ Partial Public Class ReportUtility
 #Region "Exterior Description of Principal Structure"
 
         ' residence information
-        checkval = overrideHash(14)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.ResidenceInformation))
         If checkval = "" Then
             newrow("ResidenceInfo") = currentProperty.ResidenceInformation
         Else
@@ -299,7 +299,7 @@ Partial Public Class ReportUtility
         End If
 
         ' type
-        checkval = overrideHash(1)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.ResidenceType))
         If checkval = "" Then
             newrow("Type") = ResidenceType.getResidenceTypeInfo(currentProperty.ResidenceTypeID).ResidenceType
         Else
@@ -307,7 +307,7 @@ Partial Public Class ReportUtility
         End If
 
         ' foundation
-        checkval = overrideHash(36)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsFoundation))
         If checkval = "" Then
             ' IDs 0 and 1 both mean no choice here. An override ID goes straight to the
             ' lookup, so an override of 1 shows that entry's own name.
@@ -321,7 +321,7 @@ Partial Public Class ReportUtility
         End If
 
         ' superstructure
-        checkval = overrideHash(38)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsSuperstructure))
         If checkval = "" Then
             If currentProperty.TheAdjustments.SuperstructureID = 1 Or currentProperty.TheAdjustments.SuperstructureID = 0 Then
                 newrow("Superstructure") = "Not Provided"
@@ -333,7 +333,7 @@ Partial Public Class ReportUtility
         End If
 
         '  roof structure 
-        checkval = overrideHash(37)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsRoofing))
         If checkval = "" Then
             If currentProperty.TheAdjustments.RoofingID = 1 Or currentProperty.TheAdjustments.RoofingID = 0 Then
                 newrow("RoofCovering") = "Not Provided"
@@ -345,7 +345,7 @@ Partial Public Class ReportUtility
         End If
 
         'exterior finish
-        checkval = overrideHash(42)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsExteriorFinish))
         If checkval = "" Then
             If currentProperty.TheAdjustments.ExteriorFinishID = 1 Or currentProperty.TheAdjustments.ExteriorFinishID = 0 Then
                 newrow("ExteriorFinish") = "Not Provided"
@@ -357,7 +357,7 @@ Partial Public Class ReportUtility
         End If
 
         ' hvac
-        checkval = overrideHash(39)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsHVAC))
         If checkval = "" Then
             If currentProperty.TheAdjustments.HVACID = 1 Or currentProperty.TheAdjustments.HVACID = 0 Then
                 newrow("HVAC") = "Not Provided"
@@ -369,7 +369,7 @@ Partial Public Class ReportUtility
         End If
 
         'floor or story
-        checkval = overrideHash(43)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsStory))
         If checkval = "" Then
             If currentProperty.TheAdjustments.StoryID = 1 Or currentProperty.TheAdjustments.StoryID = 0 Then
                 newrow("Story") = "Not Provided"
@@ -381,7 +381,7 @@ Partial Public Class ReportUtility
         End If
 
         ' quality
-        checkval = overrideHash(4)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Quality))
         If checkval = "" Then
             newrow("Quality") = Quality.getQuality(currentProperty.QualityID).Quality
         Else
@@ -408,7 +408,7 @@ Partial Public Class ReportUtility
 #Region "National Flood Insurance Program (NFIP) Floodplain Management Coordination"
 
         ' NFIP CRS community number
-        checkval = overrideHash(35)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPCommunityNameID))
         If checkval = "" Then
             newrow("NFIPID") = currentProperty.NFIPInfo.CommunityNameID
         Else
@@ -417,7 +417,7 @@ Partial Public Class ReportUtility
 
 
         ' legal effective flood insurance rate map(FIRM)/panel no.
-        checkval = overrideHash(30)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmPanelNumber))
         If checkval = "" Then
             newrow("FirmPanel") = currentProperty.NFIPInfo.FirmPanelNumber
         Else
@@ -425,7 +425,7 @@ Partial Public Class ReportUtility
         End If
 
         ' suffix
-        checkval = overrideHash(33)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPSuffix))
         If checkval = "" Then
             newrow("Suffix") = currentProperty.NFIPInfo.Suffix
         Else
@@ -433,7 +433,7 @@ Partial Public Class ReportUtility
         End If
 
         ' date
-        checkval = overrideHash(31)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmPanelDate))
         If checkval = "" Then
             newrow("DateOfFirmPanel") = currentProperty.NFIPInfo.FirmPanelDate
         Else
@@ -441,7 +441,7 @@ Partial Public Class ReportUtility
         End If
 
         ' zone
-        checkval = overrideHash(29)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmZoneID))
         If checkval = "" Then
             newrow("FirmZone") = FirmZoneDB.getFirmZone(currentProperty.NFIPInfo.FirmZoneID).FirmZone
         Else
@@ -449,7 +449,7 @@ Partial Public Class ReportUtility
         End If
 
         ' base flood elevation
-        checkval = overrideHash(32)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPBaseFloodElevation))
         If checkval = "" Then
             newrow("BFE") = currentProperty.NFIPInfo.BaseFloodElevation
         Else
@@ -457,7 +457,7 @@ Partial Public Class ReportUtility
         End If
 
         ' regulation-flood way
-        checkval = overrideHash(28)
+        checkval = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFloodwayID))
         If checkval = "" Then
             newrow("RegFloodway") = FloodWayTypeDB.getFloodWayType(currentProperty.NFIPInfo.FloodWayID).FloodWay
         Else
@@ -666,26 +666,26 @@ Partial Public Class ReportUtility
         ' Override IDs replace the stored adjustment IDs so that handleAdjustments works from
         ' the same choices shown in the exterior section. They must all be set before that
         ' call.
-        If overrideHash(36) & "" <> "" AndAlso overrideHash(36) <> 0 Then  'foundation
-            currentProperty.TheAdjustments.FoundationID = CInt(overrideHash(36))
+        If overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsFoundation)) & "" <> "" AndAlso overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsFoundation)) <> 0 Then  'foundation
+            currentProperty.TheAdjustments.FoundationID = CInt(overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsFoundation)))
         End If
-        If overrideHash(37) & "" <> "" AndAlso overrideHash(37) <> 0 Then   'roof structure
-            currentProperty.TheAdjustments.RoofingID = CInt(overrideHash(37))
+        If overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsRoofing)) & "" <> "" AndAlso overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsRoofing)) <> 0 Then   'roof structure
+            currentProperty.TheAdjustments.RoofingID = CInt(overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsRoofing)))
         End If
-        If overrideHash(38) & "" <> "" AndAlso overrideHash(38) <> 0 Then   'superstructure
-            currentProperty.TheAdjustments.SuperstructureID = CInt(overrideHash(38))
+        If overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsSuperstructure)) & "" <> "" AndAlso overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsSuperstructure)) <> 0 Then   'superstructure
+            currentProperty.TheAdjustments.SuperstructureID = CInt(overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsSuperstructure)))
         End If
-        If overrideHash(39) & "" <> "" AndAlso overrideHash(39) <> 0 Then   'HVAC
-            currentProperty.TheAdjustments.HVACID = CInt(overrideHash(39))
+        If overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsHVAC)) & "" <> "" AndAlso overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsHVAC)) <> 0 Then   'HVAC
+            currentProperty.TheAdjustments.HVACID = CInt(overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsHVAC)))
         End If
-        If overrideHash(42) & "" <> "" AndAlso overrideHash(42) <> 0 Then   'ExteriorFinish
-            currentProperty.TheAdjustments.ExteriorFinishID = CInt(overrideHash(42))
+        If overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsExteriorFinish)) & "" <> "" AndAlso overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsExteriorFinish)) <> 0 Then   'ExteriorFinish
+            currentProperty.TheAdjustments.ExteriorFinishID = CInt(overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsExteriorFinish)))
         End If
-        If overrideHash(43) & "" <> "" AndAlso overrideHash(43) <> 0 Then   'storyid
-            currentProperty.TheAdjustments.StoryID = CInt(overrideHash(43))
+        If overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsStory)) & "" <> "" AndAlso overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsStory)) <> 0 Then   'storyid
+            currentProperty.TheAdjustments.StoryID = CInt(overrideHash(CInt(Windows.CALMEVIOWindowsFields.AdjustmentsStory)))
         End If
-        If overrideHash(1) & "" <> "" AndAlso overrideHash(1) <> 0 Then    'ResidenceTypeID
-            currentProperty.ResidenceTypeID = CInt(overrideHash(1))
+        If overrideHash(CInt(Windows.CALMEVIOWindowsFields.ResidenceType)) & "" <> "" AndAlso overrideHash(CInt(Windows.CALMEVIOWindowsFields.ResidenceType)) <> 0 Then    'ResidenceTypeID
+            currentProperty.ResidenceTypeID = CInt(overrideHash(CInt(Windows.CALMEVIOWindowsFields.ResidenceType)))
         End If
 
 
