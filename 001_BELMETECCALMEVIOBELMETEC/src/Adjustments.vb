@@ -183,8 +183,7 @@ Public Class Adjustments
     ''' </summary>
     Public Shared Function getAllAdjustmentsByPropertyID(ByVal PropertyID As String) As Adjustments
 
-        Dim theAdjustments As New Adjustments(AdjustmentsDB.getAllAdjustmentsByPropertyID(PropertyID))
-        Return theAdjustments
+        Return New Adjustments(AdjustmentsDB.getAllAdjustmentsByPropertyID(PropertyID))
 
     End Function
 
@@ -193,8 +192,7 @@ Public Class Adjustments
     ''' </summary>
     Public Shared Function getAllAdjustmentsByPropertyIDFromServer(ByVal PropertyID As String) As Adjustments
 
-        Dim theAdjustments As New Adjustments(AdjustmentsDB.getAllAdjustmentsByPropertyIDFromServer(PropertyID))
-        Return theAdjustments
+        Return New Adjustments(AdjustmentsDB.getAllAdjustmentsByPropertyIDFromServer(PropertyID))
 
     End Function
 

@@ -93,21 +93,18 @@ Public Class County
     ''' its own instance.
     ''' </summary>
     Public Shared Function getCounty(ByVal CountyID As Integer) As County
-        Dim myDB As New County(CountyDB.getCounty(CountyID))
-        Return myDB
+        Return New County(CountyDB.getCounty(CountyID))
     End Function
 
     Public Shared Function getCountyByCountyName(ByVal CountyName As String) As County
-        Dim myDB As New County(CountyDB.getCountyByCountyName(CountyName))
-        Return myDB
+        Return New County(CountyDB.getCountyByCountyName(CountyName))
     End Function
 
     ''' <summary>
     ''' Looks up by county name together with the state, which is passed as text.
     ''' </summary>
     Public Shared Function getCountyByCountyNameAndState(ByVal theCounty As String, ByVal theState As String) As County
-        Dim myDB As New County(CountyDB.getCountyByCountyNameAndState(theCounty, theState))
-        Return myDB
+        Return New County(CountyDB.getCountyByCountyNameAndState(theCounty, theState))
     End Function
 
     Public Shared Function getAllCounties() As CountyCollection

@@ -109,8 +109,7 @@ Public Class CustomField
   Public Shared Function GetCustomFieldByName(ByVal CustomFieldName As String) As CustomField
     ' The result is copied into a new object, so later changes to it do not reach the object
     ' CustomFieldDB returned. A Nothing result would throw inside the copy constructor.
-    Dim theCustomField As New CustomField(CustomFieldDB.GetCustomFieldByName(CustomFieldName))
-    Return theCustomField
+    Return New CustomField(CustomFieldDB.GetCustomFieldByName(CustomFieldName))
   End Function
   'BELMETEC Indicator File
   Public Shared Sub AddCustomField(ByVal CustomFieldID As String, ByVal CustomField As String, ByVal OriginalDatabaseID As String, ByVal IsDefault As Boolean, ByVal IsUnique As Boolean)

@@ -237,8 +237,7 @@ Public Class OwnerAddress
     Public Shared Function getOwnerAddress_PropertyID(ByVal PropertyID As String) As OwnerAddress
         ' Never returns Nothing. When no row matches, the DB layer hands back an empty
         ' OwnerAddress, and the caller gets a copy with every field at its default.
-        Dim theOwnerAddress As New OwnerAddress(OwnerAddressDB.getOwnerAddress_PropertyID(PropertyID))
-        Return theOwnerAddress
+        Return New OwnerAddress(OwnerAddressDB.getOwnerAddress_PropertyID(PropertyID))
     End Function
 
     ''' <summary>
@@ -246,8 +245,7 @@ Public Class OwnerAddress
     ''' an empty address, not Nothing.
     ''' </summary>
     Public Shared Function getOwnerAddress_PropertyIDFromServer(ByVal PropertyID As String) As OwnerAddress
-        Dim theOwnerAddress As New OwnerAddress(OwnerAddressDB.getOwnerAddress_PropertyIDFromServer(PropertyID))
-        Return theOwnerAddress
+        Return New OwnerAddress(OwnerAddressDB.getOwnerAddress_PropertyIDFromServer(PropertyID))
     End Function
 
 

@@ -113,16 +113,14 @@ Public Class PhotoOperation
 
     Public Shared Function getPhotoByAssessmentID(ByVal AssessmentID As String) As PhotoOperation
         ' If the DB layer returns Nothing, the copy constructor throws NullReferenceException.
-        Dim newPhotoOperation As New PhotoOperation(PhotoOperationDB.getPhotoByAssessmentID(AssessmentID))
-        Return newPhotoOperation
+        Return New PhotoOperation(PhotoOperationDB.getPhotoByAssessmentID(AssessmentID))
     End Function
 
     ''' <summary>
     ''' Matches on both the assessment ID and the file path.
     ''' </summary>
     Public Shared Function getPhotoByPath(ByVal AssessmentID As String, ByVal Path As String) As PhotoOperation
-        Dim newPhotoOperation As New PhotoOperation(PhotoOperationDB.getPhotoByPath(AssessmentID, Path))
-        Return newPhotoOperation
+        Return New PhotoOperation(PhotoOperationDB.getPhotoByPath(AssessmentID, Path))
     End Function
 
 End Class

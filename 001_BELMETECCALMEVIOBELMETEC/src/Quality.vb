@@ -78,8 +78,7 @@ Public Class Quality
     Public Shared Function getQuality(ByVal QualityID As Integer) As Quality
 
         ' Returns a copy of the object QualityDB built, not that object itself.
-        Dim tempQuality As New Quality(QualityDB.getQuality(QualityID))
-        Return tempQuality
+        Return New Quality(QualityDB.getQuality(QualityID))
 
 
     End Function

@@ -100,8 +100,7 @@ Public Class Refinement
     Public Shared Function getRefinement(ByVal RecordID As Integer, ByVal RefinementID As Integer) As Refinement
         ' The loaded object is copied. If RefinementDB returns Nothing, the copy constructor
         ' throws.
-        Dim temp As New Refinement(RefinementDB.getRefinement(RecordID, RefinementID))
-        Return temp
+        Return New Refinement(RefinementDB.getRefinement(RecordID, RefinementID))
     End Function
     Public Shared Function getRefinementsByGroupID(ByVal GroupID As Integer) As RefinementCollection
 

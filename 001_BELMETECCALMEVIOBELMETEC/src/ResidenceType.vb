@@ -40,8 +40,7 @@ Public Class ResidenceType
     ''' Only the name is filled from the database. An unmatched ID gives an object with no name.
     ''' </summary>
     Public Shared Function getResidenceTypeInfo(ByVal ResidenceTypeID As Int32) As ResidenceType
-        Dim theResidenceType As New ResidenceType(ResidenceTypeDB.getResidenceTypeInfo(ResidenceTypeID))
-        Return theResidenceType
+        Return New ResidenceType(ResidenceTypeDB.getResidenceTypeInfo(ResidenceTypeID))
     End Function
     Public Shared Function getAllResidenceTypes() As ResidenceTypeCollection
         Dim alResidenceTypes As New ArrayList

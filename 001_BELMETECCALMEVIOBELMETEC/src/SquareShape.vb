@@ -512,8 +512,7 @@ Public Class SquareShape
     Public Shared Function getSquareShape(ByVal SquareShapeID As String, ByVal TheType As String) As SquareShape
         ' The caller gets a field-by-field copy of the loaded shape, so changing it does not
         ' change the object SquareShapeDB returned.
-        Dim theSquareShapeReturn As New SquareShape(SquareShapeDB.getSquareShape(SquareShapeID, TheType))
-        Return theSquareShapeReturn
+        Return New SquareShape(SquareShapeDB.getSquareShape(SquareShapeID, TheType))
     End Function
 
     Public Shared Sub updSquareShape(ByVal SquareShapeID As String, ByVal Length As Double, ByVal Width As Double, ByVal Stories As Double, ByVal Description As String, ByVal TheType As String)

@@ -69,8 +69,7 @@ Public Class State
 	Public Shared Function getState(ByVal StateID As Integer) As State
 		' Returns a copy made by the cloner constructor, so changes to it do not reach the object
 		' StateDB built.
-		Dim TheState As New State(StateDB.getState(StateID))
-		Return TheState
+		Return New State(StateDB.getState(StateID))
 	End Function
 #End Region
 

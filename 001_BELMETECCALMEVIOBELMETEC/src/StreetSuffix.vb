@@ -49,8 +49,7 @@ Public Class StreetSuffix
 
     Public Shared Function getStreetSuffix(ByVal StreetSuffixID As Integer) As StreetSuffix
         ' Wraps the database record in a new instance built by the copy constructor.
-        Dim myStreetSuffix As New StreetSuffix(StreetSuffixDB.getStreetSuffix(StreetSuffixID))
-        Return myStreetSuffix
+        Return New StreetSuffix(StreetSuffixDB.getStreetSuffix(StreetSuffixID))
     End Function
 
     Public Shared Function getStreetSuffixes() As StreetSuffixCollection
@@ -69,7 +68,6 @@ Public Class StreetSuffix
     Public Shared Function getStreetSuffix_Name(ByVal StreetSuffix As String) As StreetSuffix
         ' When no suffix matches the name, the result is the "Not Entered" entry with ID 203,
         ' never an empty record.
-        Dim myStreetSuffix As New StreetSuffix(StreetSuffixDB.getStreetSuffix_Name(StreetSuffix))
-        Return myStreetSuffix
+        Return New StreetSuffix(StreetSuffixDB.getStreetSuffix_Name(StreetSuffix))
     End Function
 End Class

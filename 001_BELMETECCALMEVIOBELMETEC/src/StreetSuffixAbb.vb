@@ -62,8 +62,7 @@ Public Class StreetSuffixAbb
     Public Shared Function getStreetSuffixAbb(ByVal StreetSuffixAbbID As Integer) As StreetSuffixAbb
         ' Returns a new instance copied from the database record. A miss gives both IDs 0 and
         ' a Nothing abbreviation.
-        Dim myStreetSuffixAbb As New StreetSuffixAbb(StreetSuffixAbbDB.getStreetSuffixAbb(StreetSuffixAbbID))
-        Return myStreetSuffixAbb
+        Return New StreetSuffixAbb(StreetSuffixAbbDB.getStreetSuffixAbb(StreetSuffixAbbID))
     End Function
 
     Public Shared Function getStreetSuffixesAbb() As StreetSuffixAbbCollection

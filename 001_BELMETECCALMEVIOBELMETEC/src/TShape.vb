@@ -215,8 +215,7 @@ Public Class TShape
     ''' Returns a copy of the record from TShapeDB, not the object TShapeDB returned.
     ''' </summary>
     Public Shared Function getTShape(ByVal TShapeID As String, ByVal TheType As String) As TShape
-        Dim tShape As New TShape(TShapeDB.getTShape(TShapeID, TheType))
-        Return tShape
+        Return New TShape(TShapeDB.getTShape(TShapeID, TheType))
     End Function
     ''' <summary>
     ''' Forwards every argument unchanged and in the same order to TShapeDB.

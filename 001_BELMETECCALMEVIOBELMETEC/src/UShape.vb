@@ -128,8 +128,7 @@ Public Class UShape
 
         ' Wraps the loaded record in a new instance through the copy constructor. Changes to
         ' the returned object leave the data layer's object untouched.
-        Dim TheUShape As New UShape(UShapeDB.getUShape(UShapeID, TheType))
-        Return TheUShape
+        Return New UShape(UShapeDB.getUShape(UShapeID, TheType))
 
     End Function
 
