@@ -64,89 +64,89 @@ Partial Public Class ReportUtility
         Dim adjRow As DataRow
 
         adjRow = adjustmentsTable.NewRow()
-        Dim yesOrNo As String = ""
+        Dim overrideString As String = ""
 
         '7
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Subdivision))
-        If yesOrNo = "" Then
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Subdivision))
+        If overrideString = "" Then
             adjRow("Subdivision") = CommunityPropertyInfo.Subdivision
         Else
-            adjRow("Subdivision") = yesOrNo
+            adjRow("Subdivision") = overrideString
         End If
 
 
         '5
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.ParcelNumber))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.ParcelNumber))
+        If overrideString = "" Then
             adjRow("Parcel") = CommunityPropertyInfo.ParcelNumber
         Else
-            adjRow("Parcel") = yesOrNo
+            adjRow("Parcel") = overrideString
         End If
 
         '6
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.LotNumber))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.LotNumber))
+        If overrideString = "" Then
             adjRow("Lot") = CommunityPropertyInfo.LotNumber
         Else
-            adjRow("Lot") = yesOrNo
+            adjRow("Lot") = overrideString
         End If
         '13
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.FloorElevation))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.FloorElevation))
+        If overrideString = "" Then
             adjRow("LowestFloorElevation") = CommunityPropertyInfo.FloorElevation
         Else
-            adjRow("LowestFloorElevation") = yesOrNo
+            adjRow("LowestFloorElevation") = overrideString
         End If
 
         '11
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Datum))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Datum))
+        If overrideString = "" Then
             adjRow("Datum") = CommunityPropertyInfo.Datum
         Else
-            adjRow("Datum") = yesOrNo
+            adjRow("Datum") = overrideString
         End If
 
         '34
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPCommunityName))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPCommunityName))
+        If overrideString = "" Then
             adjRow("CommunityName") = CommunityPropertyInfo.NFIPInfo.CommunityName
         Else
-            adjRow("CommunityName") = yesOrNo
+            adjRow("CommunityName") = overrideString
         End If
 
         '10
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Latitude))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Latitude))
+        If overrideString = "" Then
             adjRow("Latitude") = CommunityPropertyInfo.Latitude
         Else
-            adjRow("Latitude") = yesOrNo
+            adjRow("Latitude") = overrideString
         End If
 
         '9
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Longitude))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Longitude))
+        If overrideString = "" Then
             adjRow("Longitude") = CommunityPropertyInfo.Longitude
         Else
-            adjRow("Longitude") = yesOrNo
+            adjRow("Longitude") = overrideString
         End If
 
         '16, 15
-        yesOrNo = ""
+        overrideString = ""
         ' Both halves are joined with ", ", so with no overrides the text trims to ",". Only then
         ' are the stored names used. If just one half is overridden, the other stays blank, e.g.
         ' "Smith, ".
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressLastName)) & ", " & overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressFirstName))
-        If yesOrNo.Trim = "," Then
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressLastName)) & ", " & overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressFirstName))
+        If overrideString.Trim = "," Then
             adjRow("BName") = CommunityPropertyInfo.ThePropertyAddress.LastName & ", " & CommunityPropertyInfo.ThePropertyAddress.FirstName
         Else
-            adjRow("BName") = yesOrNo
+            adjRow("BName") = overrideString
         End If
 
 
@@ -175,60 +175,60 @@ Partial Public Class ReportUtility
         adjRow("BStreet") = propertyLine1 & " " & propertyLine2 & " " & StreetSuffix.getStreetSuffix(propertyStreetSuffix).StreetSuffix
 
         '23
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressCity))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressCity))
+        If overrideString = "" Then
             adjRow("BCity") = CommunityPropertyInfo.ThePropertyAddress.City
         Else
-            adjRow("BCity") = yesOrNo
+            adjRow("BCity") = overrideString
         End If
 
         '20
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressCounty))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressCounty))
+        If overrideString = "" Then
             ' Override values for county, state, stories, structure use, sprinkler, conveyance,
             ' quality, FIRM zone and floodway are IDs passed to the lookup, not display text.
             adjRow("BCounty") = County.getCounty(CommunityPropertyInfo.ThePropertyAddress.CountyID).County
         Else
-            adjRow("BCounty") = County.getCounty(yesOrNo).County
+            adjRow("BCounty") = County.getCounty(overrideString).County
         End If
 
         '21
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressState))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressState))
+        If overrideString = "" Then
             adjRow("BState") = State.getState(CommunityPropertyInfo.ThePropertyAddress.StateID).StateAbb
         Else
-            adjRow("BState") = State.getState(yesOrNo).StateAbb
+            adjRow("BState") = State.getState(overrideString).StateAbb
         End If
         '22
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressZip))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressZip))
+        If overrideString = "" Then
             adjRow("BZip") = CommunityPropertyInfo.ThePropertyAddress.Zip
         Else
-            adjRow("BZip") = yesOrNo
+            adjRow("BZip") = overrideString
         End If
 
         '24
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressPhone))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.PropertyAddressPhone))
+        If overrideString = "" Then
             adjRow("BPhone") = CommunityPropertyInfo.ThePropertyAddress.AddressPhone
         Else
-            adjRow("BPhone") = yesOrNo
+            adjRow("BPhone") = overrideString
         End If
 
         '49, 50
-        yesOrNo = ""
+        overrideString = ""
         ' The same rule as the building name applies: only when both name overrides are empty does
         ' the stored owner name replace the joined text.
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressFirstName)) & ", " & overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressLastName))
-        If yesOrNo.Trim = "," Then
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressFirstName)) & ", " & overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressLastName))
+        If overrideString.Trim = "," Then
             adjRow("MName") = CommunityPropertyInfo.OwnerAddress.LastName & ", " & CommunityPropertyInfo.OwnerAddress.FirstName
         Else
-            adjRow("MName") = yesOrNo
+            adjRow("MName") = overrideString
         End If
 
         '51, 52, 53
@@ -254,65 +254,65 @@ Partial Public Class ReportUtility
 
 
         '57
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressCity))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressCity))
+        If overrideString = "" Then
             adjRow("MCity") = CommunityPropertyInfo.OwnerAddress.City
         Else
-            adjRow("MCity") = yesOrNo
+            adjRow("MCity") = overrideString
         End If
         '54
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressCounty))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressCounty))
+        If overrideString = "" Then
             adjRow("MCounty") = County.getCounty(CommunityPropertyInfo.OwnerAddress.CountyID).County
         Else
-            adjRow("MCounty") = County.getCounty(yesOrNo).County
+            adjRow("MCounty") = County.getCounty(overrideString).County
         End If
         '55
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressState))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressState))
+        If overrideString = "" Then
             adjRow("MState") = State.getState(CommunityPropertyInfo.OwnerAddress.StateID).StateAbb
         Else
-            adjRow("MState") = State.getState(yesOrNo).StateAbb
+            adjRow("MState") = State.getState(overrideString).StateAbb
         End If
 
 
         '56
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressZip))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressZip))
+        If overrideString = "" Then
             adjRow("MZip") = CommunityPropertyInfo.OwnerAddress.Zip
         Else
-            adjRow("MZip") = yesOrNo
+            adjRow("MZip") = overrideString
         End If
 
         '58
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressPhone))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressPhone))
+        If overrideString = "" Then
             adjRow("MPhone") = CommunityPropertyInfo.OwnerAddress.AddressPhone
         Else
-            adjRow("MPhone") = yesOrNo
+            adjRow("MPhone") = overrideString
         End If
 
         '60
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressCareOf))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.OwnerAddressCareOf))
+        If overrideString = "" Then
             adjRow("CareOf") = CommunityPropertyInfo.OwnerAddress.CareOf
         Else
-            adjRow("CareOf") = yesOrNo
+            adjRow("CareOf") = overrideString
         End If
 
         '8
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.YearOfConstruction))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.YearOfConstruction))
+        If overrideString = "" Then
             adjRow("YearOfConstruction") = CommunityPropertyInfo.YearOfConstruction
         Else
-            adjRow("YearOfConstruction") = yesOrNo
+            adjRow("YearOfConstruction") = overrideString
         End If
 
         adjRow("CauseOfDamage") = registeredPreview.CauseOfDamage
@@ -320,39 +320,39 @@ Partial Public Class ReportUtility
         adjRow("DurationOfFlood") = registeredPreview.Duration
 
         '14
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.ResidenceInformation))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.ResidenceInformation))
+        If overrideString = "" Then
             adjRow("ResidenceInfo") = CommunityPropertyInfo.ResidenceInformation
         Else
-            adjRow("ResidenceInfo") = yesOrNo
+            adjRow("ResidenceInfo") = overrideString
         End If
 
         '2
-        yesOrNo = ""
-        yesOrNo = overrideHash(2)
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(2)
+        If overrideString = "" Then
             adjRow("Stories") = StoriesDB.getStories(CommunityPropertyInfo.StoriesID).StoriesType
         Else
-            adjRow("Stories") = StoriesDB.getStories(yesOrNo).StoriesType
+            adjRow("Stories") = StoriesDB.getStories(overrideString).StoriesType
         End If
 
         '3
-        yesOrNo = ""
-        yesOrNo = overrideHash(3)
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(3)
+        If overrideString = "" Then
             adjRow("StructureUse") = StructureUse.getStructureUseByID(CommunityPropertyInfo.StructureUseID).StructureUseType
         Else
-            adjRow("StructureUse") = StructureUse.getStructureUseByID(yesOrNo).StructureUseType
+            adjRow("StructureUse") = StructureUse.getStructureUseByID(overrideString).StructureUseType
         End If
 
         '40
-        yesOrNo = ""
-        yesOrNo = overrideHash(40)
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(40)
+        If overrideString = "" Then
             adjRow("Sprinkler") = SprinklerDB.getSprinkler(CommunityPropertyInfo.TheAdjustments.SprinklerID).SprinklerType
         Else
-            adjRow("Sprinkler") = SprinklerDB.getSprinkler(yesOrNo).SprinklerType
+            adjRow("Sprinkler") = SprinklerDB.getSprinkler(overrideString).SprinklerType
         End If
 
         ' The lookup's "Select One" label is shown as "Not Provided" on the report.
@@ -360,13 +360,13 @@ Partial Public Class ReportUtility
             adjRow("Sprinkler") = "Not Provided"
         End If
         '41
-        yesOrNo = ""
+        overrideString = ""
 
-        yesOrNo = overrideHash(41)
-        If yesOrNo = "" Then
+        overrideString = overrideHash(41)
+        If overrideString = "" Then
             adjRow("Conveyance") = ConveyanceDB.getConveyance(CommunityPropertyInfo.TheAdjustments.ConveyanceID).ConveyanceType
         Else
-            adjRow("Conveyance") = ConveyanceDB.getConveyance(yesOrNo).ConveyanceType
+            adjRow("Conveyance") = ConveyanceDB.getConveyance(overrideString).ConveyanceType
         End If
 
         If adjRow("Conveyance") = "Select One" Then
@@ -374,74 +374,74 @@ Partial Public Class ReportUtility
         End If
 
         '4
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Quality))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.Quality))
+        If overrideString = "" Then
             adjRow("Quality") = Quality.getQuality(CommunityPropertyInfo.QualityID).Quality
         Else
-            adjRow("Quality") = Quality.getQuality(yesOrNo).Quality
+            adjRow("Quality") = Quality.getQuality(overrideString).Quality
         End If
         adjRow("InspectorName") = registeredAssessment.TheInspector.InspectorName
         adjRow("InspectionDate") = registeredAssessment.DateOfAssessment
         adjRow("InspectorPhone") = registeredAssessment.TheInspector.InspectorPhoneNumber
         adjRow("DepthAboveFloor") = registeredAssessment.DepthOfFloodAboveFloor
         '35
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPCommunityNameID))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPCommunityNameID))
+        If overrideString = "" Then
             adjRow("NFIPID") = CommunityPropertyInfo.NFIPInfo.CommunityNameID
         Else
-            adjRow("NFIPID") = yesOrNo
+            adjRow("NFIPID") = overrideString
         End If
 
         '30
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmPanelNumber))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmPanelNumber))
+        If overrideString = "" Then
             adjRow("FirmPanel") = CommunityPropertyInfo.NFIPInfo.FirmPanelNumber
         Else
-            adjRow("FirmPanel") = yesOrNo
+            adjRow("FirmPanel") = overrideString
         End If
 
         '33
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPSuffix))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPSuffix))
+        If overrideString = "" Then
             adjRow("Suffix") = CommunityPropertyInfo.NFIPInfo.Suffix
         Else
-            adjRow("Suffix") = yesOrNo
+            adjRow("Suffix") = overrideString
         End If
         '31
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmPanelDate))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmPanelDate))
+        If overrideString = "" Then
             adjRow("DateOfFirmPanel") = CommunityPropertyInfo.NFIPInfo.FirmPanelDate
         Else
-            adjRow("DateOfFirmPanel") = yesOrNo
+            adjRow("DateOfFirmPanel") = overrideString
         End If
         '29
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmZoneID))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFirmZoneID))
+        If overrideString = "" Then
             adjRow("FirmZone") = FirmZoneDB.getFirmZone(CommunityPropertyInfo.NFIPInfo.FirmZoneID).FirmZone
         Else
-            adjRow("FirmZone") = FirmZoneDB.getFirmZone(yesOrNo).FirmZone
+            adjRow("FirmZone") = FirmZoneDB.getFirmZone(overrideString).FirmZone
         End If
         '32
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPBaseFloodElevation))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPBaseFloodElevation))
+        If overrideString = "" Then
             adjRow("BFE") = CommunityPropertyInfo.NFIPInfo.BaseFloodElevation
         Else
-            adjRow("BFE") = yesOrNo
+            adjRow("BFE") = overrideString
         End If
         '28
-        yesOrNo = ""
-        yesOrNo = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFloodwayID))
-        If yesOrNo = "" Then
+        overrideString = ""
+        overrideString = overrideHash(CInt(Windows.CALMEVIOWindowsFields.NFIPFloodwayID))
+        If overrideString = "" Then
             adjRow("RegFloodway") = FloodWayTypeDB.getFloodWayType(CommunityPropertyInfo.NFIPInfo.FloodWayID).FloodWay
         Else
-            adjRow("RegFloodway") = FloodWayTypeDB.getFloodWayType(yesOrNo).FloodWay
+            adjRow("RegFloodway") = FloodWayTypeDB.getFloodWayType(overrideString).FloodWay
         End If
         adjRow("CommunityInfo") = registeredAssessment.CommunityUse
         ' The image columns hold file URIs built from the returned paths, so the report can load
