@@ -208,16 +208,16 @@ Partial Public Class ReportUtility
 
             row.Item(24) = DamageType.getDamageType(CInt(theAssessment.DamageTypeID)).DamageType
 
-            Dim theStringVar As String
-            theStringVar = CStr(theAssessment.UnitMeasureOfTime)
+            Dim unitOfTime As String
+            unitOfTime = CStr(theAssessment.UnitMeasureOfTime)
 
             ' "Select One" means no unit was chosen. For example, a duration of 3 is then shown as
             ' "3 ".
-            If theStringVar = "Select One" Then
-                theStringVar = ""
+            If unitOfTime = "Select One" Then
+                unitOfTime = ""
             End If
 
-            row.Item(25) = theAssessment.DurationOfFlood & " " & theStringVar
+            row.Item(25) = theAssessment.DurationOfFlood & " " & unitOfTime
 
             row.Item(26) = theAssessment.DepthOfFloodAboveFloor
 
