@@ -12,7 +12,7 @@ Public Class CustomFieldDB
     ''' are not read, so the entries carry neither.
     ''' </summary>
     Public Shared Function getAllCustomField() As CustomFieldCollection
-        Dim m As New CustomFieldCollection
+        Dim returnObject As New CustomFieldCollection
         Using mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         mConn.Open()
 
@@ -23,10 +23,10 @@ Public Class CustomFieldDB
         r = cmd.ExecuteReader
 
         While r.Read()
-            ' q is typed Object, so these property assignments are late bound: a misspelled member
-            ' name fails only at run time, not at compile time.
-            Dim q As Object = New CustomField
-            With q
+            ' theCustomField is typed Object, so these property assignments are late bound: a
+            ' misspelled member name fails only at run time, not at compile time.
+            Dim theCustomField As Object = New CustomField
+            With theCustomField
                 ' A null column is skipped and leaves that property at whatever a new CustomField
                 ' starts with.
                 If Not IsDBNull(r("CustomFieldID")) Then .CustomFieldID = r("CustomFieldID")
@@ -37,13 +37,13 @@ Public Class CustomFieldDB
                 ' DateOfLastMod without it.
                 If Not IsDBNull(r("DateOfLastMod")) Then .DateOfLastMod = CDate(r("DateOfLastMod"))
             End With
-            m.add(q)
+            returnObject.add(theCustomField)
         End While
         r.Close()
         mConn.Close()
         End Using
 
-        Return m
+        Return returnObject
     End Function
 
     ''' <summary>
@@ -51,7 +51,7 @@ Public Class CustomFieldDB
     ''' collection when nothing matches.
     ''' </summary>
     Public Shared Function getAutomaticCustomFields() As CustomFieldCollection
-        Dim m As New CustomFieldCollection
+        Dim returnObject As New CustomFieldCollection
         Using mConn As New OleDbConnection(DataAccess.ConnectionString("Local"))
         mConn.Open()
 
@@ -62,21 +62,21 @@ Public Class CustomFieldDB
         r = cmd.ExecuteReader
 
         While r.Read()
-            Dim q As Object = New CustomField
-            With q
+            Dim theCustomField As Object = New CustomField
+            With theCustomField
                 If Not IsDBNull(r("CustomFieldID")) Then .CustomFieldID = r("CustomFieldID")
                 If Not IsDBNull(r("CustomField")) Then .CustomField = r("CustomField")
                 If Not IsDBNull(r("isUnique")) Then .isUnique = r("isUnique")
                 If Not IsDBNull(r("IsDefault")) Then .IsDefault = r("IsDefault")
                 If Not IsDBNull(r("DateOfLastMod")) Then .DateOfLastMod = CDate(r("DateOfLastMod"))
             End With
-            m.add(q)
+            returnObject.add(theCustomField)
         End While
         r.Close()
         mConn.Close()
         End Using
 
-        Return m
+        Return returnObject
     End Function
 
     Public Shared Sub DeleteCustomField(ByVal CustomFieldID As String)
@@ -262,15 +262,15 @@ Public Class CustomFieldDB
         r = cmd.ExecuteReader
         While r.Read()
             ' Assessment rows carry TheValue but not DateOfLastMod or OriginalDatabaseID.
-            Dim q As Object = New CustomField
-            With q
+            Dim theCustomField As Object = New CustomField
+            With theCustomField
                 If Not IsDBNull(r("CustomFieldID")) Then .CustomFieldID = r("CustomFieldID")
                 If Not IsDBNull(r("CustomField")) Then .CustomField = r("CustomField")
                 If Not IsDBNull(r("isUnique")) Then .isUnique = r("isUnique")
                 If Not IsDBNull(r("IsDefault")) Then .IsDefault = r("IsDefault")
                 If Not IsDBNull(r("TheValue")) Then .TheValue = r("TheValue")
             End With
-            returnObject.add(q)
+            returnObject.add(theCustomField)
         End While
         r.Close()
         mConn.Close()
@@ -395,8 +395,8 @@ Public Class CustomFieldDB
         r = cmd.ExecuteReader
         While r.Read()
             ' Property rows fill every field, including TheValue and OriginalDatabaseID.
-            Dim q As Object = New CustomField
-            With q
+            Dim theCustomField As Object = New CustomField
+            With theCustomField
                 If Not IsDBNull(r("CustomFieldID")) Then .CustomFieldID = r("CustomFieldID")
                 If Not IsDBNull(r("CustomField")) Then .CustomField = r("CustomField")
                 If Not IsDBNull(r("isUnique")) Then .isUnique = r("isUnique")
@@ -405,7 +405,7 @@ Public Class CustomFieldDB
                 If Not IsDBNull(r("DateOfLastMod")) Then .DateOfLastMod = CDate(r("DateOfLastMod"))
                 If Not IsDBNull(r("OriginalDatabaseID")) Then .OriginalDatabaseID = r("OriginalDatabaseID")
             End With
-            returnObject.add(q)
+            returnObject.add(theCustomField)
         End While
         r.Close()
         mConn.Close()
@@ -434,8 +434,8 @@ Public Class CustomFieldDB
         Dim r As OleDbDataReader
         r = cmd.ExecuteReader
         While r.Read()
-            Dim q As Object = New CustomField
-            With q
+            Dim theCustomField As Object = New CustomField
+            With theCustomField
                 If Not IsDBNull(r("CustomFieldID")) Then .CustomFieldID = r("CustomFieldID")
                 If Not IsDBNull(r("CustomField")) Then .CustomField = r("CustomField")
                 If Not IsDBNull(r("isUnique")) Then .isUnique = r("isUnique")
@@ -444,7 +444,7 @@ Public Class CustomFieldDB
                 If Not IsDBNull(r("DateOfLastMod")) Then .DateOfLastMod = CDate(r("DateOfLastMod"))
                 If Not IsDBNull(r("OriginalDatabaseID")) Then .OriginalDatabaseID = r("OriginalDatabaseID")
             End With
-            returnObject.add(q)
+            returnObject.add(theCustomField)
         End While
         r.Close()
         mConn.Close()
