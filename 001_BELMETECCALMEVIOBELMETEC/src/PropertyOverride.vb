@@ -109,11 +109,11 @@ Public Class PropertyOverride
 
         ' Every item is copied over without filtering, so the result has the same count and order
         ' as the loaded collection.
-        Dim checked As New PropertyOverrideCollection
+        Dim copy As New PropertyOverrideCollection
         For Each PropertyOverride As PropertyOverride In result
-            checked.add(PropertyOverride)
+            copy.add(PropertyOverride)
         Next
-        Return checked
+        Return copy
     End Function
 End Class
 ''' <summary>
