@@ -6,7 +6,7 @@ using System.Security;
 namespace Infragistics.Shared
 {
 	/// <summary>
-	/// Describes the version information for the Pelvalio assembly.
+	/// Describes the version information for the Infragistics assembly.
 	/// </summary>
 	internal sealed class AssemblyVersion
 	{
@@ -66,14 +66,14 @@ internal class AssemblyRef
 
 	// Prefix used when naming the assemblies.
 	//
-	internal const string AssemblyPrefix = "Pelvalio";
+	internal const string AssemblyPrefix = "Infragistics";
 
 	/// <summary>
 	/// Identifies the assembly for this build.
 	/// </summary>
-	internal const string AssemblyName = "Pelvalio.Documents.Core.v11.2";
+	internal const string AssemblyName = "Infragistics.Documents.Core.v11.2";
 
-	internal const string AssemblyProduct = "Pelvalio.Documents.Core";
+	internal const string AssemblyProduct = "Infragistics.Documents.Core";
 
 	/// <summary>
 	/// A base description that describes the purpose of the assembly.
