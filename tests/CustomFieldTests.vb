@@ -34,7 +34,7 @@ Public Class CustomFieldTests
     End Function
 
     <Fact>
-    Public Sub J54_CustomFields_RefusesADuplicateNameAndSavesTheDisplayedFlags()
+    Public Sub CustomFields_RefusesADuplicateNameAndSavesTheDisplayedFlags()
         Using f As New frmCustomFields
             f.Show()
             Ctl(Of TextBox)(f, "tbNewName").Text = "Permit"
@@ -55,7 +55,7 @@ Public Class CustomFieldTests
     End Sub
 
     <Fact>
-    Public Sub J54_CustomFields_UpdateNeedsAFieldAndThreeAutomaticFieldsLeaveNoUniqueChoice()
+    Public Sub CustomFields_UpdateNeedsAFieldAndThreeAutomaticFieldsLeaveNoUniqueChoice()
         Using f As New frmCustomFields
             f.Show()
             ' "Select One..." is chosen: Update neither changes nor reports anything
@@ -78,7 +78,7 @@ Public Class CustomFieldTests
     End Sub
 
     <Fact>
-    Public Sub J55_DefaultValues_SavedOnceWithTheRefusedYearDroppedAndKeptOnClose()
+    Public Sub DefaultValues_SavedOnceWithTheRefusedYearDroppedAndKeptOnClose()
         DefaultValues.deleteDefaultValues()
         Dim asked As List(Of String)
         Using f As New frmDefaultValues
@@ -114,7 +114,7 @@ Public Class CustomFieldTests
     End Sub
 
     <Fact>
-    Public Sub J55_DefaultValues_UnknownCountyIsReportedOnce()
+    Public Sub DefaultValues_UnknownCountyIsReportedOnce()
         Using f As New frmDefaultValues
             f.Show()
             Ctl(Of ComboBox)(f, "cbdvState").SelectedIndex = 1
@@ -126,7 +126,7 @@ Public Class CustomFieldTests
     End Sub
 
     <Fact>
-    Public Sub J55_DefaultValues_MissingCityIsSuggestedYetSaved()
+    Public Sub DefaultValues_MissingCityIsSuggestedYetSaved()
         DefaultValues.deleteDefaultValues()
         Using f As New frmDefaultValues
             f.Show()

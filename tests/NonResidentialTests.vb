@@ -28,7 +28,7 @@ Public Class NonResidentialTests
     End Function
 
     <Fact>
-    Public Sub J23_CostEstimate_GroupSprinklerDepreciationAndPercentDamaged()
+    Public Sub CostEstimate_GroupSprinklerDepreciationAndPercentDamaged()
         Using f = RetailStore()
             ' group 3 gives Plumbing 20 %, the sprinkler adds 1.5 points and all shares are scaled back to 100
             Assert.Equal("Plumbing", Ctl(Of Label)(f, "lbItem5Name").Text)
@@ -46,7 +46,7 @@ Public Class NonResidentialTests
     End Sub
 
     <Fact>
-    Public Sub J24_Save_ReportsEmptyFieldsSavesWithACustomFieldAndReopens()
+    Public Sub Save_ReportsEmptyFieldsSavesWithACustomFieldAndReopens()
         CustomField.AddCustomField("cf-depth", "Flood Depth", "test", False, False)
         Dim pid, aid As String
         Using f = RetailStore()
@@ -76,7 +76,7 @@ Public Class NonResidentialTests
     End Sub
 
     <Fact>
-    Public Sub J24_Save_WithTheStateBoxEmptiedStillSaves()
+    Public Sub Save_WithTheStateBoxEmptiedStillSaves()
         Using f = RetailStore()
             Ctl(Of TextBox)(f, "tbCommunityNameID").Text = "015007"
             Ctl(Of Infragistics.Win.UltraWinEditors.UltraDateTimeEditor)(f, "cbDateOfInspection").Value = Today
@@ -88,7 +88,7 @@ Public Class NonResidentialTests
     End Sub
 
     <Fact>
-    Public Sub J24_NewPropertyWithDefaultValues_FillsTheEmptyInspectorPhone()
+    Public Sub NewPropertyWithDefaultValues_FillsTheEmptyInspectorPhone()
         DefaultValues.AddDefaultValues(New DefaultValues With {.InspectedBy = "Joe Smith", .InspectorsPhone = "(251) 555-0100"})
         Using f As New frmNewCommercial With {.DataBaseID = "test", .MdiParent = Mdi()}
             ' the user asks for the default values and a new property (asked again when there is no property to pick)
@@ -104,7 +104,7 @@ Public Class NonResidentialTests
     End Sub
 
     <Fact>
-    Public Sub J22_CarryOver_FillsCommunityNameAndInspectionDateAndCalculationsGoOn()
+    Public Sub CarryOver_FillsCommunityNameAndInspectionDateAndCalculationsGoOn()
         Mdi().CarryOverHash("CommunityName") = "Mobile County"
         Mdi().CarryOverHash("DateOfInspection") = #12/10/2026#
         Using f As New frmNewCommercial With {.PropertyID = "New", .DataBaseID = "test", .MdiParent = Mdi()}

@@ -24,7 +24,7 @@ Public Class PropertyJobsTests
     End Function
 
     <Fact>
-    Public Sub J14_NewProperty_RefusedWithoutStructureTypeThenSavedOnce()
+    Public Sub NewProperty_RefusedWithoutStructureTypeThenSavedOnce()
         Dim f As New frmNewProperty
         f.Show()
         Ctl(Of TextBox)(f, "tbCity").Text = "Mobile"
@@ -39,7 +39,7 @@ Public Class PropertyJobsTests
     End Sub
 
     <Fact>
-    Public Sub J15_LockedPreview_RemovesACustomFieldAndStartsAResidentialAssessment()
+    Public Sub LockedPreview_RemovesACustomFieldAndStartsAResidentialAssessment()
         Dim id = AddProperty(db.DataFile, "Bay", "Mobile", 0, "")
         CustomField.AddCustomField("cf-j15", "Permit J15", "test", False, False)
         Dim cf = CustomField.GetCustomFieldByName("Permit J15")
@@ -62,7 +62,7 @@ Public Class PropertyJobsTests
     End Sub
 
     <Fact>
-    Public Sub J16_PossibleMatches_ListsTheOtherPropertyAtTheSameAddress()
+    Public Sub PossibleMatches_ListsTheOtherPropertyAtTheSameAddress()
         Dim id = AddProperty(db.DataFile, "Elm", "Mobile", 0)
         Dim twin = AddProperty(db.DataFile, "ELM ", "Prichard", 1)
         TestDatabase.Run(db.DataFile, "UPDATE tblPropertyAddress SET AddressLine1 = '8' WHERE PropertyID = ?", AddProperty(db.DataFile, "Elm", "Mobile", 1))

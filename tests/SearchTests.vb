@@ -43,7 +43,7 @@ Public Class SearchTests
     End Function
 
     <Fact>
-    Public Sub J36_Search_FiltersByCityAndPercentSortsAndPagesEveryRow()
+    Public Sub Search_FiltersByCityAndPercentSortsAndPagesEveryRow()
         ' one property holds a custom field's value and has its assessments inspected on 11/30/2026
         Dim one = CStr(TestDatabase.Run(db.DataFile, "SELECT PropertyID FROM tblProperty").Rows(0)(0))
         Dim cf = Guid.NewGuid().ToString()
@@ -95,7 +95,7 @@ Public Class SearchTests
     End Sub
 
     <Fact>
-    Public Sub J37_DeleteProperty_RemovesItsAssessmentsVersionsAndRecentEntries()
+    Public Sub DeleteProperty_RemovesItsAssessmentsVersionsAndRecentEntries()
         Using f = OpenSearch()
             Dim uc = Ctl(Of Control)(f, "FlowLayoutPanel1").Controls.OfType(Of ucSearchResultsView)().First()
             ' a window narrower than the font-scaled card narrows the card: its count, edit and trash pictures stay on it
@@ -122,7 +122,7 @@ Public Class SearchTests
     End Sub
 
     <Fact>
-    Public Sub J37_LeavingTheDeleteIcon_ClearsTheRowHighlight()
+    Public Sub LeavingTheDeleteIcon_ClearsTheRowHighlight()
         Using f = OpenSearch()
             Dim uc = Ctl(Of Control)(f, "FlowLayoutPanel1").Controls.OfType(Of ucSearchResultsView)().First()
             Dim trash = Ctl(Of Control)(uc, "pbDeleteProperty")
@@ -134,7 +134,7 @@ Public Class SearchTests
     End Sub
 
     <Fact>
-    Public Sub J37_DeleteProperty_WhenTheDatabaseRefuses_SaysSoAndKeepsTheRow()
+    Public Sub DeleteProperty_WhenTheDatabaseRefuses_SaysSoAndKeepsTheRow()
         Using f = OpenSearch()
             Dim uc = Ctl(Of Control)(f, "FlowLayoutPanel1").Controls.OfType(Of ucSearchResultsView)().First()
             ' another user's database refuses the delete
@@ -150,7 +150,7 @@ Public Class SearchTests
     End Sub
 
     <Fact>
-    Public Sub J36_EditAssessment_ClickedAgainWhileItOpens_AsksToRetryOverTheRow()
+    Public Sub EditAssessment_ClickedAgainWhileItOpens_AsksToRetryOverTheRow()
         Using f = OpenSearch()
             Dim uc = Ctl(Of Control)(f, "FlowLayoutPanel1").Controls.OfType(Of ucSearchResultsView)().First()
             Dim grid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(uc, "UltraGrid1")

@@ -48,7 +48,7 @@ Public Class StartupTests
     End Function
 
     <Fact>
-    Public Sub J1_Splash_ShowsItsLogo()
+    Public Sub Splash_ShowsItsLogo()
         Using s As New frmSplashScreen
             s.Show()
             Assert.NotNull(Ctl(Of TableLayoutPanel)(s, "TableLayoutPanel1").BackgroundImage)
@@ -56,7 +56,7 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub J2_MainWindow_ShowsNameMenusForTheTypeAndTheCounters()
+    Public Sub MainWindow_ShowsNameMenusForTheTypeAndTheCounters()
         Dim m = Shell()
         Assert.Equal("(Database Name: " & CStr(TestDatabase.Run(db.DataFile, "SELECT DataBaseName FROM tblDatabaseInfo").Rows(0)(0)) & " )", Ctl(Of Control)(m, "lblDBName").Text)
         Assert.True(Item("AssignmentsToolStripMenuItem").Available)
@@ -77,7 +77,7 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub J3_FirstRunSetup_CannotBeLeftUntilATypeIsSaved()
+    Public Sub FirstRunSetup_CannotBeLeftUntilATypeIsSaved()
         TestDatabase.Run(db.DataFile, "DELETE FROM tblDatabaseInfo")
         Using f As New frmSetDataBase With {.Mode = "New"}
             f.Show()
@@ -95,7 +95,7 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub J3_FirstRunSetup_ExitApplicationEndsTheProgram()
+    Public Sub FirstRunSetup_ExitApplicationEndsTheProgram()
         TestDatabase.Run(db.DataFile, "DELETE FROM tblDatabaseInfo")
         Dim m = Mdi(), pressed = False
         ' the main window's Load asks for the database: Exit Application is pressed (a dialog still open after that is closed)
@@ -110,7 +110,7 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub J4_Rename_StoresTheNameAndTheLabelShowsIt()
+    Public Sub Rename_StoresTheNameAndTheLabelShowsIt()
         Mdi().theDataBase = DataBaseInfo.getDataBaseType()
         Using f As New frmSetDataBase With {.Mode = "Update"}
             f.Show()
@@ -124,7 +124,7 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub J5_ServerLocation_CopiesTheDatabaseThereAndStoresThePath()
+    Public Sub ServerLocation_CopiesTheDatabaseThereAndStoresThePath()
         Dim share = Path.Combine(db.Folder, "share")
         Directory.CreateDirectory(share)
         Mdi().theDataBase = DataBaseInfo.getDataBaseType()
@@ -140,7 +140,7 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub J5_ServerLocation_MappedAgainToItsOwnFolder_KeepsTheDatabase()
+    Public Sub ServerLocation_MappedAgainToItsOwnFolder_KeepsTheDatabase()
         Dim share = Path.Combine(db.Folder, "own")
         Directory.CreateDirectory(share)
         File.Copy(db.DataFile, Path.Combine(share, TestDatabase.DbName))
@@ -156,7 +156,7 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub J6_RecentList_KeepsItsEntriesWhenRebuilt()
+    Public Sub RecentList_KeepsItsEntriesWhenRebuilt()
         TestDatabase.Run(db.DataFile, "DELETE FROM tblLastFiveAssesments; INSERT INTO tblLastFiveAssesments VALUES ('a-1', 'p-1', '12 Main St Assessment of 01/01/2024', 'Residential', 0)")
         ' built on start and again each time the main window gets the focus
         Mdi().SetLastFive()
@@ -170,7 +170,7 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub J7_Save_IsIgnoredWithoutAnAssessmentWindow()
+    Public Sub Save_IsIgnoredWithoutAnAssessmentWindow()
         Dim m = Shell()
         ' the main menu is not an assessment, and with no window open at all there is nothing to save
         Item("SaveToolStripMenuItem").PerformClick()
@@ -181,7 +181,7 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub J39_CurrentAssessmentReports_SayNoneIsOpenWithoutAWindow()
+    Public Sub CurrentAssessmentReports_SayNoneIsOpenWithoutAWindow()
         Dim m = Shell()
         For Each c In m.MdiChildren
             c.Close()
@@ -191,7 +191,7 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub J8_MainMenu_ComesBackMaximisedOrIsOpenedAgain()
+    Public Sub MainMenu_ComesBackMaximisedOrIsOpenedAgain()
         Dim m = Shell()
         Using other As New Form With {.MdiParent = m}
             other.Show()
@@ -206,7 +206,7 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub J9_Exit_DeletesTheRowsOfNeverSavedAssessments()
+    Public Sub Exit_DeletesTheRowsOfNeverSavedAssessments()
         Dim m = Shell()
         TestDatabase.Run(db.DataFile, "INSERT INTO tblProperty (PropertyID) VALUES ('p-new'); INSERT INTO tblAssessment (AssessmentID, PropertyID) VALUES ('a-new', 'p-new'); INSERT INTO tblSDEVersions VALUES ('v-new', 'p-new', 'a-new', '2.0.2')")
         m.deleteProperties.Add("p-new", "p-new")
@@ -219,7 +219,7 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub J10_UnexpectedError_IsShownLoggedAndTheProgramGoesOn()
+    Public Sub UnexpectedError_IsShownLoggedAndTheProgramGoesOn()
         ' made without its constructor, which would route every later UI exception of the test run to this handler
         Dim app = Runtime.Serialization.FormatterServices.GetUninitializedObject(GetType(frmMDIParent).Assembly.GetType("ZenveNor.My.MyApplication"))
         Dim handler = app.GetType().GetMethod("MyApplication_UnhandledException", BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -231,7 +231,7 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub J11_DeleteAll_EmptiesTheTablesAndTheCounters()
+    Public Sub DeleteAll_EmptiesTheTablesAndTheCounters()
         Dim m = Shell()
         TestDatabase.Run(db.DataFile, "INSERT INTO tblProperty (PropertyID) VALUES ('p-del')")
         ' the worker the menu item starts after "Yes" (the attachments it deletes first live beside the test host here)
@@ -243,7 +243,7 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub J12_WindowStrip_ListsOpenWindowsAndLaunchesTasks()
+    Public Sub WindowStrip_ListsOpenWindowsAndLaunchesTasks()
         Dim m = Shell()
         Using other As New Form With {.MdiParent = m, .Name = "frmOther", .Text = "Other"}, latLong As New Form With {.MdiParent = m, .Name = "frmOtherLatLong", .Text = "Other Lat/Long"}
             other.Show()
@@ -261,7 +261,7 @@ Public Class StartupTests
     End Sub
 
     <Fact>
-    Public Sub J56_UsersManual_OpensOneHelpWindowAtThePage()
+    Public Sub UsersManual_OpensOneHelpWindowAtThePage()
         Shell()
         Item("ContentsToolStripMenuItem").PerformClick()
         Item("ContentsToolStripMenuItem").PerformClick()
