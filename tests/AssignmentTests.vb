@@ -4,7 +4,7 @@ Imports Infragistics.Win.UltraWinGrid
 Imports NPOI.HSSF.UserModel
 Imports Xunit
 
-''' <summary>Assignment jobs (J30-J35): made on a Server database, worked on a Client one.</summary>
+''' <summary>Assignment jobs: made on a Server database, worked on a Client one.</summary>
 <Collection("Database")>
 Public Class AssignmentTests
     Implements IClassFixture(Of TestDatabase), IDisposable

@@ -2,7 +2,7 @@ Imports System.Globalization
 Imports Infragistics.Win.UltraWinGrid
 Imports Xunit
 
-''' <summary>The bulk editor (J48) driven through its controls on assessments saved as the assessment forms save them.</summary>
+''' <summary>The bulk editor driven through its controls on assessments saved as the assessment forms save them.</summary>
 <Collection("Database")>
 Public Class BulkEditorTests
     Implements IClassFixture(Of TestDatabase)

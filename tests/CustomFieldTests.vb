@@ -1,7 +1,7 @@
 Imports BELMETEC.CALMEVIO.BELMETEC
 Imports Xunit
 
-''' <summary>Custom-field definitions (J54) and default values (J55) through their forms.</summary>
+''' <summary>Custom-field definitions and default values through their forms.</summary>
 <Collection("Database")>
 Public Class CustomFieldTests
     Implements IClassFixture(Of TestDatabase)

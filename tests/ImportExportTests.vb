@@ -5,7 +5,7 @@ Imports BELMETEC.CALMEVIO.BELMETEC
 Imports Xunit
 Imports ZenveNor
 
-''' <summary>The import and export jobs (J43-J47) through their forms' own handlers and workers on the test database.</summary>
+''' <summary>The import and export jobs through their forms' own handlers and workers on the test database.</summary>
 <Collection("Database")>
 Public Class ImportExportTests
     Implements IClassFixture(Of TestDatabase)

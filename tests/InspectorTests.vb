@@ -95,7 +95,7 @@ Friend Module Ui
     End Function
 End Module
 
-''' <summary>Inspector jobs (J25-J29) on a Client database whose server is another file.</summary>
+''' <summary>Inspector jobs on a Client database whose server is another file.</summary>
 <Collection("Database")>
 Public Class InspectorTests
     Implements IClassFixture(Of TestDatabase), IDisposable

@@ -5,7 +5,7 @@ Imports ICSharpCode.SharpZipLib.Zip
 Imports NPOI.HSSF.UserModel
 Imports Xunit
 
-''' <summary>Lat/long validation, the lat/long spreadsheets and the geo (KMZ) file (J50-J53), with the desktop in a temp folder.</summary>
+''' <summary>Lat/long validation, the lat/long spreadsheets and the geo (KMZ) file, with the desktop in a temp folder.</summary>
 <Collection("Database")>
 Public Class LatLongTests
     Implements IClassFixture(Of TestDatabase), IDisposable

@@ -1,7 +1,7 @@
 Imports BELMETEC.CALMEVIO.BELMETEC
 Imports Xunit
 
-''' <summary>Non-residential assessment (J23-J24) through frmNewCommercial on the built database.</summary>
+''' <summary>Non-residential assessment through frmNewCommercial on the built database.</summary>
 <Collection("Database")>
 Public Class NonResidentialTests
     Implements IClassFixture(Of TestDatabase)

@@ -1,7 +1,7 @@
 Imports BELMETEC.CALMEVIO.BELMETEC
 Imports Xunit
 
-''' <summary>Property jobs (J14-J16) through frmNewProperty, frmPropertyPreview and ucPossibleMatches.</summary>
+''' <summary>Property jobs through frmNewProperty, frmPropertyPreview and ucPossibleMatches.</summary>
 <Collection("Database")>
 Public Class PropertyJobsTests
     Implements IClassFixture(Of TestDatabase)

@@ -1,7 +1,7 @@
 Imports BELMETEC.CALMEVIO.BELMETEC
 Imports Xunit
 
-''' <summary>The reports (J38-J42) through frmReport's builder calls, on assessments saved as the assessment forms save them.</summary>
+''' <summary>The reports through frmReport's builder calls, on assessments saved as the assessment forms save them.</summary>
 <Collection("Database")>
 Public Class ReportTests
     Implements IClassFixture(Of TestDatabase)

@@ -3,7 +3,7 @@ Imports Infragistics.Win.UltraWinEditors
 Imports Infragistics.Win.UltraWinGrid
 Imports Xunit
 
-''' <summary>Residential assessment (J17-J22) through frmNewResidential and its dialogs on the built database.</summary>
+''' <summary>Residential assessment through frmNewResidential and its dialogs on the built database.</summary>
 <Collection("Database")>
 Public Class ResidentialTests
     Implements IClassFixture(Of TestDatabase)
@@ -266,7 +266,7 @@ Public Class ResidentialTests
         Assert.Equal(100.0, BaseCost(aid))
         Using f As New frmNewResidential With {.PropertyID = pid, .AssessmentID = aid, .MdiParent = Mdi()}
             f.Show()
-            ' square feet are saved by the calculator (J19) alone; the carport, the $8,000 lump sum and rating 4 come back
+            ' square feet are saved by the calculator alone; the carport, the $8,000 lump sum and rating 4 come back
             Assert.Equal(4, Ctl(Of ComboBox)(f, "cbDepreciationRating").SelectedIndex)
             Assert.Equal(10285.0, CDbl(Ctl(Of Label)(f, "lbComputedCashValueOST").Text))
             ' a change closed with Yes is saved; the form stays open until the save is done

@@ -3,7 +3,7 @@ Imports BELMETEC.CALMEVIO.BELMETEC
 Imports Infragistics.Win.UltraWinEditors
 Imports Xunit
 
-''' <summary>View/search (J36) and deleting a property (J37) through frmSearchResults and ucSearchResultsView.</summary>
+''' <summary>View/search and deleting a property through frmSearchResults and ucSearchResultsView.</summary>
 <Collection("Database")>
 Public Class SearchTests
     Implements IClassFixture(Of TestDatabase), IDisposable

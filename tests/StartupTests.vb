@@ -4,7 +4,7 @@ Imports System.Reflection
 Imports BELMETEC.CALMEVIO.BELMETEC
 Imports Xunit
 
-''' <summary>Start-up and main-window jobs (J1-J12) and the user's manual (J56) through frmMDIParent and its dialogs.</summary>
+''' <summary>Start-up and main-window jobs and the user's manual through frmMDIParent and its dialogs.</summary>
 <Collection("Database")>
 Public Class StartupTests
     Implements IClassFixture(Of TestDatabase), IDisposable
