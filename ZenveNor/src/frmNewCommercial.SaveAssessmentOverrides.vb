@@ -1,3 +1,4 @@
+Imports BELMETEC.CALMEVIO.BELMETEC
 Imports Microsoft.Win32
 Imports System.Data.SqlClient
 Imports Microsoft.ApplicationBlocks.ExceptionManagement
@@ -110,14 +111,14 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.QualityID <> ThisProperty.QualityID Then
             ' Numeric IDs are compared as values and stored as text through CStr.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.Quality)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.Quality)
 
             ' For example, historic 2 and current 5 insert "2" and "5". Saving again with 5
             ' updates that same row. Setting the value back to 2 sends the next save to the
             ' delete branch.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.Quality, CStr(HistoricProperty.QualityID), CStr(ThisProperty.QualityID), Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.Quality, CStr(HistoricProperty.QualityID), CStr(ThisProperty.QualityID), Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -129,7 +130,7 @@ Partial Public Class frmNewCommercial
             ' After the delete, the table holds no row for field 4, and the next save that
             ' differs inserts a new row with a new key.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.Quality)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.Quality)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -144,13 +145,13 @@ Partial Public Class frmNewCommercial
             ' String, VB's <> treats Nothing and an empty string as equal, so a blank current
             ' value against a missing historic one records no override.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.ParcelNumber)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.ParcelNumber)
 
             ' The same row is kept for field 5 across edits. Changing the parcel number twice
             ' in one assessment leaves only the latest current value, not a history of both.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.ParcelNumber, HistoricProperty.ParcelNumber, ThisProperty.ParcelNumber, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.ParcelNumber, HistoricProperty.ParcelNumber, ThisProperty.ParcelNumber, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -162,7 +163,7 @@ Partial Public Class frmNewCommercial
             ' Restoring the historic parcel number removes the override even if other fields
             ' still differ, because each field is decided on its own.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.ParcelNumber)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.ParcelNumber)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -177,13 +178,13 @@ Partial Public Class frmNewCommercial
             ' they are held, with no trimming or case change, so a value that differs only in
             ' spacing still counts as a change.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.LotNumber)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.LotNumber)
 
             ' Inserting needs only the assessment ID and the field number to be free, and the
             ' lookup above is what makes sure no second row is inserted for them.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.LotNumber, HistoricProperty.LotNumber, ThisProperty.LotNumber, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.LotNumber, HistoricProperty.LotNumber, ThisProperty.LotNumber, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -194,7 +195,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A LotNumber that is equal again drops the override for field 6.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.LotNumber)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.LotNumber)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -207,13 +208,13 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.Subdivision <> ThisProperty.Subdivision Then
             ' Subdivision, field 7, is compared and stored as text without conversion.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.Subdivision)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.Subdivision)
 
             ' Whether to insert or update depends only on the lookup result, not on whether
             ' this form has saved before.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.Subdivision, HistoricProperty.Subdivision, ThisProperty.Subdivision, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.Subdivision, HistoricProperty.Subdivision, ThisProperty.Subdivision, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -225,7 +226,7 @@ Partial Public Class frmNewCommercial
             ' The delete uses the key read back from the lookup, not the field number, so it
             ' removes exactly the row that was found.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.Subdivision)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.Subdivision)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -239,13 +240,13 @@ Partial Public Class frmNewCommercial
             ' YearOfConstruction is passed without CStr in both the insert and the update, so
             ' it reaches them in the form the property holds.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.YearOfConstruction)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.YearOfConstruction)
 
             ' After the first differing save, the row for field 8 is reused for every later
             ' one.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.YearOfConstruction, HistoricProperty.YearOfConstruction, ThisProperty.YearOfConstruction, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.YearOfConstruction, HistoricProperty.YearOfConstruction, ThisProperty.YearOfConstruction, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -256,7 +257,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A year that matches the historic record again removes the field 8 override.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.YearOfConstruction)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.YearOfConstruction)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -270,13 +271,13 @@ Partial Public Class frmNewCommercial
             ' Longitude, field 9, and Latitude, field 10, are separate overrides. Moving a
             ' point can change one or both rows.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.Longitude)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.Longitude)
 
             ' Any difference counts, however small. The comparison is on the values exactly as
             ' held.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.Longitude, HistoricProperty.Longitude, ThisProperty.Longitude, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.Longitude, HistoricProperty.Longitude, ThisProperty.Longitude, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -288,7 +289,7 @@ Partial Public Class frmNewCommercial
             ' The field 9 override is deleted only when Longitude alone matches. Latitude is
             ' decided in its own section.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.Longitude)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.Longitude)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -301,13 +302,13 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.Latitude <> ThisProperty.Latitude Then
             ' Field 10 holds the Latitude override.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.Latitude)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.Latitude)
 
             ' Inserts with a new key when no row exists for field 10, and otherwise rewrites
             ' old value, new value and inspector in place.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.Latitude, HistoricProperty.Latitude, ThisProperty.Latitude, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.Latitude, HistoricProperty.Latitude, ThisProperty.Latitude, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -318,7 +319,7 @@ Partial Public Class frmNewCommercial
         Else
             ' An equal Latitude removes only the field 10 row.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.Latitude)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.Latitude)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -331,12 +332,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.Datum <> ThisProperty.Datum Then
             ' Datum, field 11, is stored as passed, with no conversion.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.Datum)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.Datum)
 
             ' The first differing Datum inserts a row, and later ones update it.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.Datum, HistoricProperty.Datum, ThisProperty.Datum, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.Datum, HistoricProperty.Datum, ThisProperty.Datum, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -347,7 +348,7 @@ Partial Public Class frmNewCommercial
         Else
             ' An unchanged Datum clears any earlier field 11 override.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.Datum)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.Datum)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -361,13 +362,13 @@ Partial Public Class frmNewCommercial
             ' The field numbers go from 11 to 13 here. Only the numbers written in this method
             ' tie a row to a field, so each section's number must stay unique.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.FloorElevation)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.FloorElevation)
 
             ' FloorElevation is passed without CStr, so the stored text depends on how the
             ' property holds it.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.FloorElevation, HistoricProperty.FloorElevation, ThisProperty.FloorElevation, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.FloorElevation, HistoricProperty.FloorElevation, ThisProperty.FloorElevation, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -378,7 +379,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A FloorElevation equal to the historic value removes the field 13 row.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.FloorElevation)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.FloorElevation)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -392,13 +393,13 @@ Partial Public Class frmNewCommercial
             ' ResidenceInformation, field 14, is compared and stored as a whole value, so any
             ' change to it counts as one change.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.ResidenceInformation)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.ResidenceInformation)
 
             ' One row per assessment for field 14, which is updated on every later differing
             ' save.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.ResidenceInformation, HistoricProperty.ResidenceInformation, ThisProperty.ResidenceInformation, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.ResidenceInformation, HistoricProperty.ResidenceInformation, ThisProperty.ResidenceInformation, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -409,7 +410,7 @@ Partial Public Class frmNewCommercial
         Else
             ' The field 14 override is removed once the text matches the historic record.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.ResidenceInformation)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.ResidenceInformation)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -426,13 +427,13 @@ Partial Public Class frmNewCommercial
             ' 60. The same edit made to both addresses therefore records two separate
             ' overrides.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressFirstName)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressFirstName)
 
             ' ThePropertyAddress must be set on both HistoricProperty and ThisProperty,
             ' because its members are read here before any lookup.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressFirstName, HistoricProperty.ThePropertyAddress.FirstName, ThisProperty.ThePropertyAddress.FirstName, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressFirstName, HistoricProperty.ThePropertyAddress.FirstName, ThisProperty.ThePropertyAddress.FirstName, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -443,7 +444,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A FirstName matching the historic value clears field 15.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressFirstName)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressFirstName)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -457,12 +458,12 @@ Partial Public Class frmNewCommercial
             ' LastName is field 16 and is handled independently of FirstName. Changing both
             ' names gives two rows.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressLastName)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressLastName)
 
             ' Insert on the first difference, update on later ones.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressLastName, HistoricProperty.ThePropertyAddress.LastName, ThisProperty.ThePropertyAddress.LastName, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressLastName, HistoricProperty.ThePropertyAddress.LastName, ThisProperty.ThePropertyAddress.LastName, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -473,7 +474,7 @@ Partial Public Class frmNewCommercial
         Else
             ' Field 16 is cleared when LastName matches again.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressLastName)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressLastName)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -486,13 +487,13 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.ThePropertyAddress.AddressLine1 <> ThisProperty.ThePropertyAddress.AddressLine1 Then
             ' AddressLine1 is field 17.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine1)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine1)
 
             ' An existing field 17 row has its historic value, current value and inspector
             ' replaced.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine1, HistoricProperty.ThePropertyAddress.AddressLine1, ThisProperty.ThePropertyAddress.AddressLine1, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine1, HistoricProperty.ThePropertyAddress.AddressLine1, ThisProperty.ThePropertyAddress.AddressLine1, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -503,7 +504,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching AddressLine1 removes the field 17 row.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine1)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine1)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -517,12 +518,12 @@ Partial Public Class frmNewCommercial
             ' AddressLine2 is field 18. It is separate from AddressLine1, so moving text
             ' between the two lines changes both fields.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine2)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine2)
 
             ' Inserts a row for field 18 only when the lookup found none.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine2, HistoricProperty.ThePropertyAddress.AddressLine2, ThisProperty.ThePropertyAddress.AddressLine2, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine2, HistoricProperty.ThePropertyAddress.AddressLine2, ThisProperty.ThePropertyAddress.AddressLine2, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -533,7 +534,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching AddressLine2 clears field 18.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine2)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressAddressLine2)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -556,13 +557,13 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.ThePropertyAddress.StreetSuffixID <> ThisProperty.ThePropertyAddress.StreetSuffixID Then
             ' Field 19 holds the property address StreetSuffixID.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressStreetSuffix)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressStreetSuffix)
 
             ' CStr stores the ID as text. For example, a historic 5 against the default gives
             ' "5" and "203".
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressStreetSuffix, CStr(HistoricProperty.ThePropertyAddress.StreetSuffixID), CStr(ThisProperty.ThePropertyAddress.StreetSuffixID), Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressStreetSuffix, CStr(HistoricProperty.ThePropertyAddress.StreetSuffixID), CStr(ThisProperty.ThePropertyAddress.StreetSuffixID), Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -573,7 +574,7 @@ Partial Public Class frmNewCommercial
         Else
             ' Reached when the current suffix, after defaulting, equals the historic one.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressStreetSuffix)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressStreetSuffix)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -593,12 +594,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.ThePropertyAddress.CountyID <> ThisProperty.ThePropertyAddress.CountyID Then
             ' Field 20 holds the property address CountyID.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressCounty)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressCounty)
 
             ' The first differing county inserts a row, and later ones update it.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressCounty, CStr(HistoricProperty.ThePropertyAddress.CountyID), CStr(ThisProperty.ThePropertyAddress.CountyID), Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressCounty, CStr(HistoricProperty.ThePropertyAddress.CountyID), CStr(ThisProperty.ThePropertyAddress.CountyID), Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -610,7 +611,7 @@ Partial Public Class frmNewCommercial
             ' A county matching the historic one, including one filled in by the default,
             ' removes field 20.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressCounty)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressCounty)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -629,12 +630,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.ThePropertyAddress.StateID <> ThisProperty.ThePropertyAddress.StateID Then
             ' Field 21 holds the property address StateID.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressState)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressState)
 
             ' The StateID is stored as text through CStr on both the insert and the update.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressState, CStr(HistoricProperty.ThePropertyAddress.StateID), CStr(ThisProperty.ThePropertyAddress.StateID), Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressState, CStr(HistoricProperty.ThePropertyAddress.StateID), CStr(ThisProperty.ThePropertyAddress.StateID), Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -645,7 +646,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A state that matches after defaulting clears field 21.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressState)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressState)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -659,12 +660,12 @@ Partial Public Class frmNewCommercial
             ' Zip, field 22, is compared as given, so a value with or without a suffix or
             ' separator counts as different.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressZip)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressZip)
 
             ' Only one row is kept for field 22 no matter how often the Zip is edited.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressZip, HistoricProperty.ThePropertyAddress.Zip, ThisProperty.ThePropertyAddress.Zip, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressZip, HistoricProperty.ThePropertyAddress.Zip, ThisProperty.ThePropertyAddress.Zip, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -675,7 +676,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching Zip removes the field 22 row.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressZip)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressZip)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -688,13 +689,13 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.ThePropertyAddress.City <> ThisProperty.ThePropertyAddress.City Then
             ' City is field 23.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressCity)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressCity)
 
             ' An existing field 23 row is updated in place, and a new one is inserted only if
             ' none was found.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressCity, HistoricProperty.ThePropertyAddress.City, ThisProperty.ThePropertyAddress.City, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressCity, HistoricProperty.ThePropertyAddress.City, ThisProperty.ThePropertyAddress.City, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -705,7 +706,7 @@ Partial Public Class frmNewCommercial
         Else
             ' City matching the historic value clears field 23.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressCity)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressCity)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -719,12 +720,12 @@ Partial Public Class frmNewCommercial
             ' AddressPhone, field 24, is compared as given, so the same number in a different
             ' format counts as a change.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressPhone)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressPhone)
 
             ' The first differing phone inserts a row, and later ones update it.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressPhone, HistoricProperty.ThePropertyAddress.AddressPhone, ThisProperty.ThePropertyAddress.AddressPhone, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressPhone, HistoricProperty.ThePropertyAddress.AddressPhone, ThisProperty.ThePropertyAddress.AddressPhone, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -735,7 +736,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching AddressPhone removes field 24.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressPhone)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressPhone)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -748,12 +749,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.ThePropertyAddress.CellPhone <> ThisProperty.ThePropertyAddress.CellPhone Then
             ' CellPhone is field 25 and is independent of AddressPhone.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressCellPhone)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressCellPhone)
 
             ' Inserts or updates the single row for field 25.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressCellPhone, HistoricProperty.ThePropertyAddress.CellPhone, ThisProperty.ThePropertyAddress.CellPhone, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressCellPhone, HistoricProperty.ThePropertyAddress.CellPhone, ThisProperty.ThePropertyAddress.CellPhone, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -764,7 +765,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching CellPhone clears field 25.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.PropertyAddressCellPhone)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.PropertyAddressCellPhone)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -776,12 +777,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.NFIPInfo.FloodWayID <> ThisProperty.NFIPInfo.FloodWayID Then
             ' NFIPInfo must be set on both objects. Fields 28 to 35 come from it.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPFloodwayID)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPFloodwayID)
 
             ' FloodWayID is stored as text through CStr.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPFloodwayID, CStr(HistoricProperty.NFIPInfo.FloodWayID), CStr(ThisProperty.NFIPInfo.FloodWayID), Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPFloodwayID, CStr(HistoricProperty.NFIPInfo.FloodWayID), CStr(ThisProperty.NFIPInfo.FloodWayID), Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -792,7 +793,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching FloodWayID clears field 28.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPFloodwayID)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPFloodwayID)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -805,13 +806,13 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.NFIPInfo.FirmZoneID <> ThisProperty.NFIPInfo.FirmZoneID Then
             ' FirmZoneID is field 29.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPFirmZoneID)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPFirmZoneID)
 
             ' CStr converts the zone ID to text for storage. The comparison above is done on
             ' the IDs themselves.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPFirmZoneID, CStr(HistoricProperty.NFIPInfo.FirmZoneID), CStr(ThisProperty.NFIPInfo.FirmZoneID), Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPFirmZoneID, CStr(HistoricProperty.NFIPInfo.FirmZoneID), CStr(ThisProperty.NFIPInfo.FirmZoneID), Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -822,7 +823,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching FirmZoneID removes field 29.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPFirmZoneID)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPFirmZoneID)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -835,12 +836,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.NFIPInfo.FirmPanelNumber <> ThisProperty.NFIPInfo.FirmPanelNumber Then
             ' FirmPanelNumber, field 30, is passed without conversion.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPFirmPanelNumber)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPFirmPanelNumber)
 
             ' Insert on the first difference, update after that.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPFirmPanelNumber, HistoricProperty.NFIPInfo.FirmPanelNumber, ThisProperty.NFIPInfo.FirmPanelNumber, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPFirmPanelNumber, HistoricProperty.NFIPInfo.FirmPanelNumber, ThisProperty.NFIPInfo.FirmPanelNumber, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -851,7 +852,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching FirmPanelNumber clears field 30.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPFirmPanelNumber)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPFirmPanelNumber)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -865,12 +866,12 @@ Partial Public Class frmNewCommercial
             ' FirmPanelDate, field 31, is compared with <> and passed through as held, so the
             ' stored text follows its form in the property.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPFirmPanelDate)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPFirmPanelDate)
 
             ' One row for field 31 is created and then updated.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPFirmPanelDate, HistoricProperty.NFIPInfo.FirmPanelDate, ThisProperty.NFIPInfo.FirmPanelDate, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPFirmPanelDate, HistoricProperty.NFIPInfo.FirmPanelDate, ThisProperty.NFIPInfo.FirmPanelDate, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -881,7 +882,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching FirmPanelDate removes field 31.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPFirmPanelDate)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPFirmPanelDate)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -894,12 +895,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.NFIPInfo.BaseFloodElevation <> ThisProperty.NFIPInfo.BaseFloodElevation Then
             ' BaseFloodElevation is field 32 and is distinct from FloorElevation, field 13.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPBaseFloodElevation)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPBaseFloodElevation)
 
             ' Inserts or updates the field 32 row.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPBaseFloodElevation, HistoricProperty.NFIPInfo.BaseFloodElevation, ThisProperty.NFIPInfo.BaseFloodElevation, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPBaseFloodElevation, HistoricProperty.NFIPInfo.BaseFloodElevation, ThisProperty.NFIPInfo.BaseFloodElevation, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -910,7 +911,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching BaseFloodElevation clears field 32.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPBaseFloodElevation)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPBaseFloodElevation)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -925,12 +926,12 @@ Partial Public Class frmNewCommercial
             ' Suffix here belongs to NFIPInfo and is field 33. It is not the address
             ' StreetSuffixID, and it has no default applied.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPSuffix)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPSuffix)
 
             ' One row for field 33.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPSuffix, HistoricProperty.NFIPInfo.Suffix, ThisProperty.NFIPInfo.Suffix, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPSuffix, HistoricProperty.NFIPInfo.Suffix, ThisProperty.NFIPInfo.Suffix, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -941,7 +942,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching Suffix removes field 33.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPSuffix)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPSuffix)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -954,12 +955,12 @@ Partial Public Class frmNewCommercial
             ' CommunityName, field 34, and CommunityNameID, field 35, are compared separately.
             ' A change to one can record an override without the other.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPCommunityName)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPCommunityName)
 
             ' Insert or update for field 34.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPCommunityName, HistoricProperty.NFIPInfo.CommunityName, ThisProperty.NFIPInfo.CommunityName, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPCommunityName, HistoricProperty.NFIPInfo.CommunityName, ThisProperty.NFIPInfo.CommunityName, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -970,7 +971,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching CommunityName clears field 34.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPCommunityName)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPCommunityName)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -983,12 +984,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.NFIPInfo.CommunityNameID <> ThisProperty.NFIPInfo.CommunityNameID Then
             ' CommunityNameID is passed without CStr, unlike the other ID fields.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPCommunityNameID)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPCommunityNameID)
 
             ' Insert or update for field 35.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPCommunityNameID, HistoricProperty.NFIPInfo.CommunityNameID, ThisProperty.NFIPInfo.CommunityNameID, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPCommunityNameID, HistoricProperty.NFIPInfo.CommunityNameID, ThisProperty.NFIPInfo.CommunityNameID, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -999,7 +1000,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching CommunityNameID removes field 35.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.NFIPCommunityNameID)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.NFIPCommunityNameID)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -1015,12 +1016,12 @@ Partial Public Class frmNewCommercial
             ' The TheAdjustments IDs are fields 36 to 41, and TheAdjustments must be set on
             ' both objects.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.AdjustmentsFoundation)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.AdjustmentsFoundation)
 
             ' Each adjustment ID is stored as text through CStr.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.AdjustmentsFoundation, CStr(HistoricProperty.TheAdjustments.FoundationID), CStr(ThisProperty.TheAdjustments.FoundationID), Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.AdjustmentsFoundation, CStr(HistoricProperty.TheAdjustments.FoundationID), CStr(ThisProperty.TheAdjustments.FoundationID), Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -1031,7 +1032,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching FoundationID clears field 36.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.AdjustmentsFoundation)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.AdjustmentsFoundation)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -1044,12 +1045,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.TheAdjustments.RoofingID <> ThisProperty.TheAdjustments.RoofingID Then
             ' RoofingID is field 37.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.AdjustmentsRoofing)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.AdjustmentsRoofing)
 
             ' Insert or update for field 37.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.AdjustmentsRoofing, CStr(HistoricProperty.TheAdjustments.RoofingID), CStr(ThisProperty.TheAdjustments.RoofingID), Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.AdjustmentsRoofing, CStr(HistoricProperty.TheAdjustments.RoofingID), CStr(ThisProperty.TheAdjustments.RoofingID), Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -1060,7 +1061,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching RoofingID removes field 37.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.AdjustmentsRoofing)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.AdjustmentsRoofing)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -1073,12 +1074,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.TheAdjustments.SuperstructureID <> ThisProperty.TheAdjustments.SuperstructureID Then
             ' SuperstructureID is field 38.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.AdjustmentsSuperstructure)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.AdjustmentsSuperstructure)
 
             ' Insert or update for field 38.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.AdjustmentsSuperstructure, CStr(HistoricProperty.TheAdjustments.SuperstructureID), CStr(ThisProperty.TheAdjustments.SuperstructureID), Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.AdjustmentsSuperstructure, CStr(HistoricProperty.TheAdjustments.SuperstructureID), CStr(ThisProperty.TheAdjustments.SuperstructureID), Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -1089,7 +1090,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching SuperstructureID clears field 38.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.AdjustmentsSuperstructure)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.AdjustmentsSuperstructure)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -1102,12 +1103,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.TheAdjustments.HVACID <> ThisProperty.TheAdjustments.HVACID Then
             ' HVACID is field 39.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.AdjustmentsHVAC)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.AdjustmentsHVAC)
 
             ' Insert or update for field 39.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.AdjustmentsHVAC, CStr(HistoricProperty.TheAdjustments.HVACID), CStr(ThisProperty.TheAdjustments.HVACID), Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.AdjustmentsHVAC, CStr(HistoricProperty.TheAdjustments.HVACID), CStr(ThisProperty.TheAdjustments.HVACID), Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -1118,7 +1119,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching HVACID removes field 39.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.AdjustmentsHVAC)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.AdjustmentsHVAC)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -1193,12 +1194,12 @@ Partial Public Class frmNewCommercial
             ' property address overrides never share a row. OwnerAddress must be set on both
             ' objects.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressFirstName)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressFirstName)
 
             ' Insert or update for field 49.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressFirstName, HistoricProperty.OwnerAddress.FirstName, ThisProperty.OwnerAddress.FirstName, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressFirstName, HistoricProperty.OwnerAddress.FirstName, ThisProperty.OwnerAddress.FirstName, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -1209,7 +1210,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching owner FirstName clears field 49.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressFirstName)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressFirstName)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -1222,12 +1223,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.OwnerAddress.LastName <> ThisProperty.OwnerAddress.LastName Then
             ' Owner LastName is field 50.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressLastName)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressLastName)
 
             ' Insert or update for field 50.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressLastName, HistoricProperty.OwnerAddress.LastName, ThisProperty.OwnerAddress.LastName, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressLastName, HistoricProperty.OwnerAddress.LastName, ThisProperty.OwnerAddress.LastName, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -1238,7 +1239,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching owner LastName removes field 50.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressLastName)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressLastName)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -1251,12 +1252,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.OwnerAddress.AddressLine1 <> ThisProperty.OwnerAddress.AddressLine1 Then
             ' Owner AddressLine1 is field 51.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine1)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine1)
 
             ' Insert or update for field 51.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine1, HistoricProperty.OwnerAddress.AddressLine1, ThisProperty.OwnerAddress.AddressLine1, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine1, HistoricProperty.OwnerAddress.AddressLine1, ThisProperty.OwnerAddress.AddressLine1, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -1267,7 +1268,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching owner AddressLine1 clears field 51.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine1)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine1)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -1280,12 +1281,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.OwnerAddress.AddressLine2 <> ThisProperty.OwnerAddress.AddressLine2 Then
             ' Owner AddressLine2 is field 52.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine2)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine2)
 
             ' Insert or update for field 52.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine2, HistoricProperty.OwnerAddress.AddressLine2, ThisProperty.OwnerAddress.AddressLine2, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine2, HistoricProperty.OwnerAddress.AddressLine2, ThisProperty.OwnerAddress.AddressLine2, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -1296,7 +1297,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching owner AddressLine2 removes field 52.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine2)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressAddressLine2)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -1316,12 +1317,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.OwnerAddress.StreetSuffixID <> ThisProperty.OwnerAddress.StreetSuffixID Then
             ' Field 53 holds the owner StreetSuffixID.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressStreetSuffix)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressStreetSuffix)
 
             ' Insert or update for field 53, stored as text through CStr.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressStreetSuffix, CStr(HistoricProperty.OwnerAddress.StreetSuffixID), CStr(ThisProperty.OwnerAddress.StreetSuffixID), Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressStreetSuffix, CStr(HistoricProperty.OwnerAddress.StreetSuffixID), CStr(ThisProperty.OwnerAddress.StreetSuffixID), Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -1332,7 +1333,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching owner suffix after defaulting clears field 53.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressStreetSuffix)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressStreetSuffix)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -1352,12 +1353,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.OwnerAddress.CountyID <> ThisProperty.OwnerAddress.CountyID Then
             ' Field 54 holds the owner CountyID.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressCounty)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressCounty)
 
             ' Insert or update for field 54.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressCounty, CStr(HistoricProperty.OwnerAddress.CountyID), CStr(ThisProperty.OwnerAddress.CountyID), Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressCounty, CStr(HistoricProperty.OwnerAddress.CountyID), CStr(ThisProperty.OwnerAddress.CountyID), Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -1368,7 +1369,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching owner county clears field 54.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressCounty)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressCounty)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -1388,12 +1389,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.OwnerAddress.StateID <> ThisProperty.OwnerAddress.StateID Then
             ' Field 55 holds the owner StateID.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressState)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressState)
 
             ' Insert or update for field 55.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressState, CStr(HistoricProperty.OwnerAddress.StateID), CStr(ThisProperty.OwnerAddress.StateID), Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressState, CStr(HistoricProperty.OwnerAddress.StateID), CStr(ThisProperty.OwnerAddress.StateID), Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -1404,7 +1405,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching owner state clears field 55.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressState)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressState)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -1417,12 +1418,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.OwnerAddress.Zip <> ThisProperty.OwnerAddress.Zip Then
             ' Owner Zip is field 56 and is compared as given.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressZip)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressZip)
 
             ' Insert or update for field 56.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressZip, HistoricProperty.OwnerAddress.Zip, ThisProperty.OwnerAddress.Zip, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressZip, HistoricProperty.OwnerAddress.Zip, ThisProperty.OwnerAddress.Zip, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -1433,7 +1434,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching owner Zip removes field 56.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressZip)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressZip)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -1446,12 +1447,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.OwnerAddress.City <> ThisProperty.OwnerAddress.City Then
             ' Owner City is field 57.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressCity)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressCity)
 
             ' Insert or update for field 57.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressCity, HistoricProperty.OwnerAddress.City, ThisProperty.OwnerAddress.City, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressCity, HistoricProperty.OwnerAddress.City, ThisProperty.OwnerAddress.City, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -1462,7 +1463,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching owner City clears field 57.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressCity)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressCity)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -1475,12 +1476,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.OwnerAddress.AddressPhone <> ThisProperty.OwnerAddress.AddressPhone Then
             ' Owner AddressPhone is field 58. The owner address has no CellPhone section here.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressPhone)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressPhone)
 
             ' Insert or update for field 58.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressPhone, HistoricProperty.OwnerAddress.AddressPhone, ThisProperty.OwnerAddress.AddressPhone, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressPhone, HistoricProperty.OwnerAddress.AddressPhone, ThisProperty.OwnerAddress.AddressPhone, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -1491,7 +1492,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching owner AddressPhone removes field 58.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressPhone)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressPhone)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -1504,12 +1505,12 @@ Partial Public Class frmNewCommercial
         If HistoricProperty.OwnerAddress.CareOf <> ThisProperty.OwnerAddress.CareOf Then
             ' CareOf is field 60 and exists only on the owner address in this method.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressCareOf)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressCareOf)
 
             ' Insert or update for field 60.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressCareOf, HistoricProperty.OwnerAddress.CareOf, ThisProperty.OwnerAddress.CareOf, Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressCareOf, HistoricProperty.OwnerAddress.CareOf, ThisProperty.OwnerAddress.CareOf, Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -1520,7 +1521,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A matching CareOf clears field 60.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressCareOf)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressCareOf)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
@@ -1535,13 +1536,13 @@ Partial Public Class frmNewCommercial
             ' own, so toggling it records an override even when every copied address field
             ' matches.
             Dim ao2 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressSameChecked)
+            ao2 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressSameChecked)
 
             ' CStr stores SameChecked as its text form, for both the historic and the current
             ' value.
             If ao2.AssessmentOverrideID Is Nothing Then
                 'Add Assessment Override to the DB
-                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressSameChecked, CStr(HistoricProperty.OwnerAddress.SameChecked), CStr(ThisProperty.OwnerAddress.SameChecked), Me.ThisAssessment.TheInspector.InspectorName)
+                BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.AddAssessmentOverride(System.Guid.NewGuid().ToString, Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressSameChecked, CStr(HistoricProperty.OwnerAddress.SameChecked), CStr(ThisProperty.OwnerAddress.SameChecked), Me.ThisAssessment.TheInspector.InspectorName)
 
             Else
                 'Update Assessment Override
@@ -1552,7 +1553,7 @@ Partial Public Class frmNewCommercial
         Else
             ' A SameChecked matching the historic value removes field 64.
             Dim ao3 As New BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride
-            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, BELMETEC.CALMEVIO.BELMETEC.Windows.CALMEVIOWindowsFields.OwnerAddressSameChecked)
+            ao3 = BELMETEC.CALMEVIO.BELMETEC.AssessmentOverride.getAssessmentOverrideForSingleField(Me.ThisAssessment.AssessmentID, Windows.CALMEVIOWindowsFields.OwnerAddressSameChecked)
             If ao3.AssessmentOverrideID IsNot Nothing Then
                 'Wasteful Delete Assessment Override from the DB
                 BELMETEC.CALMEVIO.BELMETEC.AssessmentOverrideDB.DeleteAssessmentOverride(ao3.AssessmentOverrideID)
