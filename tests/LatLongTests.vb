@@ -135,20 +135,26 @@ Public Class LatLongTests
         ' a property whose only assessment is not finished comes right after one damaged 80 %
         Dim damaged = ReportTests.SaveAssessment("Residential", "Reed", "80%", "$1,000.00")
         Dim unfinished = ReportTests.SaveAssessment("Residential", "Opal", "", "", False)
-        For Each a In {damaged, unfinished}
-            TestDatabase.Run(db.DataFile, "UPDATE tblProperty SET Latitude = '30.6', Longitude = ? WHERE PropertyID = (SELECT PropertyID FROM tblAssessment WHERE AssessmentID = ?)", If(a = damaged, "-87.1", "-87.2"), a)
+        ' non-residential: undamaged green, 70 % red (were red and yellow), in the geo file
+        Dim undamaged = ReportTests.SaveAssessment("Non-Residential", "Hale", "0%", "$0.00")
+        Dim severe = ReportTests.SaveAssessment("Non-Residential", "Vance", "70%", "$1,000.00")
+        Dim ids = {damaged, unfinished, undamaged, severe}
+        For i = 0 To 3
+            TestDatabase.Run(db.DataFile, "UPDATE tblProperty SET Latitude = '30.6', Longitude = ? WHERE PropertyID = (SELECT PropertyID FROM tblAssessment WHERE AssessmentID = ?)", "-87." & (i + 1), ids(i))
         Next
-        For Each k In Directory.GetFiles(desktop, "*.kmz") : File.Delete(k) : Next
-        Using f As New frmMainMenu()
-            Invoke(f, "BackgroundWorker1_DoWork", Nothing, New ComponentModel.DoWorkEventArgs(Nothing))
-        End Using
-        Dim kmz = Directory.GetFiles(desktop, "*.kmz").Single()
-        Using zip As New ZipFile(kmz)
-            Dim kml = Xml.Linq.XDocument.Load(zip.GetInputStream(zip.GetEntry("KMZInfo.kml")))
-            Dim icon = Function(lon As String) kml.Descendants().First(Function(x) x.Name.LocalName = "Placemark" AndAlso x.Descendants().Any(Function(c) c.Name.LocalName = "coordinates" AndAlso c.Value = lon & ",30.6,0")).Descendants().First(Function(x) x.Name.LocalName = "href").Value
-            Assert.Equal({"r_txt_red.png", "r_txt_green.png"}, {icon("-87.1"), icon("-87.2")})
-        End Using
-        File.Delete(kmz)
+        For Each form As Form In {New frmMainMenu()}
+            For Each k In Directory.GetFiles(desktop, "*.kmz") : File.Delete(k) : Next
+            Using form
+                Invoke(form, "BackgroundWorker1_DoWork", Nothing, New ComponentModel.DoWorkEventArgs(Nothing))
+            End Using
+            Dim kmz = Directory.GetFiles(desktop, "*.kmz").Single()
+            Using zip As New ZipFile(kmz)
+                Dim kml = Xml.Linq.XDocument.Load(zip.GetInputStream(zip.GetEntry("KMZInfo.kml")))
+                Dim icon = Function(lon As String) kml.Descendants().First(Function(x) x.Name.LocalName = "Placemark" AndAlso x.Descendants().Any(Function(c) c.Name.LocalName = "coordinates" AndAlso c.Value = lon & ",30.6,0")).Descendants().First(Function(x) x.Name.LocalName = "href").Value
+                Assert.Equal({"r_txt_red.png", "r_txt_green.png", "n_txt_green.png", "n_txt_red.png"}, {icon("-87.1"), icon("-87.2"), icon("-87.3"), icon("-87.4")})
+            End Using
+            File.Delete(kmz)
+        Next
     End Sub
 
 End Class

@@ -708,11 +708,11 @@ Public Class frmMainMenu
 
                 Else
                     If aPreviewCollection.Count > 0 Then
-                        ' Non-residential markers are green only when damage is greater than 0 and
-                        ' below 40.
-                        If minDamage > 0 And minDamage < 40 Then
+                        ' Non-residential markers are green below 40 percent, yellow from 40 up to
+                        ' 60 and red at 60 or more.
+                        If minDamage < 40 Then
                             thePath = "n_txt_green"
-                        ElseIf (minDamage And minDamage) Then
+                        ElseIf minDamage < 60 Then
                             thePath = "n_txt_yellow"
                         Else
                             thePath = "n_txt_red"
