@@ -135,14 +135,14 @@ Public Class LatLongTests
         ' a property whose only assessment is not finished comes right after one damaged 80 %
         Dim damaged = ReportTests.SaveAssessment("Residential", "Reed", "80%", "$1,000.00")
         Dim unfinished = ReportTests.SaveAssessment("Residential", "Opal", "", "", False)
-        ' non-residential: undamaged green, 70 % red (were red and yellow), in the geo file
+        ' non-residential: undamaged green, 70 % red (were red and yellow), in both geo files
         Dim undamaged = ReportTests.SaveAssessment("Non-Residential", "Hale", "0%", "$0.00")
         Dim severe = ReportTests.SaveAssessment("Non-Residential", "Vance", "70%", "$1,000.00")
         Dim ids = {damaged, unfinished, undamaged, severe}
         For i = 0 To 3
             TestDatabase.Run(db.DataFile, "UPDATE tblProperty SET Latitude = '30.6', Longitude = ? WHERE PropertyID = (SELECT PropertyID FROM tblAssessment WHERE AssessmentID = ?)", "-87." & (i + 1), ids(i))
         Next
-        For Each form As Form In {New frmMainMenu()}
+        For Each form As Form In {New frmMainMenu(), New frmPick()}
             For Each k In Directory.GetFiles(desktop, "*.kmz") : File.Delete(k) : Next
             Using form
                 Invoke(form, "BackgroundWorker1_DoWork", Nothing, New ComponentModel.DoWorkEventArgs(Nothing))

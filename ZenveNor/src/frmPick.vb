@@ -768,9 +768,9 @@ Public Class frmPick
                     End If
                 Else
                     If thePreviewCol.Count > 0 Then
-                        If theMax > 0 And theMax < 40 Then
+                        If theMax < 40 Then
                             theStructureView = "n_txt_green"
-                        ElseIf theMax And theMax Then
+                        ElseIf theMax < 60 Then
                             theStructureView = "n_txt_yellow"
                         Else
                             theStructureView = "n_txt_red"
