@@ -56,9 +56,11 @@ Partial Public Class frmExcelExport
                 Next
 
                 theDiff = Math.Round((checkTotal - 100.0), 2)
-                ' Each pass rescales again until the remaining difference is under 0.3.
+                ' Each pass rescales again until the remaining difference is under 0.3, or until a
+                ' pass changes nothing because every share's change rounds away.
                 ' One-decimal rounding on every item keeps one pass from landing exactly on 100.
                 While theDiff >= 0.3 Or theDiff <= -0.3
+                    Dim previousDiff As Double = theDiff
 
                     checkTotal = 0.0
                     tempIndex = 0
@@ -79,6 +81,7 @@ Partial Public Class frmExcelExport
                         tempIndex += 1
                     Next
                     theDiff = Math.Round((checkTotal - 100.0), 2)
+                    If theDiff = previousDiff Then Exit While
 
                 End While
 
