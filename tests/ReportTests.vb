@@ -99,12 +99,22 @@ Public Class ReportTests
     Public Sub J40_DetailedReports_OneFilePerAssessment()
         Dim r = SaveAssessment("Residential", "Lee", "42.8 %", "$60,000.00")
         Dim n = SaveAssessment("NonResidential", "Shop", "12.5 %", "$17,500.00")
-        Dim folder = IO.Path.Combine(db.Folder, "reports")
-        IO.Directory.CreateDirectory(folder)
-        Dim written = frmGenerateDetailedReports.WriteDetailedReports(folder)
-        Assert.Equal(IO.Directory.GetFiles(folder).Length, written)
-        Assert.Contains("BName: Lee, Ann", IO.File.ReadAllText(IO.Path.Combine(folder, "Detailed Report " & r & ".txt")))
-        Assert.Contains("StructureUse: Offices", IO.File.ReadAllText(IO.Path.Combine(folder, "Detailed Report " & n & ".txt")))
+        ' assessments opened but not yet saved, with no local multiplier
+        Dim openR = SaveAssessment("Residential", "Opal", "", "", False)
+        Dim openN = SaveAssessment("NonResidential", "Onyx", "", "", False)
+        Try
+            Dim folder = IO.Path.Combine(db.Folder, "reports")
+            IO.Directory.CreateDirectory(folder)
+            Dim written = frmGenerateDetailedReports.WriteDetailedReports(folder)
+            Assert.Equal(IO.Directory.GetFiles(folder).Length, written)
+            Assert.Contains("BName: Lee, Ann", IO.File.ReadAllText(IO.Path.Combine(folder, "Detailed Report " & r & ".txt")))
+            Assert.Contains("StructureUse: Offices", IO.File.ReadAllText(IO.Path.Combine(folder, "Detailed Report " & n & ".txt")))
+            For Each id In {openR, openN}
+                Assert.Contains("DamageMessage: Data Entry Incomplete", IO.File.ReadAllText(IO.Path.Combine(folder, "Detailed Report " & id & ".txt")))
+            Next
+        Finally
+            TestDatabase.Run(db.DataFile, "DELETE FROM tblAssessment WHERE AssessmentID IN (?, ?)", openR, openN)
+        End Try
     End Sub
 
     <Fact>

@@ -529,13 +529,14 @@ Partial Public Class ReportUtility
 
         ' In the no-damage case, GeographicAdjustment is set to "0.00" only so that the refinement
         ' total multiplies to zero. It is then put back to "Not Provided". Otherwise the total is
-        ' scaled by the local multiplier already in the row, e.g. $10,000 × 1.1 = $11,000.
+        ' scaled by the local multiplier the row shows, e.g. $10,000 × 1.1 = $11,000; one not yet
+        ' entered counts as 0, as in BaseCost.
         If registeredAssessment.TheDepreciation.Explanation = "No physical damage for this structure." Then
             adjRow("GeographicAdjustment") = "0.00"
             totalBottom = totalBottom * adjRow("GeographicAdjustment")
             adjRow("GeographicAdjustment") = "Not Provided"
         Else
-            totalBottom = totalBottom * adjRow("GeographicAdjustment")
+            totalBottom = totalBottom * registeredAssessment.LocalMultiplier
         End If
 
         adjRow("TotalRefinements") = String.Format("{0:C}", totalBottom)

@@ -580,10 +580,10 @@ Partial Public Class ReportUtility
             refinementTotal = refinementTotal * CDbl(newrow("GeographicAdjustment"))
             newrow("GeographicAdjustment") = "Not Provided"
         Else
-            ' This reads back the multiplier stored in GeographicAdjustment above, so that
-            ' assignment must stay before this line. Example: $10,000.00 of refinements with
+            ' This reads the multiplier that GeographicAdjustment shows above; a multiplier not
+            ' yet entered counts as 0, as in BaseCost. Example: $10,000.00 of refinements with
             ' multiplier 1.1 gives 11,000.
-            refinementTotal = refinementTotal * CDbl(newrow("GeographicAdjustment"))
+            refinementTotal = refinementTotal * CDbl(theAssessment.LocalMultiplier)
         End If
 
         ' reference documentation
