@@ -291,9 +291,9 @@ Public Class ImportExportTests
         Assert.Equal("Tile / Slate", row("RoofCovering"))
         Assert.Equal(a.AssessmentID, row("AssessmentID"))
         Assert.Equal(a.PropertyID, row("PropertyID"))
-        ' ten shares of about ten that total 100.4 are brought back to 100 (on a worker, so a hang fails)
+        ' ten shares of about ten that total 100.4 or 99.6 are brought back to 100 (on a worker, so a hang fails)
         Dim f As New frmExcelExport()
-        For Each first In {10.4}
+        For Each first In {10.4, 9.6}
             frmExcelExport.workingDamageItems.Clear()
             frmExcelExport.checkTotal = 0
             For i = 1 To 10 : frmExcelExport.workingDamageItems.Add(New DamageItem() With {.Damage = "D" & i, .PercentMultiplier = If(i = 1, first, 10.0)}) : Next

@@ -121,8 +121,9 @@ Partial Public Class frmExcelExport
                 theDiff = Math.Round((checkTotal - 100.0), 2)
 
                 ' This branch repeats only while the difference is strictly beyond 0.3, while the
-                ' branch above also repeats at exactly 0.3.
+                ' branch above also repeats at exactly 0.3. Both stop when a pass changes nothing.
                 While theDiff > 0.3 Or theDiff < -0.3
+                    Dim previousDiff As Double = theDiff
 
                     checkTotal = 0.0
                     tempIndex = 0
@@ -143,6 +144,7 @@ Partial Public Class frmExcelExport
                     Next
 
                     theDiff = Math.Round((checkTotal - 100.0), 2)
+                    If theDiff = previousDiff Then Exit While
 
                 End While
 
