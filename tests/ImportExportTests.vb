@@ -71,6 +71,14 @@ Public Class ImportExportTests
         Assert.True(File.Exists(Path.Combine(sub1, "PropertyData.xml")))
         Assert.True(File.Exists(Path.Combine(sub1, "AssessmentData1.xml")))
         Assert.Equal("photo", File.ReadAllText(Path.Combine(sub1, "Lee.jpg")))
+        ' 21 properties found make three pages of ten
+        Using p As New frmExportData()
+            p.LoadDefaultValuesForSearch()
+            Dim result = Work(p, "BackgroundWorker1_DoWork")
+            p.TotalNumofPropertyRecords = "21"
+            Mb(p, "BackgroundWorker1_RunWorkerCompleted", Nothing, New RunWorkerCompletedEventArgs(result, Nothing, False))
+            Assert.Equal("Page 1 of 3", Ctl(Of Infragistics.Win.Misc.UltraLabel)(p, "lblPageNum").Text)
+        End Using
     End Sub
 
     <Fact>

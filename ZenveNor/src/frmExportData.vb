@@ -846,7 +846,7 @@ Public Class frmExportData
         Dim resultList As Hashtable = CType(e.Result, Hashtable)
         currentPage = 1
         'NumOfPagesToCreate
-        numOfPagesToCreate = (Math.Round((CType(TotalNumofPropertyRecords, Double) / recordsPerPage) + 0.4))
+        numOfPagesToCreate = (Math.Round((CType(TotalNumofPropertyRecords, Double) / recordsPerPage) + 0.4, MidpointRounding.AwayFromZero))
         lastRecordSet = 0
         If numOfPagesToCreate = 0 Then
             numOfPagesToCreate = 1
