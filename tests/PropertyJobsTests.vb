@@ -36,6 +36,27 @@ Public Class PropertyJobsTests
         Assert.Equal({"frmConfirmString", "frmMessage"}, CustomFieldTests.Dialogs(Sub() Ctl(Of Button)(f, "Button1").PerformClick(), "frmMessage"))
         Dim row = TestDatabase.Run(db.DataFile, "SELECT a.City, p.StructureType, n.FirmZoneID FROM tblProperty p JOIN tblPropertyAddress a USING (PropertyID) JOIN tblNFIPInfo n USING (PropertyID) WHERE p.PropertyID = ?", f.ThisProperty.ThePropertyID).Rows(0)
         Assert.Equal({"Mobile", "Residential", "3"}, row.ItemArray.Select(Function(v) v.ToString()))
+        ' a save the database refuses keeps the new record: closing asks again and saves it
+        CustomField.AddCustomField("cf-save", "Permit Save", "test", False, False)
+        Dim g As New frmNewProperty
+        g.Show()
+        Ctl(Of TextBox)(g, "tbCity").Text = "Daphne"
+        Ctl(Of ComboBox)(g, "cbStructureType").SelectedIndex = 1
+        Dim fields = Ctl(Of ComboBox)(g, "cbCustomeFields")
+        fields.SelectedIndex = fields.FindStringExact("Permit Save")
+        Ctl(Of Button)(g, "btAddField").PerformClick()
+        TestDatabase.Run(db.DataFile, "CREATE TRIGGER tNoSave BEFORE INSERT ON tblProperty_CustomField BEGIN SELECT RAISE(ABORT, 'database is locked'); END")
+        Try
+            Assert.Equal({"There was an error, please try again."}, Messages(Sub() Ctl(Of Button)(g, "Button1").PerformClick(), Sub(m) If TypeOf m Is frmConfirmString Then Ctl(Of Button)(m, "btYes").PerformClick(), 1))
+        Finally
+            TestDatabase.Run(db.DataFile, "DROP TRIGGER tNoSave")
+        End Try
+        ' closed as on Windows, which validates only the focused button (Mono validates every box on Close, which marks the form changed)
+        Dim closing = Sub() GetType(frmNewProperty).GetMethod("frmNewProperty_FormClosing", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {g, New FormClosingEventArgs(CloseReason.UserClosing, False)})
+        Dim save As Func(Of Form, String) = Function(d) If(TypeOf d Is frmConfirm, "btYes", Nothing)
+        Assert.Equal({"frmConfirm", "frmMessage"}, Dialogs(closing, save, "frmMessage"))
+        Assert.Equal("Daphne", TestDatabase.Run(db.DataFile, "SELECT City FROM tblPropertyAddress WHERE PropertyID = ?", g.ThisProperty.ThePropertyID).Rows(0)(0))
+        Dialogs(Sub() g.Close(), save, "frmMessage")
     End Sub
 
     <Fact>

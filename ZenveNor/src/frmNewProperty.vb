@@ -1180,7 +1180,7 @@ Public Class frmNewProperty
             theMessage.BannerText = "New Property"
             theMessage.theMessage = "There was an error, please try again."
             theMessage.ShowDialog()
-            doSave = False
+            doSave = True
         End Try
     End Sub
     Private Sub getValues()
