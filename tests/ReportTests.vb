@@ -88,6 +88,11 @@ Public Class ReportTests
         Dim detail = frmReport.GetReportData("All Residences (Detailed Report)", r).Tables(0).Rows(0)
         Assert.Equal(165000.0, CDbl(detail("BaseCost")))
         Assert.Equal("Open Porch", detail("Adjustment1Name"))
+        ' a manufactured home has thirteen damage items
+        Dim m = SaveAssessment("Residential", "Mobile", "42.8 %", "$60,000.00")
+        TestDatabase.Run(db.DataFile, "UPDATE tblProperty SET ResidenceTypeID = 3 WHERE PropertyID = ?", Assessment.GetAssessment(m).PropertyID)
+        Dim mobile = frmReport.GetReportData("All Residences (Detailed Report)", m).Tables(0).Rows(0)
+        Assert.Equal("HVAC", mobile("Damage13Name"))
         Dim n = SaveAssessment("NonResidential", "Shop", "12.5 %", "$17,500.00")
         ' a non-residential group has as many damage items as the form and the report have rows (7)
         Dim nonRes = frmReport.GetReportData("All Non-Residential (Detailed Report)", n).Tables(0).Rows(0)

@@ -13,7 +13,7 @@ Partial Public Class ReportUtility
     '------------------------------------------------    
     Public Shared Function CreateResidentialDetailedReportTable() As DataTable
 
-        ' Builds the schema only: 196 String columns and zero rows. The function reads and writes
+        ' Builds the schema only: 201 String columns and zero rows. The function reads and writes
         ' no shared fields and creates a new DataTable each time. A caller can add rows or columns
         ' to the table it gets back without affecting any other caller. Every column keeps the
         ' default AllowDBNull of True, so a field that is never set reads back as DBNull.Value,
@@ -198,6 +198,11 @@ Partial Public Class ReportUtility
         Dim ColDamage12Breakdown As New DataColumn
         Dim ColDamage12ItemCost As New DataColumn
         Dim ColDamage12Value As New DataColumn
+        Dim ColDamage13Name As New DataColumn
+        Dim ColDamage13Percent As New DataColumn
+        Dim ColDamage13Breakdown As New DataColumn
+        Dim ColDamage13ItemCost As New DataColumn
+        Dim ColDamage13Value As New DataColumn
         Dim ColTotalEstimatedDamages As New DataColumn
         Dim ColValueOfBuilding As New DataColumn
         Dim ColCostOfRepair As New DataColumn
@@ -732,9 +737,9 @@ Partial Public Class ReportUtility
 
 
         ColDamage1Name.DataType = System.Type.GetType("System.String")
-        ' Twelve fixed damage slots follow, each with Name, Percent, Breakdown, ItemCost and
-        ' Value, at ordinals 115 through 174. A thirteenth item has no column. Unused slots stay
-        ' DBNull.Value.
+        ' Thirteen fixed damage slots follow, one for each item of the residence type with the
+        ' most (a manufactured home), each with Name, Percent, Breakdown, ItemCost and Value, at
+        ' ordinals 115 through 179. Unused slots stay DBNull.Value.
         ColDamage1Name.ColumnName = "Damage1Name"
         myReportTable.Columns.Add(ColDamage1Name)
 
@@ -975,6 +980,26 @@ Partial Public Class ReportUtility
         ColDamage12Value.ColumnName = "Damage12Value"
         myReportTable.Columns.Add(ColDamage12Value)
 
+        ColDamage13Name.DataType = System.Type.GetType("System.String")
+        ColDamage13Name.ColumnName = "Damage13Name"
+        myReportTable.Columns.Add(ColDamage13Name)
+
+        ColDamage13Percent.DataType = System.Type.GetType("System.String")
+        ColDamage13Percent.ColumnName = "Damage13Percent"
+        myReportTable.Columns.Add(ColDamage13Percent)
+
+        ColDamage13Breakdown.DataType = System.Type.GetType("System.String")
+        ColDamage13Breakdown.ColumnName = "Damage13Breakdown"
+        myReportTable.Columns.Add(ColDamage13Breakdown)
+
+        ColDamage13ItemCost.DataType = System.Type.GetType("System.String")
+        ColDamage13ItemCost.ColumnName = "Damage13ItemCost"
+        myReportTable.Columns.Add(ColDamage13ItemCost)
+
+        ColDamage13Value.DataType = System.Type.GetType("System.String")
+        ColDamage13Value.ColumnName = "Damage13Value"
+        myReportTable.Columns.Add(ColDamage13Value)
+
         ' None of the summary columns has an Expression. The table does not compute
         ' TotalEstimatedDamages, PercentDamaged or any other total from the item columns. If
         ' CostOfRepair is "30000" and ValueOfBuilding is "100000", the table still accepts any
@@ -1038,8 +1063,8 @@ Partial Public Class ReportUtility
 
         'Cost Estimate Adjustments
         ColCF1Name.DataType = System.Type.GetType("System.String")
-        ' Three fixed CF slots follow, each a Name and Value pair, at ordinals 188 through 193.
-        ' CFCount comes after them at ordinal 194.
+        ' Three fixed CF slots follow, each a Name and Value pair, at ordinals 193 through 198.
+        ' CFCount comes after them at ordinal 199.
         ColCF1Name.ColumnName = "CF1Name"
         myReportTable.Columns.Add(ColCF1Name)
 
@@ -1071,7 +1096,7 @@ Partial Public Class ReportUtility
         myReportTable.Columns.Add(ColCFCount)
 
 
-        ' FloodElevation is added last and gets ordinal 195, the highest in the table. It is not
+        ' FloodElevation is added last and gets ordinal 200, the highest in the table. It is not
         ' next to LowestFloorElevation or BFE. Moving this block up to sit beside them would
         ' change its ordinal and the ordinals of every column after its new place.
         ColFloodElevation.DataType = System.Type.GetType("System.String")
