@@ -93,6 +93,10 @@ Public Class ReportTests
         TestDatabase.Run(db.DataFile, "UPDATE tblProperty SET ResidenceTypeID = 3 WHERE PropertyID = ?", Assessment.GetAssessment(m).PropertyID)
         Dim mobile = frmReport.GetReportData("All Residences (Detailed Report)", m).Tables(0).Rows(0)
         Assert.Equal("HVAC", mobile("Damage13Name"))
+        Assert.Equal(100.0, Enumerable.Range(1, 13).Sum(Function(i) CDbl(mobile("Damage" & i & "Breakdown"))), 1)
+        ' the rounding check on a list of fewer than twelve items: a non-residential group's seven
+        Dim seven = ReportUtility.checkForRounding(New ArrayList(DamageItem.getDamageItemByGroupID(2)))
+        Assert.Equal(100.0, seven.Cast(Of DamageItem).Sum(Function(d) d.PercentMultiplier), 1)
         Dim n = SaveAssessment("NonResidential", "Shop", "12.5 %", "$17,500.00")
         ' a non-residential group has as many damage items as the form and the report have rows (7)
         Dim nonRes = frmReport.GetReportData("All Non-Residential (Detailed Report)", n).Tables(0).Rows(0)

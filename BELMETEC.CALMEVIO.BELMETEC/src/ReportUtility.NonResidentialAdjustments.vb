@@ -183,9 +183,9 @@ Partial Public Class ReportUtility
     End Function
 
     ''' <summary>
-    ''' Rounds every share to one decimal. When there is more than one item, it scales the first 12
-    ''' shares until their total is within 0.3 of 100, then moves the last difference onto the
-    ''' largest share.
+    ''' Rounds every share to one decimal. When there is more than one item, it scales the shares
+    ''' until their total is within 0.3 of 100, then moves the last difference onto the largest
+    ''' share.
     ''' </summary>
     Public Shared Function checkForRounding(ByVal workingDamageItems As ArrayList) As ArrayList
         Dim totalPercent As Double
@@ -204,9 +204,7 @@ Partial Public Class ReportUtility
             Dim lowDam, highDam As Int32
             theDiff = 0
             Dim adjustments As New ReportUtility
-            ' Only indexes 0 to 11 are summed. Any list with between 2 and 11 items throws here,
-            ' and items after the twelfth are rounded but left out of the total.
-            For i As Int32 = 0 To 11
+            For i As Int32 = 0 To workingDamageItems.Count - 1
                 totalPercent += workingDamageItems.Item(i).PercentMultiplier
             Next
             ' Rounding to two decimals removes float noise, e.g. a total of 100.1 gives a
@@ -220,7 +218,7 @@ Partial Public Class ReportUtility
                     'remove percent from damage items until the total is 100
                     Call adjustments.percentAdjustment(theDiff, workingDamageItems)
 
-                    For i As Int32 = 0 To 11
+                    For i As Int32 = 0 To workingDamageItems.Count - 1
                         totalPercent += workingDamageItems.Item(i).PercentMultiplier
                         ' theHighAmount starts at 0, so highDam ends at the index of the largest
                         ' share.
@@ -235,7 +233,7 @@ Partial Public Class ReportUtility
                     Do While (theDiff >= 0.3 Or theDiff <= -0.3)
                         Call adjustments.percentAdjustment(theDiff, workingDamageItems)
                         totalPercent = 0
-                        For i As Int32 = 0 To 11
+                        For i As Int32 = 0 To workingDamageItems.Count - 1
                             totalPercent += workingDamageItems.Item(i).PercentMultiplier
                             If theHighAmount < workingDamageItems.Item(i).PercentMultiplier Then
                                 highDam = i
@@ -254,7 +252,7 @@ Partial Public Class ReportUtility
                     'remove percent from damage items until the total is 100
                     Call adjustments.percentAdjustment(theDiff, workingDamageItems)
 
-                    For i As Int32 = 0 To 11
+                    For i As Int32 = 0 To workingDamageItems.Count - 1
                         totalPercent += workingDamageItems.Item(i).PercentMultiplier
                         If theLowAmount < workingDamageItems.Item(i).PercentMultiplier Then
                             lowDam = i
@@ -265,7 +263,7 @@ Partial Public Class ReportUtility
                     Do While (theDiff >= 0.3 Or theDiff <= -0.3)
                         totalPercent = 0
                         Call adjustments.percentAdjustment(theDiff, workingDamageItems)
-                        For i As Int32 = 0 To 11
+                        For i As Int32 = 0 To workingDamageItems.Count - 1
                             totalPercent += workingDamageItems.Item(i).PercentMultiplier
                             If theLowAmount < workingDamageItems.Item(i).PercentMultiplier Then
                                 lowDam = i
@@ -284,11 +282,11 @@ Partial Public Class ReportUtility
     End Function
 
     ''' <summary>
-    ''' Scales each of the first 12 shares by (1 - theDiff / 100) and rounds to one decimal. For
+    ''' Scales each share by (1 - theDiff / 100) and rounds to one decimal. For
     ''' example, a difference of 2 turns a share of 30 into 29.4. Always returns True.
     ''' </summary>
     Private Function percentAdjustment(ByVal theDiff As Double, ByVal workingDamageItems As ArrayList) As Object
-        For i As Int32 = 0 To 11
+        For i As Int32 = 0 To workingDamageItems.Count - 1
             Dim highAmount, theNum As Double
             highAmount = 0
             theNum = 0
