@@ -183,6 +183,24 @@ Public Class ImportExportTests
         Assert.Equal("Bay", rows.Rows(0)("AddressLine2").ToString().Trim())
         Assert.Equal("Street", StreetSuffix.getStreetSuffix(rows.Rows(0)("StreetSuffixID")).StreetSuffix)
         Assert.Equal("Alabama", State.getState(rows.Rows(0)("StateID")).State)
+        ' an XML file of three records imports all three, also when its schema holds a table with no rows
+        Dim xml = Path.Combine(db.Folder, "owners.xml")
+        Dim owners As New DataSet("Owners")
+        owners.Tables.Add("Owner").Columns.Add("Parcel")
+        For Each parcel In {"X-1", "X-2", "X-3"} : owners.Tables(0).Rows.Add(parcel) : Next
+        For Each mode In {XmlWriteMode.IgnoreSchema, XmlWriteMode.WriteSchema}
+            If mode = XmlWriteMode.WriteSchema Then owners.Tables.Add("Note").Columns.Add("Text")
+            owners.WriteXml(xml, mode)
+            Dim x As New frmEnterpriseImport()
+            Mb(x, "OriginalFileLocation", xml)
+            Mb(x, "fileUpload")
+            Mb(x, "btFormatCSV_Click", Mb(x, "btFormatCSV"), EventArgs.Empty)
+            Mb(x, "btCSVImport_Click", Nothing, EventArgs.Empty)
+            Mb(x, "cbParcelNumber").SelectedIndex = 1
+            Mb(x, "importDataTable", Mb(x, "refreshDataTable"))
+            Mb(x, "loadMappings")
+            Assert.Contains("Wrote 3 records", Work(x, "bcgWorker1_DoWork").ToString())
+        Next
     End Sub
 
     <Fact>

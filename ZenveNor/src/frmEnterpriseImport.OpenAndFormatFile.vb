@@ -407,11 +407,8 @@ Partial Public Class frmEnterpriseImport
         Dim dt As New DataTable
         dt = ds.Tables(0).Clone
 
-        ' ImportRow matches columns by name. Fields of later tables that are not in the first
-        ' table are dropped, so the preview holds one row per inferred table.
-        For Each tbl As DataTable In ds.Tables 'import the first row of each table
-            ' A table with no rows throws here, and this method has no handler.
-            Dim dr As DataRow = tbl.Rows(0)
+        ' The preview, and so the import, holds every row of the first inferred table.
+        For Each dr As DataRow In ds.Tables(0).Rows 'import each row of the first table
             dt.ImportRow(dr)
 
         Next
