@@ -12,7 +12,8 @@ Partial Public Class frmEnterpriseImport
     ''' </summary>
     Private Sub FormatCSV()
         Try
-            theHeaders = Nothing
+            ' Headers the user typed (madeColumns) are kept; any others are rebuilt below.
+            If madeColumns = False Then theHeaders = Nothing
             ' Starts from an empty table so that columns from an earlier separator or column count
             ' do not remain when the user formats again.
             theDataTable.Rows.Clear()
@@ -72,9 +73,9 @@ Partial Public Class frmEnterpriseImport
                     ' values.
                     theInputString = theArray
                     Try
-                        ' theHeaders was set to Nothing at the top, so reading Length throws and
-                        ' the Catch builds the headers. Either way, the headers are the first
-                        ' nupNumberOfColumns values.
+                        ' Without typed headers theHeaders was set to Nothing at the top, so
+                        ' reading Length throws and the Catch builds the headers. Either way, the
+                        ' headers are the first nupNumberOfColumns values.
                         If theHeaders.Length < 1 Then
                             ReDim theHeaders(nupNumberOfColumns.Value - 1)
                             For i As Integer = 0 To nupNumberOfColumns.Value - 1
