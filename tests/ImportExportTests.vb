@@ -222,23 +222,26 @@ Public Class ImportExportTests
         Assert.Contains("Wrote 1 records", Work(f, "bcgWorker1_DoWork").ToString())
         Dim rows = TestDatabase.Run(db.DataFile, "SELECT n.FirmZoneID FROM tblProperty p INNER JOIN tblNFIPInfo n ON n.PropertyID = p.PropertyID WHERE p.ParcelNumber = ?", "Z-1")
         Assert.Equal("A1-A30", FirmZoneDB.getFirmZone(rows.Rows(0)(0)).FirmZone)
-        ' a file without a header row, with the headers typed in
+        ' a file without a header row, with the headers typed in, for either separator
         Dim typed = Path.Combine(db.Folder, "typed.csv")
-        File.WriteAllText(typed, "T-1|A10" & vbCrLf & "T-2|A10" & vbCrLf)
-        Dim h As New frmEnterpriseImport()
-        Mb(h, "OriginalFileLocation", typed)
-        Mb(h, "fileUpload")
-        Mb(h, "cbValues").SelectedIndex = 2
-        Mb(h, "nupNumberOfColumns").Value = 2
-        Mb(h, "cbHeaders").SelectedIndex = 2
-        Mb(h, "btFormatCSV_Click", Mb(h, "btFormatCSV"), EventArgs.Empty)
-        Mb(h, "tbColumnHeaders").Text = "Parcel|Zone"
-        Assert.Empty(Messages(Sub() Mb(h, "btAddHeaders_Click", Nothing, EventArgs.Empty)))
-        Mb(h, "btCSVImport_Click", Nothing, EventArgs.Empty)
-        Mb(h, "cbParcelNumber").SelectedIndex = 1
-        Mb(h, "importDataTable", Mb(h, "refreshDataTable"))
-        Mb(h, "loadMappings")
-        Assert.Contains("Wrote 2 records", Work(h, "bcgWorker1_DoWork").ToString())
+        For Each sep In {"|", ","}
+            File.WriteAllText(typed, "T-1" & sep & "A10" & vbCrLf & "T-2" & sep & "A10" & vbCrLf)
+            Dim h As New frmEnterpriseImport()
+            Mb(h, "OriginalFileLocation", typed)
+            Mb(h, "fileUpload")
+            Mb(h, "cbValues").Text = sep
+            Mb(h, "nupNumberOfColumns").Value = 2
+            Mb(h, "cbHeaders").SelectedIndex = 2
+            Mb(h, "btFormatCSV_Click", Mb(h, "btFormatCSV"), EventArgs.Empty)
+            Mb(h, "tbColumnHeaders").Text = "Parcel|Zone"
+            Assert.Empty(Messages(Sub() Mb(h, "btAddHeaders_Click", Nothing, EventArgs.Empty)))
+            Mb(h, "btCSVImport_Click", Nothing, EventArgs.Empty)
+            Mb(h, "cbParcelNumber").SelectedIndex = 1
+            Mb(h, "importDataTable", Mb(h, "refreshDataTable"))
+            Mb(h, "loadMappings")
+            Assert.Contains("Wrote 2 records", Work(h, "bcgWorker1_DoWork").ToString())
+            Assert.Equal({"Parcel", "Zone"}, CType(Mb(h, "finalHeaders"), String()))
+        Next
     End Sub
 
     <Fact>

@@ -54,9 +54,9 @@ Partial Public Class frmEnterpriseImport
                     If madeColumns = True Then
                         Dim t As String = ""
                         For Each theHeader As String In theHeaders
-                            ' Typed headers are joined with "|" and put ahead of the file text.
-                            ' They come out as separate values only when the separator is "|".
-                            t &= theHeader & "|"
+                            ' Typed headers are joined with the separator and put ahead of the
+                            ' file text, so they come out as the first row of values.
+                            t &= theHeader & theSeparator
                         Next
                         t &= theString
                         theString = t
