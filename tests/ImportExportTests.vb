@@ -256,6 +256,17 @@ Public Class ImportExportTests
             TestDatabase.Run(rsde, "INSERT INTO tblProject (ProjectID, PermitNo, ParcelNumber, DateOfConstruction, OwnerFirstName, OwnerLastName, OwnerAddressNumber, OwnerAddressStreet, OwnerState, OwnerCounty, RegulatoryFloodway, Longitude, Latitude) VALUES (?, ?, ?, '3/15/1978', 'Ed', 'Roe', '5', 'Pine Avenue', 'AL', 'Mobile', 'No', '88.1W', '30.6N')", i, "PM-" & i, "R-" & i)
             TestDatabase.Run(rsde, "INSERT INTO tblRefinementData VALUES (?, 1200, 40, 30, 1)", i)
         Next
+        ' opened in the enterprise import, the estimator file goes to frmImportRSDE and the closed form sets up nothing more
+        If Not Mdi().Visible Then Mdi().Show()
+        Dim ent As New frmEnterpriseImport() With {.MdiParent = Mdi()}
+        Mb(ent, "OriginalFileLocation", rsde)
+        Messages(AddressOf ent.Show)
+        Assert.Empty(Messages(Sub() Mb(ent, "fileUpload")))
+        Dim opened = Mdi().MdiChildren.OfType(Of frmImportRSDE)().Single()
+        Pump(Function() Not CType(Mb(opened, "bcgWorker1"), BackgroundWorker).IsBusy)
+        opened.Close()
+        Mdi().Hide()
+        Assert.NotEqual("Format Access", CType(Mb(ent, "btFormatCSV"), Infragistics.Win.Misc.UltraButton).Text)
         Dim f As New frmImportRSDE() With {.SourcePath = rsde}
         Work(f, "bcgWorker1_DoWork")
         Mb(f, "popup", New frmProcessing())

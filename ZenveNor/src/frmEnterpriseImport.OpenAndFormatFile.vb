@@ -61,6 +61,7 @@ Partial Public Class frmEnterpriseImport
             theImportRSDE.MdiParent = frmMDIParent
             theImportRSDE.Show()
             Me.Close()
+            Exit Sub
         End If
 
         Try
