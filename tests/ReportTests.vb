@@ -97,6 +97,11 @@ Public Class ReportTests
         ' the rounding check on a list of fewer than twelve items: a non-residential group's seven
         Dim seven = ReportUtility.checkForRounding(New ArrayList(DamageItem.getDamageItemByGroupID(2)))
         Assert.Equal(100.0, seven.Cast(Of DamageItem).Sum(Function(d) d.PercentMultiplier), 1)
+        ' twelve even shares round to 8.3 each, 0.4 short of 100, too little to move any one share
+        Dim even As New ArrayList
+        For i = 1 To 12 : even.Add(New DamageItem With {.PercentMultiplier = 100 / 12}) : Next
+        Assert.True(Task.Run(Function() ReportUtility.checkForRounding(even)).Wait(10000), "the rounding check does not end")
+        Assert.Equal(100.0, even.Cast(Of DamageItem).Sum(Function(d) d.PercentMultiplier), 1)
         Dim n = SaveAssessment("NonResidential", "Shop", "12.5 %", "$17,500.00")
         ' a non-residential group has as many damage items as the form and the report have rows (7)
         Dim nonRes = frmReport.GetReportData("All Non-Residential (Detailed Report)", n).Tables(0).Rows(0)

@@ -184,8 +184,8 @@ Partial Public Class ReportUtility
 
     ''' <summary>
     ''' Rounds every share to one decimal. When there is more than one item, it scales the shares
-    ''' until their total is within 0.3 of 100, then moves the last difference onto the largest
-    ''' share.
+    ''' until their total is within 0.3 of 100 or stops changing, then moves the last difference
+    ''' onto the largest share.
     ''' </summary>
     Public Shared Function checkForRounding(ByVal workingDamageItems As ArrayList) As ArrayList
         Dim totalPercent As Double
@@ -194,7 +194,7 @@ Partial Public Class ReportUtility
             dam.PercentMultiplier = Round(dam.PercentMultiplier, 1)
         Next
         If workingDamageItems.Count > 1 Then
-            Dim theDiff As Double
+            Dim theDiff, lastDiff As Double
 
 
             'add all percentages together
@@ -229,8 +229,10 @@ Partial Public Class ReportUtility
                     Next
                     theDiff = Round(totalPercent - 100, 2)
                     ' Each pass removes a proportional slice of the difference. The loop stops
-                    ' once the difference is below 0.3 either way.
-                    Do While (theDiff >= 0.3 Or theDiff <= -0.3)
+                    ' once the difference is below 0.3 either way, or when a pass leaves it as it
+                    ' was (slices that round away at one decimal).
+                    Do While (theDiff >= 0.3 Or theDiff <= -0.3) And theDiff <> lastDiff
+                        lastDiff = theDiff
                         Call adjustments.percentAdjustment(theDiff, workingDamageItems)
                         totalPercent = 0
                         For i As Int32 = 0 To workingDamageItems.Count - 1
@@ -260,7 +262,8 @@ Partial Public Class ReportUtility
                         End If
                     Next
                     theDiff = Round(totalPercent - 100, 2)
-                    Do While (theDiff >= 0.3 Or theDiff <= -0.3)
+                    Do While (theDiff >= 0.3 Or theDiff <= -0.3) And theDiff <> lastDiff
+                        lastDiff = theDiff
                         totalPercent = 0
                         Call adjustments.percentAdjustment(theDiff, workingDamageItems)
                         For i As Int32 = 0 To workingDamageItems.Count - 1
