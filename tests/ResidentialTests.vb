@@ -62,6 +62,11 @@ Public Class ResidentialTests
             Ctl(Of TextBox)(f, "tbContractorsEstimate").Text = "300000"
             f.GetPercentDamaged()
             Assert.Equal("100.0 %", Ctl(Of Label)(f, "lbPercentDamaged").Text)
+            ' twelve shares of 8.3 total 99.6; the rounding check ends and the largest takes the rest (on a worker, so a hang fails)
+            For i = 1 To 12 : Ctl(Of Label)(f, "lbPercentBreakdown" & i).Text = "8.3" : Next
+            Dim rounding = GetType(frmNewResidential).GetMethod("checkRoundingPercent", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Assert.True(Threading.Tasks.Task.Run(Sub() rounding.Invoke(f, Nothing)).Wait(10000), "the rounding check does not end")
+            Assert.Equal(100.0, Math.Round(Enumerable.Range(1, 12).Sum(Function(i) CDbl(Ctl(Of Label)(f, "lbPercentBreakdown" & i).Text)), 1))
             Dialogs(Sub() f.Close(), Function(d) If(TypeOf d Is frmVerifiySave, "btNo", Nothing))
         End Using
     End Sub

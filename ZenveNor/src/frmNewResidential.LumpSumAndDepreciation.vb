@@ -553,11 +553,11 @@ Partial Public Class frmNewResidential
                 Next
                 RoundingPercent = Math.Round(CurrentPercent - 100, 2)
                 ' The loop repeats until the remaining rounding difference is inside ±0.3, the
-                ' same test as the negative branch below. The last leftover, to two decimals, is
-                ' then taken off the largest breakdown label. Each pass depends on
-                ' percentAdjustment changing the label texts, because the exit test reads them
-                ' back.
+                ' same test as the negative branch below, or until a pass changes nothing because
+                ' every label's change rounds away. The last leftover, to two decimals, is then
+                ' taken off the largest breakdown label.
                 Do Until RoundingPercent < 0.3 And RoundingPercent > -0.3
+                    Dim previousPercent As Double = RoundingPercent
                     CurrentPercent = 0
 
                     percentAdjustment(RoundingPercent)
@@ -576,6 +576,7 @@ Partial Public Class frmNewResidential
                         End If
                     Next
                     RoundingPercent = Math.Round(CurrentPercent - 100, 2)
+                    If RoundingPercent = previousPercent Then Exit Do
                 Loop
                 Dim cntrlName2 As String = "lbPercentBreakdown" & IndexOfLargestPercent
 
@@ -607,6 +608,7 @@ Partial Public Class frmNewResidential
                 Next
                 RoundingPercent = Math.Round(CurrentPercent - 100, 2)
                 Do While RoundingPercent > 0.3 Or RoundingPercent < -0.3
+                    Dim previousPercent As Double = RoundingPercent
                     CurrentPercent = 0
                     percentAdjustment(RoundingPercent)
                     For loopCntr As Integer = 1 To 12
@@ -624,6 +626,7 @@ Partial Public Class frmNewResidential
                         End If
                     Next
                     RoundingPercent = Math.Round(CurrentPercent - 100, 2)
+                    If RoundingPercent = previousPercent Then Exit Do
                 Loop
                 Dim cntrlName2 As String = "lbPercentBreakdown" & IndexOfLargestPercent
 
