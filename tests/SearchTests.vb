@@ -91,6 +91,10 @@ Public Class SearchTests
             Assert.Equal("1", total("btnFilter"))
             Assert.Equal(all, total("btnClearAllFilters"))
             Assert.Null(Ctl(Of UltraDateTimeEditor)(f, "cbAssessmentDateTo").Value)
+            ' a square footage that is not a number finds no property
+            Ctl(Of ComboBox)(f, "cbSearchItems").SelectedIndex = 7
+            Ctl(Of TextBox)(f, "tbSearchCriteria").Text = "large"
+            Assert.Equal("0", total("btnFilter"))
         End Using
     End Sub
 

@@ -445,6 +445,9 @@ Public Class frmSearchResults
                             Dim numericCriteria As Double
                             If Double.TryParse(searchCriteria, numericCriteria) Then
                                 strWhere &= numericCriteria.ToString(System.Globalization.CultureInfo.InvariantCulture)
+                            Else
+                                ' text that is not a number matches no record
+                                strWhere &= "NULL"
                             End If
                         ElseIf strWhere <> "" Then
                             strWhere &= searchCriteria & "%'"
