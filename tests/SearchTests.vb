@@ -95,6 +95,12 @@ Public Class SearchTests
             Ctl(Of ComboBox)(f, "cbSearchItems").SelectedIndex = 7
             Ctl(Of TextBox)(f, "tbSearchCriteria").Text = "large"
             Assert.Equal("0", total("btnFilter"))
+            ' one inspection day finds the properties inspected that day, not those on 11/10 (nor the one on 11/30)
+            TestDatabase.Run(db.DataFile, "UPDATE tblAssessment SET DateOfAssessment = '11/10/2026' WHERE PropertyID = ?", TestDatabase.Run(db.DataFile, "SELECT PropertyID FROM tblProperty").Rows(1)(0))
+            Ctl(Of ComboBox)(f, "cbSearchItems").SelectedIndex = 0
+            Ctl(Of TextBox)(f, "tbSearchCriteria").Text = ""
+            f.AssessmentDate = "1/10/2026"
+            Assert.Equal(CStr(CInt(all) - 2), total("btnFilter"))
         End Using
     End Sub
 

@@ -503,7 +503,8 @@ Public Class frmSearchResults
                             strng = Mid(tempDate, 1, 3) & "0" & Mid(tempDate, 4, 6)
                             Utilities.filterOutAssessmentDate &= " A DateOfAssessment LIKE '%" & strng & "%' or "
                         End If
-                        whereString &= " AND DateOfAssessment LIKE '%" & AssessmentDate & "%'"
+                        ' the where clause compares the dates themselves, so it does not rest on that format
+                        whereString &= " AND CDate(DateOfAssessment) = CDate('" & AssessmentDate & "')"
                     End If
                 End If
                 If whereString.Length > 10 Then
