@@ -152,6 +152,12 @@ Public Class SearchTests
             Try
                 Dim shown = Messages(Sub() uc.DeleteProperty(), Sub(m) If TypeOf m Is frmConfirm Then Ctl(Of Button)(m, "btYes").PerformClick())
                 Assert.Equal({"The property record could not be deleted."}, shown)
+                ' so does the results grid's delete button, once the search that the card started again is done
+                Pump(Function() CType(GetType(frmSearchResults).GetField("popup", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Form).IsDisposed)
+                Dim grid = Ctl(Of Infragistics.Win.UltraWinGrid.UltraGrid)(Ctl(Of Control)(f, "GroupBox1"), "UltraGrid1")
+                GetType(Infragistics.Win.UltraWinGrid.UltraGridLayout).GetField("active", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(grid.DisplayLayout, grid.Rows(0))
+                shown = Messages(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ctl(Of Control)(f, "UltraButton1"), {EventArgs.Empty}), Sub(m) If TypeOf m Is frmConfirm Then Ctl(Of Button)(m, "btYes").PerformClick())
+                Assert.Equal({"The property record could not be deleted."}, shown)
             Finally
                 TestDatabase.Run(db.DataFile, "DROP TRIGGER tNoDelete")
             End Try

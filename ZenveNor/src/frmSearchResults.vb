@@ -831,7 +831,11 @@ Public Class frmSearchResults
 
 
                         Catch ex As Exception
-
+                            theMessage = New frmMessage
+                            theMessage.BannerText = "Search"
+                            theMessage.theMessage = "The property record could not be deleted."
+                            theMessage.ShowDialog()
+                            theMessage.Close()
                         End Try
                     End If
                 Else
@@ -860,7 +864,11 @@ Public Class frmSearchResults
 
 
                         Catch ex As Exception
-
+                            theMessage = New frmMessage
+                            theMessage.BannerText = "Search"
+                            theMessage.theMessage = "The assessment could not be deleted."
+                            theMessage.ShowDialog()
+                            theMessage.Close()
                         End Try
                     End If
 
