@@ -101,6 +101,14 @@ Public Class SearchTests
             Ctl(Of TextBox)(f, "tbSearchCriteria").Text = ""
             f.AssessmentDate = "1/10/2026"
             Assert.Equal(CStr(CInt(all) - 2), total("btnFilter"))
+            ' a year built with an inspection-date range, for both structure types
+            TestDatabase.Run(db.DataFile, "UPDATE tblProperty SET YearOfConstruction = 1978 WHERE PropertyID = ?", one)
+            Ctl(Of ComboBox)(f, "cbStructureType").SelectedIndex = 3
+            Ctl(Of ComboBox)(f, "cbSearchItems").SelectedIndex = 8
+            Ctl(Of TextBox)(f, "tbSearchCriteria").Text = "1978"
+            f.AssessmentDate = "11/25/2026"
+            f.AssessmentDateTo = "12/05/2026"
+            Assert.Equal("1", total("btnFilter"))
         End Using
     End Sub
 

@@ -485,7 +485,7 @@ Public Class frmSearchResults
                             whereString &= " ( CDate(DateOfAssessment) >= CDate('" & AssessmentDate & "')"
                             whereString &= " AND CDate(DateOfAssessment) <= CDate('" & AssessmentDateTo & "'))"
                         Else
-                            whereString &= "AND ( CDate(DateOfAssessment) >= CDate('" & AssessmentDate & "')"
+                            whereString &= " AND ( CDate(DateOfAssessment) >= CDate('" & AssessmentDate & "')"
                             whereString &= " AND CDate(DateOfAssessment) <= CDate('" & AssessmentDateTo & "'))"
                         End If
                     Else
