@@ -96,10 +96,9 @@ Partial Public Class frmEnterpriseImport
                         theDataTable.Columns.Add(theColumn)
                     Next
                     ' Values are counted as one header row plus data rows. With 12 values and 4
-                    ' columns this gives 12 / 4 - 1 = 2 data rows. The division is floating point
-                    ' and the Integer assignment rounds to even, so 14 values give 3.5 - 1 = 2.5,
-                    ' stored as 2.
-                    theRows = (theArray.Length / nupNumberOfColumns.Value) - 1
+                    ' columns this gives 12 / 4 - 1 = 2 data rows. The division drops the leftover
+                    ' values of an unfinished row, so 15 values give 3 - 1 = 2 data rows too.
+                    theRows = (theArray.Length \ nupNumberOfColumns.Value) - 1
                     Dim newValues() As String
                     ' Starts at 1 because row 0, indexes 0 to nupNumberOfColumns - 1, holds the
                     ' headers. Row i reads indexes i * columns through i * columns + columns - 1.
