@@ -309,6 +309,9 @@ Partial Public Class frmEnterpriseImport
             theFinalHeaders(i) = theInputString(i)
         Next
         finalHeaders = theFinalHeaders
+        ' Starts from an empty table, so a second Import click does not add the columns again.
+        importDataTable.Rows.Clear()
+        importDataTable.Columns.Clear()
         For Each theHeader As String In theFinalHeaders
             Dim theColumn As New DataColumn(theHeader)
             theColumn.DataType = Type.GetType("System.String")
