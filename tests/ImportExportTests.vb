@@ -242,6 +242,23 @@ Public Class ImportExportTests
             Assert.Contains("Wrote 2 records", Work(h, "bcgWorker1_DoWork").ToString())
             Assert.Equal({"Parcel", "Zone"}, CType(Mb(h, "finalHeaders"), String()))
         Next
+        ' two or three records ending in a line break preview and import in full, also when Import is clicked twice
+        For Each n In {2, 3}
+            File.WriteAllText(csv, "Parcel,Zone" & vbCrLf & String.Concat(Enumerable.Range(1, n).Select(Function(i) "N" & n & "-" & i & ",A10" & vbCrLf)))
+            Dim g As New frmEnterpriseImport()
+            Mb(g, "OriginalFileLocation", csv)
+            Mb(g, "fileUpload")
+            Mb(g, "cbValues").SelectedIndex = 1
+            Mb(g, "nupNumberOfColumns").Value = 2
+            Mb(g, "cbHeaders").SelectedIndex = 1
+            Assert.Empty(Messages(Sub() Mb(g, "btFormatCSV_Click", Mb(g, "btFormatCSV"), EventArgs.Empty)))
+            Mb(g, "btCSVImport_Click", Nothing, EventArgs.Empty)
+            Mb(g, "btCSVImport_Click", Nothing, EventArgs.Empty)
+            Mb(g, "cbParcelNumber").SelectedIndex = 1
+            Mb(g, "importDataTable", Mb(g, "refreshDataTable"))
+            Mb(g, "loadMappings")
+            Assert.Contains("Wrote " & n & " records", Work(g, "bcgWorker1_DoWork").ToString())
+        Next
     End Sub
 
     <Fact>

@@ -317,10 +317,10 @@ Partial Public Class frmEnterpriseImport
             theColumn.DataType = Type.GetType("System.String")
             importDataTable.Columns.Add(theColumn)
         Next
-        ' Counts whole rows after the header row, with IEEERemainder removing the leftover values.
+        ' Counts whole rows after the header row, with Mod removing the leftover values.
         ' With 13 values and 4 columns the remainder is 1, so (13 - 1) / 4 - 1 = 2 data rows, and
         ' the last value is dropped.
-        theNumberExcludedRows = (theInputString.Length - Math.IEEERemainder(theInputString.Length, theFinalHeaders.Length)) / theFinalHeaders.Length - 1
+        theNumberExcludedRows = (theInputString.Length - (theInputString.Length Mod theFinalHeaders.Length)) / theFinalHeaders.Length - 1
         If madeColumns = True Then
             ' One fewer row when the user typed the headers.
             theNumberExcludedRows -= 1
