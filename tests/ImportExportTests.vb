@@ -236,6 +236,7 @@ Public Class ImportExportTests
             Mb(h, "tbColumnHeaders").Text = "Parcel|Zone"
             Assert.Empty(Messages(Sub() Mb(h, "btAddHeaders_Click", Nothing, EventArgs.Empty)))
             Mb(h, "btCSVImport_Click", Nothing, EventArgs.Empty)
+            Assert.Equal(2, CType(Mb(h, "importDataTable"), DataTable).Rows.Count)
             Mb(h, "cbParcelNumber").SelectedIndex = 1
             Mb(h, "importDataTable", Mb(h, "refreshDataTable"))
             Mb(h, "loadMappings")

@@ -321,10 +321,6 @@ Partial Public Class frmEnterpriseImport
         ' With 13 values and 4 columns the remainder is 1, so (13 - 1) / 4 - 1 = 2 data rows, and
         ' the last value is dropped.
         theNumberExcludedRows = (theInputString.Length - (theInputString.Length Mod theFinalHeaders.Length)) / theFinalHeaders.Length - 1
-        If madeColumns = True Then
-            ' One fewer row when the user typed the headers.
-            theNumberExcludedRows -= 1
-        End If
         If theNumberExcludedRows < 1 Then
             theNumberExcludedRows = 1
         End If
