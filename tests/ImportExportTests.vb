@@ -260,6 +260,13 @@ Public Class ImportExportTests
             Mb(g, "loadMappings")
             Assert.Contains("Wrote " & n & " records", Work(g, "bcgWorker1_DoWork").ToString())
         Next
+        ' a damaged Access file shows a message
+        Dim bad = Path.Combine(db.Folder, "damaged.mdb")
+        File.WriteAllText(bad, "not a database")
+        Dim a As New frmEnterpriseImport()
+        Mb(a, "OriginalFileLocation", bad)
+        Mb(a, "fileUpload")
+        Assert.Single(Messages(Sub() Mb(a, "btFormatCSV_Click", Mb(a, "btFormatCSV"), EventArgs.Empty)))
     End Sub
 
     <Fact>

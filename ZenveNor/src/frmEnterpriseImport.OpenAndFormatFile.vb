@@ -243,9 +243,21 @@ Partial Public Class frmEnterpriseImport
         ' leaves out views and system tables.
         Dim restrictions(3) As String
         restrictions(3) = "Table"
-        conn.Open()
-        dt = conn.GetSchema("Tables", restrictions)
-        conn.Close()
+        ' A file that cannot be opened or read, for example a locked or damaged one, closes the
+        ' connection and shows a message; the table list stays as it was.
+        Try
+            conn.Open()
+            dt = conn.GetSchema("Tables", restrictions)
+        Catch ex As Exception
+            Me.theMessage = New frmMessage
+            theMessage.BannerText = "Enterprise Import"
+            theMessage.theMessage = "There was an error, please try again."
+            theMessage.OverridePosition = True
+            theMessage.ShowDialog()
+            Exit Sub
+        Finally
+            conn.Close()
+        End Try
         Dim theValues(dt.Rows.Count) As String
         ' The first pass fills slot 0, and the extra increment makes the loop continue at i = 1.
         ' With 3 tables, theValues(1..3) take rows 0..2.
