@@ -239,6 +239,7 @@ Partial Public Class frmEnterpriseImport
 
         importDataTable.Load(objDataReader)
         objDataReader.Close()
+        objConnection.Close()
         ugVerifiyCSV.DataSource = importDataTable
         ugVerifiyCSV.DataBind()
         ugVerifiyCSV.Visible = True
