@@ -260,13 +260,15 @@ Public Class ImportExportTests
             Mb(g, "loadMappings")
             Assert.Contains("Wrote " & n & " records", Work(g, "bcgWorker1_DoWork").ToString())
         Next
-        ' a damaged Access file shows a message
+        ' a damaged Access file shows a message; cancelling the file dialog leaves Get File enabled
         Dim bad = Path.Combine(db.Folder, "damaged.mdb")
         File.WriteAllText(bad, "not a database")
         Dim a As New frmEnterpriseImport()
         Mb(a, "OriginalFileLocation", bad)
         Mb(a, "fileUpload")
         Assert.Single(Messages(Sub() Mb(a, "btFormatCSV_Click", Mb(a, "btFormatCSV"), EventArgs.Empty)))
+        Dialogs(Sub() Mb(a, "btOpenFile_Click", Nothing, EventArgs.Empty), Function(d) Nothing)
+        Assert.True(CType(Mb(a, "btOpenFile"), Control).Enabled)
     End Sub
 
     <Fact>

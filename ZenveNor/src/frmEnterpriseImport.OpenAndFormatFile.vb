@@ -40,15 +40,18 @@ Partial Public Class frmEnterpriseImport
         Dim theFile As String
         Cursor = Cursors.WaitCursor
         Me.btOpenFile.Enabled = False
-        Me.OpenFileDialog1.ShowDialog()
-        ' An empty FileName after the dialog closes means nothing was chosen, and no import
-        ' options are shown.
-        If Not Me.OpenFileDialog1.FileName = "" Then
+        Dim pickResult As DialogResult = Me.OpenFileDialog1.ShowDialog()
+        ' After a cancel, FileName keeps its earlier value, so a file is taken only when the
+        ' dialog returns OK. Otherwise no import options are shown and the button is enabled
+        ' again, so a file can still be chosen.
+        If pickResult = DialogResult.OK AndAlso Not Me.OpenFileDialog1.FileName = "" Then
             If Me.OpenFileDialog1.CheckPathExists Then
                 theFile = Me.OpenFileDialog1.FileName
                 Me.OriginalFileLocation = theFile
                 fileUpload()
             End If
+        Else
+            Me.btOpenFile.Enabled = True
         End If
         Cursor = Cursors.Default
     End Sub
