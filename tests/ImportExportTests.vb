@@ -243,7 +243,8 @@ Public Class ImportExportTests
             Assert.Contains("Wrote 2 records", Work(h, "bcgWorker1_DoWork").ToString())
             Assert.Equal({"Parcel", "Zone"}, CType(Mb(h, "finalHeaders"), String()))
         Next
-        ' two or three records ending in a line break preview and import in full, also when Import is clicked twice
+        ' two or three records ending in a line break preview and import in full, also when Import is clicked twice;
+        ' the file can be saved again after formatting
         For Each n In {2, 3}
             File.WriteAllText(csv, "Parcel,Zone" & vbCrLf & String.Concat(Enumerable.Range(1, n).Select(Function(i) "N" & n & "-" & i & ",A10" & vbCrLf)))
             Dim g As New frmEnterpriseImport()
@@ -253,6 +254,7 @@ Public Class ImportExportTests
             Mb(g, "nupNumberOfColumns").Value = 2
             Mb(g, "cbHeaders").SelectedIndex = 1
             Assert.Empty(Messages(Sub() Mb(g, "btFormatCSV_Click", Mb(g, "btFormatCSV"), EventArgs.Empty)))
+            File.WriteAllText(csv, File.ReadAllText(csv))
             Mb(g, "btCSVImport_Click", Nothing, EventArgs.Empty)
             Mb(g, "btCSVImport_Click", Nothing, EventArgs.Empty)
             Mb(g, "cbParcelNumber").SelectedIndex = 1

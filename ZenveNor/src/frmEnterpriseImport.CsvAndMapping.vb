@@ -49,8 +49,9 @@ Partial Public Class frmEnterpriseImport
                 ' the controls for typing headers. Any other selection asks the user to choose.
                 If cbHeaders.SelectedIndex = 1 Or madeColumns = True Then
                     s = System.IO.File.OpenText(OriginalFileLocation)
-                    ' The whole file is read into memory at once.
+                    ' The whole file is read into memory at once, and then closed.
                     theString = s.ReadToEnd()
+                    s.Close()
                     If madeColumns = True Then
                         Dim t As String = ""
                         For Each theHeader As String In theHeaders
