@@ -271,6 +271,18 @@ Public Class ImportExportTests
         Assert.Single(Messages(Sub() Mb(a, "btFormatCSV_Click", Mb(a, "btFormatCSV"), EventArgs.Empty)))
         Dialogs(Sub() Mb(a, "btOpenFile_Click", Nothing, EventArgs.Empty), Function(d) Nothing)
         Assert.True(CType(Mb(a, "btOpenFile"), Control).Enabled)
+        ' getting an Access table twice holds its rows once
+        Dim acc = Path.Combine(db.Folder, "owners.mdb")
+        File.WriteAllBytes(acc, {})
+        TestDatabase.Run(acc, "CREATE TABLE Owners (Parcel TEXT); INSERT INTO Owners VALUES ('M-1'); INSERT INTO Owners VALUES ('M-2')")
+        Dim m As New frmEnterpriseImport()
+        Mb(m, "OriginalFileLocation", acc)
+        Mb(m, "fileUpload")
+        Assert.Empty(Messages(Sub() Mb(m, "btFormatCSV_Click", Mb(m, "btFormatCSV"), EventArgs.Empty)))
+        Mb(m, "cbValues").SelectedIndex = 1
+        Mb(m, "btGetTable_Click", Nothing, EventArgs.Empty)
+        Mb(m, "btGetTable_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(2, CType(Mb(m, "importDataTable"), DataTable).Rows.Count)
     End Sub
 
     <Fact>

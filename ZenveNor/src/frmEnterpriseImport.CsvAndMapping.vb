@@ -238,6 +238,10 @@ Partial Public Class frmEnterpriseImport
 
         Dim da As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter(objCommand)
 
+        ' Starts from an empty table, so getting a table again does not add its rows twice or
+        ' keep the columns of an earlier table.
+        importDataTable.Rows.Clear()
+        importDataTable.Columns.Clear()
         importDataTable.Load(objDataReader)
         objDataReader.Close()
         objConnection.Close()
