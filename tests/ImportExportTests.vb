@@ -88,6 +88,14 @@ Public Class ImportExportTests
             Ctl(Of Button)(f, "btnFilter").PerformClick()
             Assert.True(Ctl(Of Button)(f, "btnClearAllFilters").Enabled)
         End Using
+        ' only a 'to' date finds the saved assessment
+        Dim a = AddAssessment("Cruz")
+        Using p As New frmExportData()
+            p.LoadDefaultValuesForSearch()
+            p.AssessmentDateTo = "12/31/2026"
+            Dim found As DataSet = CType(Work(p, "BackgroundWorker1_DoWork"), Hashtable)("newDataSet")
+            Assert.NotEmpty(found.Tables(1).Select("AssessmentID = '" & a.AssessmentID & "'"))
+        End Using
     End Sub
 
     <Fact>

@@ -646,7 +646,7 @@ Public Class frmExportData
 
         'Check AssessmentDateTo
         If (AssessmentDateTo.Length > 7) And AssessmentDateTo <> "1/2/1753" Then
-            filterByAssessmentDate = "( CDate(DateOfAssessment) >= CDate('" & AssessmentDate & "')"
+            filterByAssessmentDate = "( CDate(DateOfAssessment) >= CDate('" & If(AssessmentDate = "", "1/2/1753", AssessmentDate) & "')"
             filterByAssessmentDate = filterByAssessmentDate & " AND CDate(DateOfAssessment) <= CDate('" & AssessmentDateTo & "'))"
         End If
 
