@@ -88,13 +88,16 @@ Public Class ImportExportTests
             Ctl(Of Button)(f, "btnFilter").PerformClick()
             Assert.True(Ctl(Of Button)(f, "btnClearAllFilters").Enabled)
         End Using
-        ' only a 'to' date finds the saved assessment
+        ' only a 'to' date, then a zip code start: each finds the saved assessment
         Dim a = AddAssessment("Cruz")
         Using p As New frmExportData()
             p.LoadDefaultValuesForSearch()
             p.AssessmentDateTo = "12/31/2026"
-            Dim found As DataSet = CType(Work(p, "BackgroundWorker1_DoWork"), Hashtable)("newDataSet")
-            Assert.NotEmpty(found.Tables(1).Select("AssessmentID = '" & a.AssessmentID & "'"))
+            For Each zip In {"", "3660"}
+                p.searchItem = If(zip = "", Nothing, "Zip Code") : p.searchCriteria = zip
+                Dim found As DataSet = CType(Work(p, "BackgroundWorker1_DoWork"), Hashtable)("newDataSet")
+                Assert.NotEmpty(found.Tables(1).Select("AssessmentID = '" & a.AssessmentID & "'"))
+            Next
         End Using
     End Sub
 

@@ -666,7 +666,7 @@ Public Class frmExportData
             Case "County"
                 filterByPropertyInfo = filterByPropertyInfo & " County LIKE '%" & searchCriteria & "%'"
             Case "Zip Code"
-                filterByPropertyInfo = filterByPropertyInfo & " Zip LIKE '%" & searchCriteria & "*'"
+                filterByPropertyInfo = filterByPropertyInfo & " Zip LIKE '%" & searchCriteria & "%'"
             Case "Owner's Name"
                 filterByPropertyInfo = filterByPropertyInfo & " [OwnersName] LIKE '%" & searchCriteria & "%'"
         End Select
