@@ -99,6 +99,19 @@ Public Class ImportExportTests
                 Assert.NotEmpty(found.Tables(1).Select("AssessmentID = '" & a.AssessmentID & "'"))
             Next
         End Using
+        ' clearing all filters after a date range lists it again (the worker reports back through the form's message loop)
+        Dim context = Threading.SynchronizationContext.Current
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Using c As New frmExportData() With {.MdiParent = Mdi()}
+            Mb(c, "frmExport_Load", c, EventArgs.Empty)
+            c.AssessmentDate = "1/1/2000" : c.AssessmentDateTo = "1/2/2000"
+            Messages(Sub()
+                         Mb(c, "btnClearAllFilters_Click", Nothing, EventArgs.Empty)
+                         Pump(Function() Not CType(Mb(c, "bcgWorker1"), BackgroundWorker).IsBusy)
+                     End Sub, Sub(m) If m.GetType().Name = "MessageBoxForm" Then m.Close())
+            Threading.SynchronizationContext.SetSynchronizationContext(context)
+            Assert.NotEmpty(CType(Mb(c, "ds"), DataSet).Tables(1).Select("AssessmentID = '" & a.AssessmentID & "'"))
+        End Using
     End Sub
 
     <Fact>

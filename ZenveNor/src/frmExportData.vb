@@ -1143,6 +1143,7 @@ Public Class frmExportData
         cbStructureType.SelectedIndex = 0
         cbSearchItems.SelectedIndex = 0
         cbAssessmentDate.ResetText()
+        cbAssessmentDateTo.ResetText()
         cbMinDamaged.Text = ""
         cbMaxDamaged.Text = ""
         tbSearchCriteria.Text = ""
@@ -1150,6 +1151,8 @@ Public Class frmExportData
         StructureType = "Select One"
         MinPercentDamaged = ""
         MaxPercentDamaged = ""
+        AssessmentDate = ""
+        AssessmentDateTo = ""
 
         getResults()
 
