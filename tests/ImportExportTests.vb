@@ -79,6 +79,20 @@ Public Class ImportExportTests
             Mb(p, "BackgroundWorker1_RunWorkerCompleted", Nothing, New RunWorkerCompletedEventArgs(result, Nothing, False))
             Assert.Equal("Page 1 of 3", Ctl(Of Infragistics.Win.Misc.UltraLabel)(p, "lblPageNum").Text)
         End Using
+        ' exporting into a folder within an export folder is refused, and the form is usable again
+        Dim context = Threading.SynchronizationContext.Current
+        Threading.SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Using p As New frmExportData() With {.MdiParent = Mdi()}
+            Mb(p, "frmExport_Load", p, EventArgs.Empty)
+            CType(Mb(p, "FolderBrowserDialog1"), FolderBrowserDialog).SelectedPath = folder
+            Dim shown = Messages(Sub()
+                                     Mb(p, "btnExport_Click", Nothing, EventArgs.Empty)
+                                     Pump(Function() Not CType(Mb(p, "bcgWorker7"), BackgroundWorker).IsBusy)
+                                 End Sub, Sub(m) If m.Modal AndAlso m.AcceptButton IsNot Nothing Then m.AcceptButton.PerformClick())
+            Threading.SynchronizationContext.SetSynchronizationContext(context)
+            Assert.Equal({"Please select another directory."}, shown)
+            Assert.True(Ctl(Of Control)(p, "UltraPanel2").Enabled)
+        End Using
     End Sub
 
     <Fact>

@@ -1429,6 +1429,9 @@ Public Class frmExportData
                 theMessage.ShowDialog()
                 theMessage.Location = newpoint1
                 createDir = False
+                UltraPanel2.Enabled = True
+                UltraPanel3.Enabled = True
+                FlowLayoutPanel1.Enabled = True
             ElseIf IO.Directory.Exists(SelectedPath & "\SDE Assessments") Then
                 counter = 1
                 Dim keepGoing As Boolean = False
