@@ -112,6 +112,11 @@ Public Class ImportExportTests
                 Dim found As DataSet = CType(Work(p, "BackgroundWorker1_DoWork"), Hashtable)("newDataSet")
                 Assert.NotEmpty(found.Tables(1).Select("AssessmentID = '" & a.AssessmentID & "'"))
             Next
+            ' one date with a one-digit month and day keeps the structure type filter
+            TestDatabase.Run(db.DataFile, "UPDATE tblAssessment SET DateOfAssessment = '1/2/2026' WHERE AssessmentID = ?", a.AssessmentID)
+            p.AssessmentDateTo = "" : p.AssessmentDate = "1/2/2026" : p.StructureType = "NonResidential" : p.searchItem = Nothing
+            Dim other As DataSet = CType(Work(p, "BackgroundWorker1_DoWork"), Hashtable)("newDataSet")
+            Assert.Empty(other.Tables(1).Select("AssessmentID = '" & a.AssessmentID & "'"))
         End Using
         ' clearing all filters after a date range lists it again (the worker reports back through the form's message loop)
         Dim context = Threading.SynchronizationContext.Current

@@ -640,7 +640,7 @@ Public Class frmExportData
                     newDate = Mid(newDate, 1, 3) + "0" + Mid(newDate, 4, 6)
                     filterByAssessmentDate = filterByAssessmentDate & " DateOfAssessment = '" & newDate & "' or "
                 End If
-                filterByAssessmentDate = filterByAssessmentDate & " DateOfAssessment = '" & AssessmentDate & "'"
+                filterByAssessmentDate = "(" & filterByAssessmentDate & " DateOfAssessment = '" & AssessmentDate & "')"
             End If
         End If
 
