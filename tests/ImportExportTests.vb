@@ -428,7 +428,11 @@ Public Class ImportExportTests
         Dim a = AddAssessment("Ruiz")
         ' the inspector changed the property's roofing (1) to Tile / Slate (3)
         AssessmentOverride.AddAssessmentOverride(Guid.NewGuid().ToString(), a.AssessmentID, Windows.CALMEVIOWindowsFields.AdjustmentsRoofing, "1", "3", "Bo Inspector")
-        Dim row = ExcelRows().Select("Parcel = 'P-Ruiz'").Single()
+        ' an assessment with no square footage stored is listed too
+        TestDatabase.Run(db.DataFile, "DELETE FROM tblSquareFoot_Assessment WHERE AssessmentID = ?", AddAssessment("Nash").AssessmentID)
+        Dim rows = ExcelRows()
+        Assert.Single(rows.Select("Parcel = 'P-Nash'"))
+        Dim row = rows.Select("Parcel = 'P-Ruiz'").Single()
         Assert.Equal("Tile / Slate", row("RoofCovering"))
         Assert.Equal(a.AssessmentID, row("AssessmentID"))
         Assert.Equal(a.PropertyID, row("PropertyID"))

@@ -1039,12 +1039,16 @@ Partial Public Class frmExcelExport
         End If
 
         theRow("TotalRefinements") = String.Format("{0:C}", totalRefine)
-        ' This is outside a Try. If BaseCost is "", CDbl throws here and the exception leaves the
-        ' method.
-        theRow("TotalReplacementCost") = String.Format("{0:C}", totalRefine + CDbl(theRow("BaseCost").Replace("$", "")))
+        ' A blank BaseCost (no square footage) counts as $0, so the total is the refinements alone.
+        theRow("TotalReplacementCost") = String.Format("{0:C}", totalRefine + If(theRow("BaseCost") = "", 0, CDbl(theRow("BaseCost").Replace("$", ""))))
         ' Replacement cost per square foot. For example, $165,000 / 1,500 gives $110.00. With
-        ' Double division, a square footage of 0 gives Infinity or NaN rather than an exception.
-        theRow("RplcCostPerSqFt") = String.Format("{0:C}", CDbl(theRow("TotalReplacementCost").replace("$", "")) / CDbl(theRow("TotalSqFt").Replace("$", "")))
+        ' Double division, a square footage of 0 gives Infinity or NaN rather than an exception;
+        ' a blank square footage leaves it "".
+        Try
+            theRow("RplcCostPerSqFt") = String.Format("{0:C}", CDbl(theRow("TotalReplacementCost").replace("$", "")) / CDbl(theRow("TotalSqFt").Replace("$", "")))
+        Catch ex As Exception
+            theRow("RplcCostPerSqFt") = ""
+        End Try
 
         theRow("ReferenceDoc") = theAssessment.TheDepreciation.ReferenceDocument
         theRow("ReferenceDate") = theAssessment.TheDepreciation.PublicationDate
