@@ -21,8 +21,8 @@ Partial Public Class frmMasterQC
 
     ''' <summary>
     ''' Builds one output row for the given property and assessment and queues the recalculated
-    ''' figures as SQL updates. Every failure is swallowed. If one occurs before the row is created
-    ''' the result is Nothing; later failures return a partly filled row.
+    ''' figures as SQL updates. A failure is thrown on to the caller, and the queued updates are
+    ''' then not sent.
     ''' </summary>
     Public Function loadPropertyAndAssessment(ByVal wProperty As BELMETEC.CALMEVIO.BELMETEC.TheProperty, ByVal theAssessment As BELMETEC.CALMEVIO.BELMETEC.Assessment) As DataRow
 
@@ -46,7 +46,7 @@ Partial Public Class frmMasterQC
 
         Try
             ' Overrides are keyed by PropertyFieldID. A duplicate ID makes Add throw before the
-            ' row exists, so the method returns Nothing.
+            ' row exists.
             Dim assesmentOverrideHash As New Hashtable
             Dim tosave As Object() = {""}
             Dim arrayupdates As New ArrayList
@@ -1018,8 +1018,7 @@ Partial Public Class frmMasterQC
             thePropertyRow("TotalReplacementCost") = String.Format("{0:C}", totalAdjustmentCost + CDbl(thePropertyRow("BaseCost").Replace("$", "")))
 
             ' Example: $143,000 / 1,500 sq ft = $95.33 per sq ft. A blank TotalSqFt makes CDbl
-            ' throw, which ends the method through the outer Catch with the row only partly
-            ' filled.
+            ' throw, which ends the method through the outer Catch.
             thePropertyRow("RplcCostPerSqFt") = String.Format("{0:C}", CDbl(thePropertyRow("TotalReplacementCost").replace("$", "")) / CDbl(thePropertyRow("TotalSqFt").Replace("$", "")))
 
             thePropertyRow("ReferenceDoc") = theAssessment.TheDepreciation.ReferenceDocument
@@ -1385,7 +1384,7 @@ Partial Public Class frmMasterQC
             End If
 
         Catch ex As Exception
-
+            Throw
         Finally
             workingDamageItems.Clear()
         End Try

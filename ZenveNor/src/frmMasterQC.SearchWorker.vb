@@ -119,17 +119,22 @@ Partial Public Class frmMasterQC
                     'declare a data row
                     Dim theDataRow As DataRow = theData.Tables(0).NewRow()
 
-                    ' If loading fails, the row is still added with only its column defaults, so
-                    ' each assessment always yields one row.
+                    ' If loading fails, the error is logged and no row is added.
                     Try
                         'assign the data row to the new one 
                         theDataRow.ItemArray = loadPropertyAndAssessment(currentProperty, theAssessment2).ItemArray
+
+                        'add this data row to the data table so that it gets populated in the datagrid
+                        theData.Tables(0).Rows.Add(theDataRow)
                     Catch ex As Exception
-
+                        Dim info As New System.Collections.Specialized.NameValueCollection()
+                        info.Add("Form Name", Me.Name)
+                        info.Add("Date / Time", Now)
+                        info.Add("Stack Trace", ex.StackTrace)
+                        info.Add("The Source", ex.Source)
+                        info.Add("Assessment ID", theAssessment.AssessmentID)
+                        ErrorWriter.Publish(ex, info)
                     End Try
-
-                    'add this data row to the data table so that it gets populated in the datagrid
-                    theData.Tables(0).Rows.Add(theDataRow)
 
                 Next
 
