@@ -71,8 +71,12 @@ Public Class NonResidentialTests
             Assert.Equal("Retail Store", Ctl(Of ComboBox)(f, "cbUse").Text)
             Assert.Equal("Sprinkler System", Ctl(Of ComboBox)(f, "cbSprinkler").Text)
             Assert.Equal("3 ft", Ctl(Of TextBox)(f, "tbCustomField2").Text)
+            ' removing the only field and saving leaves none stored
+            Ctl(Of Button)(f, "btCF2Remove").PerformClick()
+            CustomFieldTests.Dialogs(Sub() f.SaveFunction(), "frmMessage")
             CustomFieldTests.Dialogs(Sub() f.Close())
         End Using
+        Assert.Equal(0, CustomField.GetCustomFieldsForProperty(pid).Count)
     End Sub
 
     <Fact>

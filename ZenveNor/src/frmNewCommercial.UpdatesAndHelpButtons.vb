@@ -6,22 +6,18 @@ Partial Public Class frmNewCommercial
     ''' <summary>
     ''' Every existing custom-field row for the historic and current assessment and property is
     ''' deleted before any add. The add loop must stay second, or the new rows would be wiped. The
-    ''' deletes sit inside the loop, so they run once per work field and only when WorkCustomFields
-    ''' has entries.
+    ''' deletes run once even when WorkCustomFields is empty, so removing every field clears them.
     ''' </summary>
     Private Sub UpdateCustomFields()
         ' Clean up anything that may have been in the table
-        For Each cf As CALMEVIO.BELMETEC.CustomField In WorkCustomFields
-            If HistoricAssessment IsNot Nothing Then
-                CALMEVIO.BELMETEC.CustomField.DeleteCustomFieldForAssessment(HistoricAssessment.AssessmentID)
-            End If
-            CALMEVIO.BELMETEC.CustomField.DeleteCustomFieldForAssessment(ThisAssessment.AssessmentID)
-            If HistoricProperty IsNot Nothing Then
-                CALMEVIO.BELMETEC.CustomField.DeleteCustomFieldForProperty(HistoricProperty.ThePropertyID)
-            End If
-            CALMEVIO.BELMETEC.CustomField.DeleteCustomFieldForProperty(ThisProperty.ThePropertyID)
-
-        Next
+        If HistoricAssessment IsNot Nothing Then
+            CALMEVIO.BELMETEC.CustomField.DeleteCustomFieldForAssessment(HistoricAssessment.AssessmentID)
+        End If
+        CALMEVIO.BELMETEC.CustomField.DeleteCustomFieldForAssessment(ThisAssessment.AssessmentID)
+        If HistoricProperty IsNot Nothing Then
+            CALMEVIO.BELMETEC.CustomField.DeleteCustomFieldForProperty(HistoricProperty.ThePropertyID)
+        End If
+        CALMEVIO.BELMETEC.CustomField.DeleteCustomFieldForProperty(ThisProperty.ThePropertyID)
 
         ' put the new set int the tables
         For Each cf As CALMEVIO.BELMETEC.CustomField In WorkCustomFields
