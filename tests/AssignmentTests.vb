@@ -135,8 +135,22 @@ Public Class AssignmentTests
             Ctl(Of CheckBox)(f, "cbBatch").Checked = True
             Assert.Equal({"Made 2 of 2 assignments."}, Click(f, "btSave", 1))
         End Using
+        ' with the individual inspector winning, a row given only its own pick is assigned to it
+        Dim di = NewProperty("Di")
+        TheProperty.AddBasePropertyInfo(di)
+        Using f As New frmBatchAssignments With {.MdiParent = Mdi()}
+            Messages(AddressOf f.Show)
+            GetType(Control).GetMethod("OnMouseEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
+            Dim g = Ctl(Of UltraGrid)(f, "UltraGrid1")
+            Pump(Function() g.Rows.Count > 0)
+            g.Rows.GetRowEnumerator(GridRowType.DataRow, Nothing, Nothing).Cast(Of UltraGridRow)().Single(Function(r) r.Band.ToString = "relation2" AndAlso r.Cells("PropertyID").Value.ToString = di.ThePropertyID).Cells("Select Inspector").Value = "ivy"
+            Ctl(Of ComboBox)(f, "cbInspectors").SelectedValue = "ivy"
+            Ctl(Of CheckBox)(f, "cbIndividual").Checked = True
+            Assert.Equal({"Made 1 of 1 assignments."}, Click(f, "btSave", 1))
+        End Using
         Mdi().Hide()
         Assert.Equal(2, Assigned(server, "Cy").Select("FieldInspectorID = 'ivy' AND AssignmentStatusID = 2").Length)
+        Assert.Single(Assigned(server, "Di").Select("FieldInspectorID = 'ivy'"))
     End Sub
 
     <Fact>

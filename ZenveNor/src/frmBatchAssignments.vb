@@ -1072,7 +1072,7 @@ Public Class frmBatchAssignments
             ElseIf yesno4 = True And yesno3 = False Then
 
                 ' When the individual pick wins, a ticked row still set to "Unassigned" falls back
-                ' to the batch inspector. A ticked row with a pick keeps its own inspector.
+                ' to the batch inspector. A row with a pick keeps its own inspector, ticked or not.
                 Dim theRow As UltraWinGrid.UltraGridRow
                 For Each theRow In theGrid.Rows.GetRowEnumerator(UltraWinGrid.GridRowType.DataRow, Nothing, Nothing)
 
@@ -1099,7 +1099,7 @@ Public Class frmBatchAssignments
                                 theBadAssignments.Add(theResults("Failed"), theRow.Cells("PropertyID").Value.ToString)
                             End Try
 
-                        ElseIf theRow.Cells("Batch Inspector").Value = True Then
+                        Else
 
                             theResults("Attempts") = theResults("Attempts") + 1
 
