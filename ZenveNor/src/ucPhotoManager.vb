@@ -252,8 +252,7 @@ Public Class ucPhotoManager
         Me.Cursor = Cursors.WaitCursor
         '' Use Open File dialog to upload a picture and save the file in a location
         Me.btnUpdateDesc.Enabled = False
-        OpenFileDialog1.ShowDialog()
-        If OpenFileDialog1.FileName <> "" Then
+        If OpenFileDialog1.ShowDialog() = DialogResult.OK AndAlso OpenFileDialog1.FileName <> "" Then
             ' CheckPathExists is the dialog's validation setting, which defaults to True. It is
             ' not a test made on the chosen path.
             If OpenFileDialog1.CheckPathExists Then
