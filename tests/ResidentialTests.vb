@@ -220,6 +220,13 @@ Public Class ResidentialTests
             Ctl(Of TextBox)(pm, "txtDesc").Text = "site plan"
             Ctl(Of Button)(pm, "btnUpdateDesc").PerformClick()
             Assert.Equal("site plan", PhotoOperation.getPhotoByPath(f.AssessmentID, doc.Path).Description)
+            ' clicking the document's thumbnail shows and then saves its own description
+            Dim logo = strip.Controls.OfType(Of PictureBox)().Single(Function(b) b.ImageLocation.EndsWith("pdf-logo.jpg"))
+            Assert.Empty(Messages(Sub() GetType(Control).GetMethod("OnClick", flags).Invoke(logo, {EventArgs.Empty})))
+            Assert.Equal("site plan", Ctl(Of TextBox)(pm, "txtDesc").Text)
+            Ctl(Of TextBox)(pm, "txtDesc").Text = "deed plan"
+            Ctl(Of Button)(pm, "btnUpdateDesc").PerformClick()
+            Assert.Equal("deed plan", PhotoOperation.getPhotoByPath(f.AssessmentID, doc.Path).Description)
             Dialogs(Sub() strip.Controls.OfType(Of Button)().Single(Function(b) b.Name = doc.Path).PerformClick(), Function(d) "btYes")
             Assert.False(IO.File.Exists(doc.Path))
             Assert.Equal(1, PhotoOperation.getAttachments(f.AssessmentID).Count)

@@ -199,6 +199,8 @@ Public Class ucPhotoManager
                     End Select
 
                     pictureBox1.ImageLocation = My.Application.Info.DirectoryPath & sPath
+                    ' Tag holds the stored path, which picPhoto_Click uses for the description.
+                    pictureBox1.Tag = imageItem.Path
                     pictureBox1.SizeMode = PictureBoxSizeMode.Zoom
                     pictureBox1.AutoSize = False
                     pictureBox1.Width = 128
@@ -619,19 +621,19 @@ Public Class ucPhotoManager
             End If
 
             ' For document entries the thumbnail's ImageLocation is the icon in the application's
-            ' Images folder. In that case this path and m_attachPath name the icon, not the
-            ' document.
+            ' Images folder, so m_attachPath and the description come from the stored path in its
+            ' Tag instead.
             Dim sLoc As String = CType(sender, PictureBox).ImageLocation
 
             Me.picDetailer.ImageLocation = sLoc
             Me.picDetailer.SizeMode = PictureBoxSizeMode.Zoom
             Me.picDetailer.Name = sLoc
-            m_attachPath = sLoc
+            m_attachPath = If(TryCast(CType(sender, PictureBox).Tag, String), sLoc)
             Me.picDetailer.Image = LoadImage(sLoc)
 
             Dim p As New PhotoOperationCollection()
             Dim imgitem As PhotoOperation
-            imgitem = PhotoOperation.getPhotoByPath(AssessmentID, sLoc)
+            imgitem = PhotoOperation.getPhotoByPath(AssessmentID, m_attachPath)
 
             Dim sDesc As String = ""
 
